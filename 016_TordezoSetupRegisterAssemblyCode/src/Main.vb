@@ -1,0 +1,31 @@
+Module Main
+
+    Sub Main()
+        Dim oRegSvc As New System.Runtime.InteropServices.RegistrationServices
+        Dim bSwitch As Boolean
+        Dim ex As Exception
+
+        ' Element 0 is the executable itself, so three entries mean an assembly path plus a
+        ' switch, matched case-insensitively.
+        If System.Environment.GetCommandLineArgs.Length = 3 Then
+            If StrComp(System.Environment.GetCommandLineArgs.GetValue(2).ToString, "/unregister", CompareMethod.Text) = 0 Then
+                bSwitch = True
+            End If
+        End If
+        If bSwitch = True Then
+            Try
+                oRegSvc.UnregisterAssembly(Reflection.Assembly.LoadFrom(System.Environment.GetCommandLineArgs.GetValue(1).ToString))
+            Catch ex
+            End Try
+        Else
+            Try
+                ' SetCodeBase records the file location so COM can load the assembly from that
+                ' path.
+                oRegSvc.RegisterAssembly(Reflection.Assembly.LoadFrom(System.Environment.GetCommandLineArgs.GetValue(1).ToString), _
+                                  Runtime.InteropServices.AssemblyRegistrationFlags.SetCodeBase)
+            Catch ex
+            End Try
+        End If
+    End Sub
+
+End Module

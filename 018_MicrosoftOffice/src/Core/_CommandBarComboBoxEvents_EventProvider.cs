@@ -1,0 +1,114 @@
+using System;
+using System.Collections;
+using System.Threading;
+using System.Runtime.InteropServices;
+using System.Runtime.InteropServices.ComTypes;
+
+namespace Microsoft.Office.Core
+{
+	internal sealed partial class _CommandBarComboBoxEvents_EventProvider : _CommandBarComboBoxEvents_Event, IDisposable
+	{
+		private IConnectionPointContainer m_ConnectionPointContainer;
+		private ArrayList m_aEventSinkHelpers;
+		private IConnectionPoint m_ConnectionPoint;
+
+		/// <summary>
+		/// Called lazily on the first add, and again after the last remove has released the
+		/// connection point.
+		/// </summary>
+		private void Init()
+		{
+			IConnectionPoint tempIConnectionPoint = null;
+			Guid tempGuid = new Guid(new byte[] { 0x54, 3, 12, 0, 0, 0, 0, 0, 0xC0, 0, 0, 0, 0, 0, 0, 70 });
+			m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempIConnectionPoint);
+			m_ConnectionPoint = (IConnectionPoint)tempIConnectionPoint;
+			m_aEventSinkHelpers = new ArrayList();
+		}
+
+		public void add_Change(_CommandBarComboBoxEvents_ChangeEventHandler value)
+		{
+			Monitor.Enter(this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					Init();
+				}
+				
+				_CommandBarComboBoxEvents_SinkHelper tempSinkHelper = new _CommandBarComboBoxEvents_SinkHelper();
+				Int32 tempInt32;
+				// Advise hooks this helper to the event source. The returned cookie is kept so the
+				// matching remove can Unadvise it.
+				m_ConnectionPoint.Advise(tempSinkHelper, out tempInt32);
+				tempSinkHelper.m_dwCookie = tempInt32;
+				tempSinkHelper.m_ChangeDelegate = value;
+				m_aEventSinkHelpers.Add(tempSinkHelper);
+			}
+			finally
+			{
+				Monitor.Exit(this);
+			}
+		}
+
+		public void remove_Change(_CommandBarComboBoxEvents_ChangeEventHandler value)
+		{
+			Monitor.Enter(this);
+
+			try
+			{
+				if (m_aEventSinkHelpers != null)
+				{
+					Int32 tempInt = m_aEventSinkHelpers.Count;
+					Int32 tempInt2 = 0;
+					if (0 < tempInt)
+					{
+						do
+						{
+							_CommandBarComboBoxEvents_SinkHelper tempSinkHelper = (_CommandBarComboBoxEvents_SinkHelper)m_aEventSinkHelpers[tempInt2];
+							// Only the first helper with an equal delegate is removed, so a
+							// handler added twice needs two removes. An unknown handler is
+							// ignored.
+							if (tempSinkHelper.m_ChangeDelegate != null && tempSinkHelper.m_ChangeDelegate.Equals(value) == true)
+							{
+								m_aEventSinkHelpers.RemoveAt(tempInt2);
+								m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+								
+								// tempInt holds the count before RemoveAt, so 1 means the list is
+								// now empty. The connection point is released, and the next add
+								// runs Init again.
+								if (tempInt <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								
+								break;
+							}
+							tempInt2++;
+						}
+						while (tempInt2 < tempInt);
+					}
+
+				}
+			}
+			finally
+			{
+				Monitor.Exit(this);
+			}
+		}
+
+		public _CommandBarComboBoxEvents_EventProvider(Object connectionPointContainer)
+		{
+			m_ConnectionPointContainer = (IConnectionPointContainer)connectionPointContainer;
+		}
+
+		public void Dispose()
+		{
+			// Runs the finalization logic now, then suppresses the finalizer so it does not run a
+			// second time.
+			Finalize();
+			GC.SuppressFinalize(this);
+		}
+	}
+}

@@ -1,0 +1,1730 @@
+using System;
+using System.Windows.Forms;
+using System.Runtime.InteropServices;
+using System.Runtime.InteropServices.ComTypes;
+using System.Collections;
+using System.Reflection;
+using System.Security.Permissions;
+
+namespace EvmeVio
+{
+	internal sealed partial class __CSectionEvents_EventProvider : __CSectionEvents_Event, IDisposable
+	{
+		/// <summary>
+		/// Kept for the provider's whole lifetime, so Init can find the connection point again
+		/// after the last handler leaves and the point is released.
+		/// </summary>
+		private IConnectionPointContainer m_ConnectionPointContainer;
+		/// <summary>
+		/// Holds one helper per subscribed handler, for every event kind together. Its Count is the
+		/// total number of live Advise cookies on m_ConnectionPoint.
+		/// </summary>
+		private ArrayList m_aEventSinkHelpers;
+		/// <summary>
+		/// Null until the first add, and null again once the last helper has been removed. Every
+		/// add checks this field to decide whether Init must run.
+		/// </summary>
+		private IConnectionPoint m_ConnectionPoint;
+
+		/// <summary>
+		/// Looks up the connection point and starts an empty helper list. The two are created
+		/// together and later cleared together, so either both are null or both are set.
+		/// </summary>
+		private void Init()
+		{
+			IConnectionPoint pCP = null;
+			// The GUID names the outgoing event interface that the sinks implement.
+			// FindConnectionPoint asks the container for the connection point of exactly that
+			// interface.
+			Guid riid = new Guid(new byte[]{114,3,198,195,243,100,135,76,166,166,151,138,219,136,220,104});
+			// If the container has no connection point for this interface, the call throws. In
+			// that case the list is never created, m_ConnectionPoint stays null, and the next add
+			// retries Init.
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
+			m_ConnectionPoint = (IConnectionPoint)pCP;
+			m_aEventSinkHelpers = new ArrayList();
+		}
+
+		public void add_BeforeAdd(__CSectionEvents_BeforeAddEventHandler param0)
+		{
+			// The provider instance itself is the lock, so every add and remove across all event
+			// kinds is serialized. This keeps the list, the cookies and the connection point
+			// consistent. Outside code that locks the same instance shares this lock.
+			lock(this)
+			{
+				// Init runs on the first subscription and again after a removal has released the
+				// connection point.
+				if (m_ConnectionPoint == null)
+					Init();
+
+				// Each handler gets its own sink and its own Advise cookie, even when the same
+				// handler is added twice. Each copy therefore needs its own remove.
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				// Advise comes before the helper is recorded. If Advise throws, nothing is added
+				// to the list and the state is unchanged.
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				// The cookie is the only key Unadvise accepts, so it must be stored on the helper
+				// that owns it.
+				eventSinkHelper.m_dwCookie = cookie;
+				// Only this one delegate field is set. Remove methods for other events skip this
+				// helper because their field here stays null.
+				eventSinkHelper.m_BeforeAddDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		public void remove_BeforeAdd(__CSectionEvents_BeforeAddEventHandler param0)
+		{
+			lock(this)
+			{
+				// A null list means no handler was ever added, or all were removed. Removing then
+				// does nothing, and never calls into COM.
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				// The count is read before any removal. A value of 1 means the helper about to be
+				// removed is the last one of any event kind.
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					// Delegate Equals compares target and method, so a freshly built delegate for
+					// the same method on the same object matches. The null test skips helpers that
+					// belong to other events. Only the first match is removed; a handler that
+					// matches nothing leaves everything unchanged.
+					if (eventSinkHelper.m_BeforeAddDelegate != null && eventSinkHelper.m_BeforeAddDelegate.Equals((object) param0))
+					{
+						// RemoveAt shifts the later items down, which is why the loop stops with
+						// break right after a match instead of going on with stale indexes.
+						m_aEventSinkHelpers.RemoveAt(index);
+						// Unadvise with the stored cookie detaches this one sink. Other sinks on
+						// the same connection point stay attached.
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						// The connection point is released only when the whole list held a single
+						// helper. Example: with helpers for BeforeAdd, AfterSave and Validate,
+						// count is 3, so removing BeforeAdd keeps the point alive for the other
+						// two.
+						if (count <= 1)
+						{
+							// Drops the runtime wrapper's reference to the connection point. Both
+							// fields are then nulled so the next add calls Init again.
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						// Without break the loop would keep reading indexes that shifted after
+						// RemoveAt, and would also remove a second copy of the handler.
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterAddDelegate.
+		/// </summary>
+		public void add_AfterAdd(__CSectionEvents_AfterAddEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterAddDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first helper whose m_AfterAddDelegate equals the handler, releasing the
+		/// connection point if it was the last helper.
+		/// </summary>
+		public void remove_AfterAdd(__CSectionEvents_AfterAddEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterAddDelegate != null && eventSinkHelper.m_AfterAddDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeDeleteDelegate.
+		/// </summary>
+		public void add_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeDeleteDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeDelete helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeDeleteDelegate != null && eventSinkHelper.m_BeforeDeleteDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeginDeleteDelegate.
+		/// </summary>
+		public void add_BeginDelete(__CSectionEvents_BeginDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeginDeleteDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeginDelete helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_BeginDelete(__CSectionEvents_BeginDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeginDeleteDelegate != null && eventSinkHelper.m_BeginDeleteDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterDeleteDelegate.
+		/// </summary>
+		public void add_AfterDelete(__CSectionEvents_AfterDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterDeleteDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterDelete helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_AfterDelete(__CSectionEvents_AfterDeleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterDeleteDelegate != null && eventSinkHelper.m_AfterDeleteDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeSaveDelegate.
+		/// </summary>
+		public void add_BeforeSave(__CSectionEvents_BeforeSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeSaveDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeSave helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_BeforeSave(__CSectionEvents_BeforeSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeSaveDelegate != null && eventSinkHelper.m_BeforeSaveDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeSaveNewDelegate.
+		/// </summary>
+		public void add_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeSaveNewDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeSaveNew helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeSaveNewDelegate != null && eventSinkHelper.m_BeforeSaveNewDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeginSaveDelegate.
+		/// </summary>
+		public void add_BeginSave(__CSectionEvents_BeginSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeginSaveDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeginSave helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_BeginSave(__CSectionEvents_BeginSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeginSaveDelegate != null && eventSinkHelper.m_BeginSaveDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_EndSaveDelegate.
+		/// </summary>
+		public void add_EndSave(__CSectionEvents_EndSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_EndSaveDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching EndSave helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_EndSave(__CSectionEvents_EndSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_EndSaveDelegate != null && eventSinkHelper.m_EndSaveDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterSaveNewDelegate.
+		/// </summary>
+		public void add_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterSaveNewDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterSaveNew helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterSaveNewDelegate != null && eventSinkHelper.m_AfterSaveNewDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterSaveDelegate.
+		/// </summary>
+		public void add_AfterSave(__CSectionEvents_AfterSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterSaveDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterSave helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_AfterSave(__CSectionEvents_AfterSaveEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterSaveDelegate != null && eventSinkHelper.m_AfterSaveDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeCancelDelegate.
+		/// </summary>
+		public void add_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeCancelDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeCancel helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeCancelDelegate != null && eventSinkHelper.m_BeforeCancelDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterCancelDelegate.
+		/// </summary>
+		public void add_AfterCancel(__CSectionEvents_AfterCancelEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterCancelDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterCancel helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_AfterCancel(__CSectionEvents_AfterCancelEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterCancelDelegate != null && eventSinkHelper.m_AfterCancelDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_ValidateDelegate.
+		/// </summary>
+		public void add_Validate(__CSectionEvents_ValidateEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_ValidateDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching Validate helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_Validate(__CSectionEvents_ValidateEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_ValidateDelegate != null && eventSinkHelper.m_ValidateDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeOpenDataSetDelegate.
+		/// </summary>
+		public void add_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeOpenDataSetDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeOpenDataSet helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeOpenDataSetDelegate != null && eventSinkHelper.m_BeforeOpenDataSetDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterOpenDataSetDelegate.
+		/// </summary>
+		public void add_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterOpenDataSetDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterOpenDataSet helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterOpenDataSetDelegate != null && eventSinkHelper.m_AfterOpenDataSetDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_InitialFetchCompleteDelegate.
+		/// </summary>
+		public void add_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_InitialFetchCompleteDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching InitialFetchComplete helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_InitialFetchCompleteDelegate != null && eventSinkHelper.m_InitialFetchCompleteDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_FetchProgressDelegate.
+		/// </summary>
+		public void add_FetchProgress(__CSectionEvents_FetchProgressEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_FetchProgressDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching FetchProgress helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_FetchProgress(__CSectionEvents_FetchProgressEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_FetchProgressDelegate != null && eventSinkHelper.m_FetchProgressDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_FetchCompleteDelegate.
+		/// </summary>
+		public void add_FetchComplete(__CSectionEvents_FetchCompleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_FetchCompleteDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching FetchComplete helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_FetchComplete(__CSectionEvents_FetchCompleteEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_FetchCompleteDelegate != null && eventSinkHelper.m_FetchCompleteDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterResyncOnConflictDelegate.
+		/// </summary>
+		public void add_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterResyncOnConflictDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterResyncOnConflict helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterResyncOnConflictDelegate != null && eventSinkHelper.m_AfterResyncOnConflictDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterRollbackDelegate.
+		/// </summary>
+		public void add_AfterRollback(__CSectionEvents_AfterRollbackEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterRollbackDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterRollback helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_AfterRollback(__CSectionEvents_AfterRollbackEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterRollbackDelegate != null && eventSinkHelper.m_AfterRollbackDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_RecordLoadedDelegate.
+		/// </summary>
+		public void add_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_RecordLoadedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching RecordLoaded helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_RecordLoadedDelegate != null && eventSinkHelper.m_RecordLoadedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeValueChangedDelegate.
+		/// </summary>
+		public void add_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_BeforeValueChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching BeforeValueChanged helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_BeforeValueChangedDelegate != null && eventSinkHelper.m_BeforeValueChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_ValueChangedDelegate.
+		/// </summary>
+		public void add_ValueChanged(__CSectionEvents_ValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_ValueChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching ValueChanged helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_ValueChanged(__CSectionEvents_ValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_ValueChangedDelegate != null && eventSinkHelper.m_ValueChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_AfterValueChangedDelegate.
+		/// </summary>
+		public void add_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_AfterValueChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching AfterValueChanged helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_AfterValueChangedDelegate != null && eventSinkHelper.m_AfterValueChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_RefreshValueDelegate.
+		/// </summary>
+		public void add_RefreshValue(__CSectionEvents_RefreshValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_RefreshValueDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching RefreshValue helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_RefreshValue(__CSectionEvents_RefreshValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_RefreshValueDelegate != null && eventSinkHelper.m_RefreshValueDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_DataSourceChangedDelegate.
+		/// </summary>
+		public void add_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_DataSourceChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching DataSourceChanged helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_DataSourceChangedDelegate != null && eventSinkHelper.m_DataSourceChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_DefaultValueChangedDelegate.
+		/// </summary>
+		public void add_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_DefaultValueChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching DefaultValueChanged helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_DefaultValueChangedDelegate != null && eventSinkHelper.m_DefaultValueChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_VisibilityChangedDelegate.
+		/// </summary>
+		public void add_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_VisibilityChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching VisibilityChanged helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_VisibilityChangedDelegate != null && eventSinkHelper.m_VisibilityChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_ReadOnlyChangedDelegate.
+		/// </summary>
+		public void add_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_ReadOnlyChangedDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching ReadOnlyChanged helper; the last removal of any kind releases
+		/// the connection point.
+		/// </summary>
+		public void remove_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_ReadOnlyChangedDelegate != null && eventSinkHelper.m_ReadOnlyChangedDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_RequestVirtualValueDelegate.
+		/// </summary>
+		public void add_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_RequestVirtualValueDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching RequestVirtualValue helper; the last removal of any kind
+		/// releases the connection point.
+		/// </summary>
+		public void remove_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_RequestVirtualValueDelegate != null && eventSinkHelper.m_RequestVirtualValueDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_BeforeAdd, storing the handler in m_FormatValueDelegate.
+		/// </summary>
+		public void add_FormatValue(__CSectionEvents_FormatValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_ConnectionPoint == null)
+					Init();
+
+				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
+				int cookie = 0;
+				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				eventSinkHelper.m_dwCookie = cookie;
+				eventSinkHelper.m_FormatValueDelegate = param0;
+				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+			}
+		}
+
+		/// <summary>
+		/// Removes the first matching FormatValue helper; the last removal of any kind releases the
+		/// connection point.
+		/// </summary>
+		public void remove_FormatValue(__CSectionEvents_FormatValueEventHandler param0)
+		{
+			lock(this)
+			{
+				if (m_aEventSinkHelpers == null)
+					return;
+
+				int count = m_aEventSinkHelpers.Count;
+
+				for (int index = 0; index < count; ++index)
+				{
+					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
+					if (eventSinkHelper.m_FormatValueDelegate != null && eventSinkHelper.m_FormatValueDelegate.Equals((object) param0))
+					{
+						m_aEventSinkHelpers.RemoveAt(index);
+						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							Marshal.ReleaseComObject((object) m_ConnectionPoint);
+							m_ConnectionPoint = (IConnectionPoint) null;
+							m_aEventSinkHelpers = (ArrayList) null;
+						}
+						break;
+					}
+				}
+			}
+		}
+
+		/// <summary>
+		/// Takes the COM source object whose events this provider relays to .NET handlers.
+		/// </summary>
+		public __CSectionEvents_EventProvider(object param0)
+		{
+			// The cast throws InvalidCastException when the object does not implement
+			// IConnectionPointContainer. No connection is made here; that waits until the first
+			// handler is added.
+			m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+		}
+
+		/// <summary>
+		/// Does not touch the helper list or the connection point. Handlers still attached stay
+		/// advised.
+		/// </summary>
+		public void Dispose()
+		{
+			// C# does not allow calling Finalize directly, so the base Finalize is invoked through
+			// reflection. SuppressFinalize then keeps the finalizer from running again for this
+			// instance.
+			typeof(object).GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
+			GC.SuppressFinalize((object) this);
+		}
+	}//end class __CSectionEvents_EventProvider 
+}

@@ -1,0 +1,22 @@
+using System;
+
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace LormeVio {
+  /// <summary>
+  /// <c>ICultureClass</c> provides functionality based on regional language and environment.
+  /// </summary>
+  [ComImport()]
+  [ClassInterface(ClassInterfaceType.None)]
+  [Guid("39B46C36-6B4D-40C1-AF73-8A9A99B6B86A")]
+  public class ICultureClass : _ICulture, ICulture {
+    /// <summary>
+    /// This routine returns the base culture used out of the object.
+    /// </summary>
+    /// <returns>A coded base culture as <c>BaseCultureEnum</c> enumeration type.</returns>
+    [MethodImpl(MethodImplOptions.InternalCall)]
+    [DispId(1610809360)]
+    public virtual extern BaseCultureEnum GetBaseCulture();
+  }
+}

@@ -1,0 +1,175 @@
+using System;
+using System.Threading;
+using System.Runtime.InteropServices;
+using System.Runtime.InteropServices.ComTypes;
+using System.Collections;
+
+namespace LormeVio
+{
+	
+	/// <summary>
+	/// Each Scroll or Change handler gets its own sink. Both events share one connection point and
+	/// one sink list, and every add and remove locks on this instance.
+	/// </summary>
+	internal sealed class __CScrollBars_EventProvider : __CScrollBars_Event, IDisposable
+	{
+	
+		private IConnectionPointContainer m_ConnectionPointContainer;
+		private ArrayList m_aEventSinkHelpers;
+		private IConnectionPoint m_ConnectionPoint;
+
+	
+		/// <summary>
+		/// Runs on the first add and after the last removal. The Guid must match the native
+		/// outgoing interface. If lookup throws, the connection point stays null and the next add
+		/// retries.
+		/// </summary>
+		private void Init ()
+		{
+			IConnectionPoint tempConnectionPoint = null;
+			Guid tmpGUID = new Guid(new byte[] {40, 81, 77, 25, 176, 122, 155, 64, 182, 195, 66, 207, 75, 121, 143, 217 });
+	
+			this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out tempConnectionPoint);
+			this.m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+			this.m_aEventSinkHelpers = new ArrayList();
+		}
+		
+		
+		public event __CScrollBars_ScrollEventHandler Scroll
+		{
+			add
+			{
+				System.Threading.Monitor.Enter(this);
+				try
+				{
+					if (this.m_ConnectionPoint == null) {this.Init();}
+	
+					__CScrollBars_SinkHelper tempEventSinkHelper = new __CScrollBars_SinkHelper();
+					int tempCookie = 0;
+					// Advise precedes the list add, so a failed Advise records nothing. A callback
+					// arriving before the delegate is set is ignored.
+					this.m_ConnectionPoint.Advise(tempEventSinkHelper, out tempCookie);
+					tempEventSinkHelper.m_dwCookie = tempCookie;
+					tempEventSinkHelper.m_ScrollDelegate = value;
+					this.m_aEventSinkHelpers.Add(tempEventSinkHelper);
+				}
+				finally
+				{
+					System.Threading.Monitor.Exit(this);
+				}
+			}
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (this.m_aEventSinkHelpers != null)
+					{
+						// Count is read before RemoveAt, and the break right after removal keeps
+						// the stale bound unused.
+						int tempctEventSinkHelpers = this.m_aEventSinkHelpers.Count;
+						for (int eventSinkCount = 0; eventSinkCount < tempctEventSinkHelpers; eventSinkCount ++) 
+						{
+							__CScrollBars_SinkHelper tempEventSinkHelper = (__CScrollBars_SinkHelper)this.m_aEventSinkHelpers[eventSinkCount];
+							// Only the first equal delegate is removed. An unknown handler leaves
+							// everything unchanged.
+							if (tempEventSinkHelper.m_ScrollDelegate != null && (tempEventSinkHelper.m_ScrollDelegate.Equals(value)))
+							{
+								this.m_aEventSinkHelpers.RemoveAt(eventSinkCount);
+								this.m_ConnectionPoint.Unadvise(tempEventSinkHelper.m_dwCookie);
+		
+								// A pre-removal count <= 1 means no sink of either event remains.
+								// The connection point is released, and the next add reconnects
+								// through Init.
+								if (tempctEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									this.m_ConnectionPoint = null;
+									this.m_aEventSinkHelpers = null;
+								}
+								break;
+							}
+						}
+					}
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+		}
+		
+		
+		public event __CScrollBars_ChangeEventHandler Change
+		{
+			add
+			{
+				System.Threading.Monitor.Enter(this);
+				try
+				{
+					if (this.m_ConnectionPoint == null) {this.Init();}
+	
+					__CScrollBars_SinkHelper tempEventSinkHelper = new __CScrollBars_SinkHelper();
+					int tempCookie = 0;
+					this.m_ConnectionPoint.Advise(tempEventSinkHelper, out tempCookie);
+					tempEventSinkHelper.m_dwCookie = tempCookie;
+					tempEventSinkHelper.m_ChangeDelegate = value;
+					this.m_aEventSinkHelpers.Add(tempEventSinkHelper);
+				}
+				finally
+				{
+					System.Threading.Monitor.Exit(this);
+				}
+			}
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (this.m_aEventSinkHelpers != null)
+					{
+						int tempctEventSinkHelpers = this.m_aEventSinkHelpers.Count;
+						for (int eventSinkCount = 0; eventSinkCount < tempctEventSinkHelpers; eventSinkCount ++) 
+						{
+							__CScrollBars_SinkHelper tempEventSinkHelper = (__CScrollBars_SinkHelper)this.m_aEventSinkHelpers[eventSinkCount];
+							// Same removal rules as Scroll, on the shared list.
+							if (tempEventSinkHelper.m_ChangeDelegate != null && (tempEventSinkHelper.m_ChangeDelegate.Equals(value)))
+							{
+								this.m_aEventSinkHelpers.RemoveAt(eventSinkCount);
+								this.m_ConnectionPoint.Unadvise(tempEventSinkHelper.m_dwCookie);
+		
+								if (tempctEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									this.m_ConnectionPoint = null;
+									this.m_aEventSinkHelpers = null;
+								}
+								break;
+							}
+						}
+					}
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+		}
+		
+		
+		/// <summary>
+		/// The cast throws here if param0 is not a connection point container.
+		/// </summary>
+		public __CScrollBars_EventProvider (object param0)
+		{
+			this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+		}
+		
+		#region IDisposable Support
+		public void Dispose()
+		{
+			GC.SuppressFinalize(this);
+		}
+		#endregion
+	}
+}

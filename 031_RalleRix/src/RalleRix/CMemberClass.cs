@@ -1,0 +1,58 @@
+namespace RalleRix {
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    
+    
+    /// <summary>
+    /// Wrapper for a single member. It exposes serialization, member and value interfaces on one
+    /// COM object, so casting to any of them reaches the same instance.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None)]
+    [ComImport()]
+    [Guid("C14CEB1D-545C-4022-AF3B-9CD652134E5E")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class CMemberClass : _CMember, CMember, LormeVio._IXMLSerializable, EvmeVio._IMember, EvmeVio._IValue {
+        
+        /// <summary>
+        /// CurrentOnly defaults to false, which clears the whole cache rather than only the current
+        /// entry.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(1610809404)]
+        public virtual extern void ClearCache([In()] bool CurrentOnly = false);
+        
+        /// <summary>
+        /// Element is passed by reference, so the COM side may replace it. The element is also
+        /// returned.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern MSXML2.IXMLDOMElement XMLSerialize([In()] [Out()] [MarshalAs(UnmanagedType.Interface)] ref MSXML2.IXMLDOMElement Element);
+        
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void XMLDeserialize([In()] [Out()] [MarshalAs(UnmanagedType.Interface)] ref MSXML2.IXMLDOMElement Element);
+        
+        /// <summary>
+        /// The clone is returned as the IMember interface, not as this class.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern EvmeVio.IMember GetClone();
+        
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void CopyMember([In()] [MarshalAs(UnmanagedType.Interface)] EvmeVio.IMember SourceMember);
+        
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern bool IsCustomized();
+        
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Refresh([In()] bool CurrentOnly = false);
+        
+        /// <summary>
+        /// Returns whether the value was copied from Source.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern bool CopyValue([In()] [MarshalAs(UnmanagedType.Interface)] EvmeVio.IValue Source);
+    }
+}

@@ -1,0 +1,302 @@
+namespace RalleRix
+{
+    /// <summary>
+    /// This wrapper has no class interface of its own and no FCanCreate flag. Callers work through
+    /// the _CApplication or CApplication interfaces and obtain the instance from the framework
+    /// rather than by creating it with new.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("D8BC06A0-A20C-4FAE-87BB-56E5D3FD4414")]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    public class CApplicationClass : _CApplication, CApplication
+    {
+        /// <summary>
+        /// The getter and set_FormFactory carry SpecialName and the same DispId, which marks them
+        /// as property accessors rather than two methods. Keep the names, attributes and ids in
+        /// step.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.CompilerServices.SpecialNameAttribute()]
+        [System.Runtime.InteropServices.DispIdAttribute(1745027142)]
+        [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern RalleRix.IFormFactory get_FormFactory();
+
+        /// <summary>
+        /// This setter shares DispId 1745027142 with get_FormFactory, so COM treats the pair as one
+        /// property. Changing either id on its own splits the property and breaks late-bound
+        /// callers. The value is passed by reference with In and Out, so the component may replace
+        /// the reference the caller passed.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.CompilerServices.SpecialNameAttribute()]
+        [System.Runtime.InteropServices.DispIdAttribute(1745027142)]
+        public virtual extern void set_FormFactory([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] ref RalleRix.IFormFactory p0);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.CompilerServices.SpecialNameAttribute()]
+        [System.Runtime.InteropServices.DispIdAttribute(1745027115)]
+        [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern RalleRix.IEventHandler get_EventHandler();
+
+        /// <summary>
+        /// This setter shares DispId 1745027115 with get_EventHandler and forms one COM property
+        /// with it. The ref In/Out marshalling means the caller's variable may come back pointing
+        /// at a different object.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.CompilerServices.SpecialNameAttribute()]
+        [System.Runtime.InteropServices.DispIdAttribute(1745027115)]
+        public virtual extern void set_EventHandler([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] ref RalleRix.IEventHandler p0);
+
+        /// <summary>
+        /// EventType defaults to etInformation, so calls that omit it are logged as informational.
+        /// The text is marshalled as a BSTR.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809425)]
+        public virtual extern void LogEvent([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Text, [System.Runtime.InteropServices.InAttribute()] RalleRix.EventTypeEnum EventType = RalleRix.EventTypeEnum.etInformation);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809427)]
+        public virtual extern bool InitFramework();
+
+        /// <summary>
+        /// PreLoadConfig and FinishLoadConfig split LoadConfig into two phases. Each returns false
+        /// on failure instead of throwing, so the result must be checked before continuing.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809428)]
+        public virtual extern bool PreLoadConfig([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string AppPath);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809429)]
+        public virtual extern bool FinishLoadConfig();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809430)]
+        public virtual extern bool LoadConfig([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string AppPath);
+
+        /// <summary>
+        /// Properties is optional and passed by reference In/Out, so the wizard may fill it or
+        /// replace it. The two empty-string defaults are the values passed when the caller omits
+        /// the page ProgID and assembly.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809439)]
+        public virtual extern bool ShowWizard([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] ref LormeVio.CProperties Properties, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string WizardPageProgID = "", [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string WizardPageAssembly = "");
+
+        /// <summary>
+        /// ModulesUpdated is optional and In/Out, and the component writes its result back into the
+        /// caller's variable.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809440)]
+        public virtual extern bool ShowLicenses([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] ref bool ModulesUpdated);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809441)]
+        public virtual extern bool ShowFeatureDetails([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string FeatureGUID);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809442)]
+        public virtual extern bool ShowExtensionModuleDetails([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] EvmeVio.IAddon Addon);
+
+        /// <summary>
+        /// Buttons defaults to vbInformation through DefaultParameterValue rather than a C#
+        /// default, because the optional parameters before MessageGUID cannot all use C# default
+        /// syntax. Title is optional with no stated default. The return value is the VBA
+        /// message-box result.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809444)]
+        public virtual extern VBA.VbMsgBoxResult ShowMessage([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Prompt, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.DefaultParameterValueAttribute(VBA.VbMsgBoxStyle.vbInformation)] VBA.VbMsgBoxStyle Buttons, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Title, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string MessageGUID = "");
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809461)]
+        public virtual extern bool IsCheckForUpdatesNow();
+    }
+
+    /// <summary>
+    /// FCanCreate marks this class as creatable through COM. The event source lets managed code
+    /// subscribe through __CAttachHandler_Event.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [System.Runtime.InteropServices.ComSourceInterfacesAttribute("RalleRix.__CAttachHandler\0")]
+    [System.Runtime.InteropServices.GuidAttribute("02E330F6-EC76-4C46-BA1E-D72A7BA38DDA")]
+    public class CAttachHandlerClass : _CAttachHandler, CAttachHandler, __CAttachHandler_Event
+    {
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809348)]
+        [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern RalleRix.CAttach GetAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string InFilename);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809349)]
+        [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
+        public virtual extern VBA.Collection GetActiveAttachments();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809350)]
+        public virtual extern void InitializeAttachmentList([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string AttachmentXML);
+
+        /// <summary>
+        /// Path is optional. SystemAttach and RefreshCache default to false when omitted. A false
+        /// return reports failure rather than an exception.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809351)]
+        public virtual extern bool CreateAttachment([System.Runtime.InteropServices.InAttribute()] RalleRix.AttachmentSourceEnum AttachmentSource, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Path, [System.Runtime.InteropServices.InAttribute()] bool SystemAttach = false, [System.Runtime.InteropServices.InAttribute()] bool RefreshCache = false);
+
+        /// <summary>
+        /// hwnd is passed by reference In/Out as a 32-bit int, so the callee may write a value
+        /// back.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809355)]
+        public virtual extern void OpenAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] ref int hwnd, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string strFileName);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809356)]
+        public virtual extern bool CommitAllAttachments();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809357)]
+        public virtual extern bool RollbackAllAttachments();
+
+        /// <summary>
+        /// CommitAttachments and RollbackAttachments act only on attachments matching Status. The
+        /// All variants act without that filter.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809358)]
+        public virtual extern bool CommitAttachments([System.Runtime.InteropServices.InAttribute()] RalleRix.AttachmentStatusEnum Status);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809359)]
+        public virtual extern bool RollbackAttachments([System.Runtime.InteropServices.InAttribute()] RalleRix.AttachmentStatusEnum Status);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809360)]
+        public virtual extern bool DeleteAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string strFileName);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809363)]
+        public virtual extern void DeleteAllAttachments();
+
+        /// <summary>
+        /// With ExcludeSystemAttachment left at false, attachments created as system attachments
+        /// are included in the count.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809366)]
+        public virtual extern int GetAttachmentCountByStatus([System.Runtime.InteropServices.InAttribute()] RalleRix.AttachmentStatusEnum Status, [System.Runtime.InteropServices.InAttribute()] bool ExcludeSystemAttachment = false);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809369)]
+        public virtual extern void SelectScanner();
+
+        /// <summary>
+        /// CurrentAttachments is In/Out and may be rewritten by the form. ReadOnly defaults to
+        /// false.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809370)]
+        public virtual extern bool ShowForm([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] ref string CurrentAttachments, [System.Runtime.InteropServices.InAttribute()] bool ReadOnly = false);
+    }
+
+    /// <summary>
+    /// This class is not flagged creatable, so instances come from the framework rather than from
+    /// new.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    [System.Runtime.InteropServices.GuidAttribute("08E8469A-7100-4A2D-B6A3-185FD6545799")]
+    public class CAttachHistoryClass : _CAttachHistory, CAttachHistory
+    {
+        /// <summary>
+        /// InitializeHistoryList takes the attachment whose history list is built. AddHistory takes
+        /// no arguments and acts on the state this call sets up.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809347)]
+        public virtual extern void InitializeHistoryList([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] RalleRix.CAttach objAttachment);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809348)]
+        public virtual extern void AddHistory();
+    }
+
+    /// <summary>
+    /// This class is creatable and also implements the sync-action interfaces, so the same object
+    /// can run as a single action or as a multi-step action with progress reporting.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("619CFEE1-7800-4CAB-9509-7D8A64CD824C")]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    public class CBackupHelperClass : _CBackupHelper, CBackupHelper, _ISyncMultiStepActionEx, LormeVio._ISyncAction, _ISyncMultiStepAction
+    {
+        /// <summary>
+        /// Cancel is exposed with its own DispId so an operation in progress can be stopped from
+        /// another caller.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809358)]
+        public virtual extern void Cancel();
+
+        /// <summary>
+        /// Every argument after Operation is optional. Omitted strings arrive as missing values,
+        /// not as empty strings, so the component can tell "not supplied" apart from "blank".
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809363)]
+        public virtual extern bool Initialize([System.Runtime.InteropServices.InAttribute()] RalleRix.BackupOperationEnum Operation, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string SourceConnectionString, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string TargetConnectionString, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Filename, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OptionalAttribute()] SysaFen.DBMSEnum TargetDBMS);
+        
+        /// <summary>
+        /// This is the parameterless Execute of the helper's own interface. It returns false on
+        /// failure.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809364)]
+        public virtual extern bool Execute();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809365)]
+        public virtual extern bool CheckForBackup();
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [System.Runtime.InteropServices.DispIdAttribute(1610809367)]
+        public virtual extern bool RestorePreviousBackup();
+
+        /// <summary>
+        /// GetSubSteps, GetName and the two Execute overloads below have no DispId. They are
+        /// reached through the vtables of the sync-action interfaces the class implements, not
+        /// through IDispatch ids. Their order and signatures must match those interface
+        /// declarations.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern int GetSubSteps([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] ref int Step);
+
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)]
+        public virtual extern string GetName();
+
+        /// <summary>
+        /// This overload sits beside the parameterless Execute of the helper's own interface. C#
+        /// tells them apart only by parameter list, so adding or removing parameters can silently
+        /// bind callers to the wrong one. Progress is passed In/Out by reference, so the callee may
+        /// swap the progress object.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool Execute([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] ref LormeVio.IProgress Progress);
+
+        /// <summary>
+        /// In this overload Progress is passed by value and Step selects which part of the
+        /// multi-step action runs. GetSubSteps reports the step count the caller iterates over.
+        /// </summary>
+        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool Execute([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] LormeVio.IProgress Progress, [System.Runtime.InteropServices.InAttribute()] int Step);
+    }
+}

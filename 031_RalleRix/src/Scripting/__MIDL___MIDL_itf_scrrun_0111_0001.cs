@@ -1,0 +1,17 @@
+using System.Runtime.CompilerServices;
+
+namespace Scripting
+{
+	/// <summary>
+	/// Values are fixed by the scripting runtime and must not be renumbered.
+	/// </summary>
+	public enum __MIDL___MIDL_itf_scrrun_0111_0001
+	{
+		UnknownType = 0,
+		Removable = 1,
+		Fixed = 2,
+		Remote = 3,
+		CDRom = 4,
+		RamDisk = 5
+	}
+}

@@ -1,0 +1,1216 @@
+namespace ValraTro
+{
+    using System;
+    using VBA;
+    using ValraTro;
+    using System.Collections;
+    using System.Threading;
+    using System.Runtime.InteropServices.ComTypes;
+    using System.Runtime.InteropServices;
+
+    internal sealed partial class __CSecsEvntDispatch_EventProvider : __CSecsEvntDispatch_Event, IDisposable
+    {
+        IConnectionPointContainer m_ConnectionPointContainer;
+        ArrayList m_aEventSinkHelpers;
+        IConnectionPoint m_ConnectionPoint;
+        /// <summary>
+        /// This method looks up the connection point for the event interface identified by the GUID
+        /// below, and starts an empty sink list. It is called only while the provider lock is held.
+        /// </summary>
+        void Init()
+        {
+
+            IConnectionPoint tmp = null;
+            Guid tmp2 = new Guid(new byte[]
+			{
+				0xA3,
+				0x27,
+				0xA3,
+				0xB1,
+				0xCE,
+				0x7D,
+				0xB9,
+				0x48,
+				0x86,
+				0x7C,
+				0x1E,
+				0x87,
+				0xE0,
+				0x9F,
+				0x0E,
+				0x20
+			});
+            // This uses the container supplied to the constructor. If the component does not
+            // expose this interface, FindConnectionPoint throws, and the add that triggered it
+            // fails before anything is stored.
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
+            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_aEventSinkHelpers = new ArrayList();
+        }
+        public void add_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler param0)
+        {
+            __CSecsEvntDispatch_SinkHelper tmp;
+            int tmp2;
+            // Add and remove both lock on this provider instance. Because of that, Init, the list,
+            // and the connection point field are only changed while the lock is held.
+            Monitor.Enter(this);
+            try
+            {
+                // The connection point is found lazily on the first add, and found again after the
+                // last remove has cleared it.
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                // Each add advises its own sink with its own cookie. With N handlers registered,
+                // the component holds N separate advisory connections.
+                tmp = new __CSecsEvntDispatch_SinkHelper();
+                tmp2 = 0;
+                // Advise is called before the sink is stored. If it throws, nothing is added to
+                // the list, and the lock is still released by the finally block.
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                // The cookie is kept on the sink so that remove can pass it to Unadvise. Without
+                // it, the sink could never be detached from the connection point.
+                tmp.m_dwCookie = tmp2;
+                tmp.m_FormatValueDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                // The list is null before the first add and after the last sink is removed. In
+                // that case a remove has nothing to match and does nothing.
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    // An empty list skips the loop entirely. The count is captured once, and the
+                    // loop breaks right after a removal, so the index never runs past the shrunken
+                    // list.
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CSecsEvntDispatch_SinkHelper tmp_2 = (__CSecsEvntDispatch_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            // Each sink helper carries one delegate, and the other handler fields
+                            // are null, so the null check skips sinks that were added for
+                            // different events on this provider. Only the first matching sink is
+                            // removed. If the same delegate was added twice, a second remove is
+                            // needed for the second sink.
+                            if (tmp_2.m_FormatValueDelegate != null && tmp_2.m_FormatValueDelegate.Equals(param0))
+                            {
+                                // The sink is taken off the list before Unadvise. If Unadvise
+                                // throws, the list and the connection point no longer agree: this
+                                // sink is gone from the list but may still be advised.
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                // The list count is read before RemoveAt, so a value above 1 means
+                                // other sinks remain advised and the connection point must stay
+                                // alive. For example, with 3 sinks, removing one leaves 2 and the
+                                // method stops here.
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                // Only the handler that was last in the list reaches this point:
+                                // the list count read before the removal was 1. The connection
+                                // point is released and both fields are set to null, so the next
+                                // add calls Init again and finds the connection point anew.
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        /// <summary>
+        /// The constructor argument must be a COM object that implements IConnectionPointContainer,
+        /// or this cast throws InvalidCastException. No connection is made until the first handler
+        /// is added.
+        /// </summary>
+        public __CSecsEvntDispatch_EventProvider(object param0)
+        {
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+        }
+        /// <summary>
+        /// Dispose runs the finalizer logic directly and then suppresses the finalizer, so that
+        /// cleanup does not run twice.
+        /// </summary>
+        public void Dispose()
+        {
+            this.Finalize();
+            GC.SuppressFinalize(this);
+        }
+    }
+
+    /// <summary>
+    /// This is the COM-visible sink that the component calls back into. ClassInterfaceType.None
+    /// exposes only the implemented event interface. One instance exists per registered handler,
+    /// and it forwards calls to whichever single delegate field is set.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public sealed class __CDefSegHandler_SinkHelper : __CDefSegHandler
+    {
+        public __CDefSegHandler_RequestAccountIdsEventHandler m_RequestAccountIdsDelegate;
+        public __CDefSegHandler_RequestSectionMemberValueEventHandler m_RequestSectionMemberValueDelegate;
+        public __CDefSegHandler_RequestSegmentValueEventHandler m_RequestSegmentValueDelegate;
+        public __CDefSegHandler_RequestDetailCountEventHandler m_RequestDetailCountDelegate;
+        public __CDefSegHandler_SegmentValidationFailedEventHandler m_SegmentValidationFailedDelegate;
+        public __CDefSegHandler_SetUnboundDefaultSegmentEventHandler m_SetUnboundDefaultSegmentDelegate;
+        public __CDefSegHandler_RequestValidationProgressStatusEventHandler m_RequestValidationProgressStatusDelegate;
+        /// <summary>
+        /// The cookie is returned by Advise and is used by Unadvise. It stays 0 until Advise
+        /// succeeds.
+        /// </summary>
+        public int m_dwCookie;
+        /// <summary>
+        /// If no delegate is set for this event, the call returns without changing the ref
+        /// argument. The component then sees the value it passed in.
+        /// </summary>
+        public void RequestAccountIds(CSegmentContainer param0, ref Collection param1)
+        {
+            if (m_RequestAccountIdsDelegate != null)
+            {
+                this.m_RequestAccountIdsDelegate(param0, ref param1);
+                return;
+            }
+        }
+
+        /// <summary>
+        /// Changes the handler makes to the ref string flow back to the component. Without a
+        /// handler, the string comes back unchanged.
+        /// </summary>
+        public void RequestSectionMemberValue(CSegmentContainer param0, SegmentDefSectionTypeEnum param1, ref string param2)
+        {
+            if (this.m_RequestSectionMemberValueDelegate != null)
+            {
+                this.m_RequestSectionMemberValueDelegate(param0, param1, ref param2);
+                return;
+            }
+        }
+
+        /// <summary>
+        /// The ref int is the value that the component reads back after the call returns. Without a
+        /// handler, it keeps the component's original value.
+        /// </summary>
+        public void RequestSegmentValue(CSegmentContainer param0, ref int param1)
+        {
+            if (this.m_RequestSegmentValueDelegate != null)
+            {
+                this.m_RequestSegmentValueDelegate(param0, ref param1);
+                return;
+            }
+        }
+
+        /// <summary>
+        /// The detail count goes back to the component through the ref argument. If no handler is
+        /// set, the value is left as passed in.
+        /// </summary>
+        public void RequestDetailCount(ref int param0)
+        {
+            if (this.m_RequestDetailCountDelegate != null)
+            {
+                this.m_RequestDetailCountDelegate(ref param0);
+                return;
+            }
+        }
+
+        public void SegmentValidationFailed(string param0)
+        {
+            if (this.m_SegmentValidationFailedDelegate != null)
+            {
+                this.m_SegmentValidationFailedDelegate(param0);
+                return;
+            }
+        }
+
+        public void SetUnboundDefaultSegment(CSegmentContainer param0, int param1)
+        {
+            if (this.m_SetUnboundDefaultSegmentDelegate != null)
+            {
+                this.m_SetUnboundDefaultSegmentDelegate(param0, param1);
+                return;
+            }
+        }
+
+        /// <summary>
+        /// The progress status text is returned to the component by reference, and it is left
+        /// unchanged when no handler is attached.
+        /// </summary>
+        public void RequestValidationProgressStatus(CSegmentContainer param0, ref string param1)
+        {
+            if (this.m_RequestValidationProgressStatusDelegate != null)
+            {
+                this.m_RequestValidationProgressStatusDelegate(param0, ref param1);
+                return;
+            }
+        }
+
+        /// <summary>
+        /// All delegate fields start as null. The add method then sets exactly one of them, which
+        /// is what the remove match relies on.
+        /// </summary>
+        internal __CDefSegHandler_SinkHelper()
+        {
+            this.m_dwCookie = 0;
+            this.m_RequestAccountIdsDelegate = null;
+            this.m_RequestSectionMemberValueDelegate = null;
+            this.m_RequestSegmentValueDelegate = null;
+            this.m_RequestDetailCountDelegate = null;
+            this.m_SegmentValidationFailedDelegate = null;
+            this.m_SetUnboundDefaultSegmentDelegate = null;
+            this.m_RequestValidationProgressStatusDelegate = null;
+        }
+
+    }
+
+    internal sealed partial class __CDefSegHandler_EventProvider : __CDefSegHandler_Event, IDisposable
+    {
+        IConnectionPointContainer m_ConnectionPointContainer;
+        ArrayList m_aEventSinkHelpers;
+        IConnectionPoint m_ConnectionPoint;
+        /// <summary>
+        /// This method finds the connection point for the segment handler event interface. The same
+        /// provider lock guards all seven events, and they all share one connection point and one
+        /// sink list.
+        /// </summary>
+        void Init()
+        {
+
+            IConnectionPoint tmp = null;
+            Guid tmp2 = new Guid(new byte[]
+			{
+				0x34,
+				0xA6,
+				0xC7,
+				0x0F,
+				0xE6,
+				0x2E,
+				0x3F,
+				0x42,
+				0x9E,
+				0xF0,
+				0x1E,
+				0x2A,
+				0x03,
+				0x70,
+				0x22,
+				0x30
+			});
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
+            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_aEventSinkHelpers = new ArrayList();
+        }
+
+        #region __CDefSegHandler_Event RequestAccountIds
+        public void add_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_RequestAccountIdsDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        /// <summary>
+        /// Removal only looks at sinks whose RequestAccountIds delegate matches. Sinks registered
+        /// for other events in the shared list are skipped.
+        /// </summary>
+        public void remove_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_RequestAccountIdsDelegate != null && tmp_2.m_RequestAccountIdsDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                // The sink list is shared by all seven events. So the connection
+                                // point is released only when the very last sink of any kind is
+                                // removed, not the last one for this event.
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event RequestSectionMemberValue
+        public void add_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_RequestSectionMemberValueDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_RequestSectionMemberValueDelegate != null && tmp_2.m_RequestSectionMemberValueDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event RequestSegmentValue
+        public void add_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_RequestSegmentValueDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_RequestSegmentValueDelegate != null && tmp_2.m_RequestSegmentValueDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event RequestDetailCount
+        public void add_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_RequestDetailCountDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_RequestDetailCountDelegate != null && tmp_2.m_RequestDetailCountDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event SegmentValidationFailed
+        public void add_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_SegmentValidationFailedDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_SegmentValidationFailedDelegate != null && tmp_2.m_SegmentValidationFailedDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event SetUnboundDefaultSegment
+        public void add_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_SetUnboundDefaultSegmentDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_SetUnboundDefaultSegmentDelegate != null && tmp_2.m_SetUnboundDefaultSegmentDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CDefSegHandler_Event RequestValidationProgressStatus
+        public void add_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler param0)
+        {
+            __CDefSegHandler_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CDefSegHandler_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_RequestValidationProgressStatusDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_RequestValidationProgressStatusDelegate != null && tmp_2.m_RequestValidationProgressStatusDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        /// <summary>
+        /// The argument must implement IConnectionPointContainer, or the cast throws.
+        /// </summary>
+        public __CDefSegHandler_EventProvider(object param0)
+        {
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+        }
+        public void Dispose()
+        {
+            Finalize();
+            GC.SuppressFinalize(this);
+        }
+    }
+}
+
+namespace LormeVio
+{
+    using System;
+    using LormeVio;
+    using System.Collections;
+    using System.Threading;
+    using System.Runtime.InteropServices.ComTypes;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// The sink for text change events. It has one delegate and the cookie from Advise.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public sealed class __CVirtualText_SinkHelper : __CVirtualText
+    {
+        public __CVirtualText_ChangeEventHandler m_ChangeDelegate;
+        public int m_dwCookie;
+        /// <summary>
+        /// The new text is passed as it is. If no handler is attached, the event is silently
+        /// ignored.
+        /// </summary>
+        public void Change(string param0)
+        {
+            if (this.m_ChangeDelegate != null)
+            {
+                this.m_ChangeDelegate(param0);
+                return;
+            }
+        }
+
+        internal __CVirtualText_SinkHelper()
+        {
+            this.m_dwCookie = 0;
+            this.m_ChangeDelegate = null;
+        }
+
+    }
+
+    internal sealed partial class __CVirtualText_EventProvider : __CVirtualText_Event, IDisposable
+    {
+        IConnectionPointContainer m_ConnectionPointContainer;
+        ArrayList m_aEventSinkHelpers;
+        IConnectionPoint m_ConnectionPoint;
+        /// <summary>
+        /// This method finds the connection point for the text change event interface and creates
+        /// the sink list. It runs only while the lock is held.
+        /// </summary>
+        void Init()
+        {        
+            IConnectionPoint tmp = null;
+            Guid tmp2 = new Guid(new byte[]
+			{
+				8,
+				35,
+				101,
+				161,
+				77,
+				51,
+				220,
+				66,
+				147,
+				205,
+				242,
+				100,
+				36,
+				166,
+				123,
+				195
+			});
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
+            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_aEventSinkHelpers = new ArrayList();
+        }
+        public void add_Change(__CVirtualText_ChangeEventHandler param0)
+        {
+            __CVirtualText_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CVirtualText_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_ChangeDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_Change(__CVirtualText_ChangeEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CVirtualText_SinkHelper tmp_2 = (__CVirtualText_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_ChangeDelegate != null && tmp_2.m_ChangeDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                // This runs only when the last change handler is removed. After
+                                // it, the next add_Change looks the connection point up again.
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public __CVirtualText_EventProvider(object param0)
+        {
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+        }
+        public void Dispose()
+        {
+            Finalize();
+            GC.SuppressFinalize(this);
+        }
+    }
+
+    /// <summary>
+    /// The sink for splitter events. Each instance carries either a Split delegate or a
+    /// ResizePanels delegate, never both, because each add sets only one.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public sealed class __CSplitter_SinkHelper : __CSplitter
+    {
+        public __CSplitter_SplitEventHandler m_SplitDelegate;
+        public __CSplitter_ResizePanelsEventHandler m_ResizePanelsDelegate;
+        public int m_dwCookie;
+        /// <summary>
+        /// All three arguments are passed by reference, so the handler can adjust the two float
+        /// values and the flag, and the component reads them back. With no handler, they come back
+        /// unchanged.
+        /// </summary>
+        public void Split(ref float param0, ref float param1, ref bool param2)
+        {
+            if (this.m_SplitDelegate != null)
+            {
+                this.m_SplitDelegate(ref param0, ref param1, ref param2);
+                return;
+            }
+        }
+
+        public void ResizePanels()
+        {
+            if (m_ResizePanelsDelegate != null)
+            {
+                this.m_ResizePanelsDelegate();
+                return;
+            }
+        }
+
+        internal __CSplitter_SinkHelper()
+        {
+            this.m_dwCookie = 0;
+            this.m_SplitDelegate = null;
+            this.m_ResizePanelsDelegate = null;
+        }
+
+    }
+
+    internal sealed partial class __CSplitter_EventProvider : __CSplitter_Event, IDisposable
+    {
+        IConnectionPointContainer m_ConnectionPointContainer;
+        ArrayList m_aEventSinkHelpers;
+        IConnectionPoint m_ConnectionPoint;
+        /// <summary>
+        /// This method finds the splitter event connection point. Split and ResizePanels share the
+        /// connection point and the sink list.
+        /// </summary>
+        void Init()
+        {
+            IConnectionPoint tmp = null;
+            Guid tmp2 = new Guid(new byte[]
+			{
+				138,
+				58,
+				242,
+				6,
+				229,
+				37,
+				104,
+				68,
+				152,
+				132,
+				27,
+				190,
+				80,
+				198,
+				122,
+				174
+			});
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
+            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_aEventSinkHelpers = new ArrayList();
+        }
+        #region __CSplitter_Event Split
+        public void add_Split(__CSplitter_SplitEventHandler param0)
+        {
+            __CSplitter_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CSplitter_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_SplitDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_Split(__CSplitter_SplitEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_SplitDelegate != null && tmp_2.m_SplitDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                // The list is shared by Split and ResizePanels sinks. Removing the
+                                // last Split handler keeps the connection point alive while any
+                                // ResizePanels sink remains.
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        #region __CSplitter_Event ResizePanels
+        public void add_ResizePanels(__CSplitter_ResizePanelsEventHandler param0)
+        {
+            __CSplitter_SinkHelper tmp;
+            int tmp2;
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+                tmp = new __CSplitter_SinkHelper();
+                tmp2 = 0;
+                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                tmp.m_dwCookie = tmp2;
+                tmp.m_ResizePanelsDelegate = param0;
+                this.m_aEventSinkHelpers.Add(tmp);
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        public void remove_ResizePanels(__CSplitter_ResizePanelsEventHandler param0)
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (this.m_aEventSinkHelpers != null)
+                {
+                    int tmp_1 = this.m_aEventSinkHelpers.Count;
+                    int tmp = 0;
+                    if (tmp < tmp_1)
+                    {
+                        while (true)
+                        {
+                            __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            if (tmp_2.m_ResizePanelsDelegate != null && tmp_2.m_ResizePanelsDelegate.Equals(param0))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(tmp);
+                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                if (tmp_1 > 1)
+                                {
+                                    break;
+                                }
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                                break;
+                            }
+                            else
+                            {
+                                tmp++;
+                                if (tmp >= tmp_1)
+                                {
+                                    break;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+        #endregion
+        /// <summary>
+        /// The argument must be a COM connection point container, or this cast throws.
+        /// </summary>
+        public __CSplitter_EventProvider(object param0)
+        {
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+        }
+        public void Dispose()
+        {
+            Finalize();
+            GC.SuppressFinalize(this);
+        }
+    }
+}

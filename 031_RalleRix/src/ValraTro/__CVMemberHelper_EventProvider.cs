@@ -1,0 +1,103 @@
+namespace ValraTro
+{
+  internal sealed class __CVMemberHelper_EventProvider : ValraTro.__CVMemberHelper_Event, System.IDisposable
+  {
+    private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+    private System.Collections.ArrayList m_aEventSinkHelpers;
+    private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+
+    private void Init()
+    {
+      System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+      System.Guid IID_IDynaXMLParseErrorEvents_GUID = new System.Guid(new byte[16]
+      {
+        (byte) 104,
+        (byte) 125,
+        (byte) 154,
+        (byte) 91,
+        (byte) 88,
+        (byte) 176,
+        (byte) 156,
+        (byte) 70,
+        (byte) 173,
+        (byte) 51,
+        (byte) 231,
+        (byte) 86,
+        (byte) 248,
+        (byte) 234,
+        (byte) 3,
+        (byte) 38
+      });
+      // Asks the component for the connection point of the event interface identified by this IID.
+      this.m_ConnectionPointContainer.FindConnectionPoint(ref IID_IDynaXMLParseErrorEvents_GUID, out connectionPoint);
+      this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) connectionPoint;
+      this.m_aEventSinkHelpers = new System.Collections.ArrayList();
+    }
+
+    public void add_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler param0)
+    {
+      // Locking on this serializes add and remove so the sink list, cookies and connection point
+      // stay consistent.
+      lock (this)
+      {
+        // Init runs lazily on the first add, and again after the last handler was removed.
+        if (this.m_ConnectionPoint == null)
+          this.Init();
+        __CVMemberHelper_SinkHelper memberHelperSinkHelper = new __CVMemberHelper_SinkHelper();
+        int Cookie;
+        // Each handler gets its own sink and its own Advise, so a handler added twice is advised
+        // twice and needs two removes.
+        this.m_ConnectionPoint.Advise((object) memberHelperSinkHelper, out Cookie);
+        memberHelperSinkHelper.m_dwCookie = Cookie;
+        memberHelperSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate = param0;
+        this.m_aEventSinkHelpers.Add((object) memberHelperSinkHelper);
+      }
+    }
+
+    public void remove_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler param0)
+    {
+      lock (this)
+      {
+        // The list is null before the first add and after the last remove, so a remove then does
+        // nothing.
+        if (this.m_aEventSinkHelpers == null)
+          return;
+        int count = this.m_aEventSinkHelpers.Count;
+        for (int index = 0; index < count; ++index)
+        {
+          __CVMemberHelper_SinkHelper aEventSinkHelper = (__CVMemberHelper_SinkHelper) this.m_aEventSinkHelpers[index];
+          // Only the first sink whose delegate equals the handler is unadvised, and the loop stops
+          // after it.
+          if (aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate != null && aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate.Equals((object) param0))
+          {
+            this.m_aEventSinkHelpers.RemoveAt(index);
+            this.m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
+            // count was read before RemoveAt, so 1 here means the handler just removed was the
+            // last one.
+            if (count <= 1)
+            {
+              // Releasing the connection point and nulling both fields lets the next add call Init
+              // again and advise on a fresh connection point.
+              System.Runtime.InteropServices.Marshal.ReleaseComObject((object) this.m_ConnectionPoint);
+              this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) null;
+              this.m_aEventSinkHelpers = (System.Collections.ArrayList) null;
+              break;
+            }
+            break;
+          }
+        }
+      }
+    }
+
+    public __CVMemberHelper_EventProvider(object param0)
+    {
+      this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) param0;
+    }
+
+    public void Dispose()
+    {
+      this.Finalize();
+      System.GC.SuppressFinalize((object) this);
+    }
+  }
+}
