@@ -319,7 +319,9 @@ namespace RegisterUnregisterComponents
 
 				// Loading the file runs its DllMain; a library that fails to load is treated as
 				// not a COM server and falls through to the .NET and marker checks.
-				IntPtr hworkingDll = LoadLibrary(file.FullName);
+				IntPtr hworkingDll = IntPtr.Zero;
+				try { hworkingDll = LoadLibrary(file.FullName); }
+				catch (TypeLoadException) { } // no kernel32 LoadLibrary here (Mono): the library cannot be loaded
 				if (hworkingDll != IntPtr.Zero)
 				{
 					// Exporting DllRegisterServer is what makes the file eligible for regsvr32.
@@ -388,7 +390,8 @@ namespace RegisterUnregisterComponents
 			// or check the exit code, so "Registered"/"Installed" messages mean the tool was
 			// started, not that it succeeded. Runs are not sequenced, so several registrations may
 			// overlap.
-			return process.Start();
+			try { return process.Start(); }
+			catch (System.ComponentModel.Win32Exception) { return false; } // the tool is not on this machine: not launched
 		}
 
 		private void DisplayMessage(string message)
