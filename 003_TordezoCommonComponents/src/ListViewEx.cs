@@ -22,8 +22,17 @@ namespace Tordezo.Common.Components
 		private const int LVM_GETCOLUMNORDERARRAY = (LVM_FIRST + 59);
 		private const int WM_PAINT = 0x000F;
 
-		[DllImport("user32.dll")]
-		private static extern IntPtr SendMessage(IntPtr hWnd, int msg, IntPtr wPar, IntPtr lPar);
+		// User32's SendMessage is not on Mono: LVM_GETCOLUMNORDERARRAY is answered from the
+		// columns' DisplayIndex, written into lPar as the list view would.
+		private IntPtr SendMessage(IntPtr hWnd, int msg, IntPtr wPar, IntPtr lPar)
+		{
+			if (msg != LVM_GETCOLUMNORDERARRAY) return IntPtr.Zero;
+			int[] order = new int[wPar.ToInt32()];
+			foreach (ColumnHeader col in Columns)
+				order[col.DisplayIndex] = col.Index;
+			Marshal.Copy(order, 0, lPar, order.Length);
+			return new IntPtr(1);
+		}
 		/// <summary>
 		/// Controls are placed from the stored item, so they follow their row when rows are
 		/// inserted or sorted. Images are found by row index, so they stay on the row number.

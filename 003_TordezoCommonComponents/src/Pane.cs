@@ -52,8 +52,11 @@ namespace Tordezo.Common.Components
 
         #region Win32 Pinvoke methods
 
-        [DllImport("User32", ExactSpelling = true, SetLastError = true)]
-        private static extern int GetSysColor(int nIndex);
+        // User32's GetSysColor is not on Mono: the same two title-bar colours come from SystemColors.
+        private static int GetSysColor(int nIndex)
+        {
+            return ColorTranslator.ToWin32(nIndex == COLOR_GRADIENTACTIVECAPTION ? SystemColors.GradientActiveCaption : SystemColors.GradientInactiveCaption);
+        }
 
         #endregion
 

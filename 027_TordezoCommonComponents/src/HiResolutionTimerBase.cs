@@ -82,14 +82,14 @@ namespace Tordezo.Common.Components
             int t = 0;
             var average = sum / list.Count;
 
-            using (SortedList<string, decimal>.Enumerator iter = list.GetEnumerator())
+            using (IEnumerator<KeyValuePair<string, decimal>> iter = list.GetEnumerator())
             {
                 while (iter.MoveNext())
                     if (iter.Current.Value <= average)
                         t++;
             }
 
-            using (SortedList<string, decimal>.Enumerator iter = list.GetEnumerator())
+            using (IEnumerator<KeyValuePair<string, decimal>> iter = list.GetEnumerator())
             {
                 while (iter.MoveNext())
                     if (iter.Current.Value >= average)

@@ -134,7 +134,8 @@ Imports System.Diagnostics
             m_LogEntries.Add(objEntry)
             ' Index is taken from Count right after Add, so it equals the entry's 1-based
             ' position.
-            If objEntry.Equals(CurrentObject) Then
+            ' Mono's EventLogEntry.Equals throws on Nothing where .NET's returns False.
+            If CurrentObject IsNot Nothing AndAlso objEntry.Equals(CurrentObject) Then
               m_Index = m_LogEntries.Count
             End If
           End If

@@ -270,7 +270,7 @@ namespace Tordezo.Common.Components.Zip
             int length;
             try
             {
-                ZipFile z = new ZipFile(zipFileName);
+                using (ZipFile z = new ZipFile(zipFileName))
                 // z.Count is a long. A value above int.MaxValue throws OverflowException and is
                 // reported as int.MaxValue.
                 length = Convert.ToInt32(z.Count);
