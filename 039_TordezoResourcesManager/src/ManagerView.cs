@@ -194,7 +194,7 @@ namespace Tordezo.Resources.Manager
 
                 //Translate Header
                 Text = Program.ResourceManager.GetString("ProgramName");
-                dataGridView.Columns["control"].HeaderText = Program.ResourceManager.GetString("Control");
+                dataGridView.Columns["Control"].HeaderText = Program.ResourceManager.GetString("Control");
 
                 //FecthOption
                 _hideLeafThatCantBeTranlated = true;
@@ -509,7 +509,7 @@ namespace Tordezo.Resources.Manager
                 Program.SuspendDrawing(this);
                 InitializeMembers();
                 // Shown when no file is set, since the method returns right after.
-                statusStrip.Items["toolStripStatusRowCount"].Text = Program.ResourceManager.GetString("NoRow");
+                statusStrip.Items["toolStripStatusRowCount"].Text = Program.ResourceManager.GetString("NoRows");
 
                 if (string.IsNullOrEmpty(Program.XmlFilePath))
                     return;
@@ -542,6 +542,8 @@ namespace Tordezo.Resources.Manager
                 {
                     rootNode.Expand();
                 }
+                // Mono does not size the rows to AllCells as they are added; size them once loaded.
+                dataGridView.AutoResizeRows();
                 statusStrip.Items["toolStripStatusRowCount"].Text = string.Format(Program.ResourceManager.GetString("RowCount"), dataGridView.Rows.Count);
                 
                 // FeedGridAndAssociateNodes sets every translated node to the bold font. This
@@ -851,9 +853,9 @@ namespace Tordezo.Resources.Manager
                         TreeNode currentNode = treeNode.Nodes.Add(xmlNode.Attributes["Name"].Value);
                         if(xmlNode.Attributes["ObjectType"] != null)
                         {
-                            // The attribute must be an integer. A value that is not a number
-                            // throws FormatException, which aborts the load.
-                            var objectType = (ObjectType)Convert.ToInt32(xmlNode.Attributes["ObjectType"].Value);
+                            // The attribute holds the member name 022 writes, or a number. Any
+                            // other value throws ArgumentException, which aborts the load.
+                            var objectType = (ObjectType)Enum.Parse(typeof(ObjectType), xmlNode.Attributes["ObjectType"].Value);
                             switch (objectType)
                             {
                                 case ObjectType.Menu:
@@ -947,9 +949,9 @@ namespace Tordezo.Resources.Manager
         /// <param name="treeNode">The <see cref="TreeNode"/></param>
         private void FeedGridAndAssociateNodes(XmlNode xmlNode, TreeNode treeNode)
         {
-            // Attribute elements get no row and keep a null Tag. FindChildTreeNodeWithTranslation
-            // relies on that null Tag to skip them.
-            if (xmlNode.Name == "Attribute")
+            // Only Attribute elements carry translations: they get the rows. Entity and Control
+            // elements keep a null Tag, which FindChildTreeNodeWithTranslation relies on to skip them.
+            if (xmlNode.Name != "Attribute")
                 return;
             int index = dataGridView.Rows.Add();
             DataGridViewRow row = dataGridView.Rows[index];
@@ -986,8 +988,8 @@ namespace Tordezo.Resources.Manager
             else
                 row.Cells["TranslationType"].Value = "Other";
 
-            // A named element other than Attribute must carry a Value. Without it the whole load
-            // stops with an XmlException.
+            // An Attribute element must carry a Value. Without it the whole load stops with an
+            // XmlException.
             if (xmlNode.Attributes["Value"] == null)
                 throw new XmlException("Invalid named Element. 'Value' attribute Expected");
             // May add language columns, which has to happen before the cells below are addressed
@@ -1113,7 +1115,7 @@ namespace Tordezo.Resources.Manager
                     return;
                 _isSynchronisingTreeNodeAndRow = true;
 
-                Guid guid = (Guid)dataGridView.Rows[e.RowIndex].Cells["ID"].Value;
+                Guid guid = (Guid)dataGridView.Rows[e.RowIndex].Cells["Id"].Value;
 
                 // Null only before a file is loaded, or after a failed load.
                 if (_nodeMapper != null)

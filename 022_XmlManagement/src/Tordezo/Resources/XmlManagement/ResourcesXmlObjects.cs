@@ -12,7 +12,10 @@ namespace Tordezo.Resources.XmlManagement
 		ToBeDefined=3,
 		FormDetail = 4,
 		DataObject = 8,
-		FormExtended = 32
+		FormExtended = 32,
+		Page = 64,
+		Collection = 128,
+		TabularGroup = 256
 	}
 
     [CLSCompliant(true)]
