@@ -13,7 +13,7 @@ namespace Microsoft.Office.Interop.Outlook
 	/// subscription, whatever its event, gets its own sink object and its own Advise cookie on one
 	/// shared connection point, so one source event can reach several handlers.
 	/// </summary>
-	internal sealed class ExplorerEvents_EventProvider : ExplorerEvents_Event, IDisposable
+	internal sealed partial class ExplorerEvents_EventProvider : ExplorerEvents_Event, IDisposable
 	{
 		private IConnectionPointContainer m_ConnectionPointContainer;
 		private ArrayList m_aEventSinkHelpers;

@@ -60,7 +60,7 @@ namespace Microsoft.Office.Interop.Outlook
 	/// Follows the same subscription model as the explorer provider: one shared connection point,
 	/// one sink per subscription, torn down when the last sink of either event goes.
 	/// </summary>
-	internal sealed class MAPIFolderEvents_12_EventProvider : MAPIFolderEvents_12_Event, IDisposable
+	internal sealed partial class MAPIFolderEvents_12_EventProvider : MAPIFolderEvents_12_Event, IDisposable
 	{
 		private IConnectionPointContainer m_ConnectionPointContainer;
 		private ArrayList m_aEventSinkHelpers;

@@ -110,7 +110,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// <summary>
     /// Defines wrapper class ApplicationEvents_EventProvider which provides event management for source interface ApplicationEvents.
     /// </summary>
-    internal sealed class ApplicationEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.ApplicationEvents_Event, global::System.IDisposable
+    internal sealed partial class ApplicationEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.ApplicationEvents_Event, global::System.IDisposable
     {
         /// <summary>
         /// Source object passed to the constructor. It is kept so the connection point can be
@@ -635,7 +635,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// <summary>
     /// Defines wrapper class OutlookBarPaneEvents_EventProvider which provides event management for source interface OutlookBarPaneEvents.
     /// </summary>
-    internal sealed class OutlookBarPaneEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.OutlookBarPaneEvents_Event, global::System.IDisposable
+    internal sealed partial class OutlookBarPaneEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.OutlookBarPaneEvents_Event, global::System.IDisposable
     {
         private global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
 
@@ -843,7 +843,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// <summary>
     /// Defines wrapper class OlkPageControlEvents_EventProvider which provides event management for source interface OlkPageControlEvents.
     /// </summary>
-    internal sealed class OlkPageControlEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.OlkPageControlEvents_Event, global::System.IDisposable
+    internal sealed partial class OlkPageControlEvents_EventProvider : global::Microsoft.Office.Interop.Outlook.OlkPageControlEvents_Event, global::System.IDisposable
     {
         private global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
 

@@ -11,7 +11,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// handler added gets its own sink helper and its own Advise cookie, so one subscription is
     /// always one COM connection.
     /// </summary>
-    internal sealed class OlkCategoryEvents_EventProvider : OlkCategoryEvents_Event, IDisposable
+    internal sealed partial class OlkCategoryEvents_EventProvider : OlkCategoryEvents_Event, IDisposable
     {
         /// <summary>
         /// Comes from the constructor's cast and is only used by Init to look up the connection

@@ -54,7 +54,7 @@ namespace Microsoft.Office.Interop.Outlook
 	/// This provider gives one inspector object managed add and remove methods for its events. All
 	/// handlers share a single connection point, and every handler gets its own sink.
 	/// </summary>
-	internal sealed class InspectorEvents_EventProvider : InspectorEvents_Event, global::System.IDisposable
+	internal sealed partial class InspectorEvents_EventProvider : InspectorEvents_Event, global::System.IDisposable
 	{
 		private global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
 
@@ -409,7 +409,7 @@ namespace Microsoft.Office.Interop.Outlook
 	/// point lazily, creates one sink per added handler, and releases the connection point when its
 	/// last handler is removed.
 	/// </summary>
-	internal sealed class OlkSenderPhotoEvents_EventProvider : OlkSenderPhotoEvents_Event, global::System.IDisposable
+	internal sealed partial class OlkSenderPhotoEvents_EventProvider : OlkSenderPhotoEvents_Event, global::System.IDisposable
 	{
 		private global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
 

@@ -70,7 +70,7 @@ namespace Microsoft.Office.Interop.Outlook {
 	/// <summary>
 	/// Provides methods to register and unregister .NET event handlers to receive events from COM local interface 'SyncObjectEvents'.
 	///</summary>
-	internal sealed class SyncObjectEvents_EventProvider : SyncObjectEvents_Event, IDisposable
+	internal sealed partial class SyncObjectEvents_EventProvider : SyncObjectEvents_Event, IDisposable
 	{
 		/// <summary>
 		/// Each entry is one advised sink with exactly one non-null delegate. The list is null
@@ -385,7 +385,7 @@ namespace Microsoft.Office.Interop.Outlook {
 	/// <summary>
 	/// Provides methods to register and unregister .NET event handlers to receive events from COM local interface 'ExplorersEvents'.
 	///</summary>
-	internal sealed class ExplorersEvents_EventProvider : ExplorersEvents_Event, IDisposable
+	internal sealed partial class ExplorersEvents_EventProvider : ExplorersEvents_Event, IDisposable
 	{
 		private System.Collections.ArrayList m_aEventSinkHelpers;      /* list of ExplorersEvents_SinkHelper */
 		private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
@@ -506,7 +506,7 @@ namespace Microsoft.Office.Interop.Outlook {
 	/// <summary>
 	/// Provides methods to register and unregister .NET event handlers to receive events from COM local interface 'InspectorsEvents'.
 	///</summary>
-	internal sealed class InspectorsEvents_EventProvider : InspectorsEvents_Event, IDisposable
+	internal sealed partial class InspectorsEvents_EventProvider : InspectorsEvents_Event, IDisposable
 	{
 		private System.Collections.ArrayList m_aEventSinkHelpers;      /* list of InspectorsEvents_SinkHelper */
 		private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
@@ -649,7 +649,7 @@ namespace Microsoft.Office.Interop.Outlook {
 	/// <summary>
 	/// Provides methods to register and unregister .NET event handlers to receive events from COM local interface 'ItemsEvents'.
 	///</summary>
-	internal sealed class ItemsEvents_EventProvider : ItemsEvents_Event, IDisposable
+	internal sealed partial class ItemsEvents_EventProvider : ItemsEvents_Event, IDisposable
 	{
 		/// <summary>
 		/// The ItemAdd, ItemChange and ItemRemove sinks share one list and one connection point.

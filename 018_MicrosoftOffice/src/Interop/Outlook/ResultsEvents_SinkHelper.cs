@@ -54,7 +54,7 @@ namespace Microsoft.Office.Interop.Outlook
     /// follows the same rules as the category events provider: one sink per handler, and the
     /// connection is released after the last removal.
     /// </summary>
-    internal sealed class ResultsEvents_EventProvider : ResultsEvents_Event, IDisposable
+    internal sealed partial class ResultsEvents_EventProvider : ResultsEvents_Event, IDisposable
     {
         private IConnectionPointContainer m_ConnectionPointContainer;
         private ArrayList m_aEventSinkHelpers;
