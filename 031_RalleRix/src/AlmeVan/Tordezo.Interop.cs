@@ -580,7 +580,7 @@ namespace AlmeVan {
         bool IsValidAssembly(
                         [In()] int HeaderItemId, 
                         [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref EvmeVio.ISection Section, 
-                        [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref scrrun.Dictionary Items, 
+                        [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref Scripting.Dictionary Items, 
                         [In(), Out()] [MarshalAs(UnmanagedType.BStr)] ref string Error);
         
         /// <summary>
@@ -1272,7 +1272,7 @@ namespace AlmeVan {
         public virtual extern bool IsValidAssembly(
                             [In()] int HeaderItemId, 
                             [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref EvmeVio.ISection Section, 
-                            [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref scrrun.Dictionary Items, 
+                            [In(), Out()] [MarshalAs(UnmanagedType.Interface)] ref Scripting.Dictionary Items, 
                             [In(), Out()] [MarshalAs(UnmanagedType.BStr)] ref string Error);
         
         /// <summary>

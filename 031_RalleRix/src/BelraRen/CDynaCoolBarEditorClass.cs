@@ -19,5 +19,6 @@ namespace BelraRen
         /// </summary>
         [DispId(0x60030000), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern bool Display([In] bool AllowSecurity, [MarshalAs(UnmanagedType.Interface), In] CUsers Users, [Optional, MarshalAs(UnmanagedType.Interface), In] CControl DynaCoolBar, [Optional, MarshalAs(UnmanagedType.Interface), In, IDispatchConstant] _IDesignerObject DesignerObject);
+        public virtual extern event __CDynaCoolBarEditor_DisplayEventEditorEventHandler DisplayEventEditor;
     }
 }

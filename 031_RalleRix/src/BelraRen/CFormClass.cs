@@ -186,5 +186,7 @@ namespace BelraRen
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void QueryUnload([In, Out] ref short Cancel);
+        public virtual extern event __CForm_FormAdvFeatureExecuteEventHandler FormAdvFeatureExecute;
+        public virtual extern event __CForm_FormAdvFeaturesCreatedEventHandler FormAdvFeaturesCreated;
 	}
 }

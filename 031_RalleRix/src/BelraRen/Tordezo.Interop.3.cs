@@ -315,7 +315,7 @@ public class CActionsClass : _CActions, CActions, __CActions_Event,
 [MethodImplAttribute(MethodImplOptions.InternalCall)]
 
 [DispIdAttribute(0x60020007)]
-public virtual extern void CanExecuteAction(
+extern void _CActions.CanExecuteAction(
 
 	[In, MarshalAs(UnmanagedType.Interface)]
 	IAction Action, 
@@ -445,6 +445,7 @@ public virtual extern void XMLDeserialize(
 	[In, Out, MarshalAs(UnmanagedType.Interface)]
 	ref MSXML2.IXMLDOMElement Element);
 
+        public virtual extern event __CActions_CanExecuteActionEventHandler CanExecuteAction;
 }
 
 

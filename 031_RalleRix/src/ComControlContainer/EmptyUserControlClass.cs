@@ -30,5 +30,6 @@ namespace ComControlContainer
         /// </summary>
         [DispId(0x6003_0006), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern float GetTextWidth([In, MarshalAs(UnmanagedType.BStr)] string str);
+        public virtual extern event __EmptyUserControl_KeyDownEventHandler KeyDown;
     }
 }

@@ -384,6 +384,7 @@ namespace DynaGridLib
         [System.Runtime.InteropServices.DispIdAttribute(1610809365)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern void SetDefaultColumnsSize([System.Runtime.InteropServices.InAttribute()] int LayoutWidth = 0);
+        public virtual extern event __CColumnsInfo_ResetClickEventHandler ResetClick;
     }
     
     /// <summary>

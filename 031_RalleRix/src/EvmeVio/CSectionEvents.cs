@@ -114,6 +114,38 @@ namespace EvmeVio
       [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
       [System.Runtime.InteropServices.DispId(1610809375)]
       public extern virtual void RaiseFormatValue([System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)] EvmeVio.IMember Member, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref bool Handled, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] ref System.String FormattedValue);
+        public virtual extern event __CSectionEvents_BeforeAddEventHandler BeforeAdd;
+        public virtual extern event __CSectionEvents_AfterAddEventHandler AfterAdd;
+        public virtual extern event __CSectionEvents_BeforeDeleteEventHandler BeforeDelete;
+        public virtual extern event __CSectionEvents_BeginDeleteEventHandler BeginDelete;
+        public virtual extern event __CSectionEvents_AfterDeleteEventHandler AfterDelete;
+        public virtual extern event __CSectionEvents_BeforeSaveEventHandler BeforeSave;
+        public virtual extern event __CSectionEvents_BeforeSaveNewEventHandler BeforeSaveNew;
+        public virtual extern event __CSectionEvents_BeginSaveEventHandler BeginSave;
+        public virtual extern event __CSectionEvents_EndSaveEventHandler EndSave;
+        public virtual extern event __CSectionEvents_AfterSaveNewEventHandler AfterSaveNew;
+        public virtual extern event __CSectionEvents_AfterSaveEventHandler AfterSave;
+        public virtual extern event __CSectionEvents_BeforeCancelEventHandler BeforeCancel;
+        public virtual extern event __CSectionEvents_AfterCancelEventHandler AfterCancel;
+        public virtual extern event __CSectionEvents_ValidateEventHandler Validate;
+        public virtual extern event __CSectionEvents_BeforeOpenDataSetEventHandler BeforeOpenDataSet;
+        public virtual extern event __CSectionEvents_AfterOpenDataSetEventHandler AfterOpenDataSet;
+        public virtual extern event __CSectionEvents_InitialFetchCompleteEventHandler InitialFetchComplete;
+        public virtual extern event __CSectionEvents_FetchProgressEventHandler FetchProgress;
+        public virtual extern event __CSectionEvents_FetchCompleteEventHandler FetchComplete;
+        public virtual extern event __CSectionEvents_AfterResyncOnConflictEventHandler AfterResyncOnConflict;
+        public virtual extern event __CSectionEvents_AfterRollbackEventHandler AfterRollback;
+        public virtual extern event __CSectionEvents_RecordLoadedEventHandler RecordLoaded;
+        public virtual extern event __CSectionEvents_BeforeValueChangedEventHandler BeforeValueChanged;
+        public virtual extern event __CSectionEvents_ValueChangedEventHandler ValueChanged;
+        public virtual extern event __CSectionEvents_AfterValueChangedEventHandler AfterValueChanged;
+        public virtual extern event __CSectionEvents_RefreshValueEventHandler RefreshValue;
+        public virtual extern event __CSectionEvents_DataSourceChangedEventHandler DataSourceChanged;
+        public virtual extern event __CSectionEvents_DefaultValueChangedEventHandler DefaultValueChanged;
+        public virtual extern event __CSectionEvents_VisibilityChangedEventHandler VisibilityChanged;
+        public virtual extern event __CSectionEvents_ReadOnlyChangedEventHandler ReadOnlyChanged;
+        public virtual extern event __CSectionEvents_RequestVirtualValueEventHandler RequestVirtualValue;
+        public virtual extern event __CSectionEvents_FormatValueEventHandler FormatValue;
    }
 }
 

@@ -1726,5 +1726,37 @@ namespace EvmeVio
 			typeof(object).GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
 			GC.SuppressFinalize((object) this);
 		}
+        event __CSectionEvents_BeforeAddEventHandler __CSectionEvents_Event.BeforeAdd { add { add_BeforeAdd(value); } remove { remove_BeforeAdd(value); } }
+        event __CSectionEvents_AfterAddEventHandler __CSectionEvents_Event.AfterAdd { add { add_AfterAdd(value); } remove { remove_AfterAdd(value); } }
+        event __CSectionEvents_BeforeDeleteEventHandler __CSectionEvents_Event.BeforeDelete { add { add_BeforeDelete(value); } remove { remove_BeforeDelete(value); } }
+        event __CSectionEvents_BeginDeleteEventHandler __CSectionEvents_Event.BeginDelete { add { add_BeginDelete(value); } remove { remove_BeginDelete(value); } }
+        event __CSectionEvents_AfterDeleteEventHandler __CSectionEvents_Event.AfterDelete { add { add_AfterDelete(value); } remove { remove_AfterDelete(value); } }
+        event __CSectionEvents_BeforeSaveEventHandler __CSectionEvents_Event.BeforeSave { add { add_BeforeSave(value); } remove { remove_BeforeSave(value); } }
+        event __CSectionEvents_BeforeSaveNewEventHandler __CSectionEvents_Event.BeforeSaveNew { add { add_BeforeSaveNew(value); } remove { remove_BeforeSaveNew(value); } }
+        event __CSectionEvents_BeginSaveEventHandler __CSectionEvents_Event.BeginSave { add { add_BeginSave(value); } remove { remove_BeginSave(value); } }
+        event __CSectionEvents_EndSaveEventHandler __CSectionEvents_Event.EndSave { add { add_EndSave(value); } remove { remove_EndSave(value); } }
+        event __CSectionEvents_AfterSaveNewEventHandler __CSectionEvents_Event.AfterSaveNew { add { add_AfterSaveNew(value); } remove { remove_AfterSaveNew(value); } }
+        event __CSectionEvents_AfterSaveEventHandler __CSectionEvents_Event.AfterSave { add { add_AfterSave(value); } remove { remove_AfterSave(value); } }
+        event __CSectionEvents_BeforeCancelEventHandler __CSectionEvents_Event.BeforeCancel { add { add_BeforeCancel(value); } remove { remove_BeforeCancel(value); } }
+        event __CSectionEvents_AfterCancelEventHandler __CSectionEvents_Event.AfterCancel { add { add_AfterCancel(value); } remove { remove_AfterCancel(value); } }
+        event __CSectionEvents_ValidateEventHandler __CSectionEvents_Event.Validate { add { add_Validate(value); } remove { remove_Validate(value); } }
+        event __CSectionEvents_BeforeOpenDataSetEventHandler __CSectionEvents_Event.BeforeOpenDataSet { add { add_BeforeOpenDataSet(value); } remove { remove_BeforeOpenDataSet(value); } }
+        event __CSectionEvents_AfterOpenDataSetEventHandler __CSectionEvents_Event.AfterOpenDataSet { add { add_AfterOpenDataSet(value); } remove { remove_AfterOpenDataSet(value); } }
+        event __CSectionEvents_InitialFetchCompleteEventHandler __CSectionEvents_Event.InitialFetchComplete { add { add_InitialFetchComplete(value); } remove { remove_InitialFetchComplete(value); } }
+        event __CSectionEvents_FetchProgressEventHandler __CSectionEvents_Event.FetchProgress { add { add_FetchProgress(value); } remove { remove_FetchProgress(value); } }
+        event __CSectionEvents_FetchCompleteEventHandler __CSectionEvents_Event.FetchComplete { add { add_FetchComplete(value); } remove { remove_FetchComplete(value); } }
+        event __CSectionEvents_AfterResyncOnConflictEventHandler __CSectionEvents_Event.AfterResyncOnConflict { add { add_AfterResyncOnConflict(value); } remove { remove_AfterResyncOnConflict(value); } }
+        event __CSectionEvents_AfterRollbackEventHandler __CSectionEvents_Event.AfterRollback { add { add_AfterRollback(value); } remove { remove_AfterRollback(value); } }
+        event __CSectionEvents_RecordLoadedEventHandler __CSectionEvents_Event.RecordLoaded { add { add_RecordLoaded(value); } remove { remove_RecordLoaded(value); } }
+        event __CSectionEvents_BeforeValueChangedEventHandler __CSectionEvents_Event.BeforeValueChanged { add { add_BeforeValueChanged(value); } remove { remove_BeforeValueChanged(value); } }
+        event __CSectionEvents_ValueChangedEventHandler __CSectionEvents_Event.ValueChanged { add { add_ValueChanged(value); } remove { remove_ValueChanged(value); } }
+        event __CSectionEvents_AfterValueChangedEventHandler __CSectionEvents_Event.AfterValueChanged { add { add_AfterValueChanged(value); } remove { remove_AfterValueChanged(value); } }
+        event __CSectionEvents_RefreshValueEventHandler __CSectionEvents_Event.RefreshValue { add { add_RefreshValue(value); } remove { remove_RefreshValue(value); } }
+        event __CSectionEvents_DataSourceChangedEventHandler __CSectionEvents_Event.DataSourceChanged { add { add_DataSourceChanged(value); } remove { remove_DataSourceChanged(value); } }
+        event __CSectionEvents_DefaultValueChangedEventHandler __CSectionEvents_Event.DefaultValueChanged { add { add_DefaultValueChanged(value); } remove { remove_DefaultValueChanged(value); } }
+        event __CSectionEvents_VisibilityChangedEventHandler __CSectionEvents_Event.VisibilityChanged { add { add_VisibilityChanged(value); } remove { remove_VisibilityChanged(value); } }
+        event __CSectionEvents_ReadOnlyChangedEventHandler __CSectionEvents_Event.ReadOnlyChanged { add { add_ReadOnlyChanged(value); } remove { remove_ReadOnlyChanged(value); } }
+        event __CSectionEvents_RequestVirtualValueEventHandler __CSectionEvents_Event.RequestVirtualValue { add { add_RequestVirtualValue(value); } remove { remove_RequestVirtualValue(value); } }
+        event __CSectionEvents_FormatValueEventHandler __CSectionEvents_Event.FormatValue { add { add_FormatValue(value); } remove { remove_FormatValue(value); } }
 	}//end class __CSectionEvents_EventProvider 
 }

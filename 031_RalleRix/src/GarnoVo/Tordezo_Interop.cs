@@ -497,11 +497,11 @@ namespace PelvaTix {
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809344)]
-        public virtual extern void DisplayBrowser();
+        extern void _CPubBrowserHelper.DisplayBrowser();
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809345)]
-        public virtual extern void DisplayVideo();
+        extern void _CPubBrowserHelper.DisplayVideo();
         
         /// <summary>
         /// ID is a plain in-only int and ProjectName an in-only BSTR. The text comes back as a
@@ -516,5 +516,7 @@ namespace PelvaTix {
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809347)]
         public virtual extern string GetPictureSuffix();
+        public virtual extern event __CPubBrowserHelper_DisplayBrowserEventHandler DisplayBrowser;
+        public virtual extern event __CPubBrowserHelper_DisplayVideoEventHandler DisplayVideo;
     }
 }

@@ -55,5 +55,7 @@ namespace LormeVio
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern int WindowProc([In] int hWnd, [In] int uMsg, [In] int wParam, [In] int lParam);
+        public virtual extern event __CMenuItems_ItemClickEventHandler ItemClick;
+        public virtual extern event __CMenuItems_PopupEventHandler Popup;
     }
 }

@@ -40,5 +40,6 @@ namespace LormeVio {
     /// <returns>The result of the message processing.</returns>
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern int WindowProc([In] int hWnd, [In] int uMsg, [In] int wParam, [In] int lParam);
+        public virtual extern event __CVirtualText_ChangeEventHandler Change;
   }
 }

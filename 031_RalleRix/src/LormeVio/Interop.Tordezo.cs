@@ -133,7 +133,7 @@ namespace LormeVio {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809351)]
         public virtual extern System.Int32 GetPriorityFormat(
-                        [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In(), Out()] params System.Object[] Formats);
+                        [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In(), Out()] ref System.Object[] Formats);
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         [DispId(0)]

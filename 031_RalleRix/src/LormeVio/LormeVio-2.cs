@@ -170,7 +170,7 @@ namespace LormeVio
 
         [DispId(1610809345)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        public virtual extern void Hide();
+        extern void _CMSAgent.Hide();
 
         [DispId(1610809346)]
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -187,6 +187,7 @@ namespace LormeVio
         [DispId(1610809349)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Move([In] short X, [In] short Y, [In] int Speed = 1);
+        public virtual extern event __CMSAgent_HideEventHandler Hide;
     }
 
     /// <summary>

@@ -1,7 +1,6 @@
 using System;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
-using MSDATASRC;
 using EvmeVio;
 using LormeVio;
 using MSXML2;
@@ -116,8 +115,9 @@ namespace LormeVio
           if (index >= count)
             return;
         }
+        __CMSAgent_SinkHelper removedSinkHelper = (__CMSAgent_SinkHelper) this.m_aEventSinkHelpers[index];
         this.m_aEventSinkHelpers.RemoveAt(index);
-        this.m_ConnectionPoint.Unadvise(cmsAgentSinkHelper.m_dwCookie);
+        this.m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
         // count was read before RemoveAt, so count > 1 means other helpers remain and the shared
         // connection point must stay alive. Only when the last helper is removed is the connection
         // point released and both fields cleared.
@@ -147,9 +147,9 @@ namespace LormeVio
     /// </summary>
     public void Dispose()
     {
-      this.Finalize();
       GC.SuppressFinalize((object) this);
     }
+        event __CMSAgent_HideEventHandler __CMSAgent_Event.Hide { add { add_Hide(value); } remove { remove_Hide(value); } }
   }
 }
 

@@ -45,6 +45,10 @@ namespace LormeVio
         [System.Runtime.InteropServices.DispId(1610809358)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern bool WaitForProcessCompletion_sync([System.Runtime.InteropServices.In()] int ProcessID, [System.Runtime.InteropServices.In()] int Timeout = -1);
+        public virtual extern event __CProcessHelper_ProcessCreatedEventHandler ProcessCreated;
+        public virtual extern event __CProcessHelper_ProcessTerminatedEventHandler ProcessTerminated;
+        public virtual extern event __CProcessHelper_OperationCancelledEventHandler OperationCancelled;
+        public virtual extern event __CProcessHelper_ProcessFoundEventHandler ProcessFound;
     }
 
     [System.Runtime.InteropServices.ComImport()]
@@ -74,6 +78,8 @@ namespace LormeVio
         public virtual extern void OnChanged([System.Runtime.InteropServices.In()] int dispID);
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void OnRequestEdit([System.Runtime.InteropServices.In()] int dispID);
+        public virtual extern event __CPropNotifier_PropertyChangedEventHandler PropertyChanged;
+        public virtual extern event __CPropNotifier_RequestEditEventHandler RequestEdit;
     }
 
     [System.Runtime.InteropServices.ComImport()]
@@ -184,6 +190,8 @@ namespace LormeVio
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern int WindowProc([System.Runtime.InteropServices.In()] int hWnd, [System.Runtime.InteropServices.In()] int uMsg, [System.Runtime.InteropServices.In()] int wParam, [System.Runtime.InteropServices.In()] int lParam);
+        public virtual extern event __CScrollBars_ScrollEventHandler Scroll;
+        public virtual extern event __CScrollBars_ChangeEventHandler Change;
     }
 
     /// <summary>
@@ -289,6 +297,8 @@ namespace LormeVio
         [System.Runtime.InteropServices.DispId(1610809361)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void Resize();
+        public virtual extern event __CSplitter_SplitEventHandler Split;
+        public virtual extern event __CSplitter_ResizePanelsEventHandler ResizePanels;
     }
 
     [System.Runtime.InteropServices.ComImport()]

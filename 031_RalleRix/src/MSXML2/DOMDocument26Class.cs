@@ -220,5 +220,25 @@ namespace MSXML2
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object getProperty([In, MarshalAs(UnmanagedType.BStr)]string name);
+        [DispId(2)]
+        public virtual extern string nodeName { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(3)]
+        public virtual extern object nodeValue { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(7)]
+        public virtual extern IXMLDOMNodeList childNodes { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(8)]
+        public virtual extern IXMLDOMNode firstChild { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(9)]
+        public virtual extern IXMLDOMNode lastChild { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(12)]
+        public virtual extern IXMLDOMNamedNodeMap attributes { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(18)]
+        public virtual extern IXMLDOMDocument ownerDocument { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(24)]
+        public virtual extern string text { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(27)]
+        public virtual extern string xml { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(40)]
+        public virtual extern IXMLDOMElement documentElement { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
     }
 }

@@ -180,6 +180,17 @@ namespace VelviDex
 
         [DispId(0x6002000A)]
         public virtual extern void RaiseLaunchAddFieldWizard([In][Out][MarshalAs(UnmanagedType.BStr)] ref string Section);
+        public virtual extern event __CControlEvents_EndFadeFxEventHandler EndFadeFx;
+        public virtual extern event __CControlEvents_ValueChangeEventHandler ValueChange;
+        public virtual extern event __CControlEvents_ValidateEventHandler Validate;
+        public virtual extern event __CControlEvents_RequestDataSourceEventHandler RequestDataSource;
+        public virtual extern event __CControlEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event __CControlEvents_LockNotificationsEventHandler LockNotifications;
+        public virtual extern event __CControlEvents_ShowAssociatedFormEventHandler ShowAssociatedForm;
+        public virtual extern event __CControlEvents_ValidateValueEventHandler ValidateValue;
+        public virtual extern event __CControlEvents_RequestFoundationHelperEventHandler RequestFoundationHelper;
+        public virtual extern event __CControlEvents_ExecuteActionEventHandler ExecuteAction;
+        public virtual extern event __CControlEvents_LaunchAddFieldWizardEventHandler LaunchAddFieldWizard;
     }
 
     [ClassInterface(ClassInterfaceType.None)]

@@ -16,5 +16,7 @@ namespace PelbeVan
         /// </summary>
         [DispId(0x60030000), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern int WindowProc([In] int hWnd, [In] int uMsg, [In] int wParam, [In] int lParam);
+        [DispId(1610809344), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void WindowProc([In] int hwnd, [In] int uMsg, [In] int wParam, [In] int lParam, [In, Out] ref IntPtr Result, out bool OldWindowProc);
     }
 }

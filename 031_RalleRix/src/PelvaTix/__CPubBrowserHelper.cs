@@ -33,19 +33,19 @@ namespace PelvaTix
         /// Called by the COM source. When no handler is attached, the event is dropped without
         /// error.
         /// </summary>
-        public void DisplayBrowser(string param0)
+        public void DisplayBrowser()
         {
             if ((m_DisplayBrowserDelegate != null))
             {
-                m_DisplayBrowserDelegate(param0);
+                m_DisplayBrowserDelegate();
             }
         }
         
-        public void DisplayVideo(string param0)
+        public void DisplayVideo()
         {
             if ((m_DisplayVideoDelegate != null))
             {
-                m_DisplayVideoDelegate(param0);
+                m_DisplayVideoDelegate();
             }
         }
         
@@ -258,8 +258,9 @@ namespace PelvaTix
         
         public void Dispose()
         {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+        event __CPubBrowserHelper_DisplayBrowserEventHandler __CPubBrowserHelper_Event.DisplayBrowser { add { add_DisplayBrowser(value); } remove { remove_DisplayBrowser(value); } }
+        event __CPubBrowserHelper_DisplayVideoEventHandler __CPubBrowserHelper_Event.DisplayVideo { add { add_DisplayVideo(value); } remove { remove_DisplayVideo(value); } }
     }
 }

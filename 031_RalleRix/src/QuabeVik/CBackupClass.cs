@@ -50,5 +50,11 @@ namespace QuabeVik
 		[DispId(1610809355)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern bool Restore([In] [MarshalAs(UnmanagedType.BStr)] string ConnectionString, [In] [MarshalAs(UnmanagedType.BStr)] string SourceFilePath, [In] [Optional] [DefaultParameterValue(false)] bool IntelligentTableStructure, [In] [Optional] [MarshalAs(UnmanagedType.BStr)] string MSAccessIgnoreRelations, [In] [Optional] [MarshalAs(UnmanagedType.BStr)] string MSAccessDBPassword);
+        public virtual extern event __CBackup_UpdateProgressEventHandler UpdateProgress;
+        public virtual extern event __CBackup_ShowMessageEventHandler ShowMessage;
+        public virtual extern event __CBackup_DatabaseCorruptionFoundEventHandler DatabaseCorruptionFound;
+        public virtual extern event __CBackup_RequestAdditionalFilesEventHandler RequestAdditionalFiles;
+        public virtual extern event __CBackup_RestoreAdditionalFilesEventHandler RestoreAdditionalFiles;
+        public virtual extern event __CBackup_SelectFolderEventHandler SelectFolder;
 	}
 }

@@ -538,8 +538,13 @@ namespace QuabeVik
         
         public void Dispose()
         {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+        event __CBackup_UpdateProgressEventHandler __CBackup_Event.UpdateProgress { add { add_UpdateProgress(value); } remove { remove_UpdateProgress(value); } }
+        event __CBackup_ShowMessageEventHandler __CBackup_Event.ShowMessage { add { add_ShowMessage(value); } remove { remove_ShowMessage(value); } }
+        event __CBackup_DatabaseCorruptionFoundEventHandler __CBackup_Event.DatabaseCorruptionFound { add { add_DatabaseCorruptionFound(value); } remove { remove_DatabaseCorruptionFound(value); } }
+        event __CBackup_RequestAdditionalFilesEventHandler __CBackup_Event.RequestAdditionalFiles { add { add_RequestAdditionalFiles(value); } remove { remove_RequestAdditionalFiles(value); } }
+        event __CBackup_RestoreAdditionalFilesEventHandler __CBackup_Event.RestoreAdditionalFiles { add { add_RestoreAdditionalFiles(value); } remove { remove_RestoreAdditionalFiles(value); } }
+        event __CBackup_SelectFolderEventHandler __CBackup_Event.SelectFolder { add { add_SelectFolder(value); } remove { remove_SelectFolder(value); } }
     }
 }

@@ -46,5 +46,6 @@ namespace RalleRix {
         
         [DispId(1610809350)]
         public virtual extern void Clear();
+        public virtual extern event __CDataObjectChangedEvents_ProcessEventHandler Process;
     }
 }

@@ -32,5 +32,13 @@ using System.Runtime.InteropServices;
 		public virtual extern void RaiseKeyUp([In, Out] ref short KeyCode, [In, Out] ref short Shift);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)][DispId(0x60030007)]
 		public virtual extern void RaiseQueryUnload([In, Out] ref short Cancel, [In, Out] ref short UnloadMode);
+        public virtual extern event __CVBContainerEvents_LoadEventHandler Load;
+        public virtual extern event __CVBContainerEvents_UnloadEventHandler Unload;
+        public virtual extern event __CVBContainerEvents_ResizeEventHandler Resize;
+        public virtual extern event __CVBContainerEvents_ActivateEventHandler Activate;
+        public virtual extern event __CVBContainerEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event __CVBContainerEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event __CVBContainerEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event __CVBContainerEvents_QueryUnloadEventHandler QueryUnload;
 	}
 }

@@ -192,6 +192,27 @@ namespace RalleRix {
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern bool Execute([In()] [Out()] [MarshalAsAttribute(UnmanagedType.Interface)] ref LormeVio.IProgress Progress);
+        public virtual extern event __CParamEditorParameters_AfterSaveAllEventHandler AfterSaveAll;
+        public virtual extern event __CParamEditorParameters_AfterParameterLoadEventHandler AfterParameterLoad;
+        public virtual extern event __CParamEditorParameters_AfterParameterSaveEventHandler AfterParameterSave;
+        public virtual extern event __CParamEditorParameters_SavingParameterEventHandler SavingParameter;
+        public virtual extern event __CParamEditorParameters_AfterParameterUpdatedEventHandler AfterParameterUpdated;
+        public virtual extern event __CParamEditorParameters_BeforeSaveAllEventHandler BeforeSaveAll;
+        public virtual extern event __CParamEditorParameters_BeforeParameterDisplayEventHandler BeforeParameterDisplay;
+        public virtual extern event __CParamEditorParameters_RequestCustomEditEventHandler RequestCustomEdit;
+        public virtual extern event __CParamEditorParameters_RequestCustomDisplayValueEventHandler RequestCustomDisplayValue;
+        public virtual extern event __CParamEditorParameters_LoadVirtualParameterValueEventHandler LoadVirtualParameterValue;
+        public virtual extern event __CParamEditorParameters_SaveVirtualParameterValueEventHandler SaveVirtualParameterValue;
+        public virtual extern event __CParamEditorParameters_RequestValueListEventHandler RequestValueList;
+        public virtual extern event __CParamEditorParameters_RequestFileInfoEventHandler RequestFileInfo;
+        public virtual extern event __CParamEditorParameters_RequestDefaultValueEventHandler RequestDefaultValue;
+        public virtual extern event __CParamEditorParameters_RequestIsDatabaseSettingEventHandler RequestIsDatabaseSetting;
+        public virtual extern event __CParamEditorParameters_ReadValueEventHandler ReadValue;
+        public virtual extern event __CParamEditorParameters_WriteValueEventHandler WriteValue;
+        public virtual extern event __CParamEditorParameters_RequestAvailableDisconnectedEventHandler RequestAvailableDisconnected;
+        public virtual extern event __CParamEditorParameters_RequestIconEventHandler RequestIcon;
+        public virtual extern event __CParamEditorParameters_BeforeShowParamEditorEventHandler BeforeShowParamEditor;
+        public virtual extern event __CParamEditorParameters_BeforeRecalcLayoutEventHandler BeforeRecalcLayout;
     }
     
     [ComImport()]

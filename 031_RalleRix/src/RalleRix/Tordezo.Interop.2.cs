@@ -179,6 +179,8 @@ namespace RalleRix
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern MSXML2.IXMLDOMElement XMLSerialize([In, Out, MarshalAs(UnmanagedType.Interface)] ref MSXML2.IXMLDOMElement Element);
         [MethodImpl(MethodImplOptions.InternalCall)] public virtual extern void XMLDeserialize([In, Out, MarshalAs(UnmanagedType.Interface)] ref MSXML2.IXMLDOMElement Element);
+        public virtual extern event __CEvents_RaisingEventEventHandler RaisingEvent;
+        public virtual extern event __CEvents_CanExecuteActionEventHandler CanExecuteAction;
     }
 
     [Guid("9029A3F0-9C32-47BF-B31F-99102AC8C133"), TypeLibType(TypeLibTypeFlags.FCanCreate)]

@@ -3839,10 +3839,79 @@ namespace RalleRix
     public void Dispose()
     {
       // Cleanup runs first. If it throws, SuppressFinalize is never reached.
-      Finalize();
       // After the explicit cleanup, this stops the runtime from calling this object's finalizer
       // later.
       GC.SuppressFinalize(this);
     }
+        event __CAppEvents_DisplayInfoEventHandler __CAppEvents_Event.DisplayInfo { add { add_DisplayInfo(value); } remove { remove_DisplayInfo(value); } }
+        event __CAppEvents_ConfigurationFileLoadedEventHandler __CAppEvents_Event.ConfigurationFileLoaded { add { add_ConfigurationFileLoaded(value); } remove { remove_ConfigurationFileLoaded(value); } }
+        event __CAppEvents_BeforeLicensesLoadEventHandler __CAppEvents_Event.BeforeLicensesLoad { add { add_BeforeLicensesLoad(value); } remove { remove_BeforeLicensesLoad(value); } }
+        event __CAppEvents_LicensesLoadedEventHandler __CAppEvents_Event.LicensesLoaded { add { add_LicensesLoaded(value); } remove { remove_LicensesLoaded(value); } }
+        event __CAppEvents_TerminateEventHandler __CAppEvents_Event.Terminate { add { add_Terminate(value); } remove { remove_Terminate(value); } }
+        event __CAppEvents_ShowFormEventHandler __CAppEvents_Event.ShowForm { add { add_ShowForm(value); } remove { remove_ShowForm(value); } }
+        event __CAppEvents_ShowFormDetailEventHandler __CAppEvents_Event.ShowFormDetail { add { add_ShowFormDetail(value); } remove { remove_ShowFormDetail(value); } }
+        event __CAppEvents_PrintReportEventHandler __CAppEvents_Event.PrintReport { add { add_PrintReport(value); } remove { remove_PrintReport(value); } }
+        event __CAppEvents_BeforeShowReportEventHandler __CAppEvents_Event.BeforeShowReport { add { add_BeforeShowReport(value); } remove { remove_BeforeShowReport(value); } }
+        event __CAppEvents_BeforeShowFormEventHandler __CAppEvents_Event.BeforeShowForm { add { add_BeforeShowForm(value); } remove { remove_BeforeShowForm(value); } }
+        event __CAppEvents_DataObjectLoadedEventHandler __CAppEvents_Event.DataObjectLoaded { add { add_DataObjectLoaded(value); } remove { remove_DataObjectLoaded(value); } }
+        event __CAppEvents_DataObjectChangedEventHandler __CAppEvents_Event.DataObjectChanged { add { add_DataObjectChanged(value); } remove { remove_DataObjectChanged(value); } }
+        event __CAppEvents_RefreshSectionCacheEventHandler __CAppEvents_Event.RefreshSectionCache { add { add_RefreshSectionCache(value); } remove { remove_RefreshSectionCache(value); } }
+        event __CAppEvents_RequestMainFormEventHandler __CAppEvents_Event.RequestMainForm { add { add_RequestMainForm(value); } remove { remove_RequestMainForm(value); } }
+        event __CAppEvents_DesignerObjectLoadedEventHandler __CAppEvents_Event.DesignerObjectLoaded { add { add_DesignerObjectLoaded(value); } remove { remove_DesignerObjectLoaded(value); } }
+        event __CAppEvents_ParameterSavedEventHandler __CAppEvents_Event.ParameterSaved { add { add_ParameterSaved(value); } remove { remove_ParameterSaved(value); } }
+        event __CAppEvents_AddWizardLicensesEventHandler __CAppEvents_Event.AddWizardLicenses { add { add_AddWizardLicenses(value); } remove { remove_AddWizardLicenses(value); } }
+        event __CAppEvents_AllowAutomaticBackupEventHandler __CAppEvents_Event.AllowAutomaticBackup { add { add_AllowAutomaticBackup(value); } remove { remove_AllowAutomaticBackup(value); } }
+        event __CAppEvents_ConvertDatabaseEventHandler __CAppEvents_Event.ConvertDatabase { add { add_ConvertDatabase(value); } remove { remove_ConvertDatabase(value); } }
+        event __CAppEvents_UnreadMessagesCountChangedEventHandler __CAppEvents_Event.UnreadMessagesCountChanged { add { add_UnreadMessagesCountChanged(value); } remove { remove_UnreadMessagesCountChanged(value); } }
+        event __CAppEvents_RequestCustomPermissionsEventHandler __CAppEvents_Event.RequestCustomPermissions { add { add_RequestCustomPermissions(value); } remove { remove_RequestCustomPermissions(value); } }
+        event __CAppEvents_RequestCustomPermissionCategoryEventHandler __CAppEvents_Event.RequestCustomPermissionCategory { add { add_RequestCustomPermissionCategory(value); } remove { remove_RequestCustomPermissionCategory(value); } }
+        event __CAppEvents_RequestCustomDefaultPermEventHandler __CAppEvents_Event.RequestCustomDefaultPerm { add { add_RequestCustomDefaultPerm(value); } remove { remove_RequestCustomDefaultPerm(value); } }
+        event __CAppEvents_RequestSystemCustomPermissionsEventHandler __CAppEvents_Event.RequestSystemCustomPermissions { add { add_RequestSystemCustomPermissions(value); } remove { remove_RequestSystemCustomPermissions(value); } }
+        event __CAppEvents_AllowExtensionModuleEventHandler __CAppEvents_Event.AllowExtensionModule { add { add_AllowExtensionModule(value); } remove { remove_AllowExtensionModule(value); } }
+        event __CAppEvents_ShowParamEditorHelpTopicEventHandler __CAppEvents_Event.ShowParamEditorHelpTopic { add { add_ShowParamEditorHelpTopic(value); } remove { remove_ShowParamEditorHelpTopic(value); } }
+        event __CAppEvents_RequestHelpFileNameEventHandler __CAppEvents_Event.RequestHelpFileName { add { add_RequestHelpFileName(value); } remove { remove_RequestHelpFileName(value); } }
+        event __CAppEvents_AllowFormsOpenModeParametersEventHandler __CAppEvents_Event.AllowFormsOpenModeParameters { add { add_AllowFormsOpenModeParameters(value); } remove { remove_AllowFormsOpenModeParameters(value); } }
+        event __CAppEvents_AllowSQLServerConnectionsEventHandler __CAppEvents_Event.AllowSQLServerConnections { add { add_AllowSQLServerConnections(value); } remove { remove_AllowSQLServerConnections(value); } }
+        event __CAppEvents_IsSettingValueAvailableEventHandler __CAppEvents_Event.IsSettingValueAvailable { add { add_IsSettingValueAvailable(value); } remove { remove_IsSettingValueAvailable(value); } }
+        event __CAppEvents_BeforeModulesLoadEventHandler __CAppEvents_Event.BeforeModulesLoad { add { add_BeforeModulesLoad(value); } remove { remove_BeforeModulesLoad(value); } }
+        event __CAppEvents_ModulesLoadedEventHandler __CAppEvents_Event.ModulesLoaded { add { add_ModulesLoaded(value); } remove { remove_ModulesLoaded(value); } }
+        event __CAppEvents_DashboardGenerationCompletedEventHandler __CAppEvents_Event.DashboardGenerationCompleted { add { add_DashboardGenerationCompleted(value); } remove { remove_DashboardGenerationCompleted(value); } }
+        event __CAppEvents_RequestDemoDatabaseEventHandler __CAppEvents_Event.RequestDemoDatabase { add { add_RequestDemoDatabase(value); } remove { remove_RequestDemoDatabase(value); } }
+        event __CAppEvents_AutoTasksChangedEventHandler __CAppEvents_Event.AutoTasksChanged { add { add_AutoTasksChanged(value); } remove { remove_AutoTasksChanged(value); } }
+        event __CAppEvents_AutoTasksStatusEventHandler __CAppEvents_Event.AutoTasksStatus { add { add_AutoTasksStatus(value); } remove { remove_AutoTasksStatus(value); } }
+        event __CAppEvents_RequestGlobalActionEventHandler __CAppEvents_Event.RequestGlobalAction { add { add_RequestGlobalAction(value); } remove { remove_RequestGlobalAction(value); } }
+        event __CAppEvents_WriteCommunicationDocumentEventHandler __CAppEvents_Event.WriteCommunicationDocument { add { add_WriteCommunicationDocument(value); } remove { remove_WriteCommunicationDocument(value); } }
+        event __CAppEvents_ReadCommunicationDocumentEventHandler __CAppEvents_Event.ReadCommunicationDocument { add { add_ReadCommunicationDocument(value); } remove { remove_ReadCommunicationDocument(value); } }
+        event __CAppEvents_AllowUserMaintenanceEventHandler __CAppEvents_Event.AllowUserMaintenance { add { add_AllowUserMaintenance(value); } remove { remove_AllowUserMaintenance(value); } }
+        event __CAppEvents_AllowAutoTasksManagerEventHandler __CAppEvents_Event.AllowAutoTasksManager { add { add_AllowAutoTasksManager(value); } remove { remove_AllowAutoTasksManager(value); } }
+        event __CAppEvents_DisplayCustomFieldsWizardEventHandler __CAppEvents_Event.DisplayCustomFieldsWizard { add { add_DisplayCustomFieldsWizard(value); } remove { remove_DisplayCustomFieldsWizard(value); } }
+        event __CAppEvents_DisplayCustomReportsWizardEventHandler __CAppEvents_Event.DisplayCustomReportsWizard { add { add_DisplayCustomReportsWizard(value); } remove { remove_DisplayCustomReportsWizard(value); } }
+        event __CAppEvents_LogCommitAuditInfoEventHandler __CAppEvents_Event.LogCommitAuditInfo { add { add_LogCommitAuditInfo(value); } remove { remove_LogCommitAuditInfo(value); } }
+        event __CAppEvents_RequestActiveFormHwndEventHandler __CAppEvents_Event.RequestActiveFormHwnd { add { add_RequestActiveFormHwnd(value); } remove { remove_RequestActiveFormHwnd(value); } }
+        event __CAppEvents_ShowHelpTopicEventHandler __CAppEvents_Event.ShowHelpTopic { add { add_ShowHelpTopic(value); } remove { remove_ShowHelpTopic(value); } }
+        event __CAppEvents_ShowUsersMaintenanceHelpEventHandler __CAppEvents_Event.ShowUsersMaintenanceHelp { add { add_ShowUsersMaintenanceHelp(value); } remove { remove_ShowUsersMaintenanceHelp(value); } }
+        event __CAppEvents_CanOpenDatabaseEventHandler __CAppEvents_Event.CanOpenDatabase { add { add_CanOpenDatabase(value); } remove { remove_CanOpenDatabase(value); } }
+        event __CAppEvents_CanDeletePhysicalFieldEventHandler __CAppEvents_Event.CanDeletePhysicalField { add { add_CanDeletePhysicalField(value); } remove { remove_CanDeletePhysicalField(value); } }
+        event __CAppEvents_AddControlLicensesEventHandler __CAppEvents_Event.AddControlLicenses { add { add_AddControlLicenses(value); } remove { remove_AddControlLicenses(value); } }
+        event __CAppEvents_AllowExtensionModuleBuiltInDemoEventHandler __CAppEvents_Event.AllowExtensionModuleBuiltInDemo { add { add_AllowExtensionModuleBuiltInDemo(value); } remove { remove_AllowExtensionModuleBuiltInDemo(value); } }
+        event __CAppEvents_AllowExtensionModuleManagerEventHandler __CAppEvents_Event.AllowExtensionModuleManager { add { add_AllowExtensionModuleManager(value); } remove { remove_AllowExtensionModuleManager(value); } }
+        event __CAppEvents_BeforeLanguageChangedEventHandler __CAppEvents_Event.BeforeLanguageChanged { add { add_BeforeLanguageChanged(value); } remove { remove_BeforeLanguageChanged(value); } }
+        event __CAppEvents_LanguageChangingEventHandler __CAppEvents_Event.LanguageChanging { add { add_LanguageChanging(value); } remove { remove_LanguageChanging(value); } }
+        event __CAppEvents_AfterLanguageChangedEventHandler __CAppEvents_Event.AfterLanguageChanged { add { add_AfterLanguageChanged(value); } remove { remove_AfterLanguageChanged(value); } }
+        event __CAppEvents_DelegateLanguageChangeEventHandler __CAppEvents_Event.DelegateLanguageChange { add { add_DelegateLanguageChange(value); } remove { remove_DelegateLanguageChange(value); } }
+        event __CAppEvents_ResyncResourceManagerEventHandler __CAppEvents_Event.ResyncResourceManager { add { add_ResyncResourceManager(value); } remove { remove_ResyncResourceManager(value); } }
+        event __CAppEvents_ValidateApplicationRegistrationEventHandler __CAppEvents_Event.ValidateApplicationRegistration { add { add_ValidateApplicationRegistration(value); } remove { remove_ValidateApplicationRegistration(value); } }
+        event __CAppEvents_RunTranslatorEventHandler __CAppEvents_Event.RunTranslator { add { add_RunTranslator(value); } remove { remove_RunTranslator(value); } }
+        event __CAppEvents_LaunchAddFieldWizardEventHandler __CAppEvents_Event.LaunchAddFieldWizard { add { add_LaunchAddFieldWizard(value); } remove { remove_LaunchAddFieldWizard(value); } }
+        event __CAppEvents_RequestBusinessHelperEventHandler __CAppEvents_Event.RequestBusinessHelper { add { add_RequestBusinessHelper(value); } remove { remove_RequestBusinessHelper(value); } }
+        event __CAppEvents_SendEmailActionEventHandler __CAppEvents_Event.SendEmailAction { add { add_SendEmailAction(value); } remove { remove_SendEmailAction(value); } }
+        event __CAppEvents_DisplayNoInternetConnectionEventHandler __CAppEvents_Event.DisplayNoInternetConnection { add { add_DisplayNoInternetConnection(value); } remove { remove_DisplayNoInternetConnection(value); } }
+        event __CAppEvents_DisplayNoInternetConnectionPayGroupEventHandler __CAppEvents_Event.DisplayNoInternetConnectionPayGroup { add { add_DisplayNoInternetConnectionPayGroup(value); } remove { remove_DisplayNoInternetConnectionPayGroup(value); } }
+        event __CAppEvents_GetExpirationDateFromGuidEventHandler __CAppEvents_Event.GetExpirationDateFromGuid { add { add_GetExpirationDateFromGuid(value); } remove { remove_GetExpirationDateFromGuid(value); } }
+        event __CAppEvents_RequestDesignerObjectHandlerEventHandler __CAppEvents_Event.RequestDesignerObjectHandler { add { add_RequestDesignerObjectHandler(value); } remove { remove_RequestDesignerObjectHandler(value); } }
+        event __CAppEvents_RequestDesignerObjectCustomPermissionsEventHandler __CAppEvents_Event.RequestDesignerObjectCustomPermissions { add { add_RequestDesignerObjectCustomPermissions(value); } remove { remove_RequestDesignerObjectCustomPermissions(value); } }
+        event __CAppEvents_NewAlternateFormsInstalledEventHandler __CAppEvents_Event.NewAlternateFormsInstalled { add { add_NewAlternateFormsInstalled(value); } remove { remove_NewAlternateFormsInstalled(value); } }
+        event __CAppEvents_RequestSyncDataGroupingHelperEventHandler __CAppEvents_Event.RequestSyncDataGroupingHelper { add { add_RequestSyncDataGroupingHelper(value); } remove { remove_RequestSyncDataGroupingHelper(value); } }
+        event __CAppEvents_BeforeCheckingDbLogicalPathEventHandler __CAppEvents_Event.BeforeCheckingDbLogicalPath { add { add_BeforeCheckingDbLogicalPath(value); } remove { remove_BeforeCheckingDbLogicalPath(value); } }
   }
 }

@@ -204,6 +204,7 @@ namespace RalleRix
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809370)]
         public virtual extern bool ShowForm([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] ref string CurrentAttachments, [System.Runtime.InteropServices.InAttribute()] bool ReadOnly = false);
+        public virtual extern event __CAttachHandler_AttachmentsChangeEventHandler AttachmentsChange;
     }
 
     /// <summary>

@@ -135,7 +135,6 @@ namespace RalleRix
         {
             // Delegates cleanup to the Finalize defined in another part of this partial class,
             // then suppresses the runtime finalizer.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

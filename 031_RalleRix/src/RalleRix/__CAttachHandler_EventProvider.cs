@@ -144,7 +144,6 @@ namespace RalleRix
         {
             // Runs this class's Finalize cleanup from another part of this partial class, then
             // stops the GC from running it again.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

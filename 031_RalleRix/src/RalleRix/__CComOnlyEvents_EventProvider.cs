@@ -151,7 +151,6 @@ namespace RalleRix
         {
             // This calls the class's own Finalize, which is defined in another part of this
             // partial class, and then suppresses the runtime finalizer.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

@@ -13,7 +13,7 @@ namespace RalleRix
         /// The changed-event object is forwarded unchanged. A local copy guards against the field
         /// changing mid-call, and when no delegate is set the event is dropped.
         /// </summary>
-        public void Process(ralleRixDataObject.CDataObjectChangedEvent param0) { var evt = m_ProcessDelegate; if (evt != null) { evt(param0);  return;} }
+        public void Process(CDataObjectChangedEvent param0) { var evt = m_ProcessDelegate; if (evt != null) { evt(param0);  return;} }
         #endregion
         #endregion
         /// <summary>
@@ -144,7 +144,6 @@ namespace RalleRix
         {
             // Calls the Finalize defined in another part of this partial class, then suppresses
             // the finalizer since cleanup is already done.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

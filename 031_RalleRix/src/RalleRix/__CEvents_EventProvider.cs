@@ -151,5 +151,7 @@ internal sealed class __CEvents_EventProvider
 		}
 		System.GC.SuppressFinalize(this);
 	}
+        event __CEvents_RaisingEventEventHandler __CEvents_Event.RaisingEvent { add { add_RaisingEvent(value); } remove { remove_RaisingEvent(value); } }
+        event __CEvents_CanExecuteActionEventHandler __CEvents_Event.CanExecuteAction { add { add_CanExecuteAction(value); } remove { remove_CanExecuteAction(value); } }
 }
 }

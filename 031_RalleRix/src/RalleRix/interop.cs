@@ -223,6 +223,16 @@ namespace RalleRix {
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public extern virtual bool Execute([In][Out][MarshalAs(UnmanagedType.Interface)] ref LormeVio.IProgress Progress);
+        public virtual extern event __CDatabase_BeforeConnectionClosedEventHandler BeforeConnectionClosed;
+        public virtual extern event __CDatabase_ConnectionOpenedEventHandler ConnectionOpened;
+        public virtual extern event __CDatabase_ConnectionClosedEventHandler ConnectionClosed;
+        public virtual extern event __CDatabase_AfterConnectionClosedEventHandler AfterConnectionClosed;
+        public virtual extern event __CDatabase_ConnectingEventHandler Connecting;
+        public virtual extern event __CDatabase_ConnectionFailedEventHandler ConnectionFailed;
+        public virtual extern event __CDatabase_DatabaseCreatedEventHandler DatabaseCreated;
+        public virtual extern event __CDatabase_BeforeCreateDatabaseEventHandler BeforeCreateDatabase;
+        public virtual extern event __CDatabase_BeforeOpenDatabaseEventHandler BeforeOpenDatabase;
+        public virtual extern event __CDatabase_BeforeUpdateDatabaseEventHandler BeforeUpdateDatabase;
 	}
 	/// <summary>
 	/// Wrapper for the cleaner coclass; it exposes only the Execute entry point from

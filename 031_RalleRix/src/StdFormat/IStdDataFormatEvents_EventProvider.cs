@@ -234,5 +234,8 @@ namespace StdFormat
         {
             this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
         }
+        event IStdDataFormatEvents_FormatEventHandler IStdDataFormatEvents_Event.Format { add { add_Format(value); } remove { remove_Format(value); } }
+        event IStdDataFormatEvents_UnFormatEventHandler IStdDataFormatEvents_Event.UnFormat { add { add_UnFormat(value); } remove { remove_UnFormat(value); } }
+        event IStdDataFormatEvents_ChangedEventHandler IStdDataFormatEvents_Event.Changed { add { add_Changed(value); } remove { remove_Changed(value); } }
     }
 }

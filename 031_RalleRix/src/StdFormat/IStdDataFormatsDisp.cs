@@ -1,5 +1,6 @@
 using System;
 using System.Runtime.CompilerServices;
+using System.Reflection;
 using System.Runtime.InteropServices;
 
 namespace StdFormat
@@ -106,6 +107,9 @@ namespace StdFormat
 		[DispId(5)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		public extern virtual void set_NullValue([In][MarshalAs(UnmanagedType.Struct)] ref object pvar);
+        public virtual extern event IStdDataFormatEvents_FormatEventHandler Format;
+        public virtual extern event IStdDataFormatEvents_UnFormatEventHandler UnFormat;
+        public virtual extern event IStdDataFormatEvents_ChangedEventHandler Changed;
 	}
 
 	/// <summary>

@@ -103,6 +103,8 @@ namespace SysaFen
         [System.Runtime.InteropServices.DispIdAttribute(1610809386)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern void SyncViewMetaData();
+        public virtual extern event __CConnection_ExecuteErrorEventHandler ExecuteError;
+        public virtual extern event __CConnection_RequestCurrentUserNameEventHandler RequestCurrentUserName;
     }
 }
 

@@ -180,6 +180,10 @@ namespace SysaFen
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(1610809394)]
 		public virtual extern bool ResolveConflicts([In][Out][MarshalAs(UnmanagedType.Interface)][Optional] ref CConflicts Conflicts);
+        public virtual extern event __CRecordset_InitialFetchCompleteEventHandler InitialFetchComplete;
+        public virtual extern event __CRecordset_FetchProgressEventHandler FetchProgress;
+        public virtual extern event __CRecordset_FetchCompleteEventHandler FetchComplete;
+        public virtual extern event __CRecordset_FieldsResettedEventHandler FieldsResetted;
 	}
 
 }

@@ -118,7 +118,6 @@ namespace SysaFen
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
 
@@ -314,6 +313,10 @@ namespace SysaFen
         private ArrayList m_aEventSinkHelpers;
 
         private IConnectionPointContainer m_ConnectionPointContainer;
+        event __CRecordset_InitialFetchCompleteEventHandler __CRecordset_Event.InitialFetchComplete { add { add_InitialFetchComplete(value); } remove { remove_InitialFetchComplete(value); } }
+        event __CRecordset_FetchProgressEventHandler __CRecordset_Event.FetchProgress { add { add_FetchProgress(value); } remove { remove_FetchProgress(value); } }
+        event __CRecordset_FetchCompleteEventHandler __CRecordset_Event.FetchComplete { add { add_FetchComplete(value); } remove { remove_FetchComplete(value); } }
+        event __CRecordset_FieldsResettedEventHandler __CRecordset_Event.FieldsResetted { add { add_FieldsResetted(value); } remove { remove_FieldsResetted(value); } }
     }
 
     /// <summary>

@@ -223,6 +223,8 @@ namespace SysaFen
             // This is called after the lock is released. It needs no shared state.
             System.GC.SuppressFinalize(this);
         }
+        event __CConnection_ExecuteErrorEventHandler __CConnection_Event.ExecuteError { add { add_ExecuteError(value); } remove { remove_ExecuteError(value); } }
+        event __CConnection_RequestCurrentUserNameEventHandler __CConnection_Event.RequestCurrentUserName { add { add_RequestCurrentUserName(value); } remove { remove_RequestCurrentUserName(value); } }
     }
 }
 namespace BelraRen 
@@ -387,6 +389,8 @@ namespace BelraRen
             }
             System.GC.SuppressFinalize(this);
         }
+        event __CForm_FormAdvFeatureExecuteEventHandler __CForm_Event.FormAdvFeatureExecute { add { add_FormAdvFeatureExecute(value); } remove { remove_FormAdvFeatureExecute(value); } }
+        event __CForm_FormAdvFeaturesCreatedEventHandler __CForm_Event.FormAdvFeaturesCreated { add { add_FormAdvFeaturesCreated(value); } remove { remove_FormAdvFeaturesCreated(value); } }
     }
     /// <summary>
     /// Only one of the two delegates is set per sink. Events with a null delegate are dropped.
@@ -526,6 +530,7 @@ namespace BelraRen
             }
             System.GC.SuppressFinalize(this);
         }
+        event __CDynaCoolBarEditor_DisplayEventEditorEventHandler __CDynaCoolBarEditor_Event.DisplayEventEditor { add { add_DisplayEventEditor(value); } remove { remove_DisplayEventEditor(value); } }
     }
     /// <summary>
     /// This is exposed to COM only through the event interface. With one delegate per sink, an

@@ -75,7 +75,7 @@ namespace TLI
 		/// Exposed under the name AttributeStrings; returns the count as a short and fills the out
 		/// array with one BSTR per attribute, marshalled from a SAFEARRAY.
 		/// </summary>
-		[IndexerName("AttributeStrings"), DispId(1610743816)] short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] out string[] AttributeArray]
+		[IndexerName("AttributeStrings"), DispId(1610743816)] short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] string[] AttributeArray]
 		{
 			[MethodImpl(MethodImplOptions.InternalCall), DispId(1610743816)]
 			get;

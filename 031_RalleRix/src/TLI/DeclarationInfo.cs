@@ -72,7 +72,7 @@ namespace TLI
 		/// Exposed as AttributeStrings; returns a short count and fills the out array of BSTRs from
 		/// a SAFEARRAY.
 		/// </summary>
-		[IndexerName("AttributeStrings"), DispId(1610743816)] short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] out string[] AttributeArray]
+		[IndexerName("AttributeStrings"), DispId(1610743816)] short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] string[] AttributeArray]
 		{
 			[MethodImpl(MethodImplOptions.InternalCall), DispId(1610743816)]
 			get;

@@ -495,7 +495,7 @@ namespace TLI
         /// </summary>
         [IndexerNameAttribute("AttributeStrings")]
         [DispId(1610743816)]
-        short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] out string[] AttributeArray] {
+        short this[[MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_BSTR)] string[] AttributeArray] {
             
             [DispId(1610743816)]
             [MethodImplAttribute(MethodImplOptions.InternalCall)]

@@ -80,7 +80,7 @@ namespace TLI
 		/// </summary>
 		[IndexerName("AttributeStrings")]
 		[DispId(1610743816)]
-		short this[[Out][MarshalAs(UnmanagedType.SafeArray, SafeArraySubType = VarEnum.VT_BSTR)] out string[] AttributeArray]
+		short this[[Out][MarshalAs(UnmanagedType.SafeArray, SafeArraySubType = VarEnum.VT_BSTR)] string[] AttributeArray]
 		{
 			[DispId(1610743816)]
 			get;

@@ -52,6 +52,6 @@ namespace ValraTro
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         [DispId(1610809353)]
-        public virtual extern string Parse([In, MarshalAs(UnmanagedType.Interface)] scrrun.Dictionary DataDictionary, [In, MarshalAs(UnmanagedType.BStr)] string FormatString,  [In] bool FixedRowPositions = false);
+        public virtual extern string Parse([In, MarshalAs(UnmanagedType.Interface)] Scripting.Dictionary DataDictionary, [In, MarshalAs(UnmanagedType.BStr)] string FormatString,  [In] bool FixedRowPositions = false);
 	}
 }

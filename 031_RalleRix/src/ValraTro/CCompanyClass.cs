@@ -2,9 +2,6 @@ using System;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 
-using SyraLia = DynaPhoenixGlobalILib;
-using SysaFen = DynaDataGlobalLib;
-using LormeVio = ComLormeVioLib;
 
 namespace ValraTro
 {
@@ -95,7 +92,8 @@ namespace ValraTro
 
         // Properties
         [DispId(0x68030006)]
-        public virtual extern bool DelayedCounterFetchOverride { [return: MarshalAs(UnmanagedType.VariantBool)] [DispId(0x68030006)] get; [DispId(0x68030006)] [param: MarshalAs(UnmanagedType.VariantBool), In, Out] set; }
+        [return: MarshalAs(UnmanagedType.VariantBool)] public virtual extern bool get_DelayedCounterFetchOverride();
+        [DispId(0x68030006)] public virtual extern void set_DelayedCounterFetchOverride([MarshalAs(UnmanagedType.VariantBool), In, Out] ref bool p0);
 
         [DispId(0x6003001e)]
         public virtual extern bool FiscalYearIsClosed([MarshalAs(UnmanagedType.BStr), In] string FiscalYearId);

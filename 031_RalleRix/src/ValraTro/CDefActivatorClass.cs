@@ -25,5 +25,6 @@ namespace ValraTro {
             object DeferredObject, 
             [In()] 
             int ActivationDelay = 1000);
+        public virtual extern event __CDefActivator_ActivateEventHandler Activate;
     }
 }

@@ -110,5 +110,12 @@ namespace ValraTro {
             [Out()] 
             [MarshalAs(UnmanagedType.Interface)] 
             ref LormeVio.IProgress Progress);
+        public virtual extern event __CDefSegHandler_RequestAccountIdsEventHandler RequestAccountIds;
+        public virtual extern event __CDefSegHandler_RequestValidationProgressStatusEventHandler RequestValidationProgressStatus;
+        public virtual extern event __CDefSegHandler_RequestSegmentValueEventHandler RequestSegmentValue;
+        public virtual extern event __CDefSegHandler_RequestDetailCountEventHandler RequestDetailCount;
+        public virtual extern event __CDefSegHandler_RequestSectionMemberValueEventHandler RequestSectionMemberValue;
+        public virtual extern event __CDefSegHandler_SetUnboundDefaultSegmentEventHandler SetUnboundDefaultSegment;
+        public virtual extern event __CDefSegHandler_SegmentValidationFailedEventHandler SegmentValidationFailed;
     }
 }

@@ -19,14 +19,14 @@ namespace ValraTro
         /// </summary>
         [DispIdAttribute(1610809344)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        public virtual extern void RegisterOfficeAddIn([In()] SolmelioOfficeAddInEnum Addin, [In()] [Optional()] [DefaultParameterValue(false)] bool Unregister, [In()] [Out()] [Optional()] [DefaultParameterValue(false)] ref bool Cancel, [In()] bool CheckForProcess = false, [In()] bool ShowMessage = false);
+        public virtual extern void RegisterOfficeAddIn([In()] DynaOfficeAddInEnum Addin, [In()] [Optional()] [DefaultParameterValue(false)] bool Unregister, [In()] [Out()] [Optional()] [DefaultParameterValue(false)] ref bool Cancel, [In()] bool CheckForProcess = false, [In()] bool ShowMessage = false);
 
         /// <summary>
         /// Tells whether the given add-in can be used.
         /// </summary>
         [DispIdAttribute(1610809352)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        public virtual extern bool CanUseAddin([In()] SolmelioOfficeAddInEnum Addin);
+        public virtual extern bool CanUseAddin([In()] DynaOfficeAddInEnum Addin);
 
         /// <summary>
         /// Returned as a BSTR string.

@@ -30,7 +30,7 @@ namespace ValraTro
         /// </summary>
         [DispIdAttribute(1610809346)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        public virtual extern ValraTro.PayrollValidationError ValidatePaySubscription([In()] [MarshalAs(UnmanagedType.Interface)] scrrun.Dictionary Employees, [In()] System.DateTime ChqDate, [In()] [Out()] [MarshalAs(UnmanagedType.Interface)] ref VBA.Collection DataReturn);
+        public virtual extern ValraTro.PayrollValidationError ValidatePaySubscription([In()] [MarshalAs(UnmanagedType.Interface)] Scripting.Dictionary Employees, [In()] System.DateTime ChqDate, [In()] [Out()] [MarshalAs(UnmanagedType.Interface)] ref VBA.Collection DataReturn);
 
         /// <summary>
         /// MaxEmployees is filled through the ref parameter.

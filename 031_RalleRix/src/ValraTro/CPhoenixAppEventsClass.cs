@@ -46,6 +46,15 @@ namespace ValraTro
         /// </summary>
         [DispIdAttribute(1610809352)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        public virtual extern void EmployeePayCodesChanged([In()] int EmplId);
+        extern void _CPhoenixAppEvents.EmployeePayCodesChanged([In()] int EmplId);
+        public virtual extern event __CPhoenixAppEvents_EmployeePayCodesChangedEventHandler EmployeePayCodesChanged;
+        public virtual extern event __CPhoenixAppEvents_IsPhoenixAvailableEventHandler IsPhoenixAvailable;
+        public virtual extern event __CPhoenixAppEvents_RequestNewLabelsWizardInstanceEventHandler RequestNewLabelsWizardInstance;
+        public virtual extern event __CPhoenixAppEvents_RequestNewPrintViewerInstanceEventHandler RequestNewPrintViewerInstance;
+        public virtual extern event __CPhoenixAppEvents_SessionDateChangedEventHandler SessionDateChanged;
+        public virtual extern event __CPhoenixAppEvents_ShowSelectAPictureEventHandler ShowSelectAPicture;
+        public virtual extern event __CPhoenixAppEvents_ShowSessionDateSelectorEventHandler ShowSessionDateSelector;
+        public virtual extern event __CPhoenixAppEvents_ShowReportEventHandler ShowReport;
+        public virtual extern event __CPhoenixAppEvents_ShowTemplateEditorEventHandler ShowTemplateEditor;
     }
 }

@@ -27,5 +27,6 @@ namespace ValraTro
 		[DispId(1610809346)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		public virtual extern void ClearMemberCache([In] bool CurrentOnly = false);
+        public virtual extern event __CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler RetrieveLcidForDescriptionXml;
 	}
 }

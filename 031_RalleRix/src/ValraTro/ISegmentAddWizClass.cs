@@ -39,5 +39,6 @@ namespace ValraTro
     [DispId(1610809347)]
     public virtual extern void HasChanged();
 
+        public virtual extern event __ISegmentAddWiz_ShowStructureEventHandler ShowStructure;
   }
 }

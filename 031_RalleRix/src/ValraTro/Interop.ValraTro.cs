@@ -34,6 +34,7 @@ namespace ValraTro
     public enum AffTypeEnum
     {
         atSales,
-        atPurchases
+        atPurchases,
+        ATAmntAll
     }
 }

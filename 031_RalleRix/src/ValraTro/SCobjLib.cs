@@ -138,9 +138,9 @@ namespace ValraTro
 
 		public void Dispose()
 		{
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
+        event __CDefActivator_ActivateEventHandler __CDefActivator_Event.Activate { add { add_Activate(value); } remove { remove_Activate(value); } }
 	}
 	/// <summary>
 	/// Summary description for __ISegmentAddWiz_SinkHelper.
@@ -256,9 +256,9 @@ namespace ValraTro
 
 		public void Dispose()
 		{
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
+        event __ISegmentAddWiz_ShowStructureEventHandler __ISegmentAddWiz_Event.ShowStructure { add { add_ShowStructure(value); } remove { remove_ShowStructure(value); } }
 	}
 	/// <summary>
 	/// Summary description for __CPhoenixAppEvents_SinkHelper.
@@ -863,9 +863,17 @@ namespace ValraTro
 
 		public void Dispose()
 		{
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
+        event __CPhoenixAppEvents_EmployeePayCodesChangedEventHandler __CPhoenixAppEvents_Event.EmployeePayCodesChanged { add { add_EmployeePayCodesChanged(value); } remove { remove_EmployeePayCodesChanged(value); } }
+        event __CPhoenixAppEvents_IsPhoenixAvailableEventHandler __CPhoenixAppEvents_Event.IsPhoenixAvailable { add { add_IsPhoenixAvailable(value); } remove { remove_IsPhoenixAvailable(value); } }
+        event __CPhoenixAppEvents_RequestNewLabelsWizardInstanceEventHandler __CPhoenixAppEvents_Event.RequestNewLabelsWizardInstance { add { add_RequestNewLabelsWizardInstance(value); } remove { remove_RequestNewLabelsWizardInstance(value); } }
+        event __CPhoenixAppEvents_RequestNewPrintViewerInstanceEventHandler __CPhoenixAppEvents_Event.RequestNewPrintViewerInstance { add { add_RequestNewPrintViewerInstance(value); } remove { remove_RequestNewPrintViewerInstance(value); } }
+        event __CPhoenixAppEvents_SessionDateChangedEventHandler __CPhoenixAppEvents_Event.SessionDateChanged { add { add_SessionDateChanged(value); } remove { remove_SessionDateChanged(value); } }
+        event __CPhoenixAppEvents_ShowSelectAPictureEventHandler __CPhoenixAppEvents_Event.ShowSelectAPicture { add { add_ShowSelectAPicture(value); } remove { remove_ShowSelectAPicture(value); } }
+        event __CPhoenixAppEvents_ShowSessionDateSelectorEventHandler __CPhoenixAppEvents_Event.ShowSessionDateSelector { add { add_ShowSessionDateSelector(value); } remove { remove_ShowSessionDateSelector(value); } }
+        event __CPhoenixAppEvents_ShowReportEventHandler __CPhoenixAppEvents_Event.ShowReport { add { add_ShowReport(value); } remove { remove_ShowReport(value); } }
+        event __CPhoenixAppEvents_ShowTemplateEditorEventHandler __CPhoenixAppEvents_Event.ShowTemplateEditor { add { add_ShowTemplateEditor(value); } remove { remove_ShowTemplateEditor(value); } }
 	}
 	/// <summary>
 	/// Summary description for __CSecsEvntDispatch_SinkHelper.

@@ -160,9 +160,9 @@ namespace ValraTro
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
+        event __CSecsEvntDispatch_FormatValueEventHandler __CSecsEvntDispatch_Event.FormatValue { add { add_FormatValue(value); } remove { remove_FormatValue(value); } }
     }
 
     /// <summary>
@@ -823,9 +823,15 @@ namespace ValraTro
         }
         public void Dispose()
         {
-            Finalize();
             GC.SuppressFinalize(this);
         }
+        event __CDefSegHandler_RequestAccountIdsEventHandler __CDefSegHandler_Event.RequestAccountIds { add { add_RequestAccountIds(value); } remove { remove_RequestAccountIds(value); } }
+        event __CDefSegHandler_RequestValidationProgressStatusEventHandler __CDefSegHandler_Event.RequestValidationProgressStatus { add { add_RequestValidationProgressStatus(value); } remove { remove_RequestValidationProgressStatus(value); } }
+        event __CDefSegHandler_RequestSegmentValueEventHandler __CDefSegHandler_Event.RequestSegmentValue { add { add_RequestSegmentValue(value); } remove { remove_RequestSegmentValue(value); } }
+        event __CDefSegHandler_RequestDetailCountEventHandler __CDefSegHandler_Event.RequestDetailCount { add { add_RequestDetailCount(value); } remove { remove_RequestDetailCount(value); } }
+        event __CDefSegHandler_RequestSectionMemberValueEventHandler __CDefSegHandler_Event.RequestSectionMemberValue { add { add_RequestSectionMemberValue(value); } remove { remove_RequestSectionMemberValue(value); } }
+        event __CDefSegHandler_SetUnboundDefaultSegmentEventHandler __CDefSegHandler_Event.SetUnboundDefaultSegment { add { add_SetUnboundDefaultSegment(value); } remove { remove_SetUnboundDefaultSegment(value); } }
+        event __CDefSegHandler_SegmentValidationFailedEventHandler __CDefSegHandler_Event.SegmentValidationFailed { add { add_SegmentValidationFailed(value); } remove { remove_SegmentValidationFailed(value); } }
     }
 }
 
@@ -977,9 +983,9 @@ namespace LormeVio
         }
         public void Dispose()
         {
-            Finalize();
             GC.SuppressFinalize(this);
         }
+        event __CVirtualText_ChangeEventHandler __CVirtualText_Event.Change { add { add_Change(value); } remove { remove_Change(value); } }
     }
 
     /// <summary>
@@ -1209,8 +1215,9 @@ namespace LormeVio
         }
         public void Dispose()
         {
-            Finalize();
             GC.SuppressFinalize(this);
         }
+        event __CSplitter_SplitEventHandler __CSplitter_Event.Split { add { add_Split(value); } remove { remove_Split(value); } }
+        event __CSplitter_ResizePanelsEventHandler __CSplitter_Event.ResizePanels { add { add_ResizePanels(value); } remove { remove_ResizePanels(value); } }
     }
 }

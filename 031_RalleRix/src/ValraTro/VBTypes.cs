@@ -99,7 +99,7 @@ namespace ValraTro {
     /// callee and should be read back after the call.
     /// </summary>
     [DispId(1610809346)]
-    PayrollValidationError ValidatePaySubscription([In, MarshalAs(UnmanagedType.Interface)] scrrun.Dictionary Employees, [In] DateTime ChqDate, [In, Out, MarshalAs(UnmanagedType.Interface)] ref VBA.Collection DataReturn);
+    PayrollValidationError ValidatePaySubscription([In, MarshalAs(UnmanagedType.Interface)] Scripting.Dictionary Employees, [In] DateTime ChqDate, [In, Out, MarshalAs(UnmanagedType.Interface)] ref VBA.Collection DataReturn);
 
     [DispId(1610809348)]
     bool GetPayrollSubscriptionInfos([In, Out] ref int MaxEmployees);

@@ -5,7 +5,6 @@ namespace ValraTro
     using System.Runtime.InteropServices;
     using System.Security;
     using System.Windows.Forms;
-    using mshtml;
 
     /// <summary>
     /// Members must stay in this order and keep their signatures. For a ComImport interface the

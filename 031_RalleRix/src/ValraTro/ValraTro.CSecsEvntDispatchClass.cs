@@ -23,5 +23,6 @@ namespace ValraTro
         public virtual extern object RaiseFormatValue([In, MarshalAs(UnmanagedType.Interface)] EvmeVio.ISection Section, [In, MarshalAs(UnmanagedType.Interface)] EvmeVio.IMember Member, [In, Out] ref bool Handled, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string FormattedValue);
         [DispId(0x60020002), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Terminate();
+        public virtual extern event __CSecsEvntDispatch_FormatValueEventHandler FormatValue;
     }
 }

@@ -61,6 +61,6 @@ namespace ValraTro
     [MethodImpl(MethodImplOptions.InternalCall)]
     [DispId(1610809353)]
     [return: MarshalAs(UnmanagedType.BStr)]
-    string Parse([In, MarshalAs(UnmanagedType.Interface)] scrrun.Dictionary DataDictionary, [In, MarshalAs(UnmanagedType.BStr)] string FormatString, [In] bool FixedRowPositions = false);
+    string Parse([In, MarshalAs(UnmanagedType.Interface)] Scripting.Dictionary DataDictionary, [In, MarshalAs(UnmanagedType.BStr)] string FormatString, [In] bool FixedRowPositions = false);
   }
 }

@@ -5,7 +5,7 @@ using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using EvmeVio;
-using scrrun;
+using Scripting;
 using stdole;
 
 namespace ValraTro
@@ -96,7 +96,7 @@ namespace ValraTro
         /// <param name="AffType">Affected amount type.</param>
         [DispId(0x6003000d)]
         [MethodImpl(MethodImplOptions.InternalCall)]
-        bool IsTaxCodeGLAcct([In] int ExGLAcctId, [In] AffTypeEnum AffType = AffTypeEnum.All);
+        bool IsTaxCodeGLAcct([In] int ExGLAcctId, [In] AffTypeEnum AffType = AffTypeEnum.ATAmntAll);
         /// <summary>
         /// Returns the assigned amounts tax codes count.
         /// </summary>

@@ -96,8 +96,8 @@ namespace ValraTro
 
     public void Dispose()
     {
-      this.Finalize();
       System.GC.SuppressFinalize((object) this);
     }
+        event __CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler __CVMemberHelper_Event.RetrieveLcidForDescriptionXml { add { add_RetrieveLcidForDescriptionXml(value); } remove { remove_RetrieveLcidForDescriptionXml(value); } }
   }
 }

@@ -299,7 +299,6 @@ namespace VelviDex
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
 
@@ -792,5 +791,16 @@ namespace VelviDex
                 Monitor.Exit(this);
             }
         }
+        event __CControlEvents_EndFadeFxEventHandler __CControlEvents_Event.EndFadeFx { add { add_EndFadeFx(value); } remove { remove_EndFadeFx(value); } }
+        event __CControlEvents_ValueChangeEventHandler __CControlEvents_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+        event __CControlEvents_ValidateEventHandler __CControlEvents_Event.Validate { add { add_Validate(value); } remove { remove_Validate(value); } }
+        event __CControlEvents_RequestDataSourceEventHandler __CControlEvents_Event.RequestDataSource { add { add_RequestDataSource(value); } remove { remove_RequestDataSource(value); } }
+        event __CControlEvents_KeyDownEventHandler __CControlEvents_Event.KeyDown { add { add_KeyDown(value); } remove { remove_KeyDown(value); } }
+        event __CControlEvents_LockNotificationsEventHandler __CControlEvents_Event.LockNotifications { add { add_LockNotifications(value); } remove { remove_LockNotifications(value); } }
+        event __CControlEvents_ShowAssociatedFormEventHandler __CControlEvents_Event.ShowAssociatedForm { add { add_ShowAssociatedForm(value); } remove { remove_ShowAssociatedForm(value); } }
+        event __CControlEvents_ValidateValueEventHandler __CControlEvents_Event.ValidateValue { add { add_ValidateValue(value); } remove { remove_ValidateValue(value); } }
+        event __CControlEvents_RequestFoundationHelperEventHandler __CControlEvents_Event.RequestFoundationHelper { add { add_RequestFoundationHelper(value); } remove { remove_RequestFoundationHelper(value); } }
+        event __CControlEvents_ExecuteActionEventHandler __CControlEvents_Event.ExecuteAction { add { add_ExecuteAction(value); } remove { remove_ExecuteAction(value); } }
+        event __CControlEvents_LaunchAddFieldWizardEventHandler __CControlEvents_Event.LaunchAddFieldWizard { add { add_LaunchAddFieldWizard(value); } remove { remove_LaunchAddFieldWizard(value); } }
     }
 }

@@ -5,6 +5,7 @@ using System.Runtime.InteropServices;
 using System.Security.Permissions;
 using System.Security.Principal;
 using System.Windows.Forms;
+using CHARRANGE = olelib.CHARRANGE;
 namespace Win
 {
 	/// <summary>

@@ -1,4 +1,5 @@
 using System;
+using CHARRANGE = olelib.CHARRANGE;
 namespace Win
 {
 	#pragma warning disable 108

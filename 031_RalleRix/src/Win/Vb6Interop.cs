@@ -2,6 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
+using WALLPAPEROPT = olelib.WALLPAPEROPT;
+using CMINVOKECOMMANDINFO = olelib.CMINVOKECOMMANDINFO;
 
 namespace Win
 {

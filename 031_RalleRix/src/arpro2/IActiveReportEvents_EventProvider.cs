@@ -1730,10 +1730,29 @@ namespace arpro2
         {
             // Calls Finalize to do the teardown, then GC.SuppressFinalize so the runtime does not
             // queue this object for finalization afterwards.
-            Finalize();
             GC.SuppressFinalize(this);
         }
 
         #endregion
+        event IActiveReportEvents_ReportStartEventHandler IActiveReportEvents_Event.ReportStart { add { add_ReportStart(value); } remove { remove_ReportStart(value); } }
+        event IActiveReportEvents_ReportEndEventHandler IActiveReportEvents_Event.ReportEnd { add { add_ReportEnd(value); } remove { remove_ReportEnd(value); } }
+        event IActiveReportEvents_PageStartEventHandler IActiveReportEvents_Event.PageStart { add { add_PageStart(value); } remove { remove_PageStart(value); } }
+        event IActiveReportEvents_PageEndEventHandler IActiveReportEvents_Event.PageEnd { add { add_PageEnd(value); } remove { remove_PageEnd(value); } }
+        event IActiveReportEvents_NoDataEventHandler IActiveReportEvents_Event.NoData { add { add_NoData(value); } remove { remove_NoData(value); } }
+        event IActiveReportEvents_PrintProgressEventHandler IActiveReportEvents_Event.PrintProgress { add { add_PrintProgress(value); } remove { remove_PrintProgress(value); } }
+        event IActiveReportEvents_ErrorEventHandler IActiveReportEvents_Event.Error { add { add_Error(value); } remove { remove_Error(value); } }
+        event IActiveReportEvents_ToolbarClickEventHandler IActiveReportEvents_Event.ToolbarClick { add { add_ToolbarClick(value); } remove { remove_ToolbarClick(value); } }
+        event IActiveReportEvents_TOCClickEventHandler IActiveReportEvents_Event.TOCClick { add { add_TOCClick(value); } remove { remove_TOCClick(value); } }
+        event IActiveReportEvents_TOCSelChangeEventHandler IActiveReportEvents_Event.TOCSelChange { add { add_TOCSelChange(value); } remove { remove_TOCSelChange(value); } }
+        event IActiveReportEvents_KeyDownEventHandler IActiveReportEvents_Event.KeyDown { add { add_KeyDown(value); } remove { remove_KeyDown(value); } }
+        event IActiveReportEvents_KeyUpEventHandler IActiveReportEvents_Event.KeyUp { add { add_KeyUp(value); } remove { remove_KeyUp(value); } }
+        event IActiveReportEvents_KeyPressEventHandler IActiveReportEvents_Event.KeyPress { add { add_KeyPress(value); } remove { remove_KeyPress(value); } }
+        event IActiveReportEvents_PrintAbortedEventHandler IActiveReportEvents_Event.PrintAborted { add { add_PrintAborted(value); } remove { remove_PrintAborted(value); } }
+        event IActiveReportEvents_DataInitializeEventHandler IActiveReportEvents_Event.DataInitialize { add { add_DataInitialize(value); } remove { remove_DataInitialize(value); } }
+        event IActiveReportEvents_FetchDataEventHandler IActiveReportEvents_Event.FetchData { add { add_FetchData(value); } remove { remove_FetchData(value); } }
+        event IActiveReportEvents_hyperLinkEventHandler IActiveReportEvents_Event.hyperLink { add { add_hyperLink(value); } remove { remove_hyperLink(value); } }
+        event IActiveReportEvents_MouseOverEventHandler IActiveReportEvents_Event.MouseOver { add { add_MouseOver(value); } remove { remove_MouseOver(value); } }
+        event IActiveReportEvents_FindProgressEventHandler IActiveReportEvents_Event.FindProgress { add { add_FindProgress(value); } remove { remove_FindProgress(value); } }
+        event IActiveReportEvents_PromptDialogClosedEventHandler IActiveReportEvents_Event.PromptDialogClosed { add { add_PromptDialogClosed(value); } remove { remove_PromptDialogClosed(value); } }
     }
 }

@@ -724,6 +724,18 @@ namespace arpro2
 		private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
 		private ArrayList m_aEventSinkHelpers;
 		private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+        event IRichEditEvents_ChangeEventHandler IRichEditEvents_Event.Change { add { add_Change(value); } remove { remove_Change(value); } }
+        event IRichEditEvents_ClickEventHandler IRichEditEvents_Event.Click { add { add_Click(value); } remove { remove_Click(value); } }
+        event IRichEditEvents_DblClickEventHandler IRichEditEvents_Event.DblClick { add { add_DblClick(value); } remove { remove_DblClick(value); } }
+        event IRichEditEvents_KeyDownEventHandler IRichEditEvents_Event.KeyDown { add { add_KeyDown(value); } remove { remove_KeyDown(value); } }
+        event IRichEditEvents_KeyUpEventHandler IRichEditEvents_Event.KeyUp { add { add_KeyUp(value); } remove { remove_KeyUp(value); } }
+        event IRichEditEvents_KeyPressEventHandler IRichEditEvents_Event.KeyPress { add { add_KeyPress(value); } remove { remove_KeyPress(value); } }
+        event IRichEditEvents_MouseDownEventHandler IRichEditEvents_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        event IRichEditEvents_MouseMoveEventHandler IRichEditEvents_Event.MouseMove { add { add_MouseMove(value); } remove { remove_MouseMove(value); } }
+        event IRichEditEvents_MouseUpEventHandler IRichEditEvents_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+        event IRichEditEvents_SelChangeEventHandler IRichEditEvents_Event.SelChange { add { add_SelChange(value); } remove { remove_SelChange(value); } }
+        event IRichEditEvents_ErrorEventHandler IRichEditEvents_Event.Error { add { add_Error(value); } remove { remove_Error(value); } }
+        event IRichEditEvents_FormatChangeEventHandler IRichEditEvents_Event.FormatChange { add { add_FormatChange(value); } remove { remove_FormatChange(value); } }
 	}
 
 	/// <summary>

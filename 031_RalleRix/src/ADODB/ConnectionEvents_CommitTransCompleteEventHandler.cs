@@ -1,0 +1,8 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace ADODB
+{
+    [ComVisible(false)]
+    public delegate void ConnectionEvents_CommitTransCompleteEventHandler(Error pError, ref EventStatusEnum adStatus, _Connection pConnection);
+}

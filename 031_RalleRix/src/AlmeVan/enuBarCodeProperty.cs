@@ -1,0 +1,10 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace AlmeVan
+{
+    public enum enuBarCodeProperty
+    {
+        bcpAll,
+    }
+}

@@ -1,0 +1,30 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using LormeVio;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("885FEC38-3CEB-5932-83D8-5DBC5FB4F3C2"), TypeLibType(4304)]
+    public interface _ActionSetConditions
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Initialize([In, Out, MarshalAs(UnmanagedType.Interface)] ref CallaZo._IWizard Wizard, [In, Out, MarshalAs(UnmanagedType.Interface)] ref CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void Terminate();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void GetNextPage([In, Out, MarshalAs(UnmanagedType.BStr)] ref string ProgID, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string Assembly);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool CanChangePage([In] CallaZo.PageChangeEnum Direction);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void GetMinimumSize([In, Out] ref int Width, [In, Out] ref int Height);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        CallaZo.ButtonStateEnum CancelEnabled();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        CallaZo.ButtonStateEnum BackEnabled();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        CallaZo.ButtonStateEnum NextEnabled();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        CallaZo.ButtonStateEnum FinishEnabled();
+    }
+}

@@ -1,0 +1,30 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("F27B2BB3-0BA0-5CE0-AE4D-95F40DC993E0"), TypeLibType(4304)]
+    public interface _CMovePrevious
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        MSXML2.IXMLDOMElement XMLSerialize(
+            [In][Out][MarshalAs(UnmanagedType.Interface)]
+            ref MSXML2.IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void XMLDeserialize(
+            [In][Out][MarshalAs(UnmanagedType.Interface)]
+            ref MSXML2.IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool Execute(
+            [In][MarshalAs(UnmanagedType.Interface)]
+            LormeVio.CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool ShowEditor(
+            [In][Out][Optional][DefaultParameterValue(false)]
+            ref bool AutoCompleted,
+            [In][Optional][MarshalAs(UnmanagedType.Interface)][IDispatchConstant]
+            LormeVio.CProperties Properties);
+    }
+}

@@ -1,0 +1,30 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("35DA4F05-128A-5937-828A-E15C898B9357"), TypeLibType(4304)]
+    public interface _CQuery
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        MSXML2.IXMLDOMElement XMLSerialize(
+            [In][Out][MarshalAs(UnmanagedType.Interface)]
+            ref MSXML2.IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void XMLDeserialize(
+            [In][Out][MarshalAs(UnmanagedType.Interface)]
+            ref MSXML2.IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool Execute(
+            [In][MarshalAs(UnmanagedType.Interface)]
+            LormeVio.CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool ShowEditor(
+            [In][Out][Optional][DefaultParameterValue(false)]
+            ref bool AutoCompleted,
+            [In][Optional][MarshalAs(UnmanagedType.Interface)][IDispatchConstant]
+            LormeVio.CProperties Properties);
+    }
+}

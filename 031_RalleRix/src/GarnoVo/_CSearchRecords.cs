@@ -1,0 +1,23 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using MSXML2;
+using LormeVio;
+using RalleRix;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("DCCD56C8-D59C-5947-8A67-16EAE69E81D0"), TypeLibType(4304)]
+    public interface _CSearchRecords
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        IXMLDOMElement XMLSerialize([MarshalAs(UnmanagedType.Interface)][In][Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void XMLDeserialize([MarshalAs(UnmanagedType.Interface)][In][Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool Execute([MarshalAs(UnmanagedType.Interface)][In] CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool ShowEditor([Optional][DefaultParameterValue(false)][In][Out] ref bool AutoCompleted, [Optional][MarshalAs(UnmanagedType.Interface)][In][IDispatchConstant] CProperties Properties);
+    }
+}

@@ -1,0 +1,23 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using MSXML2;
+using LormeVio;
+using RalleRix;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("6AEE8E22-0304-54F6-AE6E-C2129697C0AB"), TypeLibType(4304)]
+    public interface _CShowForm
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        IXMLDOMElement XMLSerialize([MarshalAs(UnmanagedType.Interface)][In][Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void XMLDeserialize([MarshalAs(UnmanagedType.Interface)][In][Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool Execute([MarshalAs(UnmanagedType.Interface)][In] CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool ShowEditor([Optional][DefaultParameterValue(false)][In][Out] ref bool AutoCompleted, [Optional][MarshalAs(UnmanagedType.Interface)][In][IDispatchConstant] CProperties Properties);
+    }
+}

@@ -1,0 +1,29 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using System.ComponentModel;
+using System.Runtime.InteropServices.CustomMarshalers;
+using System.Collections;
+using System.Windows.Forms;
+using RalleRix;
+using BelraRen;
+using MSXML2;
+using LormeVio;
+using EvmeVio;
+
+namespace GarnoVo
+{
+    [ComImport, Guid("76378821-C762-5E32-AC40-7D9FFB25DC44"), TypeLibType(4304)]
+    public interface _CUpdateControlProperty
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        IXMLDOMElement XMLSerialize([In, MarshalAs(UnmanagedType.Interface), Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        void XMLDeserialize([In, MarshalAs(UnmanagedType.Interface), Out] ref IXMLDOMElement Element);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool Execute([In, MarshalAs(UnmanagedType.Interface)] CProperties Properties);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        bool ShowEditor([In, Out, Optional, DefaultParameterValue(false)] ref bool AutoCompleted, [In, Optional, MarshalAs(UnmanagedType.Interface), IDispatchConstant] CProperties Properties);
+    }
+}

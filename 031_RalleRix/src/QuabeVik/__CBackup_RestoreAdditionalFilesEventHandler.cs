@@ -1,0 +1,12 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime;
+using System.Collections;
+using System.Windows.Forms;
+using System.Runtime.InteropServices.ComTypes;
+
+namespace QuabeVik
+{
+    [ComVisible(false)]
+    public delegate void __CBackup_RestoreAdditionalFilesEventHandler(string param0, string param1, string param2);
+}

@@ -1,0 +1,13 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using Microsoft.Win32;
+using System.Security.Permissions;
+using System.Data;
+
+namespace RalleRix
+{
+    [ComVisible(false)]
+    public delegate void __CAppEvents_RequestDesignerObjectCustomPermissionsEventHandler([In, MarshalAs(UnmanagedType.BStr)] string DesignerObjectID, [In, Out, MarshalAs(UnmanagedType.Interface)] ref CCustomPermissions Permissions);
+}

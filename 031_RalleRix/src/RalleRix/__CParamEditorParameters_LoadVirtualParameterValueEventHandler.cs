@@ -1,0 +1,10 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using stdole;
+
+namespace RalleRix
+{
+    [ComVisible(false)]
+    public delegate void __CParamEditorParameters_LoadVirtualParameterValueEventHandler([MarshalAs(UnmanagedType.Interface), In] CParamEditorParameter Parameter, [MarshalAs(UnmanagedType.Struct), In, Out] ref object Value);
+}

@@ -1,0 +1,10 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using stdole;
+
+namespace RalleRix
+{
+    [ComVisible(false)]
+    public delegate void __CParamEditorParameters_RequestFileInfoEventHandler([MarshalAs(UnmanagedType.Interface), In] CParamEditorParameter Parameter, [MarshalAs(UnmanagedType.BStr), In, Out] ref string DefaultExt, [MarshalAs(UnmanagedType.BStr), In, Out] ref string Filter);
+}

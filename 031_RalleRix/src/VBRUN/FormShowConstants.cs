@@ -1,0 +1,11 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace VBRUN
+{
+    public enum FormShowConstants
+    {
+        vbModeless = 0,
+        vbModal = 1,
+    }
+}

@@ -1,0 +1,11 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices.Expando;
+using System.Security;
+
+namespace ValraTro
+{
+    [ComVisible(false)]
+    public delegate void __CDefSegHandler_RequestValidationProgressStatusEventHandler([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string Message);
+}

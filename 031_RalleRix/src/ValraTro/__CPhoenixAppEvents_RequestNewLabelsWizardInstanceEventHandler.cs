@@ -1,0 +1,11 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices.Expando;
+using System.Security;
+
+namespace ValraTro
+{
+    [ComVisible(false)]
+    public delegate void __CPhoenixAppEvents_RequestNewLabelsWizardInstanceEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref SyraLia.ILabelsWizardForm LabelsWizardForm);
+}

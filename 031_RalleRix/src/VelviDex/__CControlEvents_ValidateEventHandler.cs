@@ -1,0 +1,9 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Runtime.CompilerServices;
+
+namespace VelviDex
+{
+    [ComVisible(false)]
+    public delegate void __CControlEvents_ValidateEventHandler([MarshalAs(UnmanagedType.BStr), In] string DataField);
+}
