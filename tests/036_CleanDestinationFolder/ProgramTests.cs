@@ -8,7 +8,7 @@ public class ProgramTests
     static Process Start(string args, string tools = null)
     {
         string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CleanDestinationFolder.exe");
-        var info = new ProcessStartInfo("mono", "\"" + exe + "\" " + args) { UseShellExecute = false };
+        var info = new ProcessStartInfo("mono", "\"" + exe + "\" " + args) { UseShellExecute = false, RedirectStandardError = true };
         info.EnvironmentVariables["MONO_IOMAP"] = "all";
         if (tools != null)
             info.EnvironmentVariables["PATH"] = tools + Path.PathSeparator + info.EnvironmentVariables["PATH"];
@@ -44,7 +44,7 @@ public class ProgramTests
         // Needs a display (xvfb-run): the box stays up until OK is pressed.
         using (Process p = Start("-x"))
         {
-            Assert.False(p.WaitForExit(3000));
+            Assert.False(p.WaitForExit(3000), p.HasExited ? p.StandardError.ReadToEnd() : "");
             p.Kill();
         }
     }
