@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Windows.Forms
 
-Imports SolmelioRegistry
+Imports DynaRegistry
 Imports RennoVel
 Imports LormeVio
 Imports RalleRix

@@ -292,7 +292,7 @@ Public Class Application
     ' rights on tables based on the current user role.
     ''
     <CLSCompliant(False)> _
-    Public Shared ReadOnly Property Security() As CSecurity
+    Public Shared ReadOnly Property Security() As LormeVio.CSecurity
         Get
             Return _appObject.Application.Security
         End Get

@@ -61,9 +61,9 @@ Namespace Foundation
             Dim intCurrentParam As Integer
             Select Case _database.Connection.DBMS
 
-                Case DBMSEnum.eOleDb
+                Case DBMSEnum.deAccess
                     dbCommandObject = New System.Data.OleDb.OleDbCommand(commandText, _connection, transaction)
-                Case DBMSEnum.eSqlClient
+                Case DBMSEnum.deSQLServer
                     dbCommandObject = New System.Data.SqlClient.SqlCommand(commandText, _connection, transaction)
                 Case Else
                     Return Nothing
@@ -90,10 +90,10 @@ Namespace Foundation
             Dim dbParameterObject As IDbDataParameter
             Select Case _database.Connection.DBMS
 
-                Case DBMSEnum.eOleDb
+                Case DBMSEnum.deAccess
                     dbParameterObject = New System.Data.OleDb.OleDbParameter(name, value)
 
-                Case DBMSEnum.eSqlClient
+                Case DBMSEnum.deSQLServer
                     dbParameterObject = New System.Data.SqlClient.SqlParameter(name, value)
 
                 Case Else
@@ -110,7 +110,7 @@ Namespace Foundation
         Public Function GetNewParameterObject(name As String, value As Object) As IDbDataParameter
             Select Case _database.Connection.DBMS
 
-                Case DBMSEnum.eOleDb
+                Case DBMSEnum.deAccess
                     Dim dbParameterObject As OleDb.OleDbParameter
                     dbParameterObject = New OleDb.OleDbParameter(name, value)
 
@@ -130,7 +130,7 @@ Namespace Foundation
                     End Select
                     Return dbParameterObject
 
-                Case DBMSEnum.eSqlClient
+                Case DBMSEnum.deSQLServer
                     Dim dbParameterObject As SqlClient.SqlParameter
                     dbParameterObject = New SqlClient.SqlParameter(name, value)
                     Select Case True
@@ -234,14 +234,14 @@ Namespace Foundation
 
                 Select Case _database.Connection.DBMS
 
-                    Case DBMSEnum.eOleDb
+                    Case DBMSEnum.deAccess
                         dataAdapterOleDb = New System.Data.OleDb.OleDbDataAdapter(command)
                         dataAdapterOleDb.SelectCommand.Transaction = transaction
                         dataAdapter = dataAdapterOleDb
                         resultTable = New DataTable
                         dataAdapterOleDb.Fill(resultTable)
                         Return resultTable
-                    Case DBMSEnum.eSqlClient
+                    Case DBMSEnum.deSQLServer
                         dataAdapterSqlClient = New System.Data.SqlClient.SqlDataAdapter(command)
                         dataAdapterSqlClient.SelectCommand.Transaction = transaction
                         dataAdapter = dataAdapterSqlClient
@@ -263,7 +263,7 @@ Namespace Foundation
             SyncLock _database
                 Try
                     Select Case _database.Connection.DBMS
-                        Case DBMSEnum.eOleDb
+                        Case DBMSEnum.deAccess
                             dataAdapterOleDb = dataAdapter
                             Dim oCommand As New System.Data.OleDb.OleDbCommandBuilder(dataAdapterOleDb)
                             If allowUpdate = True Then
@@ -277,7 +277,7 @@ Namespace Foundation
                             End If
                             dataAdapterOleDb.Update(dataTable.GetChanges())
 
-                        Case DBMSEnum.eSqlClient
+                        Case DBMSEnum.deSQLServer
                             dataAdapterSqlClient = dataAdapter
                             Dim oCommand As New System.Data.SqlClient.SqlCommandBuilder(dataAdapterSqlClient)
                             If allowUpdate = True Then
@@ -362,7 +362,7 @@ Namespace Foundation
         ''' Returns a correctly coded replace null statement based on the database type engine
         ''' </summary>
         Public Function GetReplaceNullStatement(exprToEvaluate As String, isNotNullValue As String, isNullValue As String) As String
-            If _database.DBMS = DBMSEnum.eOleDb Then
+            If _database.DBMS = DBMSEnum.deAccess Then
                 Return "IIF(ISNULL(" & exprToEvaluate & ")," & isNullValue & "," & isNotNullValue & ")"
             Else
                 If exprToEvaluate = isNotNullValue Then
@@ -379,28 +379,28 @@ Namespace Foundation
         <CLSCompliant(False)> _
         Public Function GetDataType(dataType As EvmeVio.DataTypeEnum) As System.Type
             Select Case dataType
-                Case EvmeVio.DataTypeEnum.eCurrencyDataType, EvmeVio.DataTypeEnum.eBigIntDataType,
-                         EvmeVio.DataTypeEnum.eAutoIncrementDataType, EvmeVio.DataTypeEnum.eDwordDataType,
-                         EvmeVio.DataTypeEnum.eIntDataType, EvmeVio.DataTypeEnum.eMoneyDataType
+                Case EvmeVio.DataTypeEnum.dtMoney, EvmeVio.DataTypeEnum.dtBigInt,
+                         EvmeVio.DataTypeEnum.dtIdentity, EvmeVio.DataTypeEnum.dtSmallInt,
+                         EvmeVio.DataTypeEnum.dtInteger, EvmeVio.DataTypeEnum.dtMoney
 
                     Return GetType(Integer)
 
-                Case EvmeVio.DataTypeEnum.eBoolDataType
+                Case EvmeVio.DataTypeEnum.dtBoolean
                     Return GetType(Boolean)
 
-                Case EvmeVio.DataTypeEnum.eDateDataType
+                Case EvmeVio.DataTypeEnum.dtDateTime
                     Return GetType(Date)
 
-                Case EvmeVio.DataTypeEnum.eShortDateDataType
+                Case EvmeVio.DataTypeEnum.dtDate
                     Return GetType(Date)
 
-                Case EvmeVio.DataTypeEnum.eStringDataType, EvmeVio.DataTypeEnum.eMemoDataType
+                Case EvmeVio.DataTypeEnum.dtVarchar, EvmeVio.DataTypeEnum.dtMemo
                     Return GetType(String)
 
-                Case EvmeVio.DataTypeEnum.eFloatDataType, EvmeVio.DataTypeEnum.eDoubleDataType, EvmeVio.DataTypeEnum.eSingleDataType
+                Case EvmeVio.DataTypeEnum.dtFloat, EvmeVio.DataTypeEnum.dtFloat, EvmeVio.DataTypeEnum.dtReal
                     Return GetType(Double)
 
-                Case EvmeVio.DataTypeEnum.eNumericDataType
+                Case EvmeVio.DataTypeEnum.dtNumeric
                     Return GetType(Decimal)
 
                 Case Else
@@ -412,12 +412,12 @@ Namespace Foundation
             Dim sConnectionString As String
 
             Select Case _database.Connection.DBMS
-                Case DBMSEnum.eOleDb
+                Case DBMSEnum.deAccess
                     _connection = New System.Data.OleDb.OleDbConnection()
                     sConnectionString = _database.Connection.ConnectionString
-                Case DBMSEnum.eSqlClient
+                Case DBMSEnum.deSQLServer
                     _connection = New System.Data.SqlClient.SqlConnection()
-                    Dim oUtils As New CUtils
+                    Dim oUtils As New LormeVio.CUtils
                     sConnectionString = _database.Connection.ConnectionString
                     sConnectionString = oUtils.SetTagParameter(sConnectionString, "Provider", "", ";", True)
                     sConnectionString = oUtils.SetTagParameter(sConnectionString, "OLE DB Services", "", ";", True)
@@ -486,7 +486,7 @@ Namespace Foundation
             If Not Me.disposedValue Then
                 If disposing Then
                     CloseDatabase()
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(_database)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(_database) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(_database)
                     _database = Nothing
 
                 End If

@@ -239,14 +239,14 @@ Namespace Foundation
         ' Create an IPermissions object and load its contents
         ' from a string representing it as XML
         <CLSCompliant(False)> Public Shared Function LoadPermissions(ByVal data As String) As EvmeVio.IPermissions
-            Dim document As MSXML2.DOMDocument40
+            Dim document As MSXML2.DOMDocument26
             Dim permissions As EvmeVio.IPermissions
             Dim xmlserial As LormeVio.IXMLSerializable
 
-            document = New MSXML2.DOMDocument40
+            document = New MSXML2.DOMDocument26
             ' Unparseable data returns Nothing instead of an empty permission set.
             If document.loadXML(data) Then
-                permissions = New RalleRix.CPermissions
+                permissions = CType(New RalleRix.CPermissions, EvmeVio.IPermissions)
                 xmlserial = CType(permissions, LormeVio.IXMLSerializable)
                 ' The root element must be the document's first child.
                 xmlserial.XMLDeserialize(CType(document.firstChild, MSXML2.IXMLDOMElement))
@@ -271,10 +271,10 @@ Namespace Foundation
         End Property
 
         <CLSCompliant(False)> Public Shared Function SavePermissions(ByVal permissions As EvmeVio.IPermissions) As String
-            Dim document As MSXML2.DOMDocument40
+            Dim document As MSXML2.DOMDocument26
             Dim xmlserial As LormeVio.IXMLSerializable
 
-            document = New MSXML2.DOMDocument40
+            document = New MSXML2.DOMDocument26
             xmlserial = CType(permissions, LormeVio.IXMLSerializable)
             ' The "Permissions" root produced here is the element LoadPermissions deserializes.
             document.appendChild(xmlserial.XMLSerialize(document.createElement("Permissions")))

@@ -8,5 +8,6 @@ namespace LormeVio
     [Guid("A4D7304C-981B-5FAC-B85C-E4568D92444B")]
     public interface CProperties
     {
+        object GetProperty([In, MarshalAs(UnmanagedType.BStr)] string Name, [In, Optional] object DefaultValue);
     }
 }

@@ -42,6 +42,16 @@ namespace LormeVio
     {
         [DispId(1610809360)]
         BaseCultureEnum GetBaseCulture();
+        int ID { get; }
+        string Key { get; }
+        string Name { get; }
+        string DisplayName { get; }
+        string EnglishName { get; }
+        int Lcid { get; }
+        string LCIDHex { get; }
+        string ParentCulture { get; }
+        string FallbackCulture { get; }
+        string AddonId { get; }
     }
 
     [Guid("CBAD930B-A13D-48E1-8C0B-8E2098EB9B9C")]

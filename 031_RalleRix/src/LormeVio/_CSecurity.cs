@@ -13,5 +13,20 @@ namespace LormeVio
 	{
 		[DispId(0x60030000), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		int IsAdministrator();
+		/// <summary>
+		/// The user logged in to the open database; null while nobody is.
+		/// </summary>
+		RalleRix.CUser CurrentUser { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		int UserCount { get; }
+		string DEFAULT_USER_GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_POWER_USER { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_LOGIN_GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_MESSENGER_BROADCAST_GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_CREATE_DASHBOARD_PERSONAL_LAYOUT_GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_CREATE_DASHBOARD_GROUP_LAYOUT_GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string PERMISSION_CREATE_DASHBOARD_FREE_QUERIESGUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		bool CheckAccess([In, MarshalAs(UnmanagedType.Interface)] EvmeVio.IPermissions Permissions, [In, MarshalAs(UnmanagedType.BStr)] string PermissionGUID, [In, Optional] object Context);
+		bool CheckSystemAccess([In, MarshalAs(UnmanagedType.BStr)] string PermissionGUID, [In, MarshalAs(UnmanagedType.BStr)] string UserGUID = "");
+		void SetSystemAccess([In, MarshalAs(UnmanagedType.BStr)] string PermissionGUID, [In] bool Value, [In, MarshalAs(UnmanagedType.BStr)] string UserGUID);
 	}
 }

@@ -29,6 +29,11 @@ namespace RalleRix
         [DispId(0x68030006), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_UI1)]
         byte[] get_HashedPassword();
+        string GUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string UserName { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string DisplayName { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Email { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        UserTypeEnum UserType { get; }
     }
 
     [ComImport, Guid("6618EC73-3A84-40F2-9C95-1B336036F456"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]

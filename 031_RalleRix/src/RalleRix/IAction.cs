@@ -9,5 +9,7 @@ namespace RalleRix
     [ComImport]
     public interface IAction : _IAction
     {
+        string Name { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 }

@@ -31,5 +31,7 @@ namespace RalleRix
             [In, MarshalAs(UnmanagedType.BStr)] string ProgID,
             [In, MarshalAs(UnmanagedType.BStr)] string LicenseKey = ""
         );
+        public virtual extern float MDIScaleHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        public virtual extern float MDIScaleWidth { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -723,5 +723,7 @@ using System.Runtime.InteropServices;
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)][DispId(0x6003000A)]
 		public virtual extern bool ShowEditor([DefaultParameterValue(false), Optional, In, Out] ref bool AutoCompleted, [MarshalAs(UnmanagedType.Interface), In, Optional, IDispatchConstant] LormeVio.CProperties Properties);
+        public virtual extern string Name { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
+        public virtual extern string Description { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
 	}
 }

@@ -24,20 +24,8 @@ namespace RalleRix
     ]
     public interface _CApplication
     {
-        /// <summary>
-        /// Getter and setter share one DispId because COM sees them as a single property; keep both
-        /// IDs equal when changing either.
-        /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),
-        DispId(1745027142)]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        IFormFactory get_FormFactory();
-        /// <summary>
-        /// The setter takes the value by ref, so the callee may replace the caller's reference.
-        /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),
-        DispId(1745027142)]
-        void set_FormFactory([In, Out, MarshalAs(UnmanagedType.Interface)] ref IFormFactory value);
+        [DispId(1745027142)]
+        IFormFactory FormFactory { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
 
         /// <summary>
         /// Same shared-DispId rule as FormFactory applies to this getter and setter pair.
@@ -102,5 +90,40 @@ namespace RalleRix
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),
         DispId(1610809461)]
         bool IsCheckForUpdatesNow();
+        CDatabase Database { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CSettings Settings { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CLanguages Languages { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        DynaRegistry.CRegistry Registry { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CAppEvents Events { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CUtils Utils { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CAddonUtils AddonUtils { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CModules Modules { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        LormeVio.CProperties Config { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        LormeVio.CSecurity Security { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        RennoVel.CLicensing Licensing { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CLicensingHelper LicensingHelper { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CBusinessObjectUtils BusinessObjectUtils { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        string Title { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string SystemManagerTitle { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string ApplicationName { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string TordezoTitle { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Key { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Version { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string ProductGUID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        /// <summary>
+        /// The working folder that LoadConfig read; FrameworkPath is the framework's own folder.
+        /// </summary>
+        string Path { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string FrameworkPath { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        int DebugLevel { get; }
+        int MainFormHwnd { get; set; }
+        EditionEnum Edition { get; set; }
+        bool IsFrameworkInitialized { get; }
+        bool IsDevEnv { get; }
+        bool IsUnattended { get; set; }
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string DataPath([In] bool IncludeKeyPath = false, [In] bool AllUsers = true);
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string GetText([In] int ID, [In, MarshalAs(UnmanagedType.BStr)] string ProjectName = "");
     }
 }

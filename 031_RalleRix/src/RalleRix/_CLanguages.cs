@@ -35,7 +35,7 @@ namespace RalleRix
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030011)]
         void RemoveEventsHandler([MarshalAs(UnmanagedType.Interface), In] ILanguageEvents Handler);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030012)][return: MarshalAs(UnmanagedType.BStr)]
-        string GetText([In] int ID, [MarshalAs(UnmanagedType.BStr), In] string ProjectName, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref object[] Variables);
+        string GetText([In] int ID, [MarshalAs(UnmanagedType.BStr), In] string ProjectName, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out, Optional] ref object[] Variables);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030013)][return: MarshalAs(UnmanagedType.BStr)]
         string GetTextCustom([In] int ID, [MarshalAs(UnmanagedType.BStr), In] string ProjectName, [In] DataLocationEnum DataLocation, [In, MarshalAs(UnmanagedType.Interface)] LormeVio.ICulture Culture, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref object[] Variables);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030014)][return: MarshalAs(UnmanagedType.BStr)]
@@ -98,5 +98,11 @@ namespace RalleRix
         void ResetResources();
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6003003f)]
         int GetLangIDFromXML([In, MarshalAs(UnmanagedType.BStr)] string Contents, [MarshalAs(UnmanagedType.Interface), In, Optional] LormeVio.ICulture Culture);
+        string LanguagePath { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string GetUserResourcesPath();
+        LormeVio.ICulture DisplayCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        LormeVio.ICulture DefaultCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        LormeVio.ICulture XMLCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

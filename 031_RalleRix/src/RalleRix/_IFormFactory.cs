@@ -19,5 +19,7 @@ namespace RalleRix
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030003)]
         void AddLicense([In, MarshalAs(UnmanagedType.BStr)] string ProgID, [In, MarshalAs(UnmanagedType.BStr)] string LicenseKey = "");
+        float MDIScaleHeight { get; }
+        float MDIScaleWidth { get; }
     }
 }

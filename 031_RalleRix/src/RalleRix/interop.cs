@@ -233,6 +233,11 @@ namespace RalleRix {
         public virtual extern event __CDatabase_BeforeCreateDatabaseEventHandler BeforeCreateDatabase;
         public virtual extern event __CDatabase_BeforeOpenDatabaseEventHandler BeforeOpenDatabase;
         public virtual extern event __CDatabase_BeforeUpdateDatabaseEventHandler BeforeUpdateDatabase;
+		public extern virtual string DatabaseID { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+		public extern virtual string DatabaseName { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+		public extern virtual SysaFen.CConnection Connection { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+		public extern virtual SysaFen.DBMSEnum DBMS { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+		public extern virtual bool DotNetConnectionOpen { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
 	}
 	/// <summary>
 	/// Wrapper for the cleaner coclass; it exposes only the Execute entry point from

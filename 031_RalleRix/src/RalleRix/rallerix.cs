@@ -126,6 +126,14 @@ namespace RalleRix {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809431)]
         bool IsSQLServerExpressEdition([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)] SysaFen.CConnection Connection);
+        string DatabaseID { [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] get; }
+        string DatabaseName { [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] get; }
+        /// <summary>
+        /// The open connection; null while no database is open.
+        /// </summary>
+        SysaFen.CConnection Connection { [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)] get; }
+        SysaFen.DBMSEnum DBMS { get; }
+        bool DotNetConnectionOpen { get; set; }
     }
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.TypeLibType(((short)(4304)))]

@@ -105,6 +105,9 @@ namespace SysaFen
         public virtual extern void SyncViewMetaData();
         public virtual extern event __CConnection_ExecuteErrorEventHandler ExecuteError;
         public virtual extern event __CConnection_RequestCurrentUserNameEventHandler RequestCurrentUserName;
+        public virtual extern string ConnectionString { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern DBMSEnum DBMS { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern bool Connected { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }
 

@@ -100,6 +100,9 @@ namespace SysaFen
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(1610809386)]
 		void SyncViewMetaData();
+		string ConnectionString { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		DBMSEnum DBMS { get; }
+		bool Connected { get; }
 	}
 
 }

@@ -15,21 +15,8 @@ namespace SysaFen
 		/// DispId 0 marks Value as the default member, so late-bound access to a field without a
 		/// member name reads or writes it.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
 		[DispId(0)]
-		[TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
-		[return: MarshalAs(UnmanagedType.Struct)]
-		object get_Value();
-
-		/// <summary>
-		/// The setter takes the value by reference, so pass a variable.
-		/// </summary>
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(0)]
-		[TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
-		void set_Value([In][Out][MarshalAs(UnmanagedType.Struct)] ref object p0);
+		object Value { [return: MarshalAs(UnmanagedType.Struct)] get; [param: In, MarshalAs(UnmanagedType.Struct)] set; }
 
 		/// <summary>
 		/// ReplaceNull is true when omitted.

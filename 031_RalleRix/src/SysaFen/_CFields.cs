@@ -32,5 +32,7 @@ namespace SysaFen
 		[DispId(-4)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 		new IEnumerator GetEnumerator();
+		int Count { get; }
+		CField this[[In] object Index] { [return: MarshalAs(UnmanagedType.Interface)] get; }
 	}
 }

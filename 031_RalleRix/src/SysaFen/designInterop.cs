@@ -96,6 +96,12 @@ namespace SysaFen
         void ReplaceNull();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030032)]
         bool ResolveConflicts([Optional, In] [Out] [MarshalAs(UnmanagedType.Interface)] ref EvmeVio.CConflicts Conflicts);
+		bool EOF { get; }
+		bool BOF { get; }
+		bool HasRecords { get; }
+		int RecordCount { get; }
+		EvmeVio.DatasetStateEnum State { get; }
+		CFields Fields { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>

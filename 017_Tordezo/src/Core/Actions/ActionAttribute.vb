@@ -21,7 +21,7 @@ Public Class ActionAttribute
     ''' All values are fixed at construction; the read-only properties only expose them.
     ''' </summary>
     Dim _supportedEditions As EditionEnum
-    Dim _supportedObjects As SolmelioObjectType
+    Dim _supportedObjects As DynaObjectType
     Dim _executionContext As ExecutionContextEnum
     Dim _actionEditorType As Type
     Dim _actionDataType As Type
@@ -31,7 +31,7 @@ Public Class ActionAttribute
     ''' </summary>
     ''' <param name="supportedEditions">Product supported editions</param>
     ''' <param name="supportedObjects">Supported objects</param>
-    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As SolmelioObjectType)
+    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As DynaObjectType)
         ' Passes 0 as execution context and leaves both types Nothing, so GetNewActionDataInstance
         ' has no type to create.
         Me.New(supportedEditions, supportedObjects, 0, Nothing, Nothing)
@@ -44,7 +44,7 @@ Public Class ActionAttribute
     ''' <param name="supportedObjects">Supported objects</param>
     ''' <param name="actionDataType">Type for storing data associated to the action</param>
     ''' <param name="actionEditorType">Action editor type, must be based on Form class</param>
-    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As SolmelioObjectType, ByVal actionDataType As Type, ByVal actionEditorType As Type)
+    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As DynaObjectType, ByVal actionDataType As Type, ByVal actionEditorType As Type)
         ' Execution context is 0 here, the same as in the two-argument form.
         Me.New(supportedEditions, supportedObjects, 0, actionDataType, actionEditorType)
     End Sub
@@ -57,7 +57,7 @@ Public Class ActionAttribute
     ''' <param name="executionContext">Execution context</param>
     ''' <param name="actionDataType">Type for storing data associated to the action</param>
     ''' <param name="actionEditorType">Action editor type, must be based on Form class</param>
-    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As SolmelioObjectType, ByVal executionContext As ExecutionContextEnum, ByVal actionDataType As Type, ByVal actionEditorType As Type)
+    Public Sub New(ByVal supportedEditions As EditionEnum, ByVal supportedObjects As DynaObjectType, ByVal executionContext As ExecutionContextEnum, ByVal actionDataType As Type, ByVal actionEditorType As Type)
         Me._supportedEditions = supportedEditions
         Me._supportedObjects = supportedObjects
         Me._executionContext = executionContext
@@ -72,7 +72,7 @@ Public Class ActionAttribute
         End Get
     End Property
 
-    Public ReadOnly Property SupportedObjects() As SolmelioObjectType
+    Public ReadOnly Property SupportedObjects() As DynaObjectType
         Get
             Return Me._supportedObjects
         End Get

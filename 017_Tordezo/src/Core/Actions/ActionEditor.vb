@@ -19,16 +19,11 @@ Partial Public Class ActionEditor
         Return IActionEditor_Show(Action)
     End Function
 
-    Private Function IActionEditor_Show(ByRef Action As IAction) As Boolean
-        Dim noProperties As CProperties = Nothing
-        Return IActionEditor_Show(Action, noProperties)
-    End Function
-
     Public Overloads Function [Show](ByRef Action As IAction, ByRef Properties As CProperties) As Boolean
         Return IActionEditor_Show(Action, Properties)
     End Function
 
-    Private Function IActionEditor_Show(ByRef Action As IAction, ByRef Properties As CProperties) As Boolean Implements _IActionEditor.Show
+    Private Function IActionEditor_Show(ByRef Action As IAction, Optional ByRef Properties As CProperties = Nothing) As Boolean Implements _IActionEditor.Show
         Dim IsOk As Boolean = False
 
         _action = Action

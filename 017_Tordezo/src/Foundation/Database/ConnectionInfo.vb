@@ -1,7 +1,8 @@
 Imports System.Xml
 
 
-Namespace Foundation.Database
+Namespace Foundation
+    Partial Public Class Database
     Public Class ConnectionInfo
 
         Private _connectionString As String
@@ -63,5 +64,6 @@ Namespace Foundation.Database
             End Set
         End Property
 
+    End Class
     End Class
 End Namespace

@@ -1,0 +1,150 @@
+// Framework stand-in: a database connection of the framework (SysaFen.CConnection) over
+// System.Data.SqlClient. Statements take their values as parameters: "?" marks in the text are
+// filled in order from Parameters (one value or an array).
+using System;
+using System.Collections;
+using System.Data;
+using System.Data.SqlClient;
+using System.Text;
+
+namespace Tordezo.Stubs.Framework
+{
+    public class CConnectionClass : SysaFen.CConnection
+    {
+        SqlConnection _connection;
+        SqlTransaction _transaction;
+
+        public string ConnectionString { get; private set; }
+        public SysaFen.DBMSEnum DBMS { get { return SysaFen.DBMSEnum.deSQLServer; } }
+        public bool Connected { get { return _connection != null && _connection.State == ConnectionState.Open; } }
+
+        public bool OpenConnection(string ConnectionString, string UserID = "", string Password = "", int ConnectionTimeOut = 15)
+        {
+            var builder = new SqlConnectionStringBuilder(ConnectionString);
+            if (!string.IsNullOrEmpty(UserID)) builder.UserID = UserID;
+            if (!string.IsNullOrEmpty(Password)) builder.Password = Password;
+            builder.ConnectTimeout = ConnectionTimeOut;
+            _connection = new SqlConnection(builder.ConnectionString);
+            _connection.Open();
+            this.ConnectionString = ConnectionString;
+            return true;
+        }
+
+        public void CloseConnection()
+        {
+            if (_connection != null)
+            {
+                _connection.Dispose();
+                _connection = null;
+            }
+        }
+
+        public void BeginTrans(bool WaitTrans = true)
+        {
+            _transaction = _connection.BeginTransaction();
+        }
+
+        public void CommitTrans()
+        {
+            _transaction.Commit();
+            _transaction = null;
+        }
+
+        public void RollbackTrans()
+        {
+            _transaction.Rollback();
+            _transaction = null;
+        }
+
+        /// <summary>
+        /// The command of the text, its "?" marks turned into @p1, @p2… (outside quoted literals)
+        /// and filled from the values; a value that is an array gives one parameter per item.
+        /// </summary>
+        internal SqlCommand Command(string commandText, int timeOut, params object[] values)
+        {
+            var list = new ArrayList();
+            foreach (object value in values)
+            {
+                if (value is Array && !(value is byte[]))
+                    list.AddRange((Array)value);
+                else if (value != null && !(value is System.Reflection.Missing))
+                    list.Add(value);
+            }
+            var text = new StringBuilder();
+            bool quoted = false;
+            int marks = 0;
+            foreach (char c in commandText)
+            {
+                if (c == '\'') quoted = !quoted;
+                if (c == '?' && !quoted)
+                    text.Append("@p" + (++marks));
+                else
+                    text.Append(c);
+            }
+            var command = new SqlCommand(marks > 0 ? text.ToString() : commandText, _connection, _transaction);
+            if (timeOut >= 0) command.CommandTimeout = timeOut;
+            for (int i = 0; i < list.Count; i++)
+                command.Parameters.AddWithValue("@p" + (i + 1), list[i] ?? DBNull.Value);
+            return command;
+        }
+
+        internal object Scalar(string commandText, params object[] values)
+        {
+            using (SqlCommand command = Command(commandText, -1, values))
+                return command.ExecuteScalar();
+        }
+
+        internal int NonQuery(string commandText, params object[] values)
+        {
+            using (SqlCommand command = Command(commandText, -1, values))
+                return command.ExecuteNonQuery();
+        }
+
+        internal DataTable Fill(string commandText, int timeOut, object parameters)
+        {
+            var table = new DataTable();
+            using (SqlCommand command = Command(commandText, timeOut, parameters))
+            using (var adapter = new SqlDataAdapter(command))
+                adapter.Fill(table);
+            return table;
+        }
+
+        /// <summary>The first value of the first row, or FailValue when there is none.</summary>
+        public object ExecuteScalar(string CommandText, object FailValue, int TimeOut = -1, object Parameters = null)
+        {
+            using (SqlCommand command = Command(CommandText, TimeOut, Parameters))
+            {
+                object value = command.ExecuteScalar();
+                return value == null || value is DBNull ? FailValue : value;
+            }
+        }
+
+        public int ExecuteCount(string CommandText, int TimeOut = -1, object Parameters = null)
+        {
+            return Convert.ToInt32(ExecuteScalar(CommandText, 0, TimeOut, Parameters));
+        }
+
+        public void Execute(string CommandText, ref int RecordsAffected, ref int Options, int TimeOut = -1, object Parameters = null, bool Silent = false)
+        {
+            using (SqlCommand command = Command(CommandText, TimeOut, Parameters))
+                RecordsAffected = command.ExecuteNonQuery();
+        }
+
+        public SysaFen.CRecordset OpenRS(string CommandText, EvmeVio.OpenModeEnum OpenMode, EvmeVio.OpenOptionsEnum OpenOptions = default(EvmeVio.OpenOptionsEnum), object Parameters = null, int CommandTimeout = -1)
+        {
+            var recordset = new SysaFen.CRecordsetClass();
+            recordset.Open(this, CommandText, CommandTimeout, Parameters);
+            return recordset;
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Boolean global::SysaFen._CConnection.RefreshCache() { throw new global::System.NotImplementedException(); }
+        void global::SysaFen._CConnection.CloseConnectionEx(global::System.Boolean DisconnectOnly) { throw new global::System.NotImplementedException(); }
+        global::SysaFen.CRecordset global::SysaFen._CConnection.OpenSchema(global::SysaFen.SchemaEnum Schema, ref global::System.Object[] Restrictions) { throw new global::System.NotImplementedException(); }
+        global::System.String global::SysaFen._CConnection.FormatSQLDate(global::System.Object DateValue, global::System.Boolean UseTime) { throw new global::System.NotImplementedException(); }
+        void global::SysaFen._CConnection.SyncViewMetaData() { throw new global::System.NotImplementedException(); }
+        event global::SysaFen.__CConnection_ExecuteErrorEventHandler global::SysaFen.__CConnection_Event.ExecuteError { add { } remove { } }
+        event global::SysaFen.__CConnection_RequestCurrentUserNameEventHandler global::SysaFen.__CConnection_Event.RequestCurrentUserName { add { } remove { } }
+        #endregion
+    }
+}

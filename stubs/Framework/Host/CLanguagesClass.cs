@@ -1,0 +1,183 @@
+// Framework stand-in: the languages of the user interface (RalleRix.CLanguages). Texts come from
+// the language files of the framework's Languages folder, in the format that 034 reads:
+// <language schemaVersion="2" lcid="0409"><project name="Common"><entry id="256">text</entry>…
+// defaultlanguage.xml holds the default culture; a text missing in the display culture is taken
+// from it.
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Xml;
+
+namespace Tordezo.Stubs.Framework
+{
+    public class CLanguagesClass : RalleRix.CLanguages
+    {
+        const string DefaultFile = "defaultlanguage.xml";
+        readonly string _path;
+        readonly CAppEventsClass _events;
+        // lcid hex -> "project|id" -> text
+        readonly Dictionary<string, Dictionary<string, string>> _texts = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
+        readonly Dictionary<string, CCultureClass> _cultures = new Dictionary<string, CCultureClass>(StringComparer.OrdinalIgnoreCase);
+        CCultureClass _default;
+        CCultureClass _display;
+        CCultureClass _xml;
+
+        internal CLanguagesClass(string path, CAppEventsClass events)
+        {
+            _path = path;
+            _events = events;
+            if (Directory.Exists(path))
+                foreach (string file in Directory.GetFiles(path, "*.xml"))
+                {
+                    CCultureClass culture = Load(file);
+                    if (culture != null && string.Equals(Path.GetFileName(file), DefaultFile, StringComparison.OrdinalIgnoreCase))
+                        _default = culture;
+                }
+            if (_default == null)
+                _default = new CCultureClass("0409", "English");
+            _display = _default;
+            _xml = _default;
+        }
+
+        CCultureClass Load(string file)
+        {
+            var document = new XmlDocument();
+            document.Load(file);
+            XmlElement language = document.DocumentElement;
+            if (language.Name != "language" || language.GetAttribute("schemaVersion") != "2")
+                return null;
+            string lcid = language.GetAttribute("lcid");
+            Dictionary<string, string> texts;
+            if (!_texts.TryGetValue(lcid, out texts))
+                _texts[lcid] = texts = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            foreach (XmlElement project in language.SelectNodes("project"))
+                foreach (XmlElement entry in project.SelectNodes("entry"))
+                    texts[project.GetAttribute("name") + "|" + entry.GetAttribute("id")] = entry.InnerText;
+            CCultureClass culture;
+            if (!_cultures.TryGetValue(lcid, out culture))
+                _cultures[lcid] = culture = new CCultureClass(lcid, language.GetAttribute("name"));
+            return culture;
+        }
+
+        public string LanguagePath { get { return _path; } }
+        public string GetUserResourcesPath() { return _path; }
+        public LormeVio.ICulture DefaultCulture { get { return _default; } }
+        public LormeVio.ICulture DisplayCulture { get { return _display; } }
+        public LormeVio.ICulture XMLCulture { get { return _xml; } }
+
+        /// <summary>
+        /// The text of the id in the project, in the culture (Nothing: the display culture), else
+        /// in the default culture; Nothing when neither has it. Variables fill {0}, {1}….
+        /// </summary>
+        internal string Find(int id, string projectName, LormeVio.ICulture culture, object[] variables)
+        {
+            string key = projectName + "|" + id;
+            string text = null;
+            Dictionary<string, string> texts;
+            if (_texts.TryGetValue(((CCultureClass)(culture ?? _display)).Key, out texts))
+                texts.TryGetValue(key, out text);
+            if (text == null && _texts.TryGetValue(_default.Key, out texts))
+                texts.TryGetValue(key, out text);
+            if (text != null && variables != null && variables.Length > 0)
+                text = string.Format(text, variables);
+            return text;
+        }
+
+        public string GetText(int ID, string ProjectName, ref object[] Variables)
+        {
+            return Find(ID, ProjectName, null, Variables) ?? "";
+        }
+
+        internal string GetText(int ID, string ProjectName)
+        {
+            return Find(ID, ProjectName, null, null) ?? "";
+        }
+
+        public string GetTextCustom(int ID, string ProjectName, RalleRix.DataLocationEnum DataLocation, LormeVio.ICulture Culture, ref object[] Variables)
+        {
+            return Find(ID, ProjectName, Culture, Variables) ?? "";
+        }
+
+        /// <summary>
+        /// Makes the culture of the key the display culture and tells the handlers, unless one of
+        /// them cancels. An unknown key leaves the display culture as it is.
+        /// </summary>
+        public void SetDisplayCulture(string Key, bool ReloadConfig = true, bool ResetResourcesProperties = true)
+        {
+            CCultureClass culture;
+            if (!_cultures.TryGetValue(Key ?? "", out culture) || culture == _display)
+                return;
+            if (!_events.RaiseBeforeLanguageChanged())
+                return;
+            _display = culture;
+            _events.RaiseAfterLanguageChanged();
+        }
+
+        public void SetXMLCulture(string CultureKey)
+        {
+            CCultureClass culture;
+            if (_cultures.TryGetValue(CultureKey ?? "", out culture))
+                _xml = culture;
+        }
+
+        /// <summary>
+        /// The text of the culture in a multilingual value such as
+        /// &lt;Langs&gt;&lt;Lang LCID="0409" Value="text"/&gt;…&lt;/Langs&gt;, else of the default
+        /// culture, else the first; a plain value is its own text.
+        /// </summary>
+        public string GetLangFromXML(string Contents, LormeVio.ICulture Culture = null)
+        {
+            if (string.IsNullOrEmpty(Contents) || !Contents.TrimStart().StartsWith("<"))
+                return Contents ?? "";
+            var document = new XmlDocument();
+            try
+            {
+                document.LoadXml(Contents);
+            }
+            catch (XmlException)
+            {
+                return Contents;
+            }
+            string key = ((CCultureClass)(Culture ?? _display)).Key;
+            var node = (XmlElement)(document.DocumentElement.SelectSingleNode("Lang[@LCID='" + key + "']") ?? document.DocumentElement.SelectSingleNode("Lang[@LCID='" + _default.Key + "']") ?? document.DocumentElement.SelectSingleNode("Lang"));
+            return node == null ? "" : node.GetAttribute("Value");
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.String global::RalleRix._CLanguages.GetDLRContents(global::System.String Key) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.RaiseResyncResourceManager() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.ResetResourcesProperties() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.AddEventsHandler(global::RalleRix.ILanguageEvents Handler) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.RemoveEventsHandler(global::RalleRix.ILanguageEvents Handler) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.DisplayLangTagEditor(global::System.String LangTagXML, global::VBA.Collection Categories) { throw new global::System.NotImplementedException(); }
+        global::RalleRix.CXMLLanguageHelper global::RalleRix._CLanguages.XmlHelper() { throw new global::System.NotImplementedException(); }
+        global::LormeVio.IResources global::RalleRix._CLanguages.GetResources() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.GetLangFromXMLEx(global::System.String Contents, global::LormeVio.ICulture Culture, global::System.Boolean UseFallbackLanguages) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.GetLangFromXMLOrParent(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.GetLangFromLangs(global::RalleRix.CLangs Langs, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.SetLang2XML(global::System.String Contents, global::System.String Value, global::System.String CultureKey) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.BuildLangsXML(global::System.Int32 ID, global::System.String ProjectName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.SetSystemLang2XML(global::System.String English, global::System.String French) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.TranslateForm(ref global::System.Object Form, global::System.String ProjectName, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.TranslateControls(ref global::System.Object Controls, global::System.String ProjectName) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.TranslateHTMLDocument(global::mshtml.IHTMLDocument Document, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.TranslateText(global::System.String Text, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::RalleRix.CCultures global::RalleRix._CLanguages.GetInstalledLanguages(global::System.Boolean CheckUserCultureLicence) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CLanguages.GetLanguageIDFromLCID(global::RalleRix.LocaleIdEnum LocaleID) { throw new global::System.NotImplementedException(); }
+        global::LormeVio.ICulture global::RalleRix._CLanguages.GetCultureFromLocaleId(global::RalleRix.LocaleIdEnum LocaleID) { throw new global::System.NotImplementedException(); }
+        global::LormeVio.ICulture global::RalleRix._CLanguages.GetCultureFromLanguageID(global::System.Int32 LanguageID) { throw new global::System.NotImplementedException(); }
+        global::LormeVio.ICulture global::RalleRix._CLanguages.ConvertToCulture(global::System.Object Key) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CLanguages.GetLanguageIDFromLCIDHex(global::System.String CultureKey) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CLanguages.LanguageID(global::System.String LCIDHex, global::System.Boolean ReturnDefaultCulture) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.LCIDToHex(global::System.Int32 Lcid) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CLanguages.LcidHexToLcid(global::System.String Lcid) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.RefreshDisplayedUI(global::System.Boolean ForceRefresh, global::System.Boolean Silent) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.RefreshDisplayLanguage() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.RetrieveSystemLanguage(global::System.Boolean NeedFullCultureId) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CLanguages.ChangeDisplayLanguage(global::System.String Key) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CLanguages.GetDisplayLanguageIdent(global::System.Boolean NeedFullCultureId) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CLanguages.ResetResources() { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CLanguages.GetLangIDFromXML(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}

@@ -1,0 +1,31 @@
+// Framework stand-in: a property bag (LormeVio.CProperties), here the configuration that
+// CApplication.LoadConfig reads.
+using System.Collections.Generic;
+
+namespace Tordezo.Stubs.Framework
+{
+    public class CPropertiesClass : LormeVio.CProperties
+    {
+        readonly Dictionary<string, object> _values = new Dictionary<string, object>(System.StringComparer.OrdinalIgnoreCase);
+
+        public object GetProperty(string Name, object DefaultValue = null)
+        {
+            object value;
+            return _values.TryGetValue(Name, out value) ? value : DefaultValue;
+        }
+
+        internal void Set(string name, object value)
+        {
+            _values[name] = value;
+        }
+
+        internal string GetText(string name, string defaultValue)
+        {
+            object value = GetProperty(name, null);
+            return value == null ? defaultValue : value.ToString();
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        #endregion
+    }
+}

@@ -1,0 +1,30 @@
+// Framework stand-in: a user of the suite (RalleRix.CUser), a row of DynaUsers.
+namespace Tordezo.Stubs.Framework
+{
+    public class CUserClass : RalleRix.CUser
+    {
+        internal CUserClass(string guid, string userName, string displayName, string email, RalleRix.UserTypeEnum userType)
+        {
+            GUID = guid;
+            UserName = userName;
+            DisplayName = string.IsNullOrEmpty(displayName) ? userName : displayName;
+            Email = email ?? "";
+            UserType = userType;
+        }
+
+        public string GUID { get; private set; }
+        public string UserName { get; private set; }
+        public string DisplayName { get; private set; }
+        public string Email { get; private set; }
+        public RalleRix.UserTypeEnum UserType { get; private set; }
+
+        #region Declared by the interfaces, not called: they throw
+        global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUser.set_HashedPassword(ref global::System.Byte[] p0) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUser.LoadRoles() { throw new global::System.NotImplementedException(); }
+        global::RalleRix.CUser global::RalleRix._CUser.GetClone() { throw new global::System.NotImplementedException(); }
+        global::System.Byte[] global::RalleRix._CUser.get_HashedPassword() { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}

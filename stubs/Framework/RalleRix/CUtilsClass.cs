@@ -1,0 +1,115 @@
+// Framework stand-in: RalleRix.CUtils, the application utilities of the suite's core: objects
+// created by class name, and the startup document (none: the stand-in's programs start from their
+// command line only).
+using System;
+
+namespace RalleRix
+{
+    public class CUtilsClass : CUtils
+    {
+        /// <summary>
+        /// A new object of the loaded class whose ProgId, or else full name, is the class name;
+        /// Nothing when no loaded assembly has it.
+        /// </summary>
+        public object CreateObject(string Class, string ServerName = "")
+        {
+            Type type = Tordezo.Stubs.Framework.ClassFactory.Find(Class);
+            return type == null ? null : Activator.CreateInstance(type);
+        }
+
+        public MSXML2.IXMLDOMDocument2 GetStartupDocument(ref AutoStartActionEnum Action)
+        {
+            return null;
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Boolean global::RalleRix._CUtils.DisplayExtendedProgress(global::VBA.Collection Actions, global::System.String Caption) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ExecuteActions(global::VBA.Collection Actions, global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CUtils.GetStepsCount(global::VBA.Collection Actions, ref global::System.Boolean ErrorOccured) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ComputeProgressValueEx(global::System.Int32 InputValue, ref global::System.Int32 StepsCount, ref global::System.Int32 CurrentStep, ref global::System.Int32 SubStepsCount, ref global::System.Int32 ZeroCrossCount, global::System.Int32 OriginalProgressUIValue, ref global::System.Int32 NewValue, global::System.String s) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMDocument2 global::RalleRix._CUtils.CreateXMLDocument(global::System.Boolean UseNewParser, global::System.Boolean SetXPathSelectionLanguage) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.ClearXMLAttributes(global::MSXML2.IXMLDOMNamedNodeMap Attributes) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.RemoveXMLElement(global::MSXML2.IXMLDOMElement Element, global::System.String Name) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMElement global::RalleRix._CUtils.GetXMLElementFromXMLString(global::System.String XML) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.Boolean2Textual(global::System.Boolean Value) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ShowOpen(global::System.Int32 OwnerhWnd, ref global::System.String Filename, global::EvmeVio.FileType FileType, global::System.Boolean SaveDialog, global::System.String InitDir) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.SaveWindowSettings(ref global::System.Object Form, global::System.String RegKey) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.HasSavedWindowSettings(global::System.String RegKey) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.RestoreWindowSettings(ref global::System.Object Form, global::System.String RegKey, global::System.Int32 InitialHeight, global::System.Int32 InitialWidth) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.CenterSplashScreen(global::System.Object Form, global::System.String ReferenceFormSection) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.SaveGridSettings(global::System.Object Grid, global::System.String RegKey) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.RestoreGridSettings(global::System.Object Grid, global::System.String RegKey, global::System.Boolean TranslateGrid) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.ShowGridPopupMenu(global::System.Object Grid, global::System.Single X, global::System.Single Y) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.ParseDynamicString(global::System.String Value, global::RalleRix.StringFormatEnum StringFormat, global::EvmeVio.ISection Section, ref global::System.Boolean InvalidParse, global::LormeVio.CProperties Properties, global::System.Boolean Silent) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMElement global::RalleRix._CUtils.SerializeProperties(ref global::MSXML2.IXMLDOMElement Element, ref global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.DeserializeProperties(ref global::MSXML2.IXMLDOMElement Element, ref global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetDefaultEmailFrom() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.SendEmail(global::System.String MailFrom, global::System.String MailTo, global::System.String Subject, global::System.String Message, global::System.String MailCC, global::System.String MailBCC, ref global::System.Boolean HTMLMessage, global::System.Boolean IgnoreErrors, global::System.String Attachments) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetABShortcut(global::System.Int16 KeyCode, global::System.Int16 Shift) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetABShortcutValue(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.LaunchSystemManager(global::RalleRix.AutoStartActionEnum Action, global::MSXML2.IXMLDOMDocument2 CommunicationDocument, global::System.Boolean ForceNewProcess, global::System.Boolean Wait) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ShowObjectInSystemManager(global::System.String ObjectID, global::EvmeVio.FormOpenModeEnum OpenMode, global::System.String Criteria, global::LormeVio.CProperties Properties, global::System.Boolean Wait) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.InitForm(global::System.Object Form, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.InitUserControl(global::System.Object Controls, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.FixControls(global::System.Object Controls) { throw new global::System.NotImplementedException(); }
+        global::System.String[] global::RalleRix._CUtils.GetStringArray(ref global::System.Object[] Values) { throw new global::System.NotImplementedException(); }
+        global::System.String[] global::RalleRix._CUtils.GetStringArrayFromCollection(global::VBA.Collection Values) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.AddControlLicenses(ref global::VBRUN.Licenses Value) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.ShowProEditionFeatures() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ValidateValue(ref global::System.Object Value, global::EvmeVio.DataTypeEnum DataType, global::System.Int32 MaxDecimalPart, global::System.Boolean IsFinalValue, global::System.Boolean RoundValueAsNeeded) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ValidateNumericValue(ref global::System.Object Value, global::System.Int32 MaxIntegerPart, global::System.Int32 MaxDecimalPart, global::System.Boolean IsFinalValue, global::System.Boolean IsCurrencyDataType, ref global::System.Boolean RoundValueAsNeeded) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ValidateDataTypes(global::EvmeVio.DataTypeEnum SourceDataType, global::System.Int32 SourceMaxLen, global::EvmeVio.DataTypeEnum DestinationDataType, global::System.Int32 DestinationMaxLen) { throw new global::System.NotImplementedException(); }
+        global::System.Object global::RalleRix._CUtils.ConvertUSDecimalToCurrentLocaleDecimal(global::System.Object Value) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.AssignValue(ref global::System.Object InValue, ref global::System.Object OutValue) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetSQLSafeString(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetSQLSafeStringLike(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CUtils.GetSQLSafeBoolean(global::System.Boolean Value) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.SetMDIBackground(global::System.Object Form) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.StartDynaUpdater(global::System.Int32 hwnd, global::System.Boolean ForceConfig, ref global::System.Boolean Advertise) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.StartTordezoUpdater(ref global::System.Boolean SilentMode) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.InstallAutomationManager() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.UninstallAutomationManager() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetNextConfigFolder(global::System.String Path) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.UpdateUsageData(global::EvmeVio.DynaObjectType ObjectType, global::System.String ID) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetEditionDescription(global::RalleRix.EditionEnum Edition) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ExecuteExclusive(global::LormeVio.ISyncAction Action, global::System.Boolean Transactional) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.IsUserLoggedOnRemotely(global::System.String UserName) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.BlockUser(global::System.String UserName) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.BlockUsers(ref global::VBA.Collection UsersToUnBlock, global::System.Boolean Wait, global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.RestoreUsersBlockStatus(ref global::VBA.Collection UsersToUnBlock, global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ValidateRegionalSettings(global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.ShowEasterEgg() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.ShowHelp(global::System.Int32 HelpContextID) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.SetLabelAsLink(global::System.Object Control, global::System.Boolean AutoSize) { throw new global::System.NotImplementedException(); }
+        global::stdole.StdPicture global::RalleRix._CUtils.GetHandCursor() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.SetLinkAsLabel(global::System.Object Control) { throw new global::System.NotImplementedException(); }
+        global::System.Object global::RalleRix._CUtils.Evaluate(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetSystemManagerFileName() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.AddToRunOnce(global::RalleRix.AutoStartActionEnum AutoStartAction, global::System.String Application, global::System.String Parameters) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.IsRunOnceConfigured(global::RalleRix.AutoStartActionEnum AutoStartAction) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMDocument2 global::RalleRix._CUtils.CreateCommunicationDocument(global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.IsMessengerAvailable() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.IsDashboardAvailable() { throw new global::System.NotImplementedException(); }
+        global::System.Object global::RalleRix._CUtils.CreateControl(ref global::System.Object Controls, global::System.String ProgID, global::System.String Name, ref global::System.Object Container) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetVersionedProgID(global::System.String ProgID) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.ShowMessengerHistory() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetObjectTypeName(global::System.Object Value) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.IsMessengerRunning() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.SendDataToSerialPort(global::System.Int16 ComPort, global::System.String Data, global::System.String Settings) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetXMLDataType(global::EvmeVio.DataTypeEnum DataType) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.RunMessenger() { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CUtils.RunTranslator() { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CUtils.GetWindowProp(global::System.Int32 hwnd, global::System.String Prop) { throw new global::System.NotImplementedException(); }
+        global::RalleRix.IAction global::RalleRix._CUtils.GetGlobalAction(global::System.String ID) { throw new global::System.NotImplementedException(); }
+        global::LormeVio.CProperties global::RalleRix._CUtils.GetCountriesList() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetCountryDesc(global::RalleRix.DynaCountries Country, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
+        global::System.Int32 global::RalleRix._CUtils.GetCountryDescId(global::RalleRix.DynaCountries Country) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetCountryCode(global::RalleRix.DynaCountries Country) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CUtils.SyncViewsMetaData(global::System.Boolean SyncVersionOnly) { throw new global::System.NotImplementedException(); }
+        global::RalleRix.ISyncActionProvider global::RalleRix._CUtils.UpdateDatabaseActions(global::System.Int32 SystemDBVersion, global::System.Int32 SystemObjectsVersion, global::System.Boolean DatabaseCreation, global::System.Boolean UpdateSystemDB, global::System.Boolean UpdateSystemObjects, global::System.Boolean UpdateDashboardSystemLayouts) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetRedirectURL(global::System.String PageName, global::System.Boolean UseHTTPS, ref global::System.String Parameters) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetOnlineLang() { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CUtils.GetOnlineBaseCultureValue() { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}
