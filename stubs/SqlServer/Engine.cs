@@ -126,9 +126,10 @@ namespace Tordezo.Stubs.SqlServer
 
         void Query(SqliteCommand command, TdsWriter w, byte doneToken, ushort more)
         {
-            using (var reader = command.ExecuteReader())
+            // Key information asks SQLite for the key columns (text primary keys too); the columns it adds are hidden.
+            using (var reader = command.ExecuteReader(_browse ? CommandBehavior.KeyInfo : CommandBehavior.Default))
             {
-                int n = reader.FieldCount;
+                int n = reader.VisibleFieldCount;
                 var rows = new List<object[]>();
                 if (!_formatOnly)
                     while (reader.Read())
@@ -175,6 +176,8 @@ namespace Tordezo.Stubs.SqlServer
                 foreach (object[] row in rows) w.Row(columns, row);
                 w.Done(doneToken, (ushort)(more | TdsWriter.DoneCount), 0xC1, rows.Count);
             }
+            // SqlClient sends no reset after a schema query made with parameters: the options last for one query.
+            if (_formatOnly) _formatOnly = _browse = false;
         }
 
         // The stored value; a declared type's conversion that fails gives the raw text.
@@ -211,7 +214,13 @@ namespace Tordezo.Stubs.SqlServer
             }
             else if (d.Contains("DATE") || d.Contains("TIME")) c.Type = ColumnType.DateTime;
             else if (d.Contains("IMAGE") || d.Contains("BINARY") || d.Contains("BLOB")) c.Type = ColumnType.VarBinary;
-            else if (d.Contains("CHAR") || d.Contains("TEXT") || d.Contains("CLOB")) c.Type = ColumnType.NVarChar;
+            else if (d.Contains("CHAR") || d.Contains("TEXT") || d.Contains("CLOB"))
+            {
+                // A declared length is kept (SqlCommandBuilder takes no nvarchar(max) column as a key).
+                c.Type = ColumnType.NVarChar;
+                Match m = Regex.Match(d, @"CHAR\s*\((\d+)\)");
+                if (m.Success && int.Parse(m.Groups[1].Value) <= 4000) c.Length = int.Parse(m.Groups[1].Value);
+            }
             else
             {
                 // An expression: typed by what it holds.

@@ -15,6 +15,7 @@ namespace Tordezo.Stubs.SqlServer
         public string Name;
         public ColumnType Type;
         public byte Precision = 18, Scale;
+        public int Length;          // an nvarchar's declared length in characters, 0 for nvarchar(max)
         public bool Identity, Key, Expression, ReadOnly, NotNull;
         public int Table;           // 1-based index in the TABNAME list, 0 for an expression
         public string BaseColumn;   // the table's name for the column when it differs from Name
@@ -95,7 +96,7 @@ namespace Tordezo.Stubs.SqlServer
                     case ColumnType.Float: Byte(0x6D); Byte(8); break;
                     case ColumnType.Decimal: Byte(0x6A); Byte(17); Byte(c.Precision); Byte(c.Scale); break;
                     case ColumnType.DateTime: Byte(0x6F); Byte(8); break;
-                    case ColumnType.NVarChar: Byte(0xE7); UShort(0xFFFF); Bytes(Collation); break;
+                    case ColumnType.NVarChar: Byte(0xE7); UShort(c.Length > 0 ? (ushort)(c.Length * 2) : (ushort)0xFFFF); Bytes(Collation); break;
                     case ColumnType.VarBinary: Byte(0xA5); UShort(0xFFFF); break;
                 }
                 BVarChar(c.Name);
@@ -160,7 +161,15 @@ namespace Tordezo.Stubs.SqlServer
                         if (isNull) Byte(0); else DateTimeValue(SqlFunctions.ToDate(v));
                         break;
                     case ColumnType.NVarChar:
-                        Plp(isNull ? null : Encoding.Unicode.GetBytes(v is byte[] ? Encoding.UTF8.GetString((byte[])v) : ToText(v)));
+                        string text = isNull ? null : v is byte[] ? Encoding.UTF8.GetString((byte[])v) : ToText(v);
+                        if (columns[i].Length == 0) Plp(text == null ? null : Encoding.Unicode.GetBytes(text));
+                        else if (text == null) UShort(0xFFFF);
+                        else
+                        {
+                            byte[] chars = Encoding.Unicode.GetBytes(text.Length > columns[i].Length ? text.Substring(0, columns[i].Length) : text);
+                            UShort((ushort)chars.Length);
+                            Bytes(chars);
+                        }
                         break;
                     case ColumnType.VarBinary:
                         Plp(isNull ? null : v as byte[] ?? Encoding.UTF8.GetBytes(ToText(v)));

@@ -121,7 +121,9 @@ namespace Tordezo.Stubs.SqlServer.Tests
             using (SqlConnection c = _server.Open())
             {
                 NonQuery(c, "INSERT INTO DynaUsersPermissions (UserGUID, SecurableObjectType, PermissionGUID, PermissionValue) VALUES (@1, 2, @2, 1)", "{U1}", "{P1}");
-                var adapter = new SqlDataAdapter(new SqlCommand("SELECT (CAST(ISNULL(UserGUID, '') as varchar(100)) + '|' + CAST(ISNULL(PermissionGUID, '') as varchar(100))) As RowKey, * FROM DynaUsersPermissions WHERE UserGUID = '{U1}'", c));
+                var select = new SqlCommand("SELECT (CAST(ISNULL(UserGUID, '') as varchar(100)) + '|' + CAST(ISNULL(PermissionGUID, '') as varchar(100))) As RowKey, * FROM DynaUsersPermissions WHERE UserGUID = @1", c);
+                select.Parameters.AddWithValue("@1", "{U1}");
+                var adapter = new SqlDataAdapter(select);
                 var table = new DataTable();
                 adapter.Fill(table);
                 Assert.Equal("{U1}|{P1}", table.Rows[0]["RowKey"]);
@@ -139,6 +141,15 @@ namespace Tordezo.Stubs.SqlServer.Tests
 
                 Assert.Equal(false, Scalar(c, "SELECT PermissionValue FROM DynaUsersPermissions WHERE PermissionGUID = @1", "{P1}"));
                 Assert.Equal(2, Scalar(c, "SELECT COUNT(ID) FROM DynaUsersPermissions WHERE UserGUID = @1", "{U1}"));
+
+                // A text primary key is a key too.
+                NonQuery(c, "INSERT INTO DynaParams (ParamName, ParamValue) VALUES ('P', '1')");
+                var parameters = new SqlDataAdapter("SELECT * FROM DynaParams", c);
+                new SqlCommandBuilder(parameters);
+                table = new DataTable();
+                parameters.Fill(table);
+                table.Rows[0]["ParamValue"] = "2";
+                Assert.Equal(1, parameters.Update(table));
             }
         }
 
