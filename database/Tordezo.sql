@@ -116,12 +116,32 @@ CREATE TABLE DynaOutlookActions (
 
 CREATE TABLE EltaTixs (
     Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    GUID NVARCHAR(50) NULL
+    GUID NVARCHAR(50) NULL,
+    Name NVARCHAR(100) NULL,
+    ServerID INT NULL,
+    Interval INT NULL,
+    LastRun DATETIME NULL,
+    NextRun DATETIME NULL
 );
 
 CREATE TABLE EltaTixServers (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
-    Name NVARCHAR(100) NULL
+    Name NVARCHAR(100) NULL,
+    UpdateRequired BIT NULL
+);
+
+CREATE TABLE DynaLogs (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    LogType INT NULL,
+    Description NVARCHAR(255) NULL,
+    Context NVARCHAR(50) NULL,
+    Category NVARCHAR(100) NULL,
+    LinkID INT NULL,
+    LinkTarget NVARCHAR(255) NULL,
+    ResultCode INT NULL,
+    Result NTEXT NULL,
+    StartTime DATETIME NULL,
+    EndTime DATETIME NULL
 );
 
 CREATE TABLE usrPlanifDetail (

@@ -24,6 +24,14 @@ namespace Tordezo.Common.Components
         /// <summary>
         ///  Blocking call, but the UI is delayed.
         /// </summary>
-        BlockingDelayed
+        BlockingDelayed,
+
+        /// <summary>
+        /// The Translator's progress window, its status window and a custom progress UI: shown at
+        /// once, non-blocking.
+        /// </summary>
+        Progressbar,
+        ProgressWithStatus,
+        Normal
     }
 }

@@ -14,7 +14,6 @@ Imports System.ComponentModel
 Imports System.Reflection
 Imports Microsoft.Win32
 Imports System.ServiceProcess
-Imports Tordezo.Core
 Imports Tordezo.Foundation
 
 Public Class AutoManager
@@ -125,7 +124,11 @@ Private components As System.ComponentModel.IContainer
             ' extended by 180000 ms (3 minutes) first. If any step throws, the timer is started
             ' anyway; the service keeps running and WillProcessTask retries the full startup when
             ' a task is due.
-            RequestAdditionalTime(180000)
+            Try
+                RequestAdditionalTime(180000)
+            Catch ex As NotImplementedException
+                ' Mono's ServiceBase, outside a Service Control Manager, cannot extend the window.
+            End Try
             'lets also start our components
             StartProcess(False)
         Catch
@@ -263,7 +266,7 @@ Private components As System.ComponentModel.IContainer
     ''' </summary>
     Private Function StartProcess(Optional ByVal NoStartTimer As Boolean = False) As Boolean
         'See if we can enable automation
-        Application.Edition = Editions.Honeywell
+        Application.Edition = Core.Editions.Honeywell
 
 
         ' Initialize the framework
@@ -377,7 +380,7 @@ Private components As System.ComponentModel.IContainer
         End If
 
         Using RegBaseKey As RegistryKey = _
-            Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\")
+            Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\")
 
             If RegBaseKey Is Nothing Then Return
 
@@ -465,7 +468,7 @@ Private components As System.ComponentModel.IContainer
             End If
 
             Using RegBaseKey As RegistryKey = _
-                Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\EventLog\Tordezo", True)
+                Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\EventLog\Tordezo", True)
 
                 If Not RegBaseKey Is Nothing Then
                     ' A Retention of 0 lets the event log overwrite old entries as needed.
@@ -511,7 +514,7 @@ Private components As System.ComponentModel.IContainer
     Private Sub InitializeServiceAccount()
 
         'See if we can enable automation
-        Application.Edition = Editions.Honeywell
+        Application.Edition = Core.Editions.Honeywell
 
         ' Initialize the framework
         If Not Application.InitFramework() Then Return
@@ -602,7 +605,7 @@ Public Class AutoTaskErrorCallBack
         LastMessage = m_EventLog.Entries(m_EventLog.Entries.Count - 1)
         m_EventLog.WriteEntry(Message, EventLogEntryType.Error)
         Message = Message & System.Environment.NewLine & String.Format(Resources.GetText(471, "Common"), LastMessage.Message)
-        Application.AppObject.LogManager.AddLog(LogManagerTypeEnum.EmailNote, _
+        Application.AppObject.LogManager.AddLog(LogManagerTypeEnum.lmteInformation, _
                                                 "Automation Manager Email Notification", _
                                                 "", _
                                                 "Automation Manager", 0, "", 1, _

@@ -228,10 +228,10 @@ Public Class Config
         End Try
         m_LoginInfo = New CLoginInfo
         Try
-            m_LoginInfo.UserType = CType(lNode.GetAttribute("UserType"), UserTypeEnum)
+            m_LoginInfo.UserType = CType(lNode.GetAttribute("UserType"), RalleRix.UserTypeEnum)
             ' UT_UNDEFINED discards the login entirely: LoginInfo then returns Nothing and the
             ' UserName and Password attributes are skipped.
-            If m_LoginInfo.UserType = UserTypeEnum.UT_UNDEFINED Then m_LoginInfo = Nothing
+            If m_LoginInfo.UserType = RalleRix.UserTypeEnum.utUndefined Then m_LoginInfo = Nothing
         Catch ex As Exception
             RaiseError(ex, Lang.CouldNotRetrieveUserTypeFromConfigFile)
         End Try

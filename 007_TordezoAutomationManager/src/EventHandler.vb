@@ -79,7 +79,7 @@ Public Class EventHandler
         ' The resource text gets the number as {0}, module {1}, procedure {2}, line {3} and
         ' description {4}. The answer is always END_ITERATE.
         m_EventLog.WriteEntry(String.Format(Instances.Resources.GetText(Lang.ErrorOccured, Lang.Project), ErrorNumber, [Module], Procedure, ErrorLine, ErrorDescription), EventLogEntryType.Error)
-        Return ErrorActionEnum.END_ITERATE
+        Return ErrorActionEnum.eaaAbort
     End Function
 
     ''<summary>Handles messages, taking the designated action.</summary>
@@ -161,7 +161,7 @@ Public Class EventHandler
     Private Sub NotifyManager(ByVal Message As String)
         ' The action log entry is written before the send, so it exists even if SendEmail
         ' throws.
-        Instances.Application.AppObject.LogManager.AddLog(LogManagerTypeEnum.LOG_ActionLogEntry, "Automation Manager Email Notification", "", "Automation Manager", 0, "", 0, Message)
+        Instances.Application.AppObject.LogManager.AddLog(LogManagerTypeEnum.lmteInformation, "Automation Manager Email Notification", "", "Automation Manager", 0, "", 0, Message)
         Instances.Application.Utils.SendEmail(m_EmailFromAddress, m_EmailAddress, Instances.Resources.GetText(Lang.AutomationManagerErrorReporting, Lang.Project), Message, String.Empty, String.Empty, False, True)
     End Sub
 

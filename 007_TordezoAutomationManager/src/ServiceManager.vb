@@ -252,7 +252,7 @@ Public NotInheritable Class ServiceManager
   End Function
 
   Private Shared Function GetAutomationManagerServiceState(ByVal ServiceID As String) As AutomationManagerServiceState
-    Using TordezoSoftware As RegistryKey = Registry.LocalMachine.OpenSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
+    Using TordezoSoftware As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
       If TordezoSoftware Is Nothing Then
         Return AutomationManagerServiceState.None
       End If
@@ -304,7 +304,7 @@ Public NotInheritable Class ServiceManager
   End Function
 
   Private Shared Function GetInstalledServiceIDFromRegistry() As String()
-    Using AutomationManagerKey As RegistryKey = Registry.LocalMachine.OpenSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
+    Using AutomationManagerKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
       If AutomationManagerKey Is Nothing Then
         ' When the key is absent this returns an empty array, never Nothing.
         Dim Result As New List(Of String)()
@@ -317,7 +317,7 @@ Public NotInheritable Class ServiceManager
 
   Private Shared Function GetServiceFileNameFromRegistry(ByVal ServiceID As String) As String
     Dim ServiceDisplayName As String = ServiceIDToServiceName(ServiceID)
-    Using ServiceKey As RegistryKey = Registry.LocalMachine.OpenSubKey(SERVICES_REGISTRY_KEY & "\" & ServiceDisplayName)
+    Using ServiceKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(SERVICES_REGISTRY_KEY & "\" & ServiceDisplayName)
       If ServiceKey Is Nothing Then
         Return Nothing
       End If
@@ -365,7 +365,7 @@ Public NotInheritable Class ServiceManager
 
   Private Shared Sub SetAutomationManagerServiceState(ByVal ServiceID As String, ByVal AutomationManagerServiceState As AutomationManagerServiceState)
     ' CreateSubKey also creates the parent key when it is missing.
-    Using TordezoSoftware As RegistryKey = Registry.LocalMachine.CreateSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
+    Using TordezoSoftware As RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(AUTOMATION_MANAGER_REGISTRY_KEY)
       If TordezoSoftware Is Nothing Then
         Return
       End If

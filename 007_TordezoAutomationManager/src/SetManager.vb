@@ -57,6 +57,15 @@ Friend Class SetManager
     End Set
   End Property
 
+  ''' <summary>
+  ''' The connection of the framework's database, the one GetServerID queries.
+  ''' </summary>
+  Public ReadOnly Property Connection() As CConnection
+    Get
+      Return Tordezo.Foundation.Instances.Application.Database.DatabaseObject.Connection
+    End Get
+  End Property
+
 
   ''' <summary>
   ''' ProcessTasks enumerates m_AutoTasks, so this must return True before the timer starts. It
@@ -123,7 +132,7 @@ Friend Class SetManager
     ' Single quotes in the machine name are doubled to keep the SQL literal intact.
     SQL = "SELECT ID FROM EltaTixServers WHERE Name = '" & Replace(System.Environment.MachineName, "'", "''") & "'"
 
-    RS = Tordezo.Foundation.Instances.Application.Database.DatabaseObject.Connection.OpenRS(SQL, OpenModeEnum.adOpenForwardOnly)
+    RS = Tordezo.Foundation.Instances.Application.Database.DatabaseObject.Connection.OpenRS(SQL, OpenModeEnum.omForwardOnly)
 
     Try
       If RS.BOF Or RS.EOF Then
@@ -134,7 +143,7 @@ Friend Class SetManager
       ServerID = CInt(RS.Fields("ID").Value)
 
     Finally
-      If RS.State = DatasetStateEnum.adStateOpen Then
+      If RS.State = DatasetStateEnum.dsStateOpen Then
         RS.CloseRecordset()
       End If
 
@@ -158,7 +167,7 @@ Friend Class SetManager
 
   Private Sub ProcessTasks(ByVal state As Object)
     Dim ItemsToProcess As Integer
-    Dim Utils As CUtils
+    Dim Utils As GarreZo.CUtils
     Dim Cancel As Boolean
 
     ' An overlapping timer callback returns at once instead of waiting.
@@ -174,7 +183,7 @@ Friend Class SetManager
 
       ItemsToProcess = GetServerID()
 
-      Utils = New CUtilsClass()
+      Utils = New GarreZo.CUtilsClass()
       If Utils.IsServerUpdateRequired(ItemsToProcess) Then
         RaiseEvent ServerUpdateRequired(ItemsToProcess, Cancel)
         ' The flag is cleared even when a handler cancels the update.

@@ -81,7 +81,7 @@ namespace Tordezo.AdminTool
 						Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(_strParams[0]);
 					}
 					Reg.SaveCustomSetting(
-						DynaRegistry.RegistryRootEnum.REGISTRY_HKLM, 
+						DynaRegistry.RegistryRootEnum.eLOCAL_MACHINE, 
 						_strParams[0],
 						_strParams[1],
 						_strParams[2]);
@@ -89,7 +89,7 @@ namespace Tordezo.AdminTool
 					// The value of parameter two is written again under the name given as
 					// parameter three.
 					Reg.SaveCustomSetting(
-						DynaRegistry.RegistryRootEnum.REGISTRY_HKLM, 
+						DynaRegistry.RegistryRootEnum.eLOCAL_MACHINE, 
 						_strParams[0],
 						_strParams[3],
 						_strParams[2]);
@@ -97,7 +97,7 @@ namespace Tordezo.AdminTool
 					// Parameter five must parse as a 32-bit integer; otherwise Convert throws and
 					// the action reports minus one.
 					Reg.SaveCustomDWordSetting(
-						DynaRegistry.RegistryRootEnum.REGISTRY_HKLM, 
+						DynaRegistry.RegistryRootEnum.eLOCAL_MACHINE, 
 						_strParams[0],
 						_strParams[4],
 						Convert.ToInt32(_strParams[5]));
@@ -107,7 +107,7 @@ namespace Tordezo.AdminTool
 				#region UnregisterOfficeAddin
 				else if (_strAction == "UnregisterOfficeAddin")
 				{
-					Reg.DeleteCustomSetting(DynaRegistry.RegistryRootEnum.REGISTRY_HKLM, _strParams[0] , "");
+					Reg.DeleteCustomSetting(DynaRegistry.RegistryRootEnum.eLOCAL_MACHINE, _strParams[0] , "");
 					nRetVal = 1;
 				}
 				#endregion

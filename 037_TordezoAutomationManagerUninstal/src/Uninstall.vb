@@ -8,7 +8,7 @@ Public NotInheritable Class Uninstall
             ServiceManager.UninstallAllServices()
         Else
             ' Only the first argument counts; later ones are ignored.
-            ServiceManager.UninstallService(args(0), AutomationManagerServiceUninstallMode.All)
+            ServiceManager.UninstallService(args(0), AutomationManagerServiceUninstallMode.Permanent)
         End If
     End Sub
 End Class

@@ -12,6 +12,15 @@ Namespace Core
             MyBase.New(Application.GetInstance().AppObject.Database)
         End Sub
 
+        ''' <summary>A database object over another application object's database (a refresh thread's own).</summary>
+        Protected Sub New(ByVal databaseObject As RalleRix.CDatabase)
+            MyBase.New(databaseObject)
+        End Sub
+
+        Public Shared Function GetInstance(ByVal databaseObject As RalleRix.CDatabase) As Database
+            Return New Database(databaseObject)
+        End Function
+
         Public Shared Function GetInstance() As Database
             If _instance Is Nothing Then
                 _instance = New Database()
@@ -21,7 +30,7 @@ Namespace Core
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             MyBase.Dispose(disposing)
-            _instance = Nothing
+            If _instance Is Me Then _instance = Nothing
         End Sub
 
     End Class

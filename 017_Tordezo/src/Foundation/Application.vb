@@ -44,6 +44,19 @@ Public Class Application
         End Set
     End Property
 
+    ''' <summary>
+    ''' The handler of the framework's errors and messages, for a program without a window.
+    ''' </summary>
+    <CLSCompliant(False)> _
+    Public Shared Property EventHandler() As IEventHandler
+        Get
+            Return _appObject.Application.get_EventHandler()
+        End Get
+        Set(ByVal Value As IEventHandler)
+            _appObject.Application.set_EventHandler(Value)
+        End Set
+    End Property
+
     Public Shared Property Edition() As Editions
         Get
             ' The host value is cast to the local Editions enum, so both must use the same

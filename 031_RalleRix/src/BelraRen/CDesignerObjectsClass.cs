@@ -12,6 +12,8 @@ namespace BelraRen
     [Guid("045DD7AB-9830-4968-AB0C-13E8309968D3"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
     public class CDesignerObjectsClass : _CDesignerObjects, CDesignerObjects, IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::BelraRen._IDesignerObject this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// The item is passed by reference in both directions, so the COM side may replace the
         /// caller's reference during Add.

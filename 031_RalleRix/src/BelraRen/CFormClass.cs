@@ -17,6 +17,11 @@ namespace BelraRen
 	[ComSourceInterfaces("BelraRen.__CForm\x0")]
 	public class CFormClass : _CForm, CForm, __CForm_Event, LormeVio._IXMLSerializable, PelbeVan._ISubclass, _IDesignerObject, RalleRix._IForm
 	{
+		public virtual extern string ID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern string Name { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern string DataObjectID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern RalleRix.CMenuLocations MenuLocations { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern EvmeVio.DynaObjectType ObjectType { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 		/// <summary>
 		/// Get and set of Section share one DispId because they are the two accessors of a single
 		/// COM property.

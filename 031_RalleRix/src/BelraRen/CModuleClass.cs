@@ -11,6 +11,8 @@ namespace BelraRen
 	[ClassInterface(ClassInterfaceType.None), Guid("33E1D0F5-B27F-4481-BE95-4AEDAE17B0E9"), ComImport, TypeLibType(2)]
 	public class CModuleClass : _CModule, CModule, RalleRix._IModule, LormeVio._IXMLSerializable
 	{
+		public virtual extern bool Hidden { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern global::RalleRix.CMenuLocations MenuLocations { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 		/// <summary>
 		/// Document is in/out, so the callee can hand back the parsed XML document.
 		/// </summary>
@@ -23,5 +25,9 @@ namespace BelraRen
 		public virtual extern MSXML2.IXMLDOMElement XMLSerialize([MarshalAs(UnmanagedType.Interface), Out, In] ref MSXML2.IXMLDOMElement Element);
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void XMLDeserialize([Out, MarshalAs(UnmanagedType.Interface), In] ref MSXML2.IXMLDOMElement Element);
+        public virtual extern string ID { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string Name { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern EvmeVio.DynaObjectType ObjectType { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string DataObjectKey { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 	}
 }

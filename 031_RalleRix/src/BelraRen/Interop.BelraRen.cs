@@ -862,5 +862,6 @@ namespace BelraRen {
         public virtual extern bool Execute(
             [In, Out, MarshalAs(UnmanagedType.Interface)] 
             ref LormeVio.IProgress Progress);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

@@ -147,6 +147,11 @@ namespace BelraRen {
 
     [ComImport, Guid("5A767234-2F42-4685-A96E-CE1A57E601B4"), TypeLibType(0x10D0)]
     public interface _IDesignerObject {
+        string ID { get; }
+        string Name { get; }
+        string DataObjectID { get; }
+        RalleRix.CMenuLocations MenuLocations { get; }
+        EvmeVio.DynaObjectType ObjectType { get; }
         [DispId(0x6003001D), MethodImpl(MethodImplOptions.InternalCall)]
         bool IsCustomized();
         [DispId(0x6003001E), MethodImpl(MethodImplOptions.InternalCall)]

@@ -531,6 +531,11 @@ namespace BelraRen
 	[GuidAttribute("3252B63C-83F8-4D83-8309-D12ACB4E09B2")]
 	public class IDesignerObjectClass : _IDesignerObject, IDesignerObject 
 	{
+		public virtual extern string ID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern string Name { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern string DataObjectID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern RalleRix.CMenuLocations MenuLocations { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+		public virtual extern EvmeVio.DynaObjectType ObjectType { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 		/// <summary>
 		/// DispIds here start at 1610809373, and the lower numbers belong to members declared on
 		/// the interfaces. Do not reuse them.

@@ -15,6 +15,8 @@ namespace BelraRen
     [ComImport]
     public interface _CDesignerObjects : IEnumerable
     {
+        int Count { get; }
+        global::BelraRen._IDesignerObject this[object Index] { get; }
         
         
         /// <summary>

@@ -18,8 +18,12 @@ namespace DynaRegistry
         string GetSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string Section, [In, MarshalAs(UnmanagedType.BStr)] string Key, [In, MarshalAs(UnmanagedType.BStr)] string Default = "", [In] bool CreateIfMissing = false);
         void SaveSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string Section, [In, MarshalAs(UnmanagedType.BStr)] string Key, [In, MarshalAs(UnmanagedType.BStr)] string Setting);
         void DeleteSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string Section, [In, MarshalAs(UnmanagedType.BStr)] string Key = "");
+        void SaveCustomSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string KeyPath, [In, MarshalAs(UnmanagedType.BStr)] string Key, [In, MarshalAs(UnmanagedType.BStr)] string Setting);
+        void SaveCustomDWordSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string KeyPath, [In, MarshalAs(UnmanagedType.BStr)] string Key, [In] int Setting);
+        void DeleteCustomSetting([In] RegistryRootEnum Root, [In, MarshalAs(UnmanagedType.BStr)] string KeyPath, [In, MarshalAs(UnmanagedType.BStr)] string Key = "");
     }
 
+    [CoClass(typeof(Tordezo.Stubs.Framework.CRegistryClass))]
     [Guid("7E79A285-BA7F-427C-B256-D6988195E0C9")]
     [ComImport]
     public interface CRegistry : _CRegistry

@@ -11,6 +11,7 @@ namespace EvmeVio
     {
         string PERMISSION_VIEW { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string PERMISSION_EDIT { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        int PERMISSION_ADD { get; }
     }
 
     [CoClass(typeof(CGlobalClass))]

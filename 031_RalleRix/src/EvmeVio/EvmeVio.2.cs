@@ -36,6 +36,8 @@ namespace EvmeVio
 		[DispId(0x6002000C)]
 		[return: MarshalAs(UnmanagedType.BStr)]
 		string GetFieldsString();
+	    string Fields { get; }
+	    bool Unique { get; }
 	}
 
 	[Guid("009D9DBC-D87A-4D81-B5F2-D1AEF9AFD0B2")]
@@ -85,6 +87,13 @@ namespace EvmeVio
 		[DispId(0x60020007)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		void Sort([In] MembersSortKey SortKey);
+		/// <summary>
+		/// Index is a VARIANT: the member's position or its name.
+		/// </summary>
+		[DispId(0)]
+		IMember this[[In, MarshalAs(UnmanagedType.Struct)] object Index] { [return: MarshalAs(UnmanagedType.Interface)] get; }
+	    global::EvmeVio.ISection Section { get; }
+	    global::EvmeVio.IMember MemberFromSourceField(string SourceField);
 	}
 
 	[Guid("9D8824A9-76F3-4D57-97B0-DEC7D4696DA3")]
@@ -105,6 +114,26 @@ namespace EvmeVio
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(0x60020027)]
 		void Refresh([In, Optional, DefaultParameterValue(false)] bool CurrentOnly);
+		string Name { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		DataTypeEnum DataType { get; }
+		MemberTypeEnum MemberType { get; }
+		IValue Value { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		string SourceField { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string DataSource { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		bool AllowView { get; }
+		[return: MarshalAs(UnmanagedType.Interface)]
+		ISection SubSection([In, Optional, DefaultParameterValue(true)] bool AutoLoad);
+		string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		string FullName { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		ISection Section { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		bool Required { get; }
+		bool Hidden { get; }
+		bool IsRTF { get; }
+		int MaxLen { get; }
+		string OutputFormat { [return: MarshalAs(UnmanagedType.BStr)] get; }
+	    bool AllowEdit { get; }
+	    bool HasDefault { get; set; }
+	    object DefaultValue { get; set; }
 	}
 
 	[Guid("224FCC5D-1DB3-44F0-8210-CAA08EE69073")]
@@ -144,6 +173,17 @@ namespace EvmeVio
 		[DispId(0x60020014)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		bool IsCustomized();
+		string Name { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		SectionArea Area { get; }
+		IDataSet DataSet { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		IMembers Members { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		IPermissions Permissions { [return: MarshalAs(UnmanagedType.Interface)] get; }
+		string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		IMember RelationMember { [return: MarshalAs(UnmanagedType.Interface)] get; }
+	    global::EvmeVio.ISections Details { get; }
+	    global::EvmeVio.IIndexes Indexes { get; }
+	    global::EvmeVio.ISection Parent { get; }
+	    global::EvmeVio.ISection SubSection(bool Open = false);
 	}
 
 	[Guid("4FB18FB7-CFE8-4CAE-B874-37E7CA443051")]

@@ -152,6 +152,11 @@ namespace EvmeVio
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60090020)]
         public virtual extern bool ResolveConflicts([In, Out, Optional, MarshalAs(UnmanagedType.Interface)] ref CConflicts Conflicts);
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern bool EOF { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::EvmeVio.ISection Section { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern int Position { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
+        public virtual extern global::LormeVio.CProperties Properties { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
     [ComImport, Guid("3F6E8716-CBDC-4679-8844-75A938CBB8DC"), ClassInterface(ClassInterfaceType.None)]
     public class IDataSetEventsListenerClass : _IDataSetEventsListener, IDataSetEventsListener

@@ -27,5 +27,8 @@ namespace EvmeVio
         /// Virtual Field.
         /// </summary>
         mtVirtualField = 5,
+        DynaEnum = 6,
+        mDynamicMember = 7,
+        mExtMember = 8,
     }
 }

@@ -22,5 +22,6 @@ namespace EvmeVio
         /// Validation Order.
         /// </summary>
         mskValidationOrder = 3,
+        mskDataDictionaryOrder = 4,
     }
 }

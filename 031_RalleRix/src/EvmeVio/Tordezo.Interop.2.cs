@@ -37,6 +37,7 @@ namespace EvmeVio
         
         [DispId(0x60020005), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         bool ValidateXMLContents([In, MarshalAs(UnmanagedType.Interface)] MSXML2.IXMLDOMElement Element);
+        IAddon Addon { get; set; }
     }
     
     [ComImport(), Guid("66277B3E-33C9-4E38-8E37-7D4E50850797"), DefaultMember("Item"), TypeLibType(4304)]
@@ -198,7 +199,7 @@ namespace EvmeVio
         /// </summary>
         [DispId(0x60020017), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         bool OpenObject(
-            [In] OpenModeEnum OpenMode, 
+            [In, Optional] OpenModeEnum OpenMode, 
             [In, Optional, DefaultParameterValue(""), MarshalAs(UnmanagedType.BStr)] string Criterias, 
             [In, Optional, DefaultParameterValue(0)] int ParentID, 
             [In, Optional, DefaultParameterValue(""), MarshalAs(UnmanagedType.BStr)] string CustomSelect, 
@@ -251,6 +252,14 @@ namespace EvmeVio
         /// </summary>
         [DispId(0x60020020), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         bool ResolveConflicts([In, Out, Optional, MarshalAs(UnmanagedType.Interface)] ref CConflicts Conflicts);
+        
+        bool EOF { get; }
+        
+        int Count { get; }
+        
+        ISection Section { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        int Position { get; set; }
+        global::LormeVio.CProperties Properties { get; }
     }
     
     [ComImport(), Guid("1476A9F3-B6A6-4AFD-BB91-0E2D920ABFD7"), TypeLibType(4304)]

@@ -48,5 +48,13 @@ namespace EvmeVio {
         [global::System.Runtime.InteropServices.DispIdAttribute(1610809355)]
         [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.VariantBool)]
         bool UpdateToCurrentVersion();
+        AddonKind Kind { get; set; }
+        bool IsActive { get; set; }
+        int Priority { get; set; }
+        IAddonId Identification { get; }
+        IAddonDeveloper Developer { get; }
+        IAddonLicensing Licensing { get; }
+        IAddonLoader Loader { get; }
+        bool UpdateDatabase();
     }
 }

@@ -14,5 +14,19 @@ namespace EvmeVio {
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [global::System.Runtime.InteropServices.DispIdAttribute(1610809361)]
         void IncrementRevision();
+        string ID { get; set; }
+        string Name { get; set; }
+        string Version { get; set; }
+        string PrivateKey { get; set; }
+        string EncryptedId { get; }
+        string EncryptedPrivateKey { get; }
+        string Category { get; set; }
+        string Summary { get; set; }
+        string Details { get; set; }
+        VBA.Collection Languages { get; set; }
+        string FrameworkVersion { get; set; }
+        string FrameworkMinVersion { get; set; }
+        string FrameworkMaxVersion { get; set; }
+        string NewGuid();
     }
 }

@@ -39,5 +39,7 @@ namespace EvmeVio {
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [global::System.Runtime.InteropServices.DispIdAttribute(1610809349)]
         int RetrieveDaysLeft();
+        IAddon Addon { get; set; }
+        LicenseType RequiresLicense { get; set; }
     }
 }

@@ -17,6 +17,7 @@ namespace GarreZo
       [return: MarshalAs(UnmanagedType.Interface)]
       [DispId(0x6003000a)]
       public virtual extern CRecurrenceManager GetClone();
+      public virtual extern System.DateTime NextRun { get; }
       [return: MarshalAs(UnmanagedType.Interface)]
       public virtual extern MSXML2.IXMLDOMElement XMLSerialize([MarshalAs(UnmanagedType.Interface)] [In, Out] ref MSXML2.IXMLDOMElement Element);
       public virtual extern void XMLDeserialize([MarshalAs(UnmanagedType.Interface)] [In, Out] ref MSXML2.IXMLDOMElement Element);

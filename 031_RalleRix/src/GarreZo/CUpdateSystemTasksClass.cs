@@ -9,5 +9,6 @@ namespace GarreZo
    public class CUpdateSystemTasksClass : _CUpdateSystemTasks, CUpdateSystemTasks, LormeVio._ISyncAction
    {
       public virtual extern bool Execute([MarshalAs(UnmanagedType.Interface)] [In, Out] ref LormeVio.IProgress Progress);
+       [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
    }
 }

@@ -56,5 +56,10 @@ namespace GarreZo
       VBA.Collection GetServerList();
       [DispId(0x60030042)]
       bool Delete();
+      /// <summary>
+      /// The task's name as shown in logs, its tags replaced.
+      /// </summary>
+      string ParsedName { [return: MarshalAs(UnmanagedType.BStr)] get; }
+      CRecurrenceManager RecurrenceManager { [return: MarshalAs(UnmanagedType.Interface)] get; }
    }
 }

@@ -17,6 +17,7 @@ namespace GarreZo
       [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(-4)]
       [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
       new IEnumerator GetEnumerator();
+      int Count { get; }
       [DispId(0x60030003)]
       void Add([MarshalAs(UnmanagedType.Interface), In] CAutoTask Item);
       /// <summary>

@@ -24,5 +24,10 @@ namespace GarreZo
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		CRecurrenceManager GetClone();
+
+		/// <summary>
+		/// When the task runs next; CalculateNextRun moves it on.
+		/// </summary>
+		System.DateTime NextRun { get; }
 	}
 }

@@ -22,5 +22,6 @@ namespace LormeVio
         public virtual extern object GetSystemLocaleInfo([In] LocaleInfoTypeEnum LocaleInfoType);
         [DispId(0x60030002), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)][return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetUserLocaleInfo([In] LocaleInfoTypeEnum LocaleInfoType);
+        public virtual extern int UserDefaultLCID { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
     }
 }

@@ -1368,5 +1368,6 @@ namespace LormeVio {
         /// <param name="Value">Compressed string</param>
         /// <returns>A new string uncompressed from the source</returns>
         public extern virtual string UncompressBase64ToString([In, Out, MarshalAs(UnmanagedType.BStr)] ref string Value);
+        public virtual extern global::LormeVio.IProgress ProgressObject { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }

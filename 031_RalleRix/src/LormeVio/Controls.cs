@@ -44,14 +44,17 @@ namespace LormeVio
         BaseCultureEnum GetBaseCulture();
         int ID { get; }
         string Key { get; }
-        string Name { get; }
-        string DisplayName { get; }
-        string EnglishName { get; }
-        int Lcid { get; }
-        string LCIDHex { get; }
-        string ParentCulture { get; }
-        string FallbackCulture { get; }
-        string AddonId { get; }
+        string Name { get; set; }
+        string DisplayName { get; set; }
+        string EnglishName { get; set; }
+        int Lcid { get; set; }
+        string LCIDHex { get; set; }
+        string ParentCulture { get; set; }
+        string FallbackCulture { get; set; }
+        string AddonId { get; set; }
+        string Version { get; set; }
+        int OEMCodePage { get; set; }
+        string AddonLicenseType { get; set; }
     }
 
     [Guid("CBAD930B-A13D-48E1-8C0B-8E2098EB9B9C")]
@@ -67,6 +70,9 @@ namespace LormeVio
         bool Display([In, Out, MarshalAs(UnmanagedType.Interface)] ref ISyncAction Action, [In] bool Modal = true);
         [DispId(1610809348)]
         void Unload();
+        int Value { get; set; }
+        string Status { get; set; }
+        string Caption { get; set; }
     }
 
     [Guid("BA052D89-4BA5-4DDA-ADF4-39226544E8DA")]
@@ -92,6 +98,7 @@ namespace LormeVio
         [DispId(1610809344)]
         [return: MarshalAs(UnmanagedType.VariantBool)]
         bool Execute([In, Out, MarshalAs(UnmanagedType.Interface)] ref IProgress Progress);
+        void OnSynchronize(bool showQuestion);
     }
 
     [Guid("8F4F6D9A-C322-4368-A9D0-8EDCB28A402E"), ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]

@@ -20,5 +20,6 @@ namespace LormeVio {
     [MethodImpl(MethodImplOptions.InternalCall)]
     [DispId(1610809344)]
     public virtual extern Boolean Execute([In] [Out] [MarshalAs(UnmanagedType.Interface)] ref IProgress Progress);
+      [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
   }
 }

@@ -375,6 +375,7 @@ namespace RalleRix
   [Guid("980415DF-70ED-492E-BCC2-F8B46AE0351A")]
   public enum UserTypeEnum
   {
+    utUndefined = -1,
     utNTUser = 0,
     utNTGroup = 1,
     utTordezo = 2,

@@ -22,5 +22,7 @@ namespace LormeVio
       [MethodImpl(MethodImplOptions.InternalCall)]
       [return: MarshalAs(UnmanagedType.Struct)]
       object GetSpecificLocaleInfo([In] int LocaleID, [In] LocaleInfoTypeEnum LocaleInfoType);
+      
+      int UserDefaultLCID { get; }
    }
 }

@@ -387,5 +387,6 @@ namespace LormeVio
         string CompressStringToBase64(ref string Value);
         [DispId(1610809539)]
         string UncompressBase64ToString(ref string Value);
+        global::LormeVio.IProgress ProgressObject { get; }
     }
 }

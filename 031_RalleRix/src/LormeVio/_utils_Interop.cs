@@ -202,6 +202,25 @@ namespace LormeVio
     [System.Runtime.InteropServices.ClassInterface((short)0)]
     public class CSecurityClass : _CSecurity, CSecurity
     {
+        public virtual extern bool AllowFieldLevelSecurity { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool ImportPermissionsFromFile(string FileName);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool ExportPermissions(string FileName, ref string[] Users, ref string[] Roles);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern string GetPermissionDescription(string PermissionGUID);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern string GetPermissionCategory(string PermissionGUID);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern VBA.Collection GetSystemLevelPermissionsList(bool AvailableOnly);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern VBA.Collection GetSectionPermissionGuidList(EvmeVio.ISection Section);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern VBA.Collection GetMemberPermissionGuidList(EvmeVio.IMember Member);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern VBA.Collection GetDesignerObjectPermissionGuidListByString(string DesignerObjectID);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern RalleRix.CUsers ShowWindowsObjects(int hWnd, bool MultiSelect);
         /// <summary>
         /// The result is an int, not a bool, so callers must compare it against the library's own
         /// values.
@@ -224,6 +243,19 @@ namespace LormeVio
         public virtual extern bool CheckSystemAccess(string PermissionGUID, string UserGUID = "");
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void SetSystemAccess(string PermissionGUID, bool Value, string UserGUID);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool CheckDashboardLayoutAccessByID(string LayoutID, string PermissionGUID, string UserGUID = "");
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern void SetDashboardLayoutPermissionsFromDashboardLayout(string SourceLayoutID, string TargetLayoutID, bool ReplaceExisting = true);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern void RemoveDashboardLayoutPermissionsByID(string LayoutID, string UserGUID = "", bool AllUsers = true);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern bool ShowDashboardLayoutPermissions(string Title, string LayoutID, string UserGUID, object PermissionItems);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern VBA.Collection GetPermissionItems(string ViewPermissionGUID, string EditPermissionGUID);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern string GetDisplayNameFromUserName(string UserName);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern bool CheckSectionAccess(global::EvmeVio.ISection Section, int Permission, string FieldName);
     }
 
     [System.Runtime.InteropServices.ComImport()]

@@ -80,6 +80,10 @@ namespace VelviDex
     {
         [DispId(0x60020005)]
         void SetInfo([In][Out][MarshalAs(UnmanagedType.Interface)] ref EvmeVio.IMember Member);
+        string DataField { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        object DataSource { [return: MarshalAs(UnmanagedType.Struct)] get; [param: In, MarshalAs(UnmanagedType.Struct)] set; }
+        object DataValue { [return: MarshalAs(UnmanagedType.Struct)] get; [param: In, MarshalAs(UnmanagedType.Struct)] set; }
+        EvmeVio.DataTypeEnum SupportedDataTypes { get; }
     }
 
     [ComImport]
@@ -121,6 +125,8 @@ namespace VelviDex
     {
         [DispId(0x60020001)]
         void MuteCustomEvent([In][MarshalAs(UnmanagedType.BStr)] string EventName, [In] bool State);
+        CControlEvents Events1 { [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        IEventListener EventListener { [param: In, MarshalAs(UnmanagedType.Interface)] set; }
     }
 
     [ComImport]
@@ -223,6 +229,10 @@ namespace VelviDex
     {
         [DispId(0x60020005)]
         public virtual extern void SetInfo([In][Out][MarshalAs(UnmanagedType.Interface)] ref EvmeVio.IMember Member);
+        public virtual extern string DataField { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        public virtual extern object DataSource { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        public virtual extern object DataValue { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        public virtual extern EvmeVio.DataTypeEnum SupportedDataTypes { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; }
     }
 
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
@@ -253,6 +263,8 @@ namespace VelviDex
     {
         [DispId(0x60020001)]
         public virtual extern void MuteCustomEvent([In][MarshalAs(UnmanagedType.BStr)] string EventName, [In] bool State);
+        public virtual extern CControlEvents Events1 { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        public virtual extern IEventListener EventListener { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
     }
 
     [Guid("D6F46FCE-B583-4DB6-970C-7C7D194C0835")]

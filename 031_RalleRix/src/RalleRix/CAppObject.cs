@@ -9,7 +9,7 @@ namespace RalleRix
     [ComImport]
     public interface _CAppObject
     {
-        CApplication Application { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CApplication Application { [return: MarshalAs(UnmanagedType.Interface)] get; [param: MarshalAs(UnmanagedType.Interface)] set; }
     }
 
     [CoClass(typeof(CAppObjectClass))]

@@ -8,5 +8,9 @@ namespace RalleRix
     [Guid("778B65D9-DCE8-5747-B865-B5BE92C2AA9D")]
     public interface CCulturesHelper
     {
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string GetCultureAddonId([In, MarshalAs(UnmanagedType.BStr)] string Lcid);
+        [return: MarshalAs(UnmanagedType.Interface)]
+        MSXML2.IXMLDOMNodeList GetCulturesList();
     }
 }

@@ -85,6 +85,8 @@ namespace RalleRix {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809358)]
         public virtual extern bool IsDashboardLicensed();
+
+        public virtual extern DashboardEditionEnum DashboardEdition { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809362)]

@@ -57,5 +57,9 @@ namespace RalleRix {
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Sort([In()] EvmeVio.MembersSortKey SortKey);
+        [System.Runtime.InteropServices.DispId(0)]
+        public virtual extern global::EvmeVio.IMember this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::EvmeVio.ISection Section { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern global::EvmeVio.IMember MemberFromSourceField(string SourceField);
     }
 }

@@ -12,6 +12,7 @@ namespace RalleRix {
     [Guid("E317DC32-A269-415E-AF59-021F7BBAD991")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CMenuLocationClass : _CMenuLocation, CMenuLocation, LormeVio._IXMLSerializable {
+        public virtual extern string Location { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809350)]

@@ -13,6 +13,7 @@ namespace RalleRix {
     [Guid("FC858413-4CF7-4C26-8712-1F4DD596E6A6")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CMenuLocationsClass : _CMenuLocations, CMenuLocations, LormeVio._IXMLSerializable, System.Collections.IEnumerable {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809348)]

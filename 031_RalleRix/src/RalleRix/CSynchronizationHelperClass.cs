@@ -301,5 +301,6 @@ namespace RalleRix {
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool Execute([In()] [Out()] [MarshalAs(UnmanagedType.Interface)] ref LormeVio.IProgress Progress);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

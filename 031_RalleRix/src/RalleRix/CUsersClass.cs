@@ -12,6 +12,8 @@ namespace RalleRix
     [Guid("303D1435-CD2A-485B-9ADF-3F499E2180B9"), TypeLibType((short) 2), ComImport, ClassInterface((short) 0)]
     public class CUsersClass : _CUsers, CUsers, IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::RalleRix.CUser this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030003)]
         public virtual extern void DisplayConnections();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030004)]

@@ -34,11 +34,15 @@ namespace RalleRix
         string DisplayName { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string Email { [return: MarshalAs(UnmanagedType.BStr)] get; }
         UserTypeEnum UserType { get; }
+        bool PowerUser { get; }
+        string HashedPasswordStr { [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 
     [ComImport, Guid("6618EC73-3A84-40F2-9C95-1B336036F456"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     public interface _CUsers : IEnumerable
     {
+        int Count { get; }
+        global::RalleRix.CUser this[object Index] { get; }
         [DispId(0x60030005), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void AddIndex([In, MarshalAs(UnmanagedType.Interface)] CUser User, [In] int Index);
 

@@ -11,5 +11,12 @@ namespace RalleRix
     {
         string Name { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
         string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        SupportedObjectsEnum SupportedObjects { get; }
+    }
+
+    [Flags]
+    public enum SupportedObjectsEnum
+    {
+        SuppordedObjectSection = 1,
     }
 }

@@ -11,6 +11,8 @@ namespace RalleRix
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class IModuleClass : _IModule, IModule
     {
+        public virtual extern bool Hidden { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::RalleRix.CMenuLocations MenuLocations { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Document is in/out and optional, so the callee may fill it in or replace it;
         /// OpenModeParams is optional.
@@ -35,5 +37,9 @@ namespace RalleRix
             [In, MarshalAs(UnmanagedType.Interface), Optional] EvmeVio.ISection Section,
             [In, MarshalAs(UnmanagedType.Interface), Optional] LormeVio.CProperties Properties
         );
+        public virtual extern string ID { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string Name { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern EvmeVio.DynaObjectType ObjectType { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string DataObjectKey { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -19,11 +19,15 @@ namespace RalleRix
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030002)] [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern CDataObject GetDataObject();
+        public virtual extern string ID { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string Description { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 
     [ComImport, Guid("0756F344-B4C9-48DE-B57D-CE5BAB442A79"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CDataObjectsClass : _CDataObjects, CDataObjects, IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::RalleRix.CDataObject this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030003)]
         public virtual extern void Add([In, MarshalAs(UnmanagedType.Interface)] CDataObject DataObject);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030005)]

@@ -13,6 +13,7 @@ namespace RalleRix
     [System.Runtime.InteropServices.ComImportAttribute()]
     public interface _CMenuLocation
     {
+        string Location { get; }
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809350)]
@@ -45,6 +46,7 @@ namespace RalleRix
     [System.Runtime.InteropServices.ComImportAttribute()]
     public interface _CMenuLocations : System.Collections.IEnumerable
     {
+        int Count { get; }
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(1610809348)]

@@ -70,6 +70,8 @@ namespace RalleRix {
     [TypeLibType(((short)4304))]
     [ComImport()]
     public interface _CQuery {
+        string Query { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
         /// <summary>
         /// ResetQueryInfo defaults to false.
         /// </summary>
@@ -179,6 +181,8 @@ namespace RalleRix {
         [DispId(1610809351)]
         [return: MarshalAs(UnmanagedType.Interface)]
         CCulturesHelper LoadStockCulturesHelper();
+
+        CCulturesHelper InstalledCulturesHelper { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>

@@ -99,6 +99,10 @@ namespace RalleRix {
         [System.Runtime.InteropServices.DispIdAttribute(1610809395)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void AddValueListItem([In()] [MarshalAsAttribute(UnmanagedType.BStr)] string Value, [In()] [MarshalAsAttribute(UnmanagedType.BStr)] string Description);
+        public virtual extern RalleRix.DataLocationEnum DataLocation { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern RalleRix.ParameterSourceTypeEnum SourceType { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern object SourceValue { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern object Value { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
     
     /// <summary>
@@ -213,6 +217,7 @@ namespace RalleRix {
         public virtual extern event __CParamEditorParameters_RequestIconEventHandler RequestIcon;
         public virtual extern event __CParamEditorParameters_BeforeShowParamEditorEventHandler BeforeShowParamEditor;
         public virtual extern event __CParamEditorParameters_BeforeRecalcLayoutEventHandler BeforeRecalcLayout;
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
     
     [ComImport()]

@@ -343,6 +343,8 @@ namespace RalleRix {
     [GuidAttribute("4977D490-E57F-47BF-92A4-82EF50C30540")]
     public enum SelectCompanyOptionEnum {
         
+        scoSkip = -1,
+        
         scoCancel = 0,
         
         scoOpenDemo = 1,

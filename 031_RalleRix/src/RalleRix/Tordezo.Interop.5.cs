@@ -103,6 +103,7 @@ namespace RalleRix
         /// </summary>
         [DispId(0x68030000)] [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), SpecialName]
         string get_BackupPath([In] bool ShowMessage = true);
+        string Name { [return: MarshalAs(UnmanagedType.BStr)] get; }
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030014)]
         void Load();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030015)]
@@ -155,6 +156,7 @@ namespace RalleRix
         string GetCultureKey([In, MarshalAs(UnmanagedType.BStr)] string Lcid, [In, MarshalAs(UnmanagedType.BStr), Optional] string AddonId);
         [return: MarshalAs(UnmanagedType.Interface)] [DispId(0x60030010), MethodImpl(MethodImplOptions.InternalCall)]
         VBA.Collection GetSupportedCultures();
+        LormeVio.ICulture this[[In, MarshalAs(UnmanagedType.Struct)] object Index] { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ComImport, TypeLibType((short)0x10D0), Guid("FE42FB95-B04B-4495-8579-09FC1D96F18F")]

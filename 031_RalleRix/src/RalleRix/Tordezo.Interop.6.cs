@@ -75,6 +75,8 @@ namespace RalleRix
         void UpdateFormActionName([In, MarshalAs(UnmanagedType.BStr)] string OldName, [In, MarshalAs(UnmanagedType.BStr)] string NewName);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6003000a)]
         void RemoveFormAction([In, MarshalAs(UnmanagedType.BStr)] string Name);
+        string Name { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        VBA.Collection Actions { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>

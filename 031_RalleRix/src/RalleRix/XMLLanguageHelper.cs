@@ -327,6 +327,10 @@ using System.Runtime.InteropServices;
 		/// 150 even if a member is added above it.
 		/// </summary>
 		dasProxy = 150,
+		dasMessengerKeySearchDelay,
+		SendMailTo,
+		SendMailSubject,
+		dasAllowDeleteLastSecurityAdministrator,
 	}
 	
 	[Guid("DB52B8D2-4043-469D-B34E-5A0BAB0F6882")]
@@ -638,6 +642,8 @@ using System.Runtime.InteropServices;
 		eeExcelAddIn = 128,
 		eeDashboardThread = 256,
 		eeTranslator = 512,
+		eeAccounting = 1024,
+		eeManufacturing = 2048,
 	}
 	
 	[Guid("453D9D48-BD6E-4EB6-B5E6-164085CDCF3F")]
@@ -725,5 +731,6 @@ using System.Runtime.InteropServices;
 		public virtual extern bool ShowEditor([DefaultParameterValue(false), Optional, In, Out] ref bool AutoCompleted, [MarshalAs(UnmanagedType.Interface), In, Optional, IDispatchConstant] LormeVio.CProperties Properties);
         public virtual extern string Name { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
         public virtual extern string Description { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        public virtual extern RalleRix.SupportedObjectsEnum SupportedObjects { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 	}
 }

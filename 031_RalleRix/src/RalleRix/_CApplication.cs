@@ -96,6 +96,7 @@ namespace RalleRix
         DynaRegistry.CRegistry Registry { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CAppEvents Events { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CUtils Utils { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CLogManager LogManager { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CAddonUtils AddonUtils { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CModules Modules { [return: MarshalAs(UnmanagedType.Interface)] get; }
         LormeVio.CProperties Config { [return: MarshalAs(UnmanagedType.Interface)] get; }
@@ -103,6 +104,7 @@ namespace RalleRix
         RennoVel.CLicensing Licensing { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CLicensingHelper LicensingHelper { [return: MarshalAs(UnmanagedType.Interface)] get; }
         CBusinessObjectUtils BusinessObjectUtils { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CCompany Company { [return: MarshalAs(UnmanagedType.Interface)] get; }
         string Title { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string SystemManagerTitle { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string ApplicationName { [return: MarshalAs(UnmanagedType.BStr)] get; }
@@ -113,12 +115,17 @@ namespace RalleRix
         /// <summary>
         /// The working folder that LoadConfig read; FrameworkPath is the framework's own folder.
         /// </summary>
-        string Path { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Path { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        string StartupInfo { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string FrameworkPath { [return: MarshalAs(UnmanagedType.BStr)] get; }
         int DebugLevel { get; }
         int MainFormHwnd { get; set; }
         EditionEnum Edition { get; set; }
         bool IsFrameworkInitialized { get; }
+        LormeVio.CProperties Properties { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CInterProcessEvents InterProcessEvents { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        string FrameworkVersion { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string FrameworkMinVersion { [return: MarshalAs(UnmanagedType.BStr)] get; }
         bool IsDevEnv { get; }
         bool IsUnattended { get; set; }
         [return: MarshalAs(UnmanagedType.BStr)]

@@ -77,5 +77,8 @@ namespace RalleRix
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),
         DispId(1610809370)]
         bool ShowForm([In, Out, MarshalAs(UnmanagedType.BStr)] ref string CurrentAttachments, [In] bool ReadOnly = false);
+        global::VBA.Collection Attachments { get; }
+        string AttachmentListXML { get; }
+        [global::System.Runtime.CompilerServices.IndexerName("AttachmentDescription")] string this[string Filename] { get; set; }
     }
 }

@@ -28,5 +28,8 @@ namespace RalleRix
 		[MethodImpl (MethodImplOptions.InternalCall)]
 		[DispId (1610809358)]
 		bool IsCustomized();
+		string ID { [return: MarshalAs (UnmanagedType.BStr)] get; }
+		string Name { [return: MarshalAs (UnmanagedType.BStr)] get; }
+		EvmeVio.ISections Sections { [return: MarshalAs (UnmanagedType.Interface)] get; }
 	}
 }

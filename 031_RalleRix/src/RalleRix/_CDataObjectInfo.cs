@@ -15,5 +15,7 @@ namespace RalleRix
 		[MethodImpl (MethodImplOptions.InternalCall)]
 		[return: MarshalAs (UnmanagedType.Interface)]
 		CDataObject GetDataObject();
+        string ID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
 	}
 }

@@ -13,6 +13,8 @@ namespace RalleRix
 	[TypeLibType (4304)]
 	public interface _CDataObjects : IEnumerable
 	{
+		int Count { get; }
+		global::RalleRix.CDataObject this[object Index] { get; }
 		[MethodImpl (MethodImplOptions.InternalCall)]
 		[DispId (1610809347)]
 		void Add([MarshalAs (UnmanagedType.Interface), In] CDataObject DataObject);

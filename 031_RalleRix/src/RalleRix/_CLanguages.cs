@@ -104,5 +104,7 @@ namespace RalleRix
         LormeVio.ICulture DisplayCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
         LormeVio.ICulture DefaultCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
         LormeVio.ICulture XMLCulture { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CCultures Cultures { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        CResourcesHelper ResourcesHelper { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

@@ -26,5 +26,9 @@ namespace RalleRix
         [System.Runtime.InteropServices.DispIdAttribute(1610809395)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void AddValueListItem([In()] [MarshalAsAttribute(UnmanagedType.BStr)] string Value, [In()] [MarshalAsAttribute(UnmanagedType.BStr)] string Description);
+        RalleRix.DataLocationEnum DataLocation { get; }
+        RalleRix.ParameterSourceTypeEnum SourceType { get; }
+        object SourceValue { get; }
+        object Value { get; }
     }
 }

@@ -202,6 +202,9 @@ namespace RalleRix
         [DispId(1610809380)]
         void ShowProEditionFeatures();
 
+        bool KeyControlIsDown { get; }
+        bool KeyShiftIsDown { get; }
+
         /// <summary>
         /// Value is a VARIANT by reference and may come back rewritten, for example rounded, so
         /// callers must read it again after the call rather than keep their own copy.

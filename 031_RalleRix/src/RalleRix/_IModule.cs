@@ -12,6 +12,8 @@ namespace RalleRix
     [ComImport, TypeLibType((short) 0x10d0), Guid("83DEAE6F-ADFF-4D83-B259-F56719B88382")]
     public interface _IModule
     {
+        bool Hidden { get; }
+        global::RalleRix.CMenuLocations MenuLocations { get; }
         /// <summary>
         /// Document and OpenModeParams are optional; Document is by reference, so the callee may
         /// supply or replace the parsed XML document.
@@ -24,5 +26,9 @@ namespace RalleRix
         /// </summary>
         [DispId(0x60030012), MethodImpl(MethodImplOptions.InternalCall)]
         bool Show([In] FormShowConstants Modal, [MarshalAs(UnmanagedType.BStr), In, Optional] string Criterias, [Optional, MarshalAs(UnmanagedType.Interface), In] ISection Section, [Optional, MarshalAs(UnmanagedType.Interface), In] CProperties Properties);
+        string ID { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        string Name { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        EvmeVio.DynaObjectType ObjectType { get; }
+        string DataObjectKey { [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 }

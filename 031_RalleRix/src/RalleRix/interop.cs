@@ -238,6 +238,7 @@ namespace RalleRix {
 		public extern virtual SysaFen.CConnection Connection { [MethodImpl(MethodImplOptions.InternalCall)] get; }
 		public extern virtual SysaFen.DBMSEnum DBMS { [MethodImpl(MethodImplOptions.InternalCall)] get; }
 		public extern virtual bool DotNetConnectionOpen { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+	    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
 	}
 	/// <summary>
 	/// Wrapper for the cleaner coclass; it exposes only the Execute entry point from
@@ -250,6 +251,7 @@ namespace RalleRix {
 	public class CDatabaseCleanerClass : CDatabaseCleaner, _CDatabaseCleaner, LormeVio._ISyncAction {
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public extern virtual bool Execute([In][Out][MarshalAs(UnmanagedType.Interface)] ref LormeVio.IProgress Progress);
+	    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
 	}
 	/// <summary>
 	/// Wrapper for the signature coclass. Compare takes another CDatabaseSignature, and the

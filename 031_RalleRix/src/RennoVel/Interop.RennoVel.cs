@@ -131,6 +131,7 @@ namespace RennoVel
     [ClassInterface((short)0)]
     public class CProductInfoClass : _CProductInfo, CProductInfo
     {
+        public virtual extern string Customer { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Binary defaults to false. Callers that omit it always get the non-binary form.
         /// </summary>
@@ -316,5 +317,6 @@ namespace RennoVel
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809352)]
         bool ParseKey([In][MarshalAs(UnmanagedType.BStr)] string Key, [In] bool IsBinary = false);
+        string Customer { [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 }

@@ -450,7 +450,8 @@ namespace SyraLia {
     [Guid("71E4B2D9-6358-41EC-882B-C8651E086159")]
     public enum PayMethodEnum {
         pmFixWeeklySalary = 1,
-        pmHourlyBase = 2
+        pmHourlyBase = 2,
+        PayCheque = 3
     }
 
 
@@ -531,7 +532,9 @@ namespace SyraLia {
         /// <summary>
         /// Phoenix Invoice MYOB Edition
         /// </summary>
-        peInvoiceMYOB = 8
+        peInvoiceMYOB = 8,
+        eCrew = 10,
+        eVessel = 11
     }
 
 

@@ -9,6 +9,7 @@ namespace SysaFen
 	[Guid("DBB3B871-3064-4BC6-8DA5-22865981E11E")]
 	public enum DBMSEnum
 	{
+		deUndefined = -1,
 		deSQLServer,
 		deAccess
 	}

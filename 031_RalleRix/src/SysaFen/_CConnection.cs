@@ -52,7 +52,7 @@ namespace SysaFen
 		[return: MarshalAs(UnmanagedType.Interface)]
 		[DispId(1610809376)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		CRecordset OpenRS([In][MarshalAs(UnmanagedType.BStr)] string CommandText, [In] OpenModeEnum OpenMode, [Optional][DefaultParameterValue(OpenOptionsEnum.ooDefault)][In] OpenOptionsEnum OpenOptions, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Parameters, [In] int CommandTimeout = -1);
+		CRecordset OpenRS([In][MarshalAs(UnmanagedType.BStr)] string CommandText, [In][Optional] OpenModeEnum OpenMode, [Optional][DefaultParameterValue(OpenOptionsEnum.ooDefault)][In] OpenOptionsEnum OpenOptions, [In][Optional][MarshalAs(UnmanagedType.Struct)] object Parameters, [In] int CommandTimeout = -1);
 
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(1610809377)]

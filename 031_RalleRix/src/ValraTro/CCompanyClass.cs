@@ -270,5 +270,8 @@ namespace ValraTro
         /// </summary>
         [DispId(0x60030059)]
         public virtual extern SyraLia.InventoryCalcMethod InventoryCalcMethod();
+        public virtual extern string Name { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::System.DateTime SessionDate { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::ValraTro.CCurrencyInfo CurrencyInfo { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -40,5 +40,6 @@ namespace ValraTro {
             [DispId(0x60030006)]
             [MethodImpl(MethodImplOptions.InternalCall)]
             public virtual extern void CheckAndSetObjectsIsInstalled();
+        public virtual extern global::ValraTro.CDataObjOutlook this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -117,5 +117,6 @@ namespace ValraTro {
         public virtual extern event __CDefSegHandler_RequestSectionMemberValueEventHandler RequestSectionMemberValue;
         public virtual extern event __CDefSegHandler_SetUnboundDefaultSegmentEventHandler SetUnboundDefaultSegment;
         public virtual extern event __CDefSegHandler_SegmentValidationFailedEventHandler SegmentValidationFailed;
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

@@ -66,5 +66,10 @@ namespace ValraTro
         [DispIdAttribute(1610809421)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void StopClientServerLicChk();
+        public virtual extern string TordezoTitle { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::SyraLia.PhoenixEditionEnum Edition { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::ValraTro._CDeclares Declares { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::ValraTro.CSettings Settings { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::ValraTro.CCompany Company { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -26,5 +26,6 @@ namespace ValraTro
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool Execute([MarshalAs(UnmanagedType.Interface), In, Out] ref IProgress Progress);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

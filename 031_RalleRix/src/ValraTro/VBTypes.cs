@@ -166,6 +166,12 @@ namespace ValraTro {
 
     [DispId(1610809421)]
     void StopClientServerLicChk();
+      string TordezoTitle { get; }
+      global::SyraLia.PhoenixEditionEnum Edition { get; }
+      global::ValraTro._CDeclares Declares { get; }
+      global::ValraTro.CSettings Settings { get; }
+      global::ValraTro.CCompany Company { get; }
+    string AppPath { [return: MarshalAs(UnmanagedType.BStr)] get; }
   }
 
   [ComImport, Guid("C5CB13C6-B065-49D0-8642-F44BBD9C4A7F"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]

@@ -43,5 +43,6 @@ namespace ValraTro
         public virtual extern void MouseUp([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float Y);
         [DispId(0x60020008), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void NodeCheck([In, MarshalAs(UnmanagedType.IDispatch)] object Node);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

@@ -17,5 +17,6 @@ namespace ValraTro
         /// </summary>
         [DispId(0x60020001), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool CreateSegments();
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 }

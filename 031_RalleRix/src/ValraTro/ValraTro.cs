@@ -18,6 +18,7 @@ namespace ValraTro
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool Execute([MarshalAs(UnmanagedType.Interface), In, Out] ref LormeVio.IProgress Progress);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern void OnSynchronize(bool showQuestion);
     }
 
     /// <summary>
@@ -178,6 +179,8 @@ namespace ValraTro
         public virtual extern void RefreshInfo();
         [DispId(1610809360), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool CieIsForeignCurrencyPayrollUsed();
+        public virtual extern bool CieIsForeignCurrencyUsed { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern int CieHomeCurrencyId { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
     }
 
     [Guid("834759EE-8517-40EB-BE89-8BA071D53D2F"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, ClassInterface(ClassInterfaceType.None)]

@@ -188,5 +188,8 @@ namespace ValraTro
 		bool IsProcessingInventoryUpdate([In, Out, Optional, DefaultParameterValue(""), MarshalAs(UnmanagedType.BStr)] ref string UserName);
 		[MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030059)]
 		SyraLia.InventoryCalcMethod InventoryCalcMethod();
+	    string Name { get; }
+	    global::System.DateTime SessionDate { get; }
+	    global::ValraTro.CCurrencyInfo CurrencyInfo { get; }
 	}
 }

@@ -44,5 +44,7 @@ namespace ValraTro
 		[DispId(1610809360)]
 		[return: MarshalAs(UnmanagedType.VariantBool)]
 		bool CieIsForeignCurrencyPayrollUsed();
+	    bool CieIsForeignCurrencyUsed { get; }
+	    int CieHomeCurrencyId { get; }
 	}
 }

@@ -28,6 +28,7 @@ namespace ValraTro
         void Save();
         [DispId(0x60030006), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void CheckAndSetObjectsIsInstalled();
+        global::ValraTro.CDataObjOutlook this[object Index] { get; }
     }
 
     [ComImport, Guid("7A683361-28B6-470B-8629-F3158F6948FF"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
@@ -82,6 +83,9 @@ namespace ValraTro
 
         [DispId(0x60030019), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetActions([In, MarshalAs(UnmanagedType.Interface)] CDataObjOutlook DataObjOutlook);
+        string Name { get; }
+        string SectionName { get; }
+        bool Hidden { get; }
     }
 
     [ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable), Guid("70362EF7-AAC8-482A-BA67-DD3DFF61D6ED")]

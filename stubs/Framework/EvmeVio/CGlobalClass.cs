@@ -8,5 +8,6 @@ namespace EvmeVio
 
         #region Declared by the interfaces, not called: they throw
         #endregion
+        public virtual int PERMISSION_ADD { get { throw new System.NotImplementedException(); } }
     }
 }

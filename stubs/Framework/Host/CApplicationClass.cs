@@ -19,6 +19,11 @@ namespace Tordezo.Stubs.Framework
         readonly CLicensingHelperClass _licensingHelper = new CLicensingHelperClass();
         readonly CLicensingClass _licensing = new CLicensingClass();
         readonly CAddonUtilsClass _addonUtils = new CAddonUtilsClass();
+        CBusinessObjectUtilsClass _businessObjectUtils;
+        readonly CModulesClass _modules = new CModulesClass();
+        CCompanyClass _company;
+        readonly CLogManagerClass _logManager = new CLogManagerClass();
+        RalleRix.IEventHandler _eventHandler;
         readonly CSettingsClass _settings;
         readonly CLanguagesClass _languages;
         readonly CSecurityClass _security;
@@ -29,6 +34,15 @@ namespace Tordezo.Stubs.Framework
         XmlElement _databaseElement;
 
         public bool IsFrameworkInitialized { get { return _initialized; } }
+
+        readonly CPropertiesClass _properties = new CPropertiesClass();
+        readonly CInterProcessEventsClass _interProcessEvents = new CInterProcessEventsClass();
+
+        /// <summary>Properties the programs set on the running framework.</summary>
+        public LormeVio.CProperties Properties { get { return _properties; } }
+        public RalleRix.CInterProcessEvents InterProcessEvents { get { return _interProcessEvents; } }
+        public string FrameworkVersion { get { return typeof(CApplicationClass).Assembly.GetName().Version.ToString(); } }
+        public string FrameworkMinVersion { get { return FrameworkVersion; } }
 
         /// <summary>
         /// The framework's own files (Settings.xml, Languages\) sit beside this assembly (where it
@@ -79,6 +93,8 @@ namespace Tordezo.Stubs.Framework
             _path = AppPath;
             foreach (XmlElement property in document.DocumentElement.SelectNodes("Property"))
                 _config.Set(property.GetAttribute("Name"), property.GetAttribute("Value"));
+            // The edition's licence to run the Automation Manager: no setting passes it.
+            _config.Set("AllowAutomationManager", false);
             _databaseElement = (XmlElement)document.DocumentElement.SelectSingleNode("Database");
             string language = _config.GetText("Language", "");
             if (language.Length > 0)
@@ -96,7 +112,13 @@ namespace Tordezo.Stubs.Framework
         public string Key { get { return _config.GetText("Key", "Tordezo"); } }
         public string Version { get { return _config.GetText("Version", "1.0"); } }
         public string ProductGUID { get { return _config.GetText("ProductGUID", ""); } }
-        public string Path { get { return _path ?? ""; } }
+        /// <summary>The working folder; a host application (the accounting program) may set it.</summary>
+        public string Path { get { return _path ?? ""; } set { _path = value; } }
+        /// <summary>
+        /// The file through which a launcher hands the program its startup (command) document:
+        /// Startup.xml in the working folder.
+        /// </summary>
+        public string StartupInfo { get { return Path + "\\Startup.xml"; } }
         public int DebugLevel { get { return Convert.ToInt32(_settings.GetSetting(RalleRix.DalbeDor.dasDebugLevel) ?? 0); } }
         public bool IsDevEnv { get { return false; } }
         public bool IsUnattended { get; set; }
@@ -123,10 +145,17 @@ namespace Tordezo.Stubs.Framework
         public DynaRegistry.CRegistry Registry { get { return _registry; } }
         public RalleRix.CAppEvents Events { get { return _events; } }
         public RalleRix.CUtils Utils { get { return _utils; } }
+        public RalleRix.CLogManager LogManager { get { return _logManager; } }
+        public RalleRix.IEventHandler get_EventHandler() { return _eventHandler; }
+        public void set_EventHandler(ref RalleRix.IEventHandler value) { _eventHandler = value; }
         public LormeVio.CSecurity Security { get { return _security; } }
         public RalleRix.CLicensingHelper LicensingHelper { get { return _licensingHelper; } }
         public RennoVel.CLicensing Licensing { get { return _licensing; } }
         public RalleRix.CAddonUtils AddonUtils { get { return _addonUtils; } }
+        /// <summary>The modules of the open company: the stand-in company has none of its own.</summary>
+        public RalleRix.CModules Modules { get { return _modules; } }
+        public RalleRix.CBusinessObjectUtils BusinessObjectUtils { get { return _businessObjectUtils ?? (_businessObjectUtils = new CBusinessObjectUtilsClass(this)); } }
+        public RalleRix.CCompany Company { get { return _company ?? (_company = new CCompanyClass(this)); } }
 
         public string GetText(int ID, string ProjectName = "")
         {
@@ -154,10 +183,10 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         global::RalleRix.IFormFactory global::RalleRix._CApplication.FormFactory { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
-        global::RalleRix.CModules global::RalleRix._CApplication.Modules { get { throw new global::System.NotImplementedException(); } }
-        global::RalleRix.CBusinessObjectUtils global::RalleRix._CApplication.BusinessObjectUtils { get { throw new global::System.NotImplementedException(); } }
-        global::RalleRix.IEventHandler global::RalleRix._CApplication.get_EventHandler() { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CApplication.set_EventHandler(ref global::RalleRix.IEventHandler value) { throw new global::System.NotImplementedException(); }
+        global::LormeVio.CProperties global::RalleRix._CApplication.Properties { get { throw new global::System.NotImplementedException(); } }
+        global::RalleRix.CInterProcessEvents global::RalleRix._CApplication.InterProcessEvents { get { throw new global::System.NotImplementedException(); } }
+        global::System.String global::RalleRix._CApplication.FrameworkVersion { get { throw new global::System.NotImplementedException(); } }
+        global::System.String global::RalleRix._CApplication.FrameworkMinVersion { get { throw new global::System.NotImplementedException(); } }
         global::System.Boolean global::RalleRix._CApplication.PreLoadConfig(global::System.String AppPath) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CApplication.FinishLoadConfig() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CApplication.ShowWizard(ref global::LormeVio.CProperties Properties, global::System.String WizardPageProgID, global::System.String WizardPageAssembly) { throw new global::System.NotImplementedException(); }

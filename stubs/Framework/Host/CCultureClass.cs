@@ -6,25 +6,30 @@ namespace Tordezo.Stubs.Framework
 {
     public class CCultureClass : LormeVio.ICulture
     {
-        readonly int _lcid;
-        readonly string _name;
+        int _lcid;
+        string _name;
 
         internal CCultureClass(string lcidHex, string name)
         {
             _lcid = int.Parse(lcidHex, NumberStyles.HexNumber);
             _name = name ?? "";
+            DisplayName = EnglishName = _name;
+            AddonId = ParentCulture = FallbackCulture = Version = AddonLicenseType = "";
         }
 
         public int ID { get { return _lcid; } }
         public string Key { get { return LCIDHex; } }
-        public string LCIDHex { get { return _lcid.ToString("X4"); } }
-        public int Lcid { get { return _lcid; } }
-        public string AddonId { get { return ""; } }
-        public string Name { get { return _name; } }
-        public string DisplayName { get { return _name; } }
-        public string EnglishName { get { return _name; } }
-        public string ParentCulture { get { return ""; } }
-        public string FallbackCulture { get { return ""; } }
+        public string LCIDHex { get { return _lcid.ToString("X4"); } set { _lcid = int.Parse(value, NumberStyles.HexNumber); } }
+        public int Lcid { get { return _lcid; } set { _lcid = value; } }
+        public string AddonId { get; set; }
+        public string Name { get { return _name; } set { _name = value; } }
+        public string DisplayName { get; set; }
+        public string EnglishName { get; set; }
+        public string ParentCulture { get; set; }
+        public string FallbackCulture { get; set; }
+        public string Version { get; set; }
+        public int OEMCodePage { get; set; }
+        public string AddonLicenseType { get; set; }
 
         #region Declared by the interfaces, not called: they throw
         global::LormeVio.BaseCultureEnum global::LormeVio._ICulture.GetBaseCulture() { throw new global::System.NotImplementedException(); }

@@ -76,6 +76,13 @@ namespace Tordezo.Stubs.Framework
                 var builder = new SqlConnectionStringBuilder { DataSource = Server ?? "", InitialCatalog = Database ?? "", UserID = DBUserName ?? "", Password = DBPassword ?? "", ConnectTimeout = TimeOut };
                 ConnectionString = builder.ConnectionString;
             }
+            else
+            {
+                // An OLE DB string's Provider is dropped: the stand-in's databases are SQL Server ones.
+                var oleDb = new System.Data.Common.DbConnectionStringBuilder { ConnectionString = ConnectionString };
+                oleDb.Remove("Provider");
+                ConnectionString = oleDb.ConnectionString;
+            }
             if (LoginInfo == null)
                 return Open(ConnectionString, null, "", "", false);
             return Open(ConnectionString, null, LoginInfo.UserName, LoginInfo.Password, LoginInfo.PasswordIsHashed);
@@ -183,6 +190,7 @@ namespace Tordezo.Stubs.Framework
         global::System.String global::RalleRix._CDatabase.BuildReplaceValueClause(global::System.String FieldName, global::System.Object Value, global::System.Object ReturnValue) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CDatabase.IsSQLServerExpressEdition(global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._ISyncAction.Execute(ref global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
+        void global::LormeVio._ISyncAction.OnSynchronize(global::System.Boolean showQuestion) { throw new global::System.NotImplementedException(); }
         event global::RalleRix.__CDatabase_BeforeConnectionClosedEventHandler global::RalleRix.__CDatabase_Event.BeforeConnectionClosed { add { } remove { } }
         event global::RalleRix.__CDatabase_AfterConnectionClosedEventHandler global::RalleRix.__CDatabase_Event.AfterConnectionClosed { add { } remove { } }
         event global::RalleRix.__CDatabase_ConnectingEventHandler global::RalleRix.__CDatabase_Event.Connecting { add { } remove { } }

@@ -60,6 +60,21 @@ namespace Tordezo.Stubs.Framework
         }
 
         public string LanguagePath { get { return _path; } }
+
+        /// <summary>The cultures of the language files, then those of the user cultures file.</summary>
+        public RalleRix.CCultures Cultures
+        {
+            get
+            {
+                var cultures = new CCulturesClass();
+                foreach (CCultureClass culture in _cultures.Values)
+                    cultures.Replace(culture);
+                cultures.LoadFromFile(Path.Combine(_path, "usercultures.xml"));
+                return cultures;
+            }
+        }
+
+        public RalleRix.CResourcesHelper ResourcesHelper { get { return new CResourcesHelperClass(_path); } }
         public string GetUserResourcesPath() { return _path; }
         public LormeVio.ICulture DefaultCulture { get { return _default; } }
         public LormeVio.ICulture DisplayCulture { get { return _display; } }
@@ -143,7 +158,37 @@ namespace Tordezo.Stubs.Framework
             return node == null ? "" : node.GetAttribute("Value");
         }
 
+        /// <summary>
+        /// The multilingual value with the text of the culture (the display culture when none is
+        /// given) set: &lt;Langs&gt;&lt;Lang LCID="0409" Value="text"/&gt;&lt;/Langs&gt;; a plain value
+        /// is replaced.
+        /// </summary>
+        public string SetLang2XML(string Contents, string Value, string CultureKey = "")
+        {
+            var document = new XmlDocument();
+            try
+            {
+                document.LoadXml(Contents ?? "");
+            }
+            catch (XmlException)
+            {
+                document.LoadXml("<Langs/>");
+            }
+            string key = string.IsNullOrEmpty(CultureKey) ? ((CCultureClass)_display).Key : CultureKey;
+            var node = (XmlElement)document.DocumentElement.SelectSingleNode("Lang[@LCID='" + key + "']");
+            if (node == null)
+            {
+                node = document.CreateElement("Lang");
+                node.SetAttribute("LCID", key);
+                document.DocumentElement.AppendChild(node);
+            }
+            node.SetAttribute("Value", Value ?? "");
+            return document.DocumentElement.OuterXml;
+        }
+
         #region Declared by the interfaces, not called: they throw
+        global::RalleRix.CCultures global::RalleRix._CLanguages.Cultures { get { throw new global::System.NotImplementedException(); } }
+        global::RalleRix.CResourcesHelper global::RalleRix._CLanguages.ResourcesHelper { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CLanguages.GetDLRContents(global::System.String Key) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.RaiseResyncResourceManager() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.ResetResourcesProperties() { throw new global::System.NotImplementedException(); }
@@ -155,7 +200,6 @@ namespace Tordezo.Stubs.Framework
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLEx(global::System.String Contents, global::LormeVio.ICulture Culture, global::System.Boolean UseFallbackLanguages) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLOrParent(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromLangs(global::RalleRix.CLangs Langs, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CLanguages.SetLang2XML(global::System.String Contents, global::System.String Value, global::System.String CultureKey) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.BuildLangsXML(global::System.Int32 ID, global::System.String ProjectName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.SetSystemLang2XML(global::System.String English, global::System.String French) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.TranslateForm(ref global::System.Object Form, global::System.String ProjectName, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }

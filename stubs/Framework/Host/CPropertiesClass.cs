@@ -27,5 +27,10 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         #endregion
+        public virtual int Count { get { throw new System.NotImplementedException(); } }
+        public virtual void Add(string Name, object Value) { throw new System.NotImplementedException(); }
+        public virtual void SetProperty(string Name, object Value) { throw new System.NotImplementedException(); }
+        public virtual bool Exists(string Name) { throw new System.NotImplementedException(); }
+        public virtual void Remove(string Name) { throw new System.NotImplementedException(); }
     }
 }

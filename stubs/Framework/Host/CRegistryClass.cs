@@ -45,6 +45,34 @@ namespace Tordezo.Stubs.Framework
             }
         }
 
+        public void SaveCustomSetting(DynaRegistry.RegistryRootEnum Root, string KeyPath, string Key, string Setting)
+        {
+            using (RegistryKey key = CRegistryClass.Root(Root).CreateSubKey(KeyPath))
+                key.SetValue(Key, Setting ?? "");
+        }
+
+        public void SaveCustomDWordSetting(DynaRegistry.RegistryRootEnum Root, string KeyPath, string Key, int Setting)
+        {
+            using (RegistryKey key = CRegistryClass.Root(Root).CreateSubKey(KeyPath))
+                key.SetValue(Key, Setting, RegistryValueKind.DWord);
+        }
+
+        /// <summary>The value; with no value name, the key and all below it.</summary>
+        public void DeleteCustomSetting(DynaRegistry.RegistryRootEnum Root, string KeyPath, string Key = "")
+        {
+            RegistryKey root = CRegistryClass.Root(Root);
+            if (string.IsNullOrEmpty(Key))
+            {
+                root.DeleteSubKeyTree(KeyPath, false);
+                return;
+            }
+            using (RegistryKey key = root.OpenSubKey(KeyPath, true))
+            {
+                if (key != null)
+                    key.DeleteValue(Key, false);
+            }
+        }
+
         internal static string Read(RegistryKey root, string section, string name)
         {
             using (RegistryKey key = root.OpenSubKey(BasePath + section))

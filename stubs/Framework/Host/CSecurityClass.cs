@@ -130,7 +130,198 @@ namespace Tordezo.Stubs.Framework
             return Granted(_currentUser.GUID, PermissionGUID, "") == true;
         }
 
+        /// <summary>
+        /// True when the user (the current one when UserGUID is empty) may use the permission on
+        /// the dashboard layout: administrators always, others when it is granted for the layout.
+        /// </summary>
+        public bool CheckDashboardLayoutAccessByID(string LayoutID, string PermissionGUID, string UserGUID = "")
+        {
+            if (string.IsNullOrEmpty(UserGUID))
+            {
+                if (_currentUser == null) return false;
+                if (IsAdministrator() != 0) return true;
+                UserGUID = _currentUser.GUID;
+            }
+            return Granted(UserGUID, PermissionGUID, LayoutID) == true;
+        }
+
+        /// <summary>Gives the target layout the permissions stored for the source layout.</summary>
+        public void SetDashboardLayoutPermissionsFromDashboardLayout(string SourceLayoutID, string TargetLayoutID, bool ReplaceExisting = true)
+        {
+            if (ReplaceExisting)
+                RemoveDashboardLayoutPermissionsByID(TargetLayoutID);
+            Connection.NonQuery("INSERT INTO DynaUsersPermissions (UserGUID, SecurableObjectGUID, PermissionGUID, PermissionValue) SELECT UserGUID, ?, PermissionGUID, PermissionValue FROM DynaUsersPermissions WHERE SecurableObjectGUID = ?",
+                TargetLayoutID, SourceLayoutID);
+        }
+
+        /// <summary>Removes the permissions stored for the layout: every user's, or the one user's.</summary>
+        public void RemoveDashboardLayoutPermissionsByID(string LayoutID, string UserGUID = "", bool AllUsers = true)
+        {
+            if (AllUsers || string.IsNullOrEmpty(UserGUID))
+                Connection.NonQuery("DELETE FROM DynaUsersPermissions WHERE SecurableObjectGUID = ?", LayoutID);
+            else
+                Connection.NonQuery("DELETE FROM DynaUsersPermissions WHERE SecurableObjectGUID = ? AND UserGUID = ?", LayoutID, UserGUID);
+        }
+
+        /// <summary>The user's display name; the user name itself when none is stored.</summary>
+        public string GetDisplayNameFromUserName(string UserName)
+        {
+            object name = Connection.Scalar("SELECT DisplayName FROM DynaUsers WHERE UserName = ?", UserName);
+            return name == null || name is DBNull || (string)name == "" ? UserName : (string)name;
+        }
+
+        /// <summary>Field-level security (permissions per member) is on when the configuration says so.</summary>
+        public bool AllowFieldLevelSecurity
+        {
+            get { return string.Equals(Convert.ToString(((CPropertiesClass)_application.Config).GetProperty("AllowFieldLevelSecurity", "False")), "True", StringComparison.OrdinalIgnoreCase); }
+        }
+
+        /// <summary>The system-level permissions of the suite: GUID, description, category.</summary>
+        static readonly string[,] SystemPermissions =
+        {
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A02}", "Log in", "System" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A01}", "Administrator", "System" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A03}", "Broadcast messages", "Messenger" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A04}", "Create personal dashboard layouts", "Dashboard" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A05}", "Create group dashboard layouts", "Dashboard" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A06}", "Create free dashboard queries", "Dashboard" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A10}", "View", "Data" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A11}", "Edit", "Data" },
+        };
+
+        static int PermissionIndex(string permissionGuid)
+        {
+            for (int i = 0; i < SystemPermissions.GetLength(0); i++)
+                if (string.Equals(SystemPermissions[i, 0], permissionGuid, StringComparison.OrdinalIgnoreCase))
+                    return i;
+            return -1;
+        }
+
+        public string GetPermissionDescription(string PermissionGUID)
+        {
+            int i = PermissionIndex(PermissionGUID);
+            return i < 0 ? PermissionGUID : SystemPermissions[i, 1];
+        }
+
+        public string GetPermissionCategory(string PermissionGUID)
+        {
+            int i = PermissionIndex(PermissionGUID);
+            return i < 0 ? "" : SystemPermissions[i, 2];
+        }
+
+        static VBA.Collection PermissionList(int first, int last)
+        {
+            var list = new CollectionClass();
+            for (int i = first; i <= last; i++)
+                list.Add(new CPermissionItemClass(SystemPermissions[i, 0], SystemPermissions[i, 1]), SystemPermissions[i, 0]);
+            return list;
+        }
+
+        /// <summary>The permissions of the system level (all of them: the stand-in has no module to leave out).</summary>
+        public VBA.Collection GetSystemLevelPermissionsList(bool AvailableOnly)
+        {
+            return PermissionList(0, 5);
+        }
+
+        /// <summary>Sections, members and designer objects are viewed and edited.</summary>
+        public VBA.Collection GetSectionPermissionGuidList(EvmeVio.ISection Section) { return PermissionList(6, 7); }
+        public VBA.Collection GetMemberPermissionGuidList(EvmeVio.IMember Member) { return PermissionList(6, 7); }
+        public VBA.Collection GetDesignerObjectPermissionGuidListByString(string DesignerObjectID) { return PermissionList(6, 6); }
+
+        public bool CheckSectionAccess(EvmeVio.ISection Section, string PermissionGUID, string UserGUID = "")
+        {
+            return CheckSystemAccess(PermissionGUID, UserGUID);
+        }
+
+        /// <summary>There is no Windows directory here: no account is picked.</summary>
+        public RalleRix.CUsers ShowWindowsObjects(int hWnd, bool MultiSelect)
+        {
+            return null;
+        }
+
+        static readonly string[] PermissionColumns = { "SecurableObjectType", "SecurableObjectGUID", "DataObjectID", "SectionName", "MemberName", "PermissionGUID", "PermissionValue", "ControlName", "ContextData" };
+
+        /// <summary>
+        /// Writes the permission rows of the users and roles to an XML file:
+        /// &lt;Permissions&gt;&lt;User GUID=".."&gt;&lt;Permission PermissionGUID=".." …/&gt;…&lt;/User&gt;&lt;Role …&gt;…&lt;/Permissions&gt;.
+        /// </summary>
+        public bool ExportPermissions(string FileName, ref string[] Users, ref string[] Roles)
+        {
+            var document = new System.Xml.XmlDocument();
+            document.AppendChild(document.CreateElement("Permissions"));
+            ExportEntities(document, "User", "DynaUsersPermissions", "UserGUID", Users);
+            ExportEntities(document, "Role", "DynaRolesPermissions", "RoleGUID", Roles);
+            try
+            {
+                document.Save(FileName);
+            }
+            catch (Exception ex) when (ex is System.IO.IOException || ex is UnauthorizedAccessException)
+            {
+                return false;
+            }
+            return true;
+        }
+
+        void ExportEntities(System.Xml.XmlDocument document, string element, string table, string column, string[] guids)
+        {
+            foreach (string guid in guids ?? new string[0])
+            {
+                var entity = document.CreateElement(element);
+                entity.SetAttribute("GUID", guid);
+                foreach (DataRow row in Connection.Fill("SELECT " + string.Join(", ", PermissionColumns) + " FROM " + table + " WHERE " + column + " = ?", -1, guid).Rows)
+                {
+                    var permission = document.CreateElement("Permission");
+                    foreach (string name in PermissionColumns)
+                        if (!(row[name] is DBNull))
+                            permission.SetAttribute(name, row[name] is bool ? ((bool)row[name] ? "1" : "0") : Convert.ToString(row[name]));
+                    entity.AppendChild(permission);
+                }
+                document.DocumentElement.AppendChild(entity);
+            }
+        }
+
+        /// <summary>
+        /// Replaces the permission rows of each user and role of an exported file by those of the
+        /// file; False when the file cannot be read.
+        /// </summary>
+        public bool ImportPermissionsFromFile(string FileName)
+        {
+            var document = new System.Xml.XmlDocument();
+            try
+            {
+                document.Load(FileName);
+            }
+            catch (Exception ex) when (ex is System.IO.IOException || ex is System.Xml.XmlException || ex is UnauthorizedAccessException)
+            {
+                return false;
+            }
+            if (document.DocumentElement == null || document.DocumentElement.Name != "Permissions")
+                return false;
+            foreach (System.Xml.XmlElement entity in document.DocumentElement.ChildNodes)
+            {
+                bool user = entity.Name == "User";
+                string table = user ? "DynaUsersPermissions" : "DynaRolesPermissions", column = user ? "UserGUID" : "RoleGUID";
+                Connection.NonQuery("DELETE FROM " + table + " WHERE " + column + " = ?", entity.GetAttribute("GUID"));
+                foreach (System.Xml.XmlElement permission in entity.ChildNodes)
+                {
+                    var names = new System.Collections.Generic.List<string> { column };
+                    var values = new System.Collections.Generic.List<object> { entity.GetAttribute("GUID") };
+                    foreach (string name in PermissionColumns)
+                        if (permission.HasAttribute(name))
+                        {
+                            names.Add(name);
+                            values.Add(name == "SecurableObjectType" || name == "PermissionValue" ? (object)Convert.ToInt32(permission.GetAttribute(name)) : permission.GetAttribute(name));
+                        }
+                    Connection.NonQuery("INSERT INTO " + table + " (" + string.Join(", ", names.ToArray()) + ") VALUES (" + string.Join(", ", names.ConvertAll(n => "?").ToArray()) + ")", values.ToArray());
+                }
+            }
+            return true;
+        }
+
         #region Declared by the interfaces, not called: they throw
+        bool global::LormeVio._CSecurity.ShowDashboardLayoutPermissions(string Title, string LayoutID, string UserGUID, object PermissionItems) { throw new global::System.NotImplementedException(); }
+        global::VBA.Collection global::LormeVio._CSecurity.GetPermissionItems(string ViewPermissionGUID, string EditPermissionGUID) { throw new global::System.NotImplementedException(); }
         #endregion
+        public virtual bool CheckSectionAccess(global::EvmeVio.ISection Section, int Permission, string FieldName) { throw new System.NotImplementedException(); }
     }
 }

@@ -17,8 +17,11 @@ namespace Tordezo.Stubs.Framework
         public string DisplayName { get; private set; }
         public string Email { get; private set; }
         public RalleRix.UserTypeEnum UserType { get; private set; }
+        /// <summary>The built-in administrator is the power user.</summary>
+        public bool PowerUser { get { return UserType == RalleRix.UserTypeEnum.utBuiltIn; } }
 
         #region Declared by the interfaces, not called: they throw
+        string global::RalleRix._CUser.HashedPasswordStr { get { throw new global::System.NotImplementedException(); } }
         global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
         void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUser.set_HashedPassword(ref global::System.Byte[] p0) { throw new global::System.NotImplementedException(); }

@@ -47,6 +47,11 @@ namespace LormeVio
                     process.WaitForExit();
         }
 
+        public bool FolderExists(string FolderName)
+        {
+            return System.IO.Directory.Exists(FolderName);
+        }
+
         public string GetCurrentUserName()
         {
             return Environment.UserName;
@@ -227,5 +232,6 @@ namespace LormeVio
         global::System.String global::LormeVio._CUtils.CompressStringToBase64(ref global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.UncompressBase64ToString(ref global::System.String Value) { throw new global::System.NotImplementedException(); }
         #endregion
+        public virtual global::LormeVio.IProgress ProgressObject { get { throw new System.NotImplementedException(); } }
     }
 }

@@ -39,6 +39,8 @@ namespace NorriTo
         public string DecryptData(string InputString, string EncryptKey, bool EnhancedProvider = false, bool ConvertToAscii = true)
         {
             InputString = InputString ?? "";
+            if (InputString.Length == 0)
+                return "";
             byte[] bytes;
             if (ConvertToAscii)
             {

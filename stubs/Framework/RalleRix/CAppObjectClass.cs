@@ -14,6 +14,7 @@ namespace RalleRix
                     _application = new Tordezo.Stubs.Framework.CApplicationClass();
                 return _application;
             }
+            set { _application = value; }
         }
 
         #region Declared by the interfaces, not called: they throw

@@ -1,6 +1,6 @@
 // Framework stand-in: RalleRix.CUtils, the application utilities of the suite's core: objects
 // created by class name, and the startup document (none: the stand-in's programs start from their
-// command line only).
+// command line, or from the document a launcher leaves in the startup information file).
 using System;
 
 namespace RalleRix
@@ -17,9 +17,64 @@ namespace RalleRix
             return type == null ? null : Activator.CreateInstance(type);
         }
 
+        /// <summary>The country's name, from its member name: dcUnitedStates gives "United States".</summary>
+        public string GetCountryDesc(DynaCountries Country, LormeVio.ICulture Culture = null)
+        {
+            return System.Text.RegularExpressions.Regex.Replace(Country.ToString().Substring(2), "(?<=[a-z])(?=[A-Z])", " ");
+        }
+
+        /// <summary>Whether the Ctrl key is down now.</summary>
+        public bool KeyControlIsDown { get { return (System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Control) != 0; } }
+        /// <summary>Whether the Shift key is down now.</summary>
+        public bool KeyShiftIsDown { get { return (System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Shift) != 0; } }
+
+        /// <summary>
+        /// The startup (command) document a launcher left in the application's startup information
+        /// file; Nothing when there is none, or while it is being rewritten.
+        /// </summary>
         public MSXML2.IXMLDOMDocument2 GetStartupDocument(ref AutoStartActionEnum Action)
         {
-            return null;
+            string file = new CAppObjectClass().Application.StartupInfo;
+            try
+            {
+                if (!System.IO.File.Exists(file)) return null;
+                var document = new System.Xml.XmlDocument();
+                document.Load(file);
+                return new Tordezo.Stubs.Framework.DOMDocumentClass(document);
+            }
+            catch (Exception e) when (e is System.IO.IOException || e is System.Xml.XmlException)
+            {
+                return null;
+            }
+        }
+
+        /// <summary>Runs the Automation Manager's installer, beside the framework, to its end.</summary>
+        public void InstallAutomationManager()
+        {
+            RunProgram("Tordezo.Automation.Manager.Install.exe");
+        }
+
+        /// <summary>Runs the Automation Manager's uninstaller (every instance), to its end.</summary>
+        public void UninstallAutomationManager()
+        {
+            RunProgram("Tordezo.Automation.Manager.Uninstall.exe");
+        }
+
+        static void RunProgram(string fileName)
+        {
+            string path = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(typeof(CUtilsClass).Assembly.Location), fileName);
+            using (System.Diagnostics.Process process = System.Diagnostics.Process.Start(path))
+                process.WaitForExit();
+        }
+
+        /// <summary>
+        /// The System Manager, the suite's host program, is not here: the request to show the
+        /// object's form is written to the standard output, one line, for whoever started the process.
+        /// </summary>
+        public bool ShowObjectInSystemManager(string ObjectID, EvmeVio.FormOpenModeEnum OpenMode = EvmeVio.FormOpenModeEnum.fomDefault, string Criteria = null, LormeVio.CProperties Properties = null, bool Wait = false)
+        {
+            Console.WriteLine("ShowObjectInSystemManager " + ObjectID + " " + OpenMode + " " + Criteria);
+            return true;
         }
 
         #region Declared by the interfaces, not called: they throw
@@ -48,7 +103,6 @@ namespace RalleRix
         global::System.String global::RalleRix._CUtils.GetABShortcut(global::System.Int16 KeyCode, global::System.Int16 Shift) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetABShortcutValue(global::System.String Value) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.LaunchSystemManager(global::RalleRix.AutoStartActionEnum Action, global::MSXML2.IXMLDOMDocument2 CommunicationDocument, global::System.Boolean ForceNewProcess, global::System.Boolean Wait) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::RalleRix._CUtils.ShowObjectInSystemManager(global::System.String ObjectID, global::EvmeVio.FormOpenModeEnum OpenMode, global::System.String Criteria, global::LormeVio.CProperties Properties, global::System.Boolean Wait) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.InitForm(global::System.Object Form, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.InitUserControl(global::System.Object Controls, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.FixControls(global::System.Object Controls) { throw new global::System.NotImplementedException(); }
@@ -67,8 +121,6 @@ namespace RalleRix
         global::System.Boolean global::RalleRix._CUtils.SetMDIBackground(global::System.Object Form) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.StartDynaUpdater(global::System.Int32 hwnd, global::System.Boolean ForceConfig, ref global::System.Boolean Advertise) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.StartTordezoUpdater(ref global::System.Boolean SilentMode) { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CUtils.InstallAutomationManager() { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CUtils.UninstallAutomationManager() { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetNextConfigFolder(global::System.String Path) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.UpdateUsageData(global::EvmeVio.DynaObjectType ObjectType, global::System.String ID) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetEditionDescription(global::RalleRix.EditionEnum Edition) { throw new global::System.NotImplementedException(); }
@@ -102,7 +154,6 @@ namespace RalleRix
         global::System.Int32 global::RalleRix._CUtils.GetWindowProp(global::System.Int32 hwnd, global::System.String Prop) { throw new global::System.NotImplementedException(); }
         global::RalleRix.IAction global::RalleRix._CUtils.GetGlobalAction(global::System.String ID) { throw new global::System.NotImplementedException(); }
         global::LormeVio.CProperties global::RalleRix._CUtils.GetCountriesList() { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CUtils.GetCountryDesc(global::RalleRix.DynaCountries Country, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.Int32 global::RalleRix._CUtils.GetCountryDescId(global::RalleRix.DynaCountries Country) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetCountryCode(global::RalleRix.DynaCountries Country) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.SyncViewsMetaData(global::System.Boolean SyncVersionOnly) { throw new global::System.NotImplementedException(); }

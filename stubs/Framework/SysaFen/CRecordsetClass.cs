@@ -9,8 +9,17 @@ namespace SysaFen
         DataTable _table;
         int _position;
 
+        Tordezo.Stubs.Framework.CConnectionClass _connection;
+        string _commandText;
+        int _timeOut;
+        object _parameters;
+
         internal void Open(Tordezo.Stubs.Framework.CConnectionClass connection, string commandText, int timeOut, object parameters)
         {
+            _connection = connection;
+            _commandText = commandText;
+            _timeOut = timeOut;
+            _parameters = parameters;
             _table = connection.Fill(commandText, timeOut, parameters);
             _position = 0;
         }
@@ -48,6 +57,20 @@ namespace SysaFen
             get { return new Tordezo.Stubs.Framework.CFieldsClass(EOF || BOF ? null : _table.Rows[_position], _table.Columns); }
         }
 
+        /// <summary>The value of the current row's column (by name or 0-based position); null for DBNull.</summary>
+        public object get_Collect(object Index, ADODB.DataTypeEnum Type)
+        {
+            object value = Index is string ? _table.Rows[_position][(string)Index] : _table.Rows[_position][System.Convert.ToInt32(Index)];
+            return value is System.DBNull ? null : value;
+        }
+
+        /// <summary>Reads the rows of the query again.</summary>
+        public void Resync(bool ResyncAll, EvmeVio.DataSetResyncEnum ResyncValues)
+        {
+            _table = _connection.Fill(_commandText, _timeOut, _parameters);
+            _position = 0;
+        }
+
         #region Declared by the interfaces, not called: they throw
         event global::SysaFen.__CRecordset_InitialFetchCompleteEventHandler global::SysaFen.__CRecordset_Event.InitialFetchComplete { add { } remove { } }
         event global::SysaFen.__CRecordset_FetchProgressEventHandler global::SysaFen.__CRecordset_Event.FetchProgress { add { } remove { } }
@@ -62,7 +85,6 @@ namespace SysaFen
         void global::SysaFen._CRecordset.Delete() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.DeleteBatch() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.Requery() { throw new global::System.NotImplementedException(); }
-        void global::SysaFen._CRecordset.Resync(global::System.Boolean ResyncAll, global::EvmeVio.DataSetResyncEnum ResyncValues) { throw new global::System.NotImplementedException(); }
         global::System.Object global::SysaFen._CRecordset.get_Bookmark() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.set_Bookmark(ref global::System.Object p0) { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.Sort(ref global::System.String Field) { throw new global::System.NotImplementedException(); }
@@ -77,6 +99,7 @@ namespace SysaFen
         global::System.Object global::SysaFen._CRecordset.get_GetRows(ref global::System.Int32 Rows, ref global::System.Object Start, ref global::System.Object Fields) { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.ReplaceNull() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::SysaFen._CRecordset.ResolveConflicts(ref global::EvmeVio.CConflicts Conflicts) { throw new global::System.NotImplementedException(); }
+        global::System.Object global::SysaFen._CRecordset.get_Collect(global::System.Object Index, global::ADODB.DataTypeEnum Type) { throw new global::System.NotImplementedException(); }
         #endregion
     }
 }

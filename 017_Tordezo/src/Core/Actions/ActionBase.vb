@@ -42,6 +42,15 @@ Namespace Core.Actions
             End Get
         End Property
 
+        ''' <summary>
+        ''' The suite's .NET actions run on the record of a section.
+        ''' </summary>
+        Public ReadOnly Property SupportedObjects() As SupportedObjectsEnum Implements IAction.SupportedObjects
+            Get
+                Return SupportedObjectsEnum.SuppordedObjectSection
+            End Get
+        End Property
+
         Public ReadOnly Property Comments() As String
             Get
                 Return _comments

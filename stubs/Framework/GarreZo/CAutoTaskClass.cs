@@ -1,0 +1,67 @@
+// Framework stand-in: GarreZo.CAutoTask, one automated task of the suite's core (a row of
+// EltaTixs). Running it records the run in the activity log (the LogManager) under the task's
+// context; its schedule is its RecurrenceManager.
+using System;
+using System.Data;
+
+namespace GarreZo
+{
+    public class CAutoTaskClass : CAutoTask, EvmeVio.IContext
+    {
+        readonly int _id;
+        readonly string _name;
+        readonly Tordezo.Stubs.Framework.CRecurrenceManagerClass _recurrenceManager;
+
+        internal CAutoTaskClass(DataRow row)
+        {
+            _id = Convert.ToInt32(row["Id"]);
+            _name = Convert.ToString(row["Name"]);
+            _recurrenceManager = new Tordezo.Stubs.Framework.CRecurrenceManagerClass(_id, row["Interval"], row["LastRun"], row["NextRun"]);
+        }
+
+        /// <summary>The open connection of the process's company database.</summary>
+        internal static Tordezo.Stubs.Framework.CConnectionClass Connection
+        {
+            get { return (Tordezo.Stubs.Framework.CConnectionClass)new RalleRix.CAppObjectClass().Application.Database.Connection; }
+        }
+
+        public string ParsedName { get { return _name; } }
+        public CRecurrenceManager RecurrenceManager { get { return _recurrenceManager; } }
+        public string Context { get; set; }
+
+        /// <summary>Records the run (and its last run when SetLastRun) and answers True.</summary>
+        public bool Execute(BelraRen._IDesignerObject DesignerObject, IAutoTaskErrorCallBack AutoTaskErrorCallBack = null, bool SetLastRun = true)
+        {
+            if (SetLastRun)
+                UpdateLastRun();
+            RalleRix.CLogManager logManager = new RalleRix.CAppObjectClass().Application.LogManager;
+            logManager.UpdateLogEndTime(logManager.AddLog(EvmeVio.LogManagerTypeEnum.lmteInformation, _name, Context ?? "", "Automation Manager", _id));
+            return true;
+        }
+
+        public void UpdateLastRun()
+        {
+            DateTime now = DateTime.Now;
+            Connection.NonQuery("UPDATE EltaTixs SET LastRun = @p1 WHERE Id = @p2", now, _id);
+            _recurrenceManager.LastRun = now;
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::GarreZo.CAutoTask global::GarreZo._CAutoTask.GetClone() { throw new global::System.NotImplementedException(); }
+        void global::GarreZo._CAutoTask.CopyToAutoTask(global::GarreZo.CAutoTask AutoTask) { throw new global::System.NotImplementedException(); }
+        global::GarreZo.CAutoTask global::GarreZo._CAutoTask.MergeAutoTask(global::GarreZo.CAutoTask AutoTask, bool RetrieveUserInfo, bool RetrieveDataObjectInfo) { throw new global::System.NotImplementedException(); }
+        void global::GarreZo._CAutoTask.UpdateSystemPermissions() { throw new global::System.NotImplementedException(); }
+        void global::GarreZo._CAutoTask.UpdateDataObjectInfo() { throw new global::System.NotImplementedException(); }
+        void global::GarreZo._CAutoTask.UpdateInfo(bool CreatedInfo, bool UpdatedInfo, bool OwnerInfo) { throw new global::System.NotImplementedException(); }
+        void global::GarreZo._CAutoTask.Save() { throw new global::System.NotImplementedException(); }
+        int global::GarreZo._CAutoTask.GetRecordCount() { throw new global::System.NotImplementedException(); }
+        bool global::GarreZo._CAutoTask.LoadFromFile(string File) { throw new global::System.NotImplementedException(); }
+        bool global::GarreZo._CAutoTask.LoadFromXML(string Contents) { throw new global::System.NotImplementedException(); }
+        string global::GarreZo._CAutoTask.SaveToXML() { throw new global::System.NotImplementedException(); }
+        global::VBA.Collection global::GarreZo._CAutoTask.GetServerList() { throw new global::System.NotImplementedException(); }
+        bool global::GarreZo._CAutoTask.Delete() { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}

@@ -1,0 +1,337 @@
+// Framework stand-in: the suite's business objects (RalleRix.CDataObject with its EvmeVio sections,
+// data set, members and values) over the company database. A data object's key names its header
+// table; the header's members are the table's columns, its ID member the first column (the table's
+// identity). OpenObject reads the rows that the criteria select, in ID order, "?" marks filled from
+// Parameters; a member's value is its column in the data set's current row.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Data;
+
+namespace Tordezo.Stubs.Framework
+{
+    public class CDataObjectClass : RalleRix.CDataObject
+    {
+        readonly ISectionsClass _sections;
+
+        internal CDataObjectClass(CConnectionClass connection, string key)
+        {
+            ID = key;
+            Name = key;
+            _sections = new ISectionsClass(new ISectionClass(connection, key, EvmeVio.SectionArea.saHeader));
+        }
+
+        public string ID { get; private set; }
+        public string Name { get; private set; }
+        public EvmeVio.ISections Sections { get { return _sections; } }
+
+        #region Declared by the interfaces, not called: they throw
+        global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        global::System.String global::RalleRix._CDataObject.Save() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CDataObject.LoadFromXML(ref global::System.String XML) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::RalleRix._CDataObject.IsCustomized() { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+
+    /// <summary>The header section, and the detail sections (a table-based object has none).</summary>
+    public class ISectionsClass : EvmeVio.ISections
+    {
+        readonly List<EvmeVio.ISection> _sections = new List<EvmeVio.ISection>();
+        readonly EvmeVio.ISection _header;
+
+        internal ISectionsClass(EvmeVio.ISection header)
+        {
+            _header = header;
+            if (header != null)
+                _sections.Add(header);
+        }
+
+        public EvmeVio.ISection Header { get { return _header; } }
+        public EvmeVio.ISections Details { get { return new ISectionsClass(null); } }
+        public int Count { get { return _sections.Count; } }
+
+        /// <summary>A section by its position, or by its name (case does not matter); Nothing when none.</summary>
+        public EvmeVio.ISection this[object Index]
+        {
+            get
+            {
+                if (Index is string)
+                    return _sections.Find(s => string.Equals(s.Name, (string)Index, StringComparison.OrdinalIgnoreCase));
+                int i = Convert.ToInt32(Index);
+                return i >= 0 && i < _sections.Count ? _sections[i] : null;
+            }
+        }
+
+        public IEnumerator GetEnumerator()
+        {
+            return _sections.GetEnumerator();
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        void global::EvmeVio._ISections.Add(global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._ISections.Clear() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._ISections.Remove(global::System.Object Index) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+
+    public class ISectionClass : EvmeVio.ISection
+    {
+        readonly IMembersClass _members = new IMembersClass();
+        readonly IDataSetClass _dataSet;
+
+        /// <summary>The members are the table's columns, read from the database's answer to an empty select.</summary>
+        internal ISectionClass(CConnectionClass connection, string table, EvmeVio.SectionArea area)
+        {
+            Name = table;
+            Area = area;
+            _dataSet = new IDataSetClass(connection, this);
+            foreach (DataColumn column in connection.Fill("SELECT * FROM " + Quoted(table) + " WHERE 1 = 0", -1, null).Columns)
+                _members.Add(new IMemberClass(_dataSet, column, _members.Count == 0));
+        }
+
+        internal static string Quoted(string name)
+        {
+            return "[" + name.Replace("]", "]]") + "]";
+        }
+
+        public string Name { get; private set; }
+        public EvmeVio.SectionArea Area { get; private set; }
+        public EvmeVio.IDataSet DataSet { get { return _dataSet; } }
+        public EvmeVio.IMembers Members { get { return _members; } }
+        /// <summary>The section sets no permissions of its own: security decides from the user's.</summary>
+        public EvmeVio.IPermissions Permissions { get { return null; } }
+        /// <summary>The section is described by its table's name.</summary>
+        public string Description { get { return Name; } }
+        /// <summary>A header section hangs from no other record.</summary>
+        public EvmeVio.IMember RelationMember { get { return null; } }
+
+        /// <summary>The ID member: the table's first column.</summary>
+        internal IMemberClass IDMember { get { return (IMemberClass)_members[0]; } }
+
+        #region Declared by the interfaces, not called: they throw
+        global::EvmeVio.ISections global::EvmeVio._ISection.Details { get { throw new global::System.NotImplementedException(); } }
+        global::EvmeVio.IIndexes global::EvmeVio._ISection.Indexes { get { throw new global::System.NotImplementedException(); } }
+        global::EvmeVio.ISection global::EvmeVio._ISection.Parent { get { throw new global::System.NotImplementedException(); } }
+        global::System.Boolean global::EvmeVio._ISection.IsCustomized() { throw new global::System.NotImplementedException(); }
+        global::EvmeVio.ISection global::EvmeVio._ISection.SubSection(global::System.Boolean Open) { throw new global::System.NotImplementedException(); }
+        #endregion
+        public virtual global::EvmeVio.ISections Details { get { throw new System.NotImplementedException(); } }
+        public virtual global::EvmeVio.IIndexes Indexes { get { throw new System.NotImplementedException(); } }
+        public virtual global::EvmeVio.ISection Parent { get { throw new System.NotImplementedException(); } }
+        public virtual global::EvmeVio.ISection SubSection(bool Open = false) { throw new System.NotImplementedException(); }
+    }
+
+    public class IDataSetClass : EvmeVio.IDataSet
+    {
+        readonly CConnectionClass _connection;
+        readonly ISectionClass _section;
+        DataTable _rows = new DataTable();
+        int _position;
+
+        internal IDataSetClass(CConnectionClass connection, ISectionClass section)
+        {
+            _connection = connection;
+            _section = section;
+        }
+
+        public EvmeVio.ISection Section { get { return _section; } }
+        public int Count { get { return _rows.Rows.Count; } }
+        public bool EOF { get { return _position >= _rows.Rows.Count; } }
+
+        /// <summary>The current row; Nothing at EOF or while closed.</summary>
+        internal DataRow CurrentRow { get { return EOF || _position < 0 ? null : _rows.Rows[_position]; } }
+
+        public bool OpenObject(EvmeVio.OpenModeEnum OpenMode, string Criterias = "", int ParentID = 0, string CustomSelect = "", EvmeVio.OpenOptionsEnum OpenOptions = default(EvmeVio.OpenOptionsEnum), object Parameters = null, bool KeySetMode = false)
+        {
+            string sql = "SELECT * FROM " + ISectionClass.Quoted(_section.Name);
+            if (!string.IsNullOrEmpty(Criterias))
+                sql += " WHERE " + Criterias;
+            sql += " ORDER BY " + ISectionClass.Quoted(_section.IDMember.Name);
+            _rows = _connection.Fill(sql, -1, Parameters);
+            _position = 0;
+            return true;
+        }
+
+        public void CloseObject()
+        {
+            _rows = new DataTable();
+            _position = 0;
+        }
+
+        public bool MoveFirst() { _position = 0; return !EOF; }
+        public bool MoveNext() { if (!EOF) _position++; return !EOF; }
+        public bool MovePrevious() { _position = Math.Max(_position - 1, 0); return !EOF; }
+        public bool MoveLast() { _position = Math.Max(_rows.Rows.Count - 1, 0); return !EOF; }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Int32 global::EvmeVio._IDataSet.Position { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
+        global::LormeVio.CProperties global::EvmeVio._IDataSet.Properties { get { throw new global::System.NotImplementedException(); } }
+        global::System.Boolean global::EvmeVio._IDataSet.Add() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Delete(ref global::EvmeVio.IDataValidationError DataValidationError) { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IDataSet.Find(global::System.String Field, global::System.Object Value) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Refresh() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Resync(global::EvmeVio.DataSetResyncEnum ResyncValues, global::System.Boolean ResyncAll) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Save(global::System.Int32 ID, ref global::EvmeVio.IDataValidationError DataValidationError) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Cancel() { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.CancelUpdate() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IDataSet.Sort(global::System.String Field) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.Validate(global::System.Boolean Final, ref global::EvmeVio.IDataValidationError DataValidationError, global::System.Boolean CurrentOnly) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IDataSet.ResolveConflicts(ref global::EvmeVio.CConflicts Conflicts) { throw new global::System.NotImplementedException(); }
+        #endregion
+        public virtual int Position { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
+        public virtual global::LormeVio.CProperties Properties { get { throw new System.NotImplementedException(); } }
+    }
+
+    public class IMembersClass : EvmeVio.IMembers
+    {
+        readonly List<EvmeVio.IMember> _members = new List<EvmeVio.IMember>();
+
+        internal int Count { get { return _members.Count; } }
+
+        /// <summary>A member by its position, or by its name (case does not matter); Nothing when none.</summary>
+        public EvmeVio.IMember this[object Index]
+        {
+            get
+            {
+                if (Index is string)
+                    return _members.Find(m => string.Equals(m.Name, (string)Index, StringComparison.OrdinalIgnoreCase));
+                int i = Convert.ToInt32(Index);
+                return i >= 0 && i < _members.Count ? _members[i] : null;
+            }
+        }
+
+        public void Add(EvmeVio.IMember Member)
+        {
+            _members.Add(Member);
+        }
+
+        public IEnumerator GetEnumerator()
+        {
+            return _members.GetEnumerator();
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::EvmeVio.ISection global::EvmeVio._IMembers.Section { get { throw new global::System.NotImplementedException(); } }
+        global::EvmeVio.IMember global::EvmeVio._IMembers.get_MemberFromSourceField(global::System.String SourceField) { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IMembers.Remove(global::System.Object Index) { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IMembers.Clear() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IMembers.Sort(global::EvmeVio.MembersSortKey SortKey) { throw new global::System.NotImplementedException(); }
+        global::EvmeVio.IMember global::EvmeVio._IMembers.MemberFromSourceField(global::System.String SourceField) { throw new global::System.NotImplementedException(); }
+        #endregion
+        public virtual global::EvmeVio.ISection Section { get { throw new System.NotImplementedException(); } }
+        public virtual global::EvmeVio.IMember MemberFromSourceField(string SourceField) { throw new System.NotImplementedException(); }
+    }
+
+    /// <summary>A column of the section's table, shown and serialized as a system field.</summary>
+    public class IMemberClass : EvmeVio.IMember
+    {
+        readonly IValueClass _value;
+
+        internal IMemberClass(IDataSetClass dataSet, DataColumn column, bool isID)
+        {
+            Name = column.ColumnName;
+            DataType = isID ? EvmeVio.DataTypeEnum.dtIdentity : DataTypeOf(column.DataType);
+            _value = new IValueClass(dataSet, column.ColumnName);
+            _dataSet = dataSet;
+            Required = !column.AllowDBNull;
+        }
+
+        readonly IDataSetClass _dataSet;
+
+        /// <summary>The member is described by its column's name.</summary>
+        public string Description { get { return Name; } }
+        public string FullName { get { return Section.Name + "." + Name; } }
+        public EvmeVio.ISection Section { get { return _dataSet.Section; } }
+        public bool Required { get; private set; }
+        public bool Hidden { get { return false; } }
+        public bool IsRTF { get { return false; } }
+        /// <summary>No decimal limit is kept for a column.</summary>
+        public int MaxLen { get { return 0; } }
+        /// <summary>The column is shown in its data type's own format.</summary>
+        public string OutputFormat { get { return ""; } }
+
+        static EvmeVio.DataTypeEnum DataTypeOf(Type type)
+        {
+            switch (Type.GetTypeCode(type))
+            {
+                case TypeCode.Boolean: return EvmeVio.DataTypeEnum.dtBoolean;
+                case TypeCode.Byte: return EvmeVio.DataTypeEnum.dtTinyInt;
+                case TypeCode.Int16: return EvmeVio.DataTypeEnum.dtSmallInt;
+                case TypeCode.Int32: return EvmeVio.DataTypeEnum.dtInteger;
+                case TypeCode.Int64: return EvmeVio.DataTypeEnum.dtBigInt;
+                case TypeCode.Single: return EvmeVio.DataTypeEnum.dtReal;
+                case TypeCode.Double: return EvmeVio.DataTypeEnum.dtFloat;
+                case TypeCode.Decimal: return EvmeVio.DataTypeEnum.dtNumeric;
+                case TypeCode.DateTime: return EvmeVio.DataTypeEnum.dtDateTime;
+                case TypeCode.String: return EvmeVio.DataTypeEnum.dtVarchar;
+            }
+            if (type == typeof(Guid)) return EvmeVio.DataTypeEnum.dtUniqueIdentifier;
+            if (type == typeof(byte[])) return EvmeVio.DataTypeEnum.dtBinary;
+            return EvmeVio.DataTypeEnum.dtUnknown;
+        }
+
+        public string Name { get; private set; }
+        public string SourceField { get { return Name; } }
+        public EvmeVio.DataTypeEnum DataType { get; private set; }
+        public EvmeVio.MemberTypeEnum MemberType { get { return EvmeVio.MemberTypeEnum.mtSystemField; } }
+        public bool AllowView { get { return true; } }
+        public string DataSource { get { return ""; } }
+        public EvmeVio.IValue Value { get { return _value; } }
+
+        /// <summary>A column relates to no other record: it has no subsection.</summary>
+        public EvmeVio.ISection SubSection(bool AutoLoad = true)
+        {
+            return null;
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Boolean global::EvmeVio._IMember.AllowEdit { get { throw new global::System.NotImplementedException(); } }
+        global::System.Boolean global::EvmeVio._IMember.HasDefault { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
+        global::System.Object global::EvmeVio._IMember.DefaultValue { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
+        global::EvmeVio.IMember global::EvmeVio._IMember.GetClone() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IMember.CopyMember(global::EvmeVio.IMember SourceMember) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::EvmeVio._IMember.IsCustomized() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IMember.Refresh(global::System.Boolean CurrentOnly) { throw new global::System.NotImplementedException(); }
+        #endregion
+        public virtual bool AllowEdit { get { throw new System.NotImplementedException(); } }
+        public virtual bool HasDefault { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
+        public virtual object DefaultValue { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
+    }
+
+    public class IValueClass : EvmeVio.IValue
+    {
+        readonly IDataSetClass _dataSet;
+        readonly string _column;
+
+        internal IValueClass(IDataSetClass dataSet, string column)
+        {
+            _dataSet = dataSet;
+            _column = column;
+        }
+
+        /// <summary>The column in the current row; Nothing for a null or when there is no current row.</summary>
+        public object CurrentValue
+        {
+            get
+            {
+                DataRow row = _dataSet.CurrentRow;
+                return row == null || row.IsNull(_column) ? null : row[_column];
+            }
+            set
+            {
+                DataRow row = _dataSet.CurrentRow;
+                if (row != null)
+                    row[_column] = value ?? DBNull.Value;
+            }
+        }
+
+        public bool IsNull { get { return CurrentValue == null; } }
+        /// <summary>The value as text, empty for a null.</summary>
+        public object FormattedValue { get { return Convert.ToString(CurrentValue); } }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Boolean global::EvmeVio._IValue.CopyValue(global::EvmeVio.IValue Source) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}
