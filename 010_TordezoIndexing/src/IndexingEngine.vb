@@ -89,11 +89,11 @@ Partial Public Class IndexingEngine
             Loop While Result = False
 
             ' Each event's COM reference is released as soon as its row has been sent.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(IndexingEvent)
+            If System.Runtime.InteropServices.Marshal.IsComObject(IndexingEvent) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(IndexingEvent)
             dataSet.MoveNext()
         Loop
 
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(Google)
+        If System.Runtime.InteropServices.Marshal.IsComObject(Google) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Google)
     End Sub
 
     Public Shared Sub Register()
@@ -278,7 +278,7 @@ Partial Public Class IndexingEngine
                     ' A relation is written as the related record's unique member, along with its
                     ' name, source field and data type. If no such member or no source field is
                     ' found, the element stays empty.
-                    Case DataTypeEnum.dtRelation
+                    Case DataTypeEnum.dtExternalID
                         relationUniqueMember = GetRelationUniqueMember(member)
                         If Not (relationUniqueMember Is Nothing) Then
                             ' In VB, comparing a String with Nothing treats an empty string as
@@ -339,11 +339,11 @@ Partial Public Class IndexingEngine
 
         If member.AllowView Then
             Select Case member.MemberType
-                Case MemberTypeEnum.mtEntryField, MemberTypeEnum.mtValueField
+                Case MemberTypeEnum.mtCustomField, MemberTypeEnum.mtSystemField
                     Select Case member.DataType
-                        Case DataTypeEnum.dtImage, DataTypeEnum.dtList, _
-                            DataTypeEnum.dtCollection, DataTypeEnum.dtPassword, _
-                            DataTypeEnum.dtBinary, DataTypeEnum.dtFile
+                        Case DataTypeEnum.dtPicture, DataTypeEnum.dtList, _
+                            DataTypeEnum.dtDetail, DataTypeEnum.dtPassword, _
+                            DataTypeEnum.dtBinary, DataTypeEnum.dtAttachments
                             Return False
 
                         Case Else

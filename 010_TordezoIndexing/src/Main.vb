@@ -1,4 +1,3 @@
-Imports Tordezo.Foundation
 Imports Tordezo.Foundation.Instances
 
 
@@ -98,15 +97,15 @@ Module Main
                         ' cannot bypass the stamp filter.
                         criterias = "SolmelioStamp>=? AND (" & dobj.Criterias & ")"
                     End If
-                    dObject.Sections.Header.DataSet.OpenObject(criterias:=criterias,
-                                                               columns:="",
-                                                               options:=EvmeVio.OpenOptionsEnum.DEFAULT_OPEN_OPTIONS,
-                                                               Args:=oaDateLastIndex)
+                    dObject.Sections.Header.DataSet.OpenObject(OpenMode:=EvmeVio.OpenModeEnum.omDefault, criterias:=criterias,
+                                                               CustomSelect:="",
+                                                               OpenOptions:=EvmeVio.OpenOptionsEnum.ooDefault,
+                                                               Parameters:=oaDateLastIndex)
                 Else
                     criterias = dobj.Criterias
-                    dObject.Sections.Header.DataSet.OpenObject(criterias:=criterias,
-                                                               columns:="",
-                                                               options:=EvmeVio.OpenOptionsEnum.DEFAULT_OPEN_OPTIONS)
+                    dObject.Sections.Header.DataSet.OpenObject(OpenMode:=EvmeVio.OpenModeEnum.omDefault, criterias:=criterias,
+                                                               CustomSelect:="",
+                                                               OpenOptions:=EvmeVio.OpenOptionsEnum.ooDefault)
                 End If
 
 
@@ -118,7 +117,7 @@ Module Main
             ' the old time is kept and the next run covers the same period again.
             Application.Database.SetParam(lastUpdateParamName, now.ToString(Globalization.CultureInfo.InvariantCulture))
 
-        Catch ex As Xml.XmlException
+        Catch ex As InvalidOperationException When TypeOf ex.InnerException Is Xml.XmlException
             MessageBox.Show("Failed to load indexing configuration in database. Make sure that indexing has been enabled for this database.", "Tordezo Indexing", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try

@@ -33,7 +33,7 @@ Module UrlHandler
 
 
     Private Sub RegisterUrlProtocol()
-        Dim rootKey = Registry.ClassesRoot.CreateSubKey("tordezo")
+        Dim rootKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("tordezo")
         rootKey.SetValue("", "URL:Tordezo", RegistryValueKind.String)
         rootKey.SetValue("URL Protocol", "", RegistryValueKind.String)
 
@@ -48,7 +48,7 @@ Module UrlHandler
 
     Private Sub UnregisterUrlProtocol()
         Try
-            Registry.ClassesRoot.DeleteSubKeyTree("tordezo")
+            Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree("tordezo")
         Catch ex As ArgumentException
             'Key does not exist, ignore error.
         End Try
@@ -62,7 +62,7 @@ Module UrlHandler
 
         'If that framework is initialized and the config file loads with these params:
         If InitializeFramework(parameters("appPath"), connectionString) Then
-            Instances.Application.Utils.ShowObjectInSystemManager(parameters("formId"), EvmeVio.FormOpenModeEnum.SEARCH_MODE, GetIDFieldName(parameters("dataObjectKey")) + "=" + parameters("ID"))
+            Instances.Application.Utils.ShowObjectInSystemManager(parameters("formId"), EvmeVio.FormOpenModeEnum.fomRecordLocatorAndCriterias, GetIDFieldName(parameters("dataObjectKey")) + "=" + parameters("ID"))
 
             Instances.Application.Database.Connection.Close()
         End If

@@ -460,7 +460,7 @@ namespace Tordezo.Resources.Languages
             }
             finally
             {
-                if (utils != null)
+                if (utils != null && Marshal.IsComObject(utils))
                 {
                     Marshal.ReleaseComObject(utils);
                 }

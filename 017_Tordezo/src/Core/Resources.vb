@@ -46,6 +46,32 @@ Namespace Core
             Return text
         End Function
 
+        Private _resourcesManager As Global.Tordezo.Resources.Languages.Resources
+
+        ''' <summary>
+        ''' The language files reader (034) in the display culture: the add-on language files of the
+        ''' user resources folder, then the framework's defaultlanguage.xml. The add-on id of an LCID
+        ''' comes from the user cultures file.
+        ''' </summary>
+        <CLSCompliant(False)> _
+        Public ReadOnly Property ResourcesManager() As Global.Tordezo.Resources.Languages.Resources
+            Get
+                If _resourcesManager Is Nothing Then
+                    Dim languages As CLanguages = Application.GetInstance().Languages
+                    _resourcesManager = New Global.Tordezo.Resources.Languages.Resources()
+                    _resourcesManager.PathUserResources = languages.GetUserResourcesPath()
+                    _resourcesManager.PathSystemResources = languages.LanguagePath
+                    _resourcesManager.DisplayCulture = languages.DisplayCulture
+                    AddHandler _resourcesManager.RequestResourcesAddonId, AddressOf RequestResourcesAddonId
+                End If
+                Return _resourcesManager
+            End Get
+        End Property
+
+        Private Sub RequestResourcesAddonId(ByVal lcid As String, ByRef addonId As String)
+            addonId = Application.GetInstance().Languages.ResourcesHelper.LoadUserCulturesHelper().GetCultureAddonId(lcid)
+        End Sub
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Clear()
             _instance = Nothing

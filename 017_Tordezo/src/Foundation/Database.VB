@@ -344,6 +344,24 @@ Namespace Foundation
             End SyncLock
         End Function
 
+        ''' <summary>
+        ''' Executes a command that the caller built on the connection (its parameters from
+        ''' GetNewParameterObject). True when it ran, with the number of rows it changed.
+        ''' </summary>
+        Public Function ExecuteNonQuery(ByVal command As IDbCommand, Optional ByRef rowsAffected As Integer = 0) As Boolean
+            SyncLock _database
+                Try
+                    rowsAffected = command.ExecuteNonQuery
+                    Return True
+                Catch ex As Exception
+                    Application.ThrowException(ex)
+                Finally
+                    command.Dispose()
+                End Try
+
+            End SyncLock
+        End Function
+
 
         ''' <summary>
         ''' Returns the string value of col from the defined datarow. If the field is null,

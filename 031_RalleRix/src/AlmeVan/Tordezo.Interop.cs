@@ -42,8 +42,8 @@ namespace AlmeVan {
                         [In()] [Optional()] [DefaultParameterValue(false)] bool IsKit, 
                         [In()] [Optional()] [DefaultParameterValue(false)] bool IncludeReplacements, 
                         [In(), Out()] [Optional()] [MarshalAs(UnmanagedType.BStr)] ref string AdditionalCriterias, 
-                        [In()] bool UseInventoryAtSessionDate, 
-                        [In()] int MatrixAssociationId);
+                        [In()] bool UseInventoryAtSessionDate = true, 
+                        [In()] int MatrixAssociationId = 0);
         
         /// <summary>
         /// QueryLimitExSrcKeyVal is optional with no default, so it arrives as 0. The last two
@@ -190,9 +190,9 @@ namespace AlmeVan {
                         [In()] [Optional()] [DefaultParameterValue(0)] int InWarehouseId, 
                         [In()] [Optional()] [DateTimeConstant(599264352000000000)] System.DateTime DateFrom, 
                         [In()] [Optional()] [DateTimeConstant(599264352000000000)] System.DateTime DateTo, 
-                        [In()] int InSuppID, 
-                        [In()] bool UseInventoryAtSessionDate, 
-                        [In()] int MatrixAssociationId);
+                        [In()] int InSuppID = 0, 
+                        [In()] bool UseInventoryAtSessionDate = true, 
+                        [In()] int MatrixAssociationId = 0);
         
         /// <summary>
         /// The recordset is passed by reference, and the server may replace the caller's reference.
@@ -230,9 +230,9 @@ namespace AlmeVan {
                         [In()] [Optional()] [DefaultParameterValue(0)] int InWarehouseId, 
                         [In()] [Optional()] [DateTimeConstant(599264352000000000)] System.DateTime DateFrom, 
                         [In()] [Optional()] [DateTimeConstant(599264352000000000)] System.DateTime DateTo, 
-                        [In()] bool UseInventoryAtSessionDate, 
-                        [In()] int MatrixAssociationId, 
-                        [In()] bool UseReservedQtyOnOrder);
+                        [In()] bool UseInventoryAtSessionDate = true, 
+                        [In()] int MatrixAssociationId = 0, 
+                        [In()] bool UseReservedQtyOnOrder = false);
         
         /// <summary>
         /// IncludeExpected defaults to false. UseFacPurc must be passed here but defaults to false

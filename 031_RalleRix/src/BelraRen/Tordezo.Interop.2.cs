@@ -152,6 +152,7 @@ namespace BelraRen {
         string DataObjectID { get; }
         RalleRix.CMenuLocations MenuLocations { get; }
         EvmeVio.DynaObjectType ObjectType { get; }
+        EvmeVio.ISection Section { get; }
         [DispId(0x6003001D), MethodImpl(MethodImplOptions.InternalCall)]
         bool IsCustomized();
         [DispId(0x6003001E), MethodImpl(MethodImplOptions.InternalCall)]

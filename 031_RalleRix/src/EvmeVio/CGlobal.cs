@@ -9,6 +9,8 @@ namespace EvmeVio
     [ComImport]
     public interface _CGlobal
     {
+        string PERMISSION_CREATE_GROUP_AUTOTASK { get; }
+        string PERMISSION_CREATE_PERSONAL_AUTOTASK { get; }
         string PERMISSION_VIEW { [return: MarshalAs(UnmanagedType.BStr)] get; }
         string PERMISSION_EDIT { [return: MarshalAs(UnmanagedType.BStr)] get; }
         int PERMISSION_ADD { get; }

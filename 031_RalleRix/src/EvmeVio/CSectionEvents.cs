@@ -610,6 +610,7 @@ namespace EvmeVio
    [System.Reflection.DefaultMember("Item")]
    public class IAddonsClass : _IAddons, IAddons, System.Collections.IEnumerable
    {
+      public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
       /// <summary>
       /// Item, Key, Before and After are all passed by ref as In and Out. Key, Before and After are
       /// optional VARIANTs.

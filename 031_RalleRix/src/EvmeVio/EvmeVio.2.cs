@@ -126,7 +126,7 @@ namespace EvmeVio
 		string Description { [return: MarshalAs(UnmanagedType.BStr)] get; }
 		string FullName { [return: MarshalAs(UnmanagedType.BStr)] get; }
 		ISection Section { [return: MarshalAs(UnmanagedType.Interface)] get; }
-		bool Required { get; }
+		bool Required { get; set; }
 		bool Hidden { get; }
 		bool IsRTF { get; }
 		int MaxLen { get; }

@@ -19,7 +19,7 @@ namespace EvmeVio
 
     [Guid("5E0C7B1E-0B8A-4E57-9B57-2B7E6C0D4A11")]
     [ComImport]
-    public interface IAddonDeveloper : _IAddonDeveloper
+    public interface IAddonDeveloper : _IAddonDeveloper, LormeVio.IXMLSerializable
     {
     }
 }

@@ -8,6 +8,6 @@ namespace EvmeVio
     [Guid("F1B4B2F3-8C83-5A69-AE63-75553683AC2F")]
     public interface IDataValidationError
     {
-        string GetMessage();
+        string GetMessage(string SectionName = "");
     }
 }

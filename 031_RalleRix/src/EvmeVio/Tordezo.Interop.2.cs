@@ -43,6 +43,7 @@ namespace EvmeVio
     [ComImport(), Guid("66277B3E-33C9-4E38-8E37-7D4E50850797"), DefaultMember("Item"), TypeLibType(4304)]
     public interface _IAddons : System.Collections.IEnumerable
     {
+        int Count { get; }
         /// <summary>
         /// Every argument is passed by reference as a VARIANT, so callers need assignable variables
         /// even for Key, Before and After; the optional ones may be left as Type.Missing.

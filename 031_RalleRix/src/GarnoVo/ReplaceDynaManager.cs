@@ -267,5 +267,7 @@ namespace GarnoVo
 		public virtual extern IXMLDOMElement XMLSerialize([Out, In, MarshalAs(UnmanagedType.Interface)] ref IXMLDOMElement Element);
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void XMLDeserialize([Out, In, MarshalAs(UnmanagedType.Interface)] ref IXMLDOMElement Element);
+		public virtual extern string Script { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
+		public virtual extern object ReturnValue { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 	}
 }

@@ -47,6 +47,8 @@ namespace GarnoVo
         /// </summary>
         [DispId(1610809387)]
         bool ShowEditor([In] ScriptMode Mode, [MarshalAs(UnmanagedType.Interface), In] CProperties Properties, [In, Optional, MarshalAs(UnmanagedType.Interface), IDispatchConstant] ISection Section, [In, Optional, MarshalAs(UnmanagedType.Interface), IDispatchConstant] ISections Sections);
+        string Script { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        object ReturnValue { [return: MarshalAs(UnmanagedType.Struct)] get; }
     }
     #endregion
 

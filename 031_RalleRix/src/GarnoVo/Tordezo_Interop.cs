@@ -58,35 +58,7 @@ namespace PelvaTix {
     using LormeVio;
     using MSXML2;
     
-    
-    /// <summary>
-    /// ComImport coclass: the Guid is the CLSID used when this class is created with new.
-    /// FCanCreate marks it creatable. ClassInterfaceType.None means there is no generated class
-    /// interface, so callers reach the members only through the interfaces listed.
-    /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    [System.Runtime.InteropServices.GuidAttribute("E1BD327B-670A-447F-83C0-276D89269D90")]
-    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [System.Runtime.InteropServices.ComImportAttribute()]
-    public class CAddonDeveloperClass : _CAddonDeveloper, CAddonDeveloper, _IXMLSerializable, _IAddonDeveloper {
-        
-        /// <summary>
-        /// The element is passed by ref with In and Out, so the COM side may replace the caller's
-        /// reference. Callers must pass a variable, not a temporary, and should read the variable
-        /// again after the call. The returned element is a separate result from the updated ref.
-        /// </summary>
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
-        public virtual extern IXMLDOMElement XMLSerialize([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)] ref IXMLDOMElement Element);
-        
-        /// <summary>
-        /// This is the reverse of XMLSerialize and also takes the element by ref. The callee may
-        /// swap the caller's reference, so do not assume the variable still points at the same node
-        /// afterwards.
-        /// </summary>
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void XMLDeserialize([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.OutAttribute()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)] ref IXMLDOMElement Element);
-    }
+
     
     /// <summary>
     /// Creatable factory coclass. Its three members differ only in the input source: a file name,
@@ -324,6 +296,7 @@ namespace PelvaTix {
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComImportAttribute()]
     public class CAddonsClass : _CAddons, CAddons, _IAddons, System.Collections.IEnumerable {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         
         /// <summary>
         /// DispId -4 is the standard COM DISPID_NEWENUM. The custom marshaler wraps the returned

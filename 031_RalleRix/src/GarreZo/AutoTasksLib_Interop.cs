@@ -13,6 +13,15 @@ namespace GarreZo
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CAutoTaskClass : _CAutoTask, CAutoTask, LormeVio._IXMLSerializable, EvmeVio._IContext
     {
+        public virtual extern string ParsedDescription { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string DataObjectName { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern int ID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
+        public virtual extern string Guid { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string NameXml { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern bool System { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string DataObjectID { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern global::RalleRix.CCategories Categories { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        public virtual extern string Owner { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809382)]
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -111,6 +120,7 @@ namespace GarreZo
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CAutoTasksClass : _CAutoTasks, CAutoTasks, System.Collections.IEnumerable
     {
+        public virtual extern global::GarreZo.CAutoTask this[object Index] { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// DispId -4 is DISPID_NEWENUM. The custom marshaler turns the returned IEnumVARIANT into
         /// an IEnumerator, which is what lets foreach work over the collection.

@@ -10,6 +10,15 @@ namespace GarreZo
    [ComImport, Guid("B544CB8C-EE84-4881-A894-FC810EA82CC5"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden)]
    public interface _CAutoTask
    {
+      string ParsedDescription { get; }
+      string DataObjectName { get; }
+      int ID { get; set; }
+      string Guid { get; }
+      string NameXml { get; }
+      bool System { get; }
+      string DataObjectID { get; }
+      global::RalleRix.CCategories Categories { get; }
+      string Owner { get; set; }
       [DispId(0x60030026)]
       [return: MarshalAs(UnmanagedType.Interface)]
       CAutoTask GetClone();

@@ -10,6 +10,7 @@ namespace GarreZo
    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden), Guid("B691931F-96DC-4541-9965-D84361C50FF3")]
    public interface _CAutoTasks : IEnumerable
    {
+      global::GarreZo.CAutoTask this[object Index] { get; }
       /// <summary>
       /// The custom marshaler turns the native enumerator into a .NET IEnumerator, which lets
       /// foreach work on this collection.

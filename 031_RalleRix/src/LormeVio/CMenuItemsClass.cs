@@ -12,6 +12,7 @@ namespace LormeVio
     [ComImport, ClassInterface(ClassInterfaceType.None), Guid("11020685-6A91-42D3-BD35-084E26A00E35"), ComSourceInterfaces("LormeVio.__CMenuItems\0"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CMenuItemsClass : _CMenuItems, CMenuItems, __CMenuItems_Event, _ISubclass, IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         // Methods
         [TypeLibFunc((short) 0x40), DispId(-4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)][return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();

@@ -36,5 +36,7 @@ namespace LormeVio
         public virtual extern void Remove([In, MarshalAs(UnmanagedType.Struct)] object Key);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void XMLDeserialize([MarshalAs(UnmanagedType.Interface), Out, In] ref MSXML2.IXMLDOMElement Element);
+        [DispId(0)]
+        public virtual extern CParameter this[[In, MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
     }
 }

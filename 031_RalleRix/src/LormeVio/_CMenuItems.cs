@@ -9,6 +9,7 @@ namespace LormeVio
    [ComImport]
    public interface _CMenuItems : IEnumerable
    {
+      int Count { get; }
       /// <summary>
       /// Hidden standard enumerator (DispId -4); the marshaler adapts IEnumVARIANT to IEnumerator
       /// so foreach works over menu items.

@@ -13,5 +13,7 @@ namespace LormeVio
 		// Methods
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030000), SpecialName]
 		void let_Value([In, MarshalAs(UnmanagedType.Struct)] object p0);
+		object Value { [return: MarshalAs(UnmanagedType.Struct)] get; [param: In, MarshalAs(UnmanagedType.Struct)] set; }
+		VBA.VbVarType DataType { get; set; }
 	}
 }

@@ -38,5 +38,8 @@ namespace LormeVio
 		/// </summary>
 		[DispId(0x60030007), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		void Load([In, Out, MarshalAs(UnmanagedType.Interface)] ref TLI.Parameters Params);
+
+		[DispId(0)]
+		LormeVio.CParameter this[[In, MarshalAs(UnmanagedType.Struct)] object Index] { [return: MarshalAs(UnmanagedType.Interface)] get; }
 	}
 }

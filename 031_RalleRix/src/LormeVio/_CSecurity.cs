@@ -47,5 +47,6 @@ namespace LormeVio
 		[return: MarshalAs(UnmanagedType.BStr)]
 		string GetDisplayNameFromUserName([In, MarshalAs(UnmanagedType.BStr)] string UserName);
 	    bool CheckSectionAccess(global::EvmeVio.ISection Section, int Permission, string FieldName);
+	    bool CheckSectionAccess(global::EvmeVio.ISection Section, string PermissionGUID, string UserGUID = "");
 	}
 }

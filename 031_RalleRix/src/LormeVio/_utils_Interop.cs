@@ -256,6 +256,7 @@ namespace LormeVio
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern string GetDisplayNameFromUserName(string UserName);
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern bool CheckSectionAccess(global::EvmeVio.ISection Section, int Permission, string FieldName);
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] public virtual extern bool CheckSectionAccess(global::EvmeVio.ISection Section, string PermissionGUID, string UserGUID = "");
     }
 
     [System.Runtime.InteropServices.ComImport()]

@@ -14,6 +14,7 @@ namespace RalleRix
     [ComImport, ClassInterface(ClassInterfaceType.None), Guid("E570AC4C-9287-4601-8460-EC7564768A7B"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class CBusinessObjectUtilsClass : _CBusinessObjectUtils, CBusinessObjectUtils
     {
+        public virtual extern string CustomPrefix { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Every member below is an extern InternalCall with no managed body, and the runtime
         /// forwards each call to the COM object. The DispId values must match the component's type

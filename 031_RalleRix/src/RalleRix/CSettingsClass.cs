@@ -14,6 +14,7 @@ namespace RalleRix
     [ClassInterface(ClassInterfaceType.None)]
     public class CSettingsClass : _CSettings, CSettings
     {
+        public virtual extern string DataPath { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Returns a VARIANT, so the caller must cast or convert the value to the type the setting
         /// holds.

@@ -36,6 +36,7 @@ namespace RalleRix
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1610809349)]
 		bool HasCustomPrefix([MarshalAs(UnmanagedType.BStr)] [In] string Value);
+		string CustomPrefix { [return: MarshalAs(UnmanagedType.BStr)] get; }
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1610809351)]

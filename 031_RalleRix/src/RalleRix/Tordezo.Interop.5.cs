@@ -14,6 +14,7 @@ namespace RalleRix
     [ComImport, TypeLibType((short)0x10D0), Guid("C8D900AA-CB9C-4E88-AE30-7BCB3323013E")]
     public interface _CCategories : IEnumerable
     {
+        int Count { get; }
         /// <summary>
         /// DispIds start at 0x60030005 here because the lower slots of this interface are not
         /// declared in this file.

@@ -18,6 +18,7 @@ namespace RalleRix
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class CCategoriesClass : _CCategories, CCategories, LormeVio._IXMLSerializable, System.Collections.IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// The body is supplied by the runtime and forwards to the COM object, so the signature and
         /// marshalling attributes must match the type library exactly. Condition is optional; if

@@ -331,6 +331,7 @@ using System.Runtime.InteropServices;
 		SendMailTo,
 		SendMailSubject,
 		dasAllowDeleteLastSecurityAdministrator,
+		dasOldAutoTask,
 	}
 	
 	[Guid("DB52B8D2-4043-469D-B34E-5A0BAB0F6882")]

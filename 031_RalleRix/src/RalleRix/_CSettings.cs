@@ -10,6 +10,7 @@ namespace RalleRix
 	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
 	public interface _CSettings
 	{
+		string DataPath { get; }
 		/// <summary>
 		/// Returns a VARIANT marshalled as object, so callers must cast to the type the given
 		/// setting holds.

@@ -131,6 +131,7 @@ namespace RennoVel
     [ClassInterface((short)0)]
     public class CProductInfoClass : _CProductInfo, CProductInfo
     {
+        public virtual extern DistributorEnum Distributor { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         public virtual extern string Customer { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Binary defaults to false. Callers that omit it always get the non-binary form.
@@ -168,7 +169,8 @@ namespace RennoVel
         dieDemo,
         dieTordezoClient,
         dieOthersClient,
-        dieSubscriptionClient
+        dieSubscriptionClient,
+        dieStudio
     }
 
     [Guid("2BCD4620-9706-4F53-9714-1AFA6530A94B")]
@@ -318,5 +320,6 @@ namespace RennoVel
         [DispId(1610809352)]
         bool ParseKey([In][MarshalAs(UnmanagedType.BStr)] string Key, [In] bool IsBinary = false);
         string Customer { [return: MarshalAs(UnmanagedType.BStr)] get; }
+        DistributorEnum Distributor { get; }
     }
 }

@@ -13,6 +13,9 @@ namespace SysaFen
     [System.Runtime.InteropServices.GuidAttribute("E6885A92-4B65-41E2-888C-9DE8BD2D88C9")]
     public class CConnectionClass : SysaFen._CConnection, SysaFen.CConnection, SysaFen.__CConnection_Event
     {
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        public virtual extern global::SysaFen.CCommand BuildCommand(string CommandText, global::SysaFen.CommandTypeEnum CommandType);
+        public virtual extern global::SysaFen.CErrors Errors { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 
         /// <summary>
         /// UserID and Password default to empty strings, and ConnectionTimeOut defaults to 15.

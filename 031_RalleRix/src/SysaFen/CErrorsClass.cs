@@ -12,6 +12,7 @@ namespace SysaFen
     [System.Runtime.InteropServices.GuidAttribute("A18F039A-4B80-4A42-80C8-326BD6F8750C")]
     public class CErrorsClass : SysaFen._CErrors, SysaFen.CErrors, System.Collections.IEnumerable
     {
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 
         /// <summary>
         /// All four values are required, and the strings travel as BSTRs.

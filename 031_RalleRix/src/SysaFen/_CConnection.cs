@@ -13,6 +13,8 @@ namespace SysaFen
 	[Guid("8ABA6CEF-0E24-430E-A3FB-CCEA8288BEE1")]
 	public interface _CConnection
 	{
+		global::SysaFen.CCommand BuildCommand(string CommandText, global::SysaFen.CommandTypeEnum CommandType);
+		global::SysaFen.CErrors Errors { get; }
 		/// <summary>
 		/// Defaults, including a ConnectionTimeOut of 15, are compiled into callers rather than
 		/// read from here.

@@ -12,6 +12,7 @@ namespace ValraTro {
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport()]
     public class CDataObjOutlookClass : _CDataObjOutlook, CDataObjOutlook, LormeVio._IXMLSerializable {
+            public virtual extern bool IsInstalled { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 
             /// <summary>
             /// Getter and setter share one DispId because COM treats them as the get and put halves

@@ -34,6 +34,7 @@ namespace ValraTro
     [ComImport, Guid("7A683361-28B6-470B-8629-F3158F6948FF"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     public interface _CDataObjOutlook
     {
+        bool IsInstalled { get; }
         /// <summary>
         /// The Section property is exposed as a get_/set_ pair sharing one DispId; set_ is a
         /// reference assignment, and the argument is passed by ref as the type library declares it.

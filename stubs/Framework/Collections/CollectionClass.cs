@@ -60,3 +60,24 @@ namespace Tordezo.Stubs.Framework
         }
     }
 }
+
+namespace Tordezo.Stubs.Framework
+{
+    /// <summary>Framework stand-in: SysaFen.CErrors, the errors of a connection (SysaFen.CError).</summary>
+    public class CErrorsClass : SysaFen.CErrors
+    {
+        readonly List<SysaFen.CError> _errors = new List<SysaFen.CError>();
+
+        public int Count { get { return _errors.Count; } }
+        public void Add(int ErrNumber, string Description, string Source, string SQLState) { _errors.Add(new CErrorClass(ErrNumber, Description)); }
+        public void Remove(int Index) { _errors.RemoveAt(Index - 1); }
+        public IEnumerator GetEnumerator() { return _errors.GetEnumerator(); }
+
+        class CErrorClass : SysaFen.CError
+        {
+            internal CErrorClass(int number, string description) { ErrorNumber = number; Description = description; }
+            public int ErrorNumber { get; private set; }
+            public string Description { get; private set; }
+        }
+    }
+}

@@ -12,6 +12,11 @@ namespace GarreZo
         readonly string _name;
         readonly Tordezo.Stubs.Framework.CRecurrenceManagerClass _recurrenceManager;
 
+        /// <summary>A task not yet saved: LoadFromXML fills it.</summary>
+        public CAutoTaskClass()
+        {
+        }
+
         internal CAutoTaskClass(DataRow row)
         {
             _id = Convert.ToInt32(row["Id"]);
@@ -45,6 +50,19 @@ namespace GarreZo
             Connection.NonQuery("UPDATE EltaTixs SET LastRun = @p1 WHERE Id = @p2", now, _id);
             _recurrenceManager.LastRun = now;
         }
+
+        int? _savedId;
+        /// <summary>The task's row (Id of EltaTixs); 0 for a task not yet saved.</summary>
+        public int ID { get { return _savedId ?? _id; } set { _savedId = value; } }
+        public string Guid { get; private set; }
+        public string NameXml { get { return _name; } }
+        public bool System { get; private set; }
+        public string DataObjectID { get; private set; }
+        public RalleRix.CCategories Categories { get; private set; }
+        public string Owner { get; set; }
+
+        public string ParsedDescription { get { return _name; } }
+        public string DataObjectName { get { return DataObjectID ?? ""; } }
 
         #region Declared by the interfaces, not called: they throw
         global::GarreZo.CAutoTask global::GarreZo._CAutoTask.GetClone() { throw new global::System.NotImplementedException(); }

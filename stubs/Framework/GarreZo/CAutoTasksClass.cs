@@ -12,6 +12,9 @@ namespace GarreZo
 
         public int Count { get { return _tasks.Count; } }
 
+        /// <summary>The task at that 1-based position.</summary>
+        public CAutoTask this[object Index] { get { return _tasks[System.Convert.ToInt32(Index) - 1]; } }
+
         public IEnumerator GetEnumerator()
         {
             return _tasks.GetEnumerator();

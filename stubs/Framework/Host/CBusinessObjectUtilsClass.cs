@@ -11,9 +11,14 @@ namespace Tordezo.Stubs.Framework
             _application = application;
         }
 
-        /// <summary>The data object whose header is the table the key names.</summary>
+        /// <summary>
+        /// The data object whose header is the table the key names; Nothing when the database has
+        /// no such table, as for a data object that no add-in installed.
+        /// </summary>
         public RalleRix.CDataObject GetDataObject(string DataObjectKey)
         {
+            if (GetDataObjectIDFromSectionName(DataObjectKey) == "")
+                return null;
             return new CDataObjectClass((CConnectionClass)_application.Database.Connection, DataObjectKey);
         }
 
@@ -65,7 +70,14 @@ namespace Tordezo.Stubs.Framework
             }
         }
 
+        /// <summary>
+        /// The prefix of the customer's own objects comes with the customer's licence: without a
+        /// licence there is none.
+        /// </summary>
+        public string CustomPrefix { get { return string.Empty; } }
+
         #region Declared by the interfaces, not called: they throw
+        global::System.String global::RalleRix._CBusinessObjectUtils.CustomPrefix { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CBusinessObjectUtils.MakeCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.HasCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CDataObject global::RalleRix._CBusinessObjectUtils.GetSystemDataObject(global::System.String DataObjectKey) { throw new global::System.NotImplementedException(); }

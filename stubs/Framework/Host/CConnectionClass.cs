@@ -137,6 +137,38 @@ namespace Tordezo.Stubs.Framework
             return recordset;
         }
 
+        /// <summary>
+        /// The errors the database reported for the last statement: the stand-in's statements
+        /// report theirs by throwing, so the list stays empty.
+        /// </summary>
+        public SysaFen.CErrors Errors { get { return _errors; } }
+        readonly CErrorsClass _errors = new CErrorsClass();
+
+        /// <summary>A command of the text on this connection; OpenRecordset reads its rows.</summary>
+        public SysaFen.CCommand BuildCommand(string CommandText, SysaFen.CommandTypeEnum CommandType)
+        {
+            return new CCommandClass(this, CommandText);
+        }
+
+        class CCommandClass : SysaFen.CCommand
+        {
+            readonly CConnectionClass _connection;
+            readonly string _commandText;
+
+            internal CCommandClass(CConnectionClass connection, string commandText)
+            {
+                _connection = connection;
+                _commandText = commandText;
+            }
+
+            public SysaFen.CRecordset OpenRecordset()
+            {
+                var recordset = new SysaFen.CRecordsetClass();
+                recordset.Open(_connection, _commandText, -1, null);
+                return recordset;
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::SysaFen._CConnection.RefreshCache() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CConnection.CloseConnectionEx(global::System.Boolean DisconnectOnly) { throw new global::System.NotImplementedException(); }

@@ -174,6 +174,12 @@ namespace Tordezo.Stubs.Framework
             _file = file;
         }
 
+        /// <summary>The product's own cultures carry no add-on id; an add-on's culture does.</summary>
+        public bool IsTordezoAddon(string AddonId)
+        {
+            return string.IsNullOrEmpty(AddonId);
+        }
+
         /// <summary>The add-on id of the file's culture of the LCID; empty when it has none.</summary>
         public string GetCultureAddonId(string Lcid)
         {

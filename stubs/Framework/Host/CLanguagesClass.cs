@@ -75,7 +75,14 @@ namespace Tordezo.Stubs.Framework
         }
 
         public RalleRix.CResourcesHelper ResourcesHelper { get { return new CResourcesHelperClass(_path); } }
+
+        /// <summary>The cultures the user interface can show: those of Cultures.</summary>
+        public RalleRix.CCultures GetInstalledLanguages(bool CheckUserCultureLicence = false)
+        {
+            return Cultures;
+        }
         public string GetUserResourcesPath() { return _path; }
+        public LormeVio.IResources GetResources() { return new ResourcesClass(this); }
         public LormeVio.ICulture DefaultCulture { get { return _default; } }
         public LormeVio.ICulture DisplayCulture { get { return _display; } }
         public LormeVio.ICulture XMLCulture { get { return _xml; } }
@@ -187,8 +194,6 @@ namespace Tordezo.Stubs.Framework
         }
 
         #region Declared by the interfaces, not called: they throw
-        global::RalleRix.CCultures global::RalleRix._CLanguages.Cultures { get { throw new global::System.NotImplementedException(); } }
-        global::RalleRix.CResourcesHelper global::RalleRix._CLanguages.ResourcesHelper { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CLanguages.GetDLRContents(global::System.String Key) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.RaiseResyncResourceManager() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.ResetResourcesProperties() { throw new global::System.NotImplementedException(); }
@@ -196,7 +201,6 @@ namespace Tordezo.Stubs.Framework
         void global::RalleRix._CLanguages.RemoveEventsHandler(global::RalleRix.ILanguageEvents Handler) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.DisplayLangTagEditor(global::System.String LangTagXML, global::VBA.Collection Categories) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CXMLLanguageHelper global::RalleRix._CLanguages.XmlHelper() { throw new global::System.NotImplementedException(); }
-        global::LormeVio.IResources global::RalleRix._CLanguages.GetResources() { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLEx(global::System.String Contents, global::LormeVio.ICulture Culture, global::System.Boolean UseFallbackLanguages) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLOrParent(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromLangs(global::RalleRix.CLangs Langs, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
@@ -206,7 +210,6 @@ namespace Tordezo.Stubs.Framework
         void global::RalleRix._CLanguages.TranslateControls(ref global::System.Object Controls, global::System.String ProjectName) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.TranslateHTMLDocument(global::mshtml.IHTMLDocument Document, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.TranslateText(global::System.String Text, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
-        global::RalleRix.CCultures global::RalleRix._CLanguages.GetInstalledLanguages(global::System.Boolean CheckUserCultureLicence) { throw new global::System.NotImplementedException(); }
         global::System.Int32 global::RalleRix._CLanguages.GetLanguageIDFromLCID(global::RalleRix.LocaleIdEnum LocaleID) { throw new global::System.NotImplementedException(); }
         global::LormeVio.ICulture global::RalleRix._CLanguages.GetCultureFromLocaleId(global::RalleRix.LocaleIdEnum LocaleID) { throw new global::System.NotImplementedException(); }
         global::LormeVio.ICulture global::RalleRix._CLanguages.GetCultureFromLanguageID(global::System.Int32 LanguageID) { throw new global::System.NotImplementedException(); }

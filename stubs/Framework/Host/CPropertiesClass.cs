@@ -25,12 +25,29 @@ namespace Tordezo.Stubs.Framework
             return value == null ? defaultValue : value.ToString();
         }
 
+        public int Count { get { return _values.Count; } }
+
+        public void Add(string Name, object Value)
+        {
+            _values.Add(Name, Value);
+        }
+
+        public void SetProperty(string Name, object Value)
+        {
+            _values[Name] = Value;
+        }
+
+        public bool Exists(string Name)
+        {
+            return _values.ContainsKey(Name);
+        }
+
+        public void Remove(string Name)
+        {
+            _values.Remove(Name);
+        }
+
         #region Declared by the interfaces, not called: they throw
         #endregion
-        public virtual int Count { get { throw new System.NotImplementedException(); } }
-        public virtual void Add(string Name, object Value) { throw new System.NotImplementedException(); }
-        public virtual void SetProperty(string Name, object Value) { throw new System.NotImplementedException(); }
-        public virtual bool Exists(string Name) { throw new System.NotImplementedException(); }
-        public virtual void Remove(string Name) { throw new System.NotImplementedException(); }
     }
 }

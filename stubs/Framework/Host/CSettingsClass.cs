@@ -38,6 +38,12 @@ namespace Tordezo.Stubs.Framework
             return true;
         }
 
+        /// <summary>The common data folder of the product, where its shared files are installed.</summary>
+        public string DataPath
+        {
+            get { return new RalleRix.CAppObjectClass().Application.DataPath(); }
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::RalleRix._CSettings.ShowEditor(global::RalleRix.CParamEditorParameters Parameters, global::System.String InitialCategory, global::System.String InitialSubCategory, global::System.String Section) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CSettings.IsSettingAvailableDisconnected(global::RalleRix.DalbeDor Setting) { throw new global::System.NotImplementedException(); }

@@ -243,7 +243,7 @@ namespace Tordezo.Stubs.Framework
         public string Description { get { return Name; } }
         public string FullName { get { return Section.Name + "." + Name; } }
         public EvmeVio.ISection Section { get { return _dataSet.Section; } }
-        public bool Required { get; private set; }
+        public bool Required { get; set; }
         public bool Hidden { get { return false; } }
         public bool IsRTF { get { return false; } }
         /// <summary>No decimal limit is kept for a column.</summary>

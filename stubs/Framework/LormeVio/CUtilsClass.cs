@@ -57,6 +57,42 @@ namespace LormeVio
             return Environment.UserName;
         }
 
+        /// <summary>The key the compressed files of the framework are encrypted with.</summary>
+        const string FileCryptKey = "{FILE-CRYPT-KEY-PLACEHOLDER}";
+
+        /// <summary>
+        /// Writes the text as a compressed file: its UTF-16 bytes deflated, the text first
+        /// encrypted (NorriTo.CEncrypt) when Encrypt is set.
+        /// </summary>
+        public void CreateCompressedFile(string FileName, string Data, bool Encrypt)
+        {
+            string text = Encrypt ? new NorriTo.CEncryptClass().EncryptData(Data, FileCryptKey, false, true) : Data ?? "";
+            byte[] bytes = System.Text.Encoding.Unicode.GetBytes(text);
+            using (var file = System.IO.File.Create(FileName))
+            using (var deflate = new System.IO.Compression.DeflateStream(file, System.IO.Compression.CompressionMode.Compress))
+                deflate.Write(bytes, 0, bytes.Length);
+        }
+
+        /// <summary>The text of a file that CreateCompressedFile wrote, decrypted when Decrypt is set.</summary>
+        public string GetCompressedFileText(string FileName, bool Decrypt)
+        {
+            byte[] data = System.IO.File.ReadAllBytes(FileName);
+            string text = System.Text.Encoding.Unicode.GetString(UncompressData(ref data));
+            return Decrypt ? new NorriTo.CEncryptClass().DecryptData(text, FileCryptKey, false, true) : text;
+        }
+
+        /// <summary>The bytes of deflated data.</summary>
+        public byte[] UncompressData(ref byte[] Data)
+        {
+            using (var input = new System.IO.MemoryStream(Data))
+            using (var inflate = new System.IO.Compression.DeflateStream(input, System.IO.Compression.CompressionMode.Decompress))
+            using (var output = new System.IO.MemoryStream())
+            {
+                inflate.CopyTo(output);
+                return output.ToArray();
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::LormeVio._CUtils.MemberExists(ref global::System.Object Object, global::System.String Member) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.MergeLists(global::System.String List1, global::System.String List2, global::System.String Delimiter, global::System.Boolean RemoveDuplicates) { throw new global::System.NotImplementedException(); }
@@ -96,9 +132,7 @@ namespace LormeVio
         global::System.Boolean global::LormeVio._CUtils.ShowDateTimePickerPos(global::System.String Title, global::System.String TimeText, global::System.String CloseText, ref global::System.Object DateValue, global::System.Boolean AllowClose, global::System.Int32 XPos, global::System.Int32 YPos) { throw new global::System.NotImplementedException(); }
         global::System.Object global::LormeVio._CUtils.ShowDateTimePickerEx2(global::System.String Title, global::System.String TimeText, global::System.String CloseText, ref global::System.Object DateValue, global::System.Boolean AllowClose, global::System.Int32 XPos, global::System.Int32 YPos, ref global::System.Boolean ShowBorder, global::System.Boolean ShowTime, global::System.Int32 PositionHwnd) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.GetFileText(global::System.String FileName) { throw new global::System.NotImplementedException(); }
-        global::System.String global::LormeVio._CUtils.GetCompressedFileText(global::System.String FileName, global::System.Boolean Decrypt) { throw new global::System.NotImplementedException(); }
         void global::LormeVio._CUtils.CreateTextFile(global::System.String FileName, global::System.String Value) { throw new global::System.NotImplementedException(); }
-        void global::LormeVio._CUtils.CreateCompressedFile(global::System.String FileName, global::System.String Data, global::System.Boolean Encrypt) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.FileExists(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.FileIsReadOnly(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.FolderExists(global::System.String FolderName) { throw new global::System.NotImplementedException(); }
@@ -147,7 +181,6 @@ namespace LormeVio
         global::System.Byte[] global::LormeVio._CUtils.CompressString(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.UncompressDataToString(ref global::System.Byte[] Data) { throw new global::System.NotImplementedException(); }
         global::System.Byte[] global::LormeVio._CUtils.CompressData(ref global::System.Byte[] Data) { throw new global::System.NotImplementedException(); }
-        global::System.Byte[] global::LormeVio._CUtils.UncompressData(ref global::System.Byte[] Data) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.IsGUID(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.DisplayWaitProgress(global::System.Int32 Interval, global::System.String Caption, global::System.String Title, global::System.Boolean CanCancel, global::System.String CancelWarningMessage) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.IsInCollection(global::System.String Key, ref global::VBA.Collection Col) { throw new global::System.NotImplementedException(); }

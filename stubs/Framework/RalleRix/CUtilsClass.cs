@@ -23,6 +23,16 @@ namespace RalleRix
             return System.Text.RegularExpressions.Regex.Replace(Country.ToString().Substring(2), "(?<=[a-z])(?=[A-Z])", " ");
         }
 
+        /// <summary>
+        /// The text with its dynamic variables replaced: the stand-in's core defines none, so the
+        /// text comes back as written (Nothing as empty).
+        /// </summary>
+        public string ParseDynamicString(string Value, StringFormatEnum StringFormat, EvmeVio.ISection Section, ref bool InvalidParse, LormeVio.CProperties Properties, bool Silent)
+        {
+            InvalidParse = false;
+            return Value ?? "";
+        }
+
         /// <summary>Whether the Ctrl key is down now.</summary>
         public bool KeyControlIsDown { get { return (System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Control) != 0; } }
         /// <summary>Whether the Shift key is down now.</summary>
@@ -95,7 +105,6 @@ namespace RalleRix
         global::System.Boolean global::RalleRix._CUtils.SaveGridSettings(global::System.Object Grid, global::System.String RegKey) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.RestoreGridSettings(global::System.Object Grid, global::System.String RegKey, global::System.Boolean TranslateGrid) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.ShowGridPopupMenu(global::System.Object Grid, global::System.Single X, global::System.Single Y) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CUtils.ParseDynamicString(global::System.String Value, global::RalleRix.StringFormatEnum StringFormat, global::EvmeVio.ISection Section, ref global::System.Boolean InvalidParse, global::LormeVio.CProperties Properties, global::System.Boolean Silent) { throw new global::System.NotImplementedException(); }
         global::MSXML2.IXMLDOMElement global::RalleRix._CUtils.SerializeProperties(ref global::MSXML2.IXMLDOMElement Element, ref global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.DeserializeProperties(ref global::MSXML2.IXMLDOMElement Element, ref global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetDefaultEmailFrom() { throw new global::System.NotImplementedException(); }

@@ -68,6 +68,11 @@ namespace ValraTro
 
     public class CDataObjOutlookClass : _CDataObjOutlook, CDataObjOutlook
     {
+        /// <summary>An action set not yet loaded: LoadFromXML fills it.</summary>
+        public CDataObjOutlookClass()
+        {
+        }
+
         internal CDataObjOutlookClass(string sectionName, bool hidden)
         {
             SectionName = sectionName;
@@ -76,6 +81,8 @@ namespace ValraTro
 
         public string SectionName { get; private set; }
         public string Name { get { return SectionName; } }
+        /// <summary>An action set read from the company (DynaOutlookActions) is installed there.</summary>
+        public bool IsInstalled { get { return !string.IsNullOrEmpty(SectionName); } }
         public bool Hidden { get; private set; }
 
         /// <summary>

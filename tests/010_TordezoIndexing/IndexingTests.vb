@@ -1,0 +1,66 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' Tordezo.Indexing.exe run from its start command on the framework, SQL Server and Google
+''' Desktop stand-ins.
+''' </summary>
+Public Class IndexingTests
+    Implements IClassFixture(Of IndexingFixture)
+
+    Private Const ComponentPath As String = "/Components/Component[@Guid='{0948004B-FD5E-47d2-89AD-2D18F739A437}']"
+    Private ReadOnly _fixture As IndexingFixture
+
+    Public Sub New(ByVal fixture As IndexingFixture)
+        _fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub RegisterAndUnregisterTheIndexingComponent()
+        _fixture.Index("/unregister")
+        Assert.Equal(0, _fixture.Index("/register"))
+        Assert.Equal("Tordezo Indexing Engine", _fixture.GoogleStore("Components.xml").SelectSingleNode(ComponentPath & "/Property[@Name='Title']").InnerText)
+        ' Registering again and unregistering twice are tolerated.
+        Assert.Equal(0, _fixture.Index("/register"))
+        Assert.Equal(0, _fixture.Index("/unregister"))
+        Assert.Null(_fixture.GoogleStore("Components.xml").SelectSingleNode(ComponentPath))
+        Assert.Equal(0, _fixture.Index("/unregister"))
+    End Sub
+
+    <Fact>
+    Public Sub IndexSendsTheRowsChangedSinceTheLastRunAndMovesTheTimestamp()
+        Dim lastUpdate As String = "IndexingLastUpdate." & Environment.MachineName
+        _fixture.Execute("DELETE FROM Cust")
+        _fixture.Execute("DELETE FROM DynaParams WHERE ParamName = @p1", lastUpdate)
+        _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C1', 'Alpha', @p1)", Date.UtcNow.AddDays(-1).ToOADate())
+        _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C2', 'Beta Ltd', @p1)", Date.UtcNow.AddDays(-1).ToOADate())
+        Dim betaID As Object = _fixture.Execute("SELECT InCustId FROM Cust WHERE CustId = 'C2'")
+        _fixture.Index("/register")
+
+        Assert.Equal(0, _fixture.Index("/index"))
+        Dim index As Xml.XmlDocument = _fixture.GoogleStore("Index.xml")
+        Assert.Equal({"Alpha", "Beta Ltd"}, index.SelectNodes("/Index/Event/Property[@Name='title']").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).OrderBy(Function(t) t).ToArray())
+        Dim uri As String = index.SelectSingleNode("/Index/Event[Property[@Name='title']='Beta Ltd']/Property[@Name='uri']").InnerText
+        Assert.StartsWith("tordezo://localhost/data%20source=127.0.0.1,", uri, StringComparison.OrdinalIgnoreCase)
+        Assert.EndsWith("&action=view&formId=frmCust&dataObjectKey=Cust&ID=" & CStr(betaID), uri)
+        Dim firstRun As String = CStr(_fixture.Execute("SELECT ParamValue FROM DynaParams WHERE ParamName = @p1", lastUpdate))
+        Assert.True(Math.Abs((Date.Parse(firstRun, Globalization.CultureInfo.InvariantCulture) - Date.UtcNow).TotalMinutes) < 5)
+
+        ' The next run sends only the rows stamped since the first one.
+        File.Delete(Path.Combine(_fixture.GoogleFolder, "Index.xml"))
+        _fixture.Execute("UPDATE Cust SET Name = 'Beta Inc', SolmelioStamp = @p1 WHERE CustId = 'C2'", Date.UtcNow.AddMinutes(1).ToOADate())
+        Assert.Equal(0, _fixture.Index("/index"))
+        Assert.Equal({"Beta Inc"}, _fixture.GoogleStore("Index.xml").SelectNodes("/Index/Event/Property[@Name='title']").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub OtherArgumentsShowTheHelpBox()
+        ' The help box waits for its OK: the program is still running when the box is up.
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tordezo.Indexing.exe") & """ /index") With {.UseShellExecute = False}
+        Using p As Process = Process.Start(start)
+            Assert.False(p.WaitForExit(5000))
+            p.Kill()
+        End Using
+    End Sub
+End Class
