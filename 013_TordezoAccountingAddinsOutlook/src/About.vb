@@ -1,7 +1,6 @@
 Imports Tordezo.Accounting.Addins.Common
 Imports Tordezo.Accounting.Foundation
 Imports Tordezo.Accounting.Foundation.Instances
-Imports RalleRix = Tordezo.Foundation
 
 ''' <summary>
 ''' About box showing the product title, software version and the current database connection. Any
@@ -42,7 +41,7 @@ Public Class About
                 Me.CaptionConnection.Height = 45
                 ' SQL Server shows a caption plus the database name; other systems show their own
                 ' connection info.
-                If Tordezo.Foundation.Instances.Application.Database.DatabaseObject.DBMS = SysaFen.DBMSEnum.SQLServer Then
+                If Tordezo.Foundation.Instances.Application.Database.DatabaseObject.DBMS = SysaFen.DBMSEnum.deSQLServer Then
                     Me.CaptionConnection.Text = Tordezo.Foundation.Instances.Application.Languages.GetText(241, "Foundation") + " " + Tordezo.Foundation.Instances.Application.Database.DatabaseObject.DatabaseName
                 Else
                     Me.CaptionConnection.Text = Tordezo.Foundation.Instances.Application.Database.DatabaseObject.GetConnectionInfo

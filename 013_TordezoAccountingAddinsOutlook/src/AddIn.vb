@@ -119,7 +119,7 @@ Public Class AddIn
             End If
 
         Catch ex As Exception
-            Dim u As New CUtils
+            Dim u As New LormeVio.CUtils
 
             u.LogError(-1, _
                        System.Reflection.Assembly.GetExecutingAssembly.GetName.Name.ToString, _
@@ -138,11 +138,11 @@ Public Class AddIn
     ''' </summary>
     Private Sub InitAddIn()
         Try
-            Tordezo.Foundation.Instances.Application.Edition = Editions.Outlook
+            Tordezo.Foundation.Instances.Application.Edition = Tordezo.Core.Editions.Outlook
 
             If Tordezo.Foundation.Instances.Application.InitFramework Then
                 If Tordezo.Foundation.Instances.Application.LoadConfig(ApplicationPath) Then
-                    Tordezo.Foundation.Instances.Application.EventHandler = Me
+                    Tordezo.Foundation.Application.EventHandler = Me
                     m_AppEvents = Tordezo.Foundation.Instances.Application.Events
 
                 Else
@@ -172,7 +172,7 @@ Public Class AddIn
             End If
 
         Catch ex As Exception
-            Dim u As New CUtils
+            Dim u As New LormeVio.CUtils
 
             u.LogError(-1, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name.ToString, ex.ToString, 0, False)
             u = Nothing
@@ -426,13 +426,13 @@ Public Class AddIn
 
         Select Case msg
             Case MsgBoxResult.Abort
-                rc = ErrorActionEnum.eAbort
+                rc = ErrorActionEnum.eaaAbort
 
             Case MsgBoxResult.Retry
-                rc = ErrorActionEnum.eRetry
+                rc = ErrorActionEnum.eaaRetry
 
             Case MsgBoxResult.Ignore
-                rc = ErrorActionEnum.eIgnore
+                rc = ErrorActionEnum.eaaIgnore
 
         End Select
 
@@ -450,6 +450,14 @@ Public Class AddIn
         Return MsgBox(prompt, buttons, title)
 
     End Function
+
+    ''' <summary>
+    ''' The mail settings and event log that the framework's event handler interface also holds;
+    ''' the add-in reports through message boxes and uses none of them.
+    ''' </summary>
+    Public Property EmailAddress As String Implements RalleRix.IEventHandler.EmailAddress
+    Public Property EmailFromAddress As String Implements RalleRix.IEventHandler.EmailFromAddress
+    Public Property EventLog As EventLog Implements RalleRix.IEventHandler.EventLog
 
     Private Sub m_AppEvents_Terminate() Handles m_AppEvents.Terminate
 

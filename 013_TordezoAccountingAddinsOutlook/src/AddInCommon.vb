@@ -210,6 +210,8 @@ Friend Module AddInCommon
     Public Sub DisposeObject(ByVal obj As System.Object)
         Try
             If obj Is Nothing Then Exit Sub
+            ' Only a COM wrapper has a reference count to release.
+            If Not Marshal.IsComObject(obj) Then Exit Sub
 
             ' ReleaseComObject returns the remaining wrapper count, and the loop below repeats
             ' until it reaches zero. The wrapper is then fully detached and must not be used

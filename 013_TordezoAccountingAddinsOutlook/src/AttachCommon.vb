@@ -1,14 +1,5 @@
-Imports VBA = Microsoft.Office.Interop.VBA
-
 Imports Office = Microsoft.Office.Core
 Imports Redemption
-
-Imports BelraRen = DorbeNo
-Imports LormeVio = Tordezo.Foundation.Utils
-Imports EvmeVio = Tordezo.Interfaces
-Imports RalleRix = Tordezo.Accounting.Foundation
-Imports ValraTro = Tordezo.Accounting.Foundation
-Imports DynaSearchLib = Tordezo.Search
 
 ''' <summary>
 ''' Shared members only; the private constructor prevents instances.
@@ -354,7 +345,7 @@ Friend NotInheritable Class AttachCommon
 
 								safeSelectedItem.SaveAs(attachFullName, Microsoft.Office.Interop.Outlook.OlSaveAsType.olMSG)
 
-								If attachmentHandler.CreateAttachment(RalleRix.AttachmentSourceEnum.FileSource, attachFullName, False, True) Then
+								If attachmentHandler.CreateAttachment(RalleRix.AttachmentSourceEnum.aseFile, attachFullName, False, True) Then
 
 									attachmentHandler.AttachmentDescription(System.IO.Path.GetFileName(attachFullName)) = outlookItem.Subject
 
@@ -376,7 +367,7 @@ Friend NotInheritable Class AttachCommon
 						Next
 
 						' Committed once, after every selected mail has been processed.
-						attachmentHandler.CommitAttachments()
+						attachmentHandler.CommitAllAttachments()
 
 						Try
 
@@ -414,7 +405,7 @@ Friend NotInheritable Class AttachCommon
 								attachSection = datasetAttachment.Section
 								MsgBox(CType(Tordezo.Accounting.Foundation.Application.AppObject, ValraTro._CPhoenixApp).GetText(6938), MsgBoxStyle.Information, AddInCommon.GetMessageTitle)
 							Else
-								MsgBox(Tordezo.Foundation.Instances.Application.Languages.GetTextCustom(6937, "Tordezo", RalleRix.DataLocationEnum.INI, Tordezo.Foundation.Instances.Application.Languages.DisplayCulture, clsDataValidationError.GetMessage), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle)
+								MsgBox(Tordezo.Foundation.Instances.Application.Languages.GetTextCustom(6937, "Tordezo", RalleRix.DataLocationEnum.dlFramework, Tordezo.Foundation.Instances.Application.Languages.DisplayCulture, New Object() {clsDataValidationError.GetMessage}), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle)
 							End If
 
 						Catch
@@ -628,6 +619,38 @@ Friend NotInheritable Class AttachCommon
 		IsAttachPathValid = clsUtils.FolderExists(Tordezo.Foundation.Instances.Application.Database.GetParam("DataPath"))
 
 	End Function
+
+	''' <summary>
+	''' Saves the sections left unchecked in the Attachement form as AttachList.xml, one child
+	''' per section holding its name in the Name attribute (where the form reads them back), and
+	''' reloads the attachment toolbars.
+	''' </summary>
+	Friend Shared Sub SetAttachList(ByVal exclusions As ArrayList)
+
+		Try
+
+			Dim attachListFileName As String = Tordezo.Foundation.Instances.Application.AppObject.DataPath(True, False) + "Outlook\AttachList.xml"
+			System.IO.Directory.CreateDirectory(Tordezo.Foundation.Instances.Application.AppObject.DataPath(True, False) + "Outlook")
+
+			Dim attachListDocument As New System.Xml.XmlDocument
+			attachListDocument.AppendChild(attachListDocument.CreateElement("AttachList"))
+
+			Dim sectionName As Object
+			For Each sectionName In exclusions
+				Dim attachListNode As System.Xml.XmlElement = attachListDocument.CreateElement("Section")
+				attachListNode.SetAttribute("Name", CStr(sectionName))
+				attachListDocument.DocumentElement.AppendChild(attachListNode)
+			Next
+
+			attachListDocument.Save(attachListFileName)
+
+			RefreshAttachmentToolBars()
+
+		Catch ex As Exception
+			MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+		End Try
+
+	End Sub
 
 	Private Shared Sub RefreshAttachmentToolBars()
 

@@ -1,7 +1,6 @@
 Imports Tordezo.Accounting.Addins.Common
 Imports Tordezo.Accounting.Foundation
 Imports Tordezo.Accounting.Foundation.Instances
-Imports RalleRix = Tordezo.Foundation
 Imports System.Xml
 
 ''' <summary>

@@ -14,6 +14,11 @@ Friend Class COMIPictureDispSupport
 
   ' Shared method for converting from System.Drawing.Image to IPictureDisp
   Shared Function ImageToIPictureDisp(ByVal img As Image) As IPictureDisp
-      Return GetIPictureDispFromPicture(img)
+      Try
+          Return GetIPictureDispFromPicture(img)
+      Catch ex As NotImplementedException
+          ' Mono has no OLE pictures: the button keeps no picture.
+          Return Nothing
+      End Try
   End Function 'ImageToIPictureDisp
 End Class

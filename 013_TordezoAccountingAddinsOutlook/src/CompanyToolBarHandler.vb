@@ -2,7 +2,6 @@ Imports Tordezo.Accounting.Addins.Common
 Imports Tordezo.Accounting.Foundation
 Imports Microsoft.Office.Core
 Imports Tordezo.Accounting.Foundation.Instances
-Imports RalleRix = Tordezo.Foundation
 
 ' Class that handles toolbar creation, setting button states, and influencing them.
 Partial Friend Class CompanyToolBarHandler

@@ -57,7 +57,7 @@ Friend Class ConnectionManager
 
             ' The progress dialog must exist before a database opens, because the
             ' BeforeOpenDatabase and ConnectionOpened handlers use it.
-            m_clsWorkingProgress = New CWorkingDialog()
+            m_clsWorkingProgress = New RalleRix.CWorkingDialog()
 
             'Select the connection mode.
             If popupSelectWindow = True Or CBool(AddInCommon.FindDynaKeyValue(AddInCommon.GetDynaBaseKey(), "Connection", "AutoConnect", Boolean.FalseString)) = False Then

@@ -195,48 +195,48 @@ Partial Friend NotInheritable Class ContactCommon
             ' Show and zoom open in view mode, and every other action opens a new form.
             ' CustContact and SuppContact get no buttons.
             If itemType = ContactType.Customer Then
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7268, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fmView, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7268, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fomRecordLocator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7269, Nothing), TordezoHandler.AddInAction.ZoomTransactions, groupTag, FormOpenModeEnum.fmView, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7269, Nothing), TordezoHandler.AddInAction.ZoomTransactions, groupTag, FormOpenModeEnum.fomRecordLocator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7270, Nothing), TordezoHandler.AddInAction.ReceivePayment, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
-
-
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7271, Nothing), TordezoHandler.AddInAction.CreateCheck, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7270, Nothing), TordezoHandler.AddInAction.ReceivePayment, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7272, Nothing), TordezoHandler.AddInAction.CreateInvoice, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7271, Nothing), TordezoHandler.AddInAction.CreateCheck, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7273, Nothing), TordezoHandler.AddInAction.CreateOrder, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7272, Nothing), TordezoHandler.AddInAction.CreateInvoice, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7274, Nothing), TordezoHandler.AddInAction.CreateQuotation, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7275, Nothing), TordezoHandler.AddInAction.CreateCreditNote, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7273, Nothing), TordezoHandler.AddInAction.CreateOrder, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7531, Nothing), TordezoHandler.AddInAction.CreateCashSale, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7274, Nothing), TordezoHandler.AddInAction.CreateQuotation, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7532, Nothing), TordezoHandler.AddInAction.CreateAdminChange, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7275, Nothing), TordezoHandler.AddInAction.CreateCreditNote, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
+
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7531, Nothing), TordezoHandler.AddInAction.CreateCashSale, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
+
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7532, Nothing), TordezoHandler.AddInAction.CreateAdminChange, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
 
             ElseIf itemType = ContactType.Supplier Then
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7276, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fmView, actionsButton, ActionButtonClick)
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7277, Nothing), TordezoHandler.AddInAction.ZoomTransactions, groupTag, FormOpenModeEnum.fmView, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7276, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fomRecordLocator, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7277, Nothing), TordezoHandler.AddInAction.ZoomTransactions, groupTag, FormOpenModeEnum.fomRecordLocator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7278, Nothing), TordezoHandler.AddInAction.CreatePayment, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7278, Nothing), TordezoHandler.AddInAction.CreatePayment, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7271, Nothing), TordezoHandler.AddInAction.CreateCheck, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7271, Nothing), TordezoHandler.AddInAction.CreateCheck, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7279, Nothing), TordezoHandler.AddInAction.CreatePurchaseOrder, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7279, Nothing), TordezoHandler.AddInAction.CreatePurchaseOrder, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7281, Nothing), TordezoHandler.AddInAction.CreateReceptionWOBill, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7280, Nothing), TordezoHandler.AddInAction.CreateReceptionWBill, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7530, Nothing), TordezoHandler.AddInAction.CreateReceiveBill, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7281, Nothing), TordezoHandler.AddInAction.CreateReceptionWOBill, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7280, Nothing), TordezoHandler.AddInAction.CreateReceptionWBill, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7530, Nothing), TordezoHandler.AddInAction.CreateReceiveBill, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7282, Nothing), TordezoHandler.AddInAction.CreateExpense, groupTag, FormOpenModeEnum.fmNew, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7282, Nothing), TordezoHandler.AddInAction.CreateExpense, groupTag, FormOpenModeEnum.fomRecordCreator, actionsButton, ActionButtonClick)
 
             ElseIf itemType = ContactType.Employee Then
-                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7283, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fmView, actionsButton, ActionButtonClick)
+                CreateActionButton(itemType, popupTypeButton, Tordezo.Accounting.Foundation.Application.AppObject.GetText(7283, Nothing), TordezoHandler.AddInAction.ShowForm, groupTag, FormOpenModeEnum.fomRecordLocator, actionsButton, ActionButtonClick)
 
             ElseIf itemType = ContactType.CustContact Then
             ElseIf itemType = ContactType.SuppContact Then

@@ -10,7 +10,7 @@ Partial Friend NotInheritable Class ContactCommon
     ''' <summary>
     ''' This is created on first use by GetMemberValue and shared by all calls.
     ''' </summary>
-    Private Shared d As CUtils
+    Private Shared d As LormeVio.CUtils
 
 #End Region
 
@@ -338,7 +338,7 @@ Partial Friend NotInheritable Class ContactCommon
         ElseIf member.IsRTF Then
             ' The shared CUtils is created on first RTF conversion and reused afterwards.
             If d Is Nothing Then
-                d = New CUtils
+                d = New LormeVio.CUtils
             End If
             Return d.ConvertRTF2Text(CStr(member.Value.CurrentValue))
         Else

@@ -29,6 +29,7 @@ Partial Friend NotInheritable Class ContactCommon
         SuppContact
     End Enum
     Public Enum ContactWindowType
+        None = 0
         ContactExplorer = 1
         ContactInspector = 2
     End Enum
@@ -88,7 +89,7 @@ Partial Friend NotInheritable Class ContactCommon
             ' denies access, and its description is added to the comma-separated list.
             If CheckSectionAccess Then 'User has ADD OR EDIT permissions so check for the individul fields
                 For Each oMember In section.Members
-                    If oMember.MemberType = MemberTypeEnum.imtField Then
+                    If oMember.MemberType = MemberTypeEnum.mtSystemField Then
                         If Not oMember.AllowEdit Then
                             If Len(sCNAnames) > 0 Then
                                 sCNAnames = sCNAnames & ", "
@@ -111,7 +112,7 @@ Partial Friend NotInheritable Class ContactCommon
                         MsgBox(Tordezo.Accounting.Foundation.Application.AppObject.GetText(8011, Nothing), MsgBoxStyle.Exclamation, GetMessageTitle())
                     End If
                 Else
-                    MsgBox(Application.Languages.GetTextCustom(8012, "Tordezo", DataLocationEnum.dlDatabase, Application.Languages.DisplayCulture, sCNAnames), MsgBoxStyle.Exclamation, GetMessageTitle())
+                    MsgBox(Application.Languages.GetTextCustom(8012, "Tordezo", DataLocationEnum.dlApplication, Application.Languages.DisplayCulture, New Object() {sCNAnames}), MsgBoxStyle.Exclamation, GetMessageTitle())
                 End If
             End If
         Catch ex As Exception
@@ -155,7 +156,7 @@ Partial Friend NotInheritable Class ContactCommon
                     Dim sID As String = Application.BusinessObjectsUtils.GetSectionIDName(section)
                     ' With ID values 12 and 15 the filter becomes "<ID name> IN (12,15)". The
                     ' values go in exactly as returned, without quoting.
-                    If oRS.OpenObject(OpenModeEnum.omNormal, sID & " IN (" & sValue & ")", 0, "", 0, , False) Then
+                    If oRS.OpenObject(OpenModeEnum.omDefault, sID & " IN (" & sValue & ")", 0, "", 0, , False) Then
                         GetNewDatasetFromSelection = oRS
                     End If
                 End If

@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class ContactCommon
             'Check if record exist
             If (Not dataSetTemp Is Nothing AndAlso Not dataSetTemp.EOF) Then
                'Try to open record for edit
-               If dataSetTemp.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.edit_Mode, _
+               If dataSetTemp.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, _
                                      "Id = " & CStr(GetUserPropertyFromType(selectedItem.UserProperties, _
                                                 type).Value)) Then
 
@@ -85,7 +85,7 @@ Partial Friend NotInheritable Class ContactCommon
                         dataBObject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(valueId)
 
                         'Try to open header for edit
-                        If dataBObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.edit_Mode, GetIdByType(upType) & _
+                        If dataBObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, GetIdByType(upType) & _
                                                 "=" & CStr(ContactCommon.GetUserPropertyFromType(selectedItem.UserProperties, _
                                                 upType).Value)) Then
 
@@ -98,7 +98,7 @@ Partial Friend NotInheritable Class ContactCommon
                                  Exit Function
                               End If
                               'Save Contact
-                              If SaveContactToTordezo(EvmeVio.EditModeEnum.edit_Mode, dataBObject.Sections.Details(detailName).DataSet, selectedItem, type) Then
+                              If SaveContactToTordezo(EvmeVio.EditModeEnum.emEdit, dataBObject.Sections.Details(detailName).DataSet, selectedItem, type) Then
                                  ExportCustAndSuppContactExists = True
                               End If
 
@@ -175,7 +175,7 @@ Partial Friend NotInheritable Class ContactCommon
             'Open record for edit
             bobject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(valueId)
 
-            If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.edit_Mode, GetIdByType(type) & _
+            If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, GetIdByType(type) & _
                                     "=" & CStr(GetUserPropertyFromType(selectedItem.UserProperties, _
                                     type).Value)) Then
 
@@ -188,7 +188,7 @@ Partial Friend NotInheritable Class ContactCommon
                      Exit Function
                   End If
                   'Save Contact
-                  If SaveContactToTordezo(EvmeVio.EditModeEnum.edit_Mode, bobject.Sections.Header.DataSet, selectedItem, type) Then
+                  If SaveContactToTordezo(EvmeVio.EditModeEnum.emEdit, bobject.Sections.Header.DataSet, selectedItem, type) Then
                      ExportMainContactsExists = True
                   End If
 
@@ -267,10 +267,10 @@ Partial Friend NotInheritable Class ContactCommon
             Exit Function
          End If
          'Open header for new record
-         If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.new_Mode) Then
+         If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omAppendOnly) Then
 
             'Save contact
-            If SaveContactToTordezo(EvmeVio.EditModeEnum.new_Mode, bobject.Sections.Header.DataSet, selectedItem, type) Then
+            If SaveContactToTordezo(EvmeVio.EditModeEnum.emAdd, bobject.Sections.Header.DataSet, selectedItem, type) Then
                ExportMainContacts = True
             End If
 
@@ -285,7 +285,7 @@ Partial Friend NotInheritable Class ContactCommon
          ' before the user is asked, and it is closed whatever the answer.
          bobject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(valueId)
          'Open header for new record
-         If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.new_Mode) Then
+         If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omAppendOnly) Then
 
             Dim message As String = Foundation.Application.AppObject.GetText(7157)
             Dim searchString As String = String.Format(message, _
@@ -302,7 +302,7 @@ Partial Friend NotInheritable Class ContactCommon
                   Exit Function
                End If
                'Save contact
-               If SaveContactToTordezo(EvmeVio.EditModeEnum.new_Mode, bobject.Sections.Header.DataSet, selectedItem, type) Then
+               If SaveContactToTordezo(EvmeVio.EditModeEnum.emAdd, bobject.Sections.Header.DataSet, selectedItem, type) Then
                   ExportMainContacts = True
                End If
             End If
@@ -351,7 +351,7 @@ Partial Friend NotInheritable Class ContactCommon
                                                  ContactCommon.BuildSearchString(String.Empty, _
                                                                                  "Name", _
                                                                                  companyName), _
-                                                 EvmeVio.OpenModeEnum.edit_Mode)
+                                                 EvmeVio.OpenModeEnum.omDefault)
                'Check if record was found
                If dataSet Is Nothing OrElse dataSet.EOF Then
                   'No record found so ask user to create a Customer
@@ -368,12 +368,12 @@ Partial Friend NotInheritable Class ContactCommon
                         Exit Function
                      End If
                      'Open header for new record
-                     If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.new_Mode) Then
+                     If bobject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omAppendOnly) Then
 
                         'Save Customer or Supplier (main contact)
-                        If SaveContactToTordezo(EvmeVio.EditModeEnum.new_Mode, bobject.Sections.Header.DataSet, selectedItem, tempParentType) Then
+                        If SaveContactToTordezo(EvmeVio.EditModeEnum.emAdd, bobject.Sections.Header.DataSet, selectedItem, tempParentType) Then
                            'Save CustContact or SuppContact
-                           If SaveContactToTordezo(EvmeVio.EditModeEnum.new_Mode, bobject.Sections.Details(detailName).DataSet, selectedItem, type) Then
+                           If SaveContactToTordezo(EvmeVio.EditModeEnum.emAdd, bobject.Sections.Details(detailName).DataSet, selectedItem, type) Then
                               ExportCustAndSuppContact = True
                            End If
                         End If
@@ -430,9 +430,9 @@ Partial Friend NotInheritable Class ContactCommon
                      If Not ContactCommon.CheckSectionAccess(True, dataSet.Section.Details(detailName)) Then
                         Exit Function
                      End If
-                     If dataSet.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.new_Mode) Then
+                     If dataSet.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.omAppendOnly) Then
 
-                        If SaveContactToTordezo(EvmeVio.EditModeEnum.new_Mode, dataSet.Section.Details(detailName).DataSet, selectedItem, type) Then
+                        If SaveContactToTordezo(EvmeVio.EditModeEnum.emAdd, dataSet.Section.Details(detailName).DataSet, selectedItem, type) Then
                            ExportCustAndSuppContact = True
                         End If
 
@@ -452,13 +452,13 @@ Partial Friend NotInheritable Class ContactCommon
                         If Not ContactCommon.CheckSectionAccess(True, dataSet.Section.Details(detailName)) Then
                            Exit Function
                         End If
-                        If dataSet.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.edit_Mode, _
+                        If dataSet.Section.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, _
                                                                                BuildSearchString(String.Empty, _
                                                                                                  "ContactId", _
                                                                                                  companyName)) Then
 
                            'Save record
-                           If SaveContactToTordezo(EvmeVio.EditModeEnum.edit_Mode, dataSet.Section.Details(detailName).DataSet, selectedItem, type) Then
+                           If SaveContactToTordezo(EvmeVio.EditModeEnum.emEdit, dataSet.Section.Details(detailName).DataSet, selectedItem, type) Then
                               ExportCustAndSuppContact = True
                            End If
 

@@ -319,7 +319,7 @@ Partial Friend NotInheritable Class ContactCommon
             If Not customFldCustomerIdLabel Is Nothing Then
                 ' The filter is the type's ID field, "=", and the stored value as text, opened
                 ' read-only. Any matching row, meaning not at EOF, counts as existing.
-                If Not SearchForExistingRecord(GetDataIdFromType(type), GetIdByType(type) & "=" & CStr(customFldCustomerIdLabel.Value), OpenModeEnum.ReadOnly).EOF Then
+                If Not SearchForExistingRecord(GetDataIdFromType(type), GetIdByType(type) & "=" & CStr(customFldCustomerIdLabel.Value), OpenModeEnum.omReadOnly).EOF Then
                     Return True
                 End If
             End If

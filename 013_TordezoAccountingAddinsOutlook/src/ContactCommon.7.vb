@@ -30,7 +30,7 @@ Partial Friend NotInheritable Class ContactCommon
 
         If Not valueParentIdField Is Nothing And Not valueIdField Is Nothing Then
             'search for child record (cust or supp)
-            dataSet = SearchForExistingRecord(valueId, searchStringField & " = " & valueParentIdField.Value, EvmeVio.OpenModeEnum.omNormal)
+            dataSet = SearchForExistingRecord(valueId, searchStringField & " = " & valueParentIdField.Value, EvmeVio.OpenModeEnum.omDefault)
             If Not dataSet Is Nothing AndAlso Not dataSet.EOF Then
                 While Not dataSet.EOF
                     Dim dataSet2 As EvmeVio.IDataSet = CType(dataSet.Section.Details.Item(searchStringSection), EvmeVio.IDataSet)
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class ContactCommon
         End If
         Return False
     End Function
-    Private Shared Function SearchForExistingRecord(ByVal objectID As String, ByVal criteria As String, Optional ByVal openMode As EvmeVio.OpenModeEnum = EvmeVio.OpenModeEnum.omFind) As EvmeVio.IDataSet
+    Private Shared Function SearchForExistingRecord(ByVal objectID As String, ByVal criteria As String, Optional ByVal openMode As EvmeVio.OpenModeEnum = EvmeVio.OpenModeEnum.omReadOnly) As EvmeVio.IDataSet
         Try
             Dim dataObject As RalleRix.CDataObject
 
@@ -68,7 +68,7 @@ Partial Friend NotInheritable Class ContactCommon
     Private Shared Function SaveContactToTordezo(ByVal editMode As EvmeVio.EditModeEnum, ByVal dataSet As EvmeVio.IDataSet, ByRef contact As Microsoft.Office.Interop.Outlook.ContactItem, ByVal type As ContactType) As Boolean
         Try
 
-            If editMode = EvmeVio.EditModeEnum.emNew Then
+            If editMode = EvmeVio.EditModeEnum.emAdd Then
                 dataSet.Add()
             End If
 

@@ -319,7 +319,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
 
             'validate the value
-            If Not Tordezo.Foundation.Instances.Application.Utils.ValidateDataTypes(DataTypeEnum.eDataType_String, contactValue.Length, member.DataType, member.MaxLen) Then
+            If Not Tordezo.Foundation.Instances.Application.Utils.ValidateDataTypes(DataTypeEnum.dtVarchar, contactValue.Length, member.DataType, member.MaxLen) Then
                 MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7164, Nothing), member.Description, contactName), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle)
                 Return True
             Else

@@ -185,7 +185,7 @@ Partial Friend NotInheritable Class ContactCommon
             'Save default values on the dataset
             If type = ContactType.Customer Then
                 dataSet.Section.Members("ExTermId").Value.CurrentValue = GetDefaultTermId("FCustInfo")
-                dataSet.Section.Members("MarginType").Value.CurrentValue = SyraLia.MarginTypeEnum.MarginType
+                dataSet.Section.Members("MarginType").Value.CurrentValue = SyraLia.MarginTypeEnum.mtNoMargin
                 ' The home currency is set only when the company uses foreign currencies.
                 If Application.AppObject.Company.CurrencyInfo.CieIsForeignCurrencyUsed Then
                     dataSet.Section.Members("ExCurrencyId").Value.CurrentValue = Application.AppObject.Company.CurrencyInfo.CieHomeCurrencyId
@@ -343,7 +343,7 @@ Partial Friend NotInheritable Class ContactCommon
                         Return True
                     Else
                         Select Case member.DataType
-                            Case EvmeVio.DataTypeEnum.CHAR_TYPE, EvmeVio.DataTypeEnum.BLOB_TYPE
+                            Case EvmeVio.DataTypeEnum.dtVarchar, EvmeVio.DataTypeEnum.dtMemo
                                 ' Text made only of spaces counts as unfilled. Numeric members
                                 ' that are zero pass.
                                 If Trim(member.Value.CurrentValue) = vbNullString Then

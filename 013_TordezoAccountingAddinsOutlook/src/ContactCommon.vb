@@ -185,7 +185,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
             If AddInCommon.GetCriterias(dtaObj.ID, section, criterias) Then
                 If multiSelect Then
-                    mltSelMode = DynaSearchLib.MultiSelectMode.msmCheckBox
+                    mltSelMode = DynaSearchLib.MultiSelectMode.msmCheckbox
                 Else
                     mltSelMode = DynaSearchLib.MultiSelectMode.msmNone
                 End If

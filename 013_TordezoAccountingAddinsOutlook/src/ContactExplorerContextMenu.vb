@@ -162,7 +162,7 @@ Partial Friend Class ContactExplorerContextMenu
 
                         If Not currentContactItem Is Nothing Then
                             If associate Then
-                                Dim types As ArrayList = ContactCommon.GetTypesFromUserProperty(currentContactItem)
+                                Dim types As Collection = ContactCommon.GetTypesFromUserProperty(currentContactItem)
                                 ' With associate True, a contact with no types in its user
                                 ' property is treated as no selection.
                                 If types.Count > 0 Then

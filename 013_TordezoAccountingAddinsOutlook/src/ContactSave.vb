@@ -380,6 +380,81 @@ Public Class ContactSave
       End Try
    End Function
 
+   ''' <summary>
+   ''' Writes a customer's or supplier's contact person (the CustContact or SuppContact detail
+   ''' row) into the Outlook contact: its own ID and its parent's ID as user properties, which
+   ''' FindContactWithIDParentIDAndDb looks up, and the fields FindDifference compares.
+   ''' </summary>
+   Private Function SaveCustAndSuppContact(ByVal dataSet As IDataSet, ByVal outlookContact As Op.ContactItem, ByVal type As ContactCommon.ContactType) As Boolean
+      Dim userProperty As Op.UserProperty, parentType As ContactCommon.ContactType
+
+      Try
+         If type = ContactCommon.ContactType.CustContact Then
+            parentType = ContactCommon.ContactType.Customer
+         Else
+            parentType = ContactCommon.ContactType.Supplier
+         End If
+
+         With outlookContact
+            .Categories = ContactCommon.GetTextFromType(type, True, False)
+            userProperty = .UserProperties.Add(GetParameterByType(type), Op.OlUserPropertyType.olNumber, True)
+            userProperty.Value = GetMemberValue(dataSet.Section.Members.Item("ID"))
+            userProperty = .UserProperties.Add(GetParameterByType(parentType), Op.OlUserPropertyType.olNumber, True)
+            userProperty.Value = GetMemberValue(dataSet.Section.Members.Item("ExID"))
+
+            .FullName = GetMemberValue(dataSet.Section.Members.Item("ContactId"))
+            .WebPage = GetMemberValue(dataSet.Section.Members.Item("Web"))
+            .JobTitle = GetMemberValue(dataSet.Section.Members.Item("ContactTitle"))
+            If GetMemberValue(dataSet.Section.Members.Item("Email")) <> "" Then
+               .Email1Address = GetMemberValue(dataSet.Section.Members.Item("Email"))
+               .Email1DisplayName = GetMemberValue(dataSet.Section.Members.Item("ContactId")) & " (" & GetMemberValue(dataSet.Section.Members.Item("Email")) & ")"
+            End If
+
+            .SelectedMailingAddress = Op.OlMailingAddress.olBusiness
+            .BusinessAddressCity = GetMemberValue(dataSet.Section.Members.Item("City"))
+            .BusinessAddressPostalCode = GetMemberValue(dataSet.Section.Members.Item("Zip"))
+            .BusinessAddressState = GetMemberValue(dataSet.Section.Members.Item("Area"))
+            .BusinessAddressStreet = GetFormatedAddress(GetMemberValue(dataSet.Section.Members.Item("Addr1")), GetMemberValue(dataSet.Section.Members.Item("Addr2")))
+            If Not DirectCast(dataSet.Section.Members.Item("ExCountryId").Value, IValue).IsNull Then
+               .BusinessAddressCountry = CStr(CType(dataSet.Section.Members.Item("ExCountryId").SubSection(True).Members.Item("Description").Value, IValue).FormattedValue)
+            Else
+               .BusinessAddressCountry = Nothing
+            End If
+            .BusinessFaxNumber = GetMemberValue(dataSet.Section.Members.Item("Fax"))
+            If GetMemberValue(dataSet.Section.Members.Item("TelExt1")) <> "" Then
+               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt1"))
+            Else
+               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1"))
+            End If
+            If GetMemberValue(dataSet.Section.Members.Item("TelExt2")) <> "" Then
+               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt2"))
+            Else
+               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2"))
+            End If
+
+            userProperty = .UserProperties.Find("Tordezo.DbId")
+            If (userProperty Is Nothing) Then
+               userProperty = .UserProperties.Add("Tordezo.DbId", Op.OlUserPropertyType.olText, True)
+            End If
+            userProperty.Value = Tordezo.Foundation.Instances.Application.Database.DatabaseID
+            .Save()
+
+            ' A birth date that CDate refuses leaves the contact saved without it, as for
+            ' employees.
+            If GetMemberValue(dataSet.Section.Members.Item("BirthDate")) <> "" Then
+               .Birthday = CDate(CType(dataSet.Section.Members.Item("BirthDate").Value, IValue).CurrentValue)
+               .Save()
+            End If
+
+            SaveCustAndSuppContact = True
+
+            DisposeObject(userProperty)
+         End With
+      Catch x As Exception
+         MsgBox(x.ToString, MsgBoxStyle.Critical, GetMessageTitle())
+      End Try
+   End Function
+
    Private Function FindContactWithIDAndDb(ByVal currentFolder As Op.MAPIFolder, ByVal objectID As Integer, ByVal propertyID As String, ByVal DatabaseId As String) As Op.ContactItem
       Dim contactItems As Op.Items
 

@@ -41,8 +41,8 @@ Friend Class TaskSynchronizeHandler
                 ' The filter counts a NULL Done as open. This pass opens a keyset because it
                 ' reads Count and deletes rows while walking them. CheckForTaskInDatabase only
                 ' tests EOF, so it opens forward-only.
-                If DataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.DYNAMIC_KEYSET, _
-                "Done = 0 OR Done IS NULL", 0, "", EvmeVio.OpenOptionsEnum.NONE, Reflection.Missing.Value, False) Then
+                If DataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, _
+                "Done = 0 OR Done IS NULL", 0, "", EvmeVio.OpenOptionsEnum.ooDefault, Reflection.Missing.Value, False) Then
 
                     DataSet = DataObject.Sections.Header.DataSet
 
@@ -253,7 +253,7 @@ Friend Class TaskSynchronizeHandler
         Dim CheckboxValue As Boolean
 
         Try
-            CheckboxValue = CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.asDontAskTodo))
+            CheckboxValue = CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportdontaskOutlookQuestion))
 
             With New AskQuestion()
                 .chkDontAskAgain.Checked = CheckboxValue
@@ -267,7 +267,7 @@ Friend Class TaskSynchronizeHandler
                 ' The setting is written only when the box is newly checked. Unchecking it
                 ' never clears a stored "don't ask".
                 If .chkDontAskAgain.Checked = True And CheckboxValue = False Then
-                    Tordezo.Accounting.Foundation.Application.AppObject.Settings.LetSetting(ValraTro.DynaPhoenixAppSettings.asDontAskTodo, "true")
+                    Tordezo.Accounting.Foundation.Application.AppObject.Settings.LetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportdontaskOutlookQuestion, "true")
                 End If
 
                 .Dispose()
@@ -284,8 +284,8 @@ Friend Class TaskSynchronizeHandler
             DataObject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_TO_DO)
 
             If DataObject IsNot Nothing Then
-                If DataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.FORWARD_ONLY, _
-                "Done = 0 OR Done IS NULL", 0, "", EvmeVio.OpenOptionsEnum.NONE, Reflection.Missing.Value, False) Then
+                If DataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omForwardOnly, _
+                "Done = 0 OR Done IS NULL", 0, "", EvmeVio.OpenOptionsEnum.ooDefault, Reflection.Missing.Value, False) Then
                     ' Returns False when the data object is missing, the open fails, or an
                     ' exception occurs.
                     CheckForTaskInDatabase = (DataObject.Sections.Header.DataSet.EOF = False)
@@ -298,10 +298,10 @@ Friend Class TaskSynchronizeHandler
     End Function
 
     Public Shared Function GetDontAskRegistryValue() As Boolean
-        Return CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.asDontAskTodo))
+        Return CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportdontaskOutlookQuestion))
     End Function
 
     Private Function GetImportTaskRegistryValue() As Boolean
-        Return CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.asImportTodo))
+        Return CBool(Tordezo.Accounting.Foundation.Application.AppObject.Settings.GetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportOutlookQuestion))
     End Function
 End Class

@@ -47,7 +47,7 @@ Friend Class TordezoHandler
     Public Sub ShowActionWizard()
         Try
             Dim formId As String = CType(CType(Tordezo.Accounting.Foundation.Application.AppObject, ValraTro._CPhoenixApp).Declares, ValraTro._CDeclares).FORM_OUTLOOK_CUSTOM_WIZARD
-            Tordezo.Foundation.Instances.Application.Utils.ShowObjectInSystemManager(formId, EvmeVio.FormOpenModeEnum.FormOpenNormal, "")
+            Tordezo.Foundation.Instances.Application.Utils.ShowObjectInSystemManager(formId, EvmeVio.FormOpenModeEnum.fomDefault, "")
         Catch ex As System.Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
         End Try
@@ -81,7 +81,7 @@ Friend Class TordezoHandler
 
             ' The key is built only for insert mode; other modes pass an empty key. Example:
             ' idValue 42 gives "<id field of the type>=42".
-            If (openMode = EvmeVio.FormOpenModeEnum.FormOpenInsert) Then
+            If (openMode = EvmeVio.FormOpenModeEnum.fomRecordCreator) Then
                 ObjectKey = ContactCommon.GetIdByType(type) & "=" & idValue
             End If
 
@@ -113,13 +113,13 @@ Friend Class TordezoHandler
 
                 communicationDoc.appendChild(root)
 
-                Tordezo.Foundation.Instances.Application.Utils.LaunchSystemManager(RalleRix.AutoStartActionEnum.NoAutoAction, communicationDoc, True)
+                Tordezo.Foundation.Instances.Application.Utils.LaunchSystemManager(RalleRix.AutoStartActionEnum.asaNone, communicationDoc, True)
             Else    ' connected
                 ' When connected, the prepared communication document is passed and the program
                 ' starts with AutoRuntime.
                 communicationDoc = Tordezo.Foundation.Instances.Application.Utils.CreateCommunicationDocument()
 
-                Tordezo.Foundation.Instances.Application.Utils.LaunchSystemManager(RalleRix.AutoStartActionEnum.AutoRuntime, communicationDoc)
+                Tordezo.Foundation.Instances.Application.Utils.LaunchSystemManager(RalleRix.AutoStartActionEnum.asaAutoConnect, communicationDoc)
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
@@ -150,19 +150,19 @@ Friend Class TordezoHandler
                         Case AddInAction.CreateAdminChange
                             ' CreateAdminChange and CreateInvoice can open the same form, so
                             ' InvoiType is what tells them apart.
-                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.INVOICE_ADMIN_CHANGE)
+                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.itAdministrativeCharge)
 
                         Case AddInAction.CreateInvoice
-                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.INVOICE_FICTIONAL_ONE)
+                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.itRegular)
 
                         Case AddInAction.CreateOrder
-                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.INVOICE_ORDER)
+                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.itOrder)
 
                         Case AddInAction.CreateCreditNote
-                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.INVOICE_CREDIT_NOTE)
+                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.itCreditNotice)
 
                         Case AddInAction.CreateQuotation
-                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.INVOICE_QUOTE)
+                            prop.Add("InvoiType", SyraLia.InvoiceTypeEnum.itQuote)
 
                     End Select
 
@@ -295,7 +295,7 @@ Friend Class TordezoHandler
     ''' block, so exceptions go to the caller's handler.
     ''' </summary>
     Private Function GetInvoicingFormId(ByVal action As AddInAction) As String
-        If CType(CType(Tordezo.Accounting.Foundation.Application.AppObject, ValraTro._CPhoenixApp).Settings, ValraTro._CSettings).GetSetting(ValraTro.SolmelioPhoenixAppSettings.T_ENABLE_INVOICING) Then
+        If CType(CType(Tordezo.Accounting.Foundation.Application.AppObject, ValraTro._CPhoenixApp).Settings, ValraTro._CSettings).GetSetting(ValraTro.DynaPhoenixAppSettings.pasOpenInvoicingModeFromDrill) Then
             Return CType(CType(Tordezo.Accounting.Foundation.Application.AppObject, ValraTro._CPhoenixApp).Declares, ValraTro._CDeclares).FORM_INVOICING
         Else
             Select Case action
@@ -351,7 +351,7 @@ Friend Class TordezoHandler
         Try
             dataObject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(ContactCommon.GetDataIdFromType(type))
             With dataObject
-                If .Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.OpenSimple, ContactCommon.GetIdByType(type) & "=" & idValue) Then
+                If .Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omReadOnly, ContactCommon.GetIdByType(type) & "=" & idValue) Then
                     If Not .Sections.Header.DataSet.EOF Then
                         value = .Sections.Header.Members.Item(memberName).Value.CurrentValue
                     End If

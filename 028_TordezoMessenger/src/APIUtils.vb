@@ -6,6 +6,8 @@ Public NotInheritable Class APIUtils
 
 #Region "API Definitions"
 
+    Public Const WM_KEYDOWN As Integer = &H100
+
     <SuppressUnmanagedCodeSecurity()> _
     <SecurityPermission(SecurityAction.LinkDemand, Flags:=SecurityPermissionFlag.UnmanagedCode)> _
     Private Declare Function GetLastInputInfo Lib "User32.dll" (ByRef plii As LASTINPUTINFO) As <MarshalAs(UnmanagedType.U1)> Boolean

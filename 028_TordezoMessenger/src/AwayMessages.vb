@@ -3,7 +3,6 @@
 Imports System.Xml
 Imports System.Collections.Generic
 
-Imports Tordezo.Core
 Imports Tordezo.Foundation.Instances
 
 #End Region

@@ -53,7 +53,7 @@ Public Class AwayMessagesEditor
             _messages.Messages.AddLast(CType(item.Tag, AwayMessage))
         Next
         ' The messages are saved under the GUID of the signed-in user.
-        _messages.Save(CType(CType(Foundation.Instances.Application.Security, RalleRix._CSecurity).CurrentUser, RalleRix._CUser).GUID)
+        _messages.Save(CType(CType(Foundation.Instances.Application.Security, LormeVio._CSecurity).CurrentUser, RalleRix._CUser).GUID)
     End Sub
 
     Private Function AddMessageItem(ByVal m As AwayMessage) As ListViewItem

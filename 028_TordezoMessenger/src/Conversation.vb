@@ -159,7 +159,7 @@ Partial Public Class Conversation
                 messageColor = Color.Orange
             End If
 
-            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.ShowMessageTime)) Then
+            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasMessengerShowTimeStamp)) Then
                 messageHeader = displayName & " - " & currentMessage.DateStamp
             Else
                 messageHeader = displayName
@@ -186,7 +186,7 @@ Partial Public Class Conversation
         ConversationText.SelectionStart = ConversationText.Text.Length
 
         If printHeader Then
-            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.ShowMessageTime)) Then
+            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasMessengerShowTimeStamp)) Then
                 WriteMessage(New Font(Font, FontStyle.Bold), Color.Gray, String.Format(CultureInfo.CurrentCulture, "{0} - {1}", displayName, timeStamp))
             Else
                 WriteMessage(New Font(Font, FontStyle.Bold), Color.Gray, displayName)
@@ -275,7 +275,7 @@ Partial Public Class Conversation
 
     Private Sub RetrieveInitialMessages()
 
-        If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.DisplayTheLastMessages)) Then
+        If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasMessengerShowRecentHistory)) Then
             Me.AddRecentHistory()
         End If
 

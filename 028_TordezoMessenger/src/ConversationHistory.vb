@@ -77,8 +77,8 @@ Public Class ConversationHistory
             Dim UserName As String
             Dim DisplayName As String
 
-            UserName = CType(Instances.Application.Security, _CSecurity).CurrentUser.UserName
-            DisplayName = CType(Instances.Application.Security, _CSecurity).CurrentUser.DisplayName
+            UserName = CType(Instances.Application.Security, LormeVio._CSecurity).CurrentUser.UserName
+            DisplayName = CType(Instances.Application.Security, LormeVio._CSecurity).CurrentUser.DisplayName
 
             ' Apostrophes in user names are doubled so each name stays inside its quoted literal.
             ' Rows with IsSystem NULL count as non-system.

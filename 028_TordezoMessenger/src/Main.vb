@@ -49,7 +49,7 @@ Public Class Main
         Me._keyboardSelectionTimer = New Timer
         ' The search delay comes from the messenger_keysearchdelay setting, in milliseconds, as a
         ' Windows Forms Timer interval.
-        Me._keyboardSelectionTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_keysearchdelay), Integer)
+        Me._keyboardSelectionTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerKeySearchDelay), Integer)
 
     End Sub
 
@@ -195,8 +195,8 @@ Public Class Main
         If AskCloseDatabase() Then
             ' Clears the AutoLogin and Password values stored under Security\<database id> before
             ' the same connection string is reopened.
-            Foundation.Instances.Registry.SetValue(Registry.Location.Application, "Security\" & database, "AutoLogin", "0")
-            Foundation.Instances.Registry.SetValue(Registry.Location.Application, "Security\" & database, "Password", "")
+            Foundation.Instances.Registry.SetValue(Registry.Location.CurrentUser, "Security\" & database, "AutoLogin", "0")
+            Foundation.Instances.Registry.SetValue(Registry.Location.CurrentUser, "Security\" & database, "Password", "")
             Application.Database.DatabaseObject.OpenDatabase(, , , , , , connectionString)
         End If
     End Sub
@@ -274,7 +274,7 @@ Public Class Main
 
 #Region " Application Events Handlers "
 
-    Private Sub _appEvents_DisplayInfo(ByVal Message As String)
+    Private Sub _appEvents_DisplayInfo(ByVal Message As String) Handles _appEvents.DisplayInfo
         Me.StatusBar.Panels(0).Text = Message
     End Sub
 
@@ -286,7 +286,7 @@ Public Class Main
     ''' The timer is stopped first so no Elapsed pass runs against a closed connection.
     ''' SetUserStatus only writes to the database while a connection exists.
     ''' </summary>
-    Private Sub _database_ConnectionClosed(ByVal DatabaseID As String)
+    Private Sub _database_ConnectionClosed(ByVal DatabaseID As String) Handles _database.ConnectionClosed
         'Stop timer
         If Me._messageTimer IsNot Nothing Then
             Me._messageTimer.Enabled = False
@@ -312,7 +312,7 @@ Public Class Main
     ''' ConversationManager, which receives it. Users are fetched before the list is built. The
     ''' message timer starts last, once everything it uses is in place.
     ''' </summary>
-    Private Sub _database_ConnectionOpened(ByRef Result As Boolean, ByRef LoginInfo As RalleRix.CLoginInfo)
+    Private Sub _database_ConnectionOpened(ByRef Result As Boolean, ByRef LoginInfo As RalleRix.CLoginInfo) Handles _database.ConnectionOpened
         If Result Then
             'Initialize current user
             Me.UserNameLabel.Text = Application.Security.CurrentUser.DisplayName
@@ -345,7 +345,7 @@ Public Class Main
             SetMenuState()
 
             'Create message timer and start it
-            Me._messageTimer = New System.Timers.Timer(CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_retrievemessagesdelay), Double))
+            Me._messageTimer = New System.Timers.Timer(CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerTimerDelay), Double))
             ' A new timer is created on every successful login. Its interval switches to the
             ' conversation delay later through UpdateMessageTimerDelay.
             Me._messageTimer.Enabled = True
@@ -414,9 +414,9 @@ Public Class Main
         'Restore window settings
         Application.Utils.RestoreWindowSettings(Me, "Messenger")
         'Retrieve hidden users settings
-        Me._useHiddenUsers = Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.Application, "Messenger", "UseHiddenUsers", "1")
+        Me._useHiddenUsers = Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Messenger", "UseHiddenUsers", "1")
         'Retrieve users list filter mode settings
-        Me._userListFilterMode = CType(Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.Application, "Messenger", "UserListFilterMode", UserListFilterMode.AllUsers), UserListFilterMode)
+        Me._userListFilterMode = CType(Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Messenger", "UserListFilterMode", UserListFilterMode.AllUsers), UserListFilterMode)
         'Set menu state
         SetMenuState()
         'Buttonbar style
@@ -471,9 +471,9 @@ Public Class Main
         'Save window settings
         Application.Utils.SaveWindowSettings(Me, "Messenger")
         'Save hidden users filter setting
-        Application.Registry.SaveSetting(DynaRegistry.RegistryRootEnum.Application, "Messenger", "UseHiddenUsers", CStr(_useHiddenUsers))
+        Application.Registry.SaveSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Messenger", "UseHiddenUsers", CStr(_useHiddenUsers))
         'Save user list filter mode
-        Application.Registry.SaveSetting(DynaRegistry.RegistryRootEnum.Application, "Messenger", "UserListFilterMode", CStr(Me._userListFilterMode))
+        Application.Registry.SaveSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Messenger", "UserListFilterMode", CStr(Me._userListFilterMode))
         'Hide tray icon
         Me.NotifyIcon.Visible = False
     End Sub
@@ -707,7 +707,7 @@ Public Class Main
         ' Automatic idle handling only moves between Online and Idle. Away, DoNotDisturb,
         ' Unavailable and Offline set through the status menu are left untouched. The threshold is
         ' the messenger_xa_time_allowed setting, compared with APIUtils.IdleTime.
-        If APIUtils.IdleTime >= CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_xa_time_allowed), Integer) Then
+        If APIUtils.IdleTime >= CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerIdleTime), Integer) Then
             If CurrentUser.Status = User.UserStatus.Online Then
                 SetUserStatus(User.UserStatus.Idle)
             End If
@@ -1213,7 +1213,7 @@ Public Class Main
     ''' falls back to the embedded "app.ico".
     ''' </summary>
     Private Function GetNotifyIcon() As Icon
-        Dim fileName As String = CType(Foundation.Instances.Registry.GetValue(Registry.Location.Application, "Messenger\", "NotifyIcon", ""), String)
+        Dim fileName As String = CType(Foundation.Instances.Registry.GetValue(Registry.Location.CurrentUser, "Messenger\", "NotifyIcon", ""), String)
 
         If fileName = "" Then
             Return New Icon(Me.GetType, "app.ico")
@@ -1230,7 +1230,7 @@ Public Class Main
     ''' Same fallback rule, using the embedded "unreadmessages.ico".
     ''' </summary>
     Private Function GetNotifyUnreadMessageIcon() As Icon
-        Dim fileName As String = CType(Foundation.Instances.Registry.GetValue(Registry.Location.Application, "Messenger\", "NotifyUnreadMessageIcon", ""), String)
+        Dim fileName As String = CType(Foundation.Instances.Registry.GetValue(Registry.Location.CurrentUser, "Messenger\", "NotifyUnreadMessageIcon", ""), String)
 
         If fileName = "" Then
             Return New Icon(Me.GetType, "unreadmessages.ico")
@@ -1253,8 +1253,8 @@ Public Class Main
         Dim playInvitationSound As Boolean = True
         Dim invitationSoundFile As String
 
-        messageSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_messagesoundfile), String)
-        invitationSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_invitationsoundfile), String)
+        messageSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerMessageSound), String)
+        invitationSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerInvitationSound), String)
 
         If playMessageSound Then
             If messageSoundFile <> "" Then Common.Utils.PlaySound(messageSoundFile)
@@ -1308,7 +1308,7 @@ Public Class Main
                         ' AlwaysUseMessengerBox and DoNotShowPopup do nothing here, BestCompact
                         ' and BestMaximized open the conversation directly, and ShowPopup shows a
                         ' notification.
-                        Select Case CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_opentabondoubleclick), Integer)
+                        Select Case CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerNewMessageNotification), Integer)
                             Case DisplayNotificationsOptions.AlwaysUseMessengerBox
                             Case DisplayNotificationsOptions.BestCompact
                                 InitiateConversation(contact, False)
@@ -1333,10 +1333,10 @@ Public Class Main
     Private Sub UpdateMessageTimerDelay()
         If Me._conversationManager.Conversations.Count > 0 Then
             'At least one conversation is opened, thus we retrieve messages very quickly
-            Me._messageTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_retrievemessagesconversationdelay), Double)
+            Me._messageTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerTimerInConversationDelay), Double)
         Else
             'No conversation is opened, thus we retrieve messages less frequently 
-            Me._messageTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_retrievemessagesdelay), Double)
+            Me._messageTimer.Interval = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerTimerDelay), Double)
         End If
     End Sub
 
@@ -1496,7 +1496,7 @@ Public Class Main
     Private Sub _userManager_OnlineStatusChanged(ByVal sender As Object, ByVal e As UserEventArgs) Handles _userManager.OnlineStatusChanged
         If e.User.Status = User.UserStatus.Online Then
             Dim messageSoundFile As String
-            If CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_notifyonline), Boolean) = True Then
+            If CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerShowOnlineNotification), Boolean) = True Then
                 If Me.InvokeRequired Then
                     Dim d As New DisplayOnlineNotificationDelegate(AddressOf DisplayOnlineNotification)
                     Me.BeginInvoke(d, e.User)
@@ -1504,7 +1504,7 @@ Public Class Main
                     DisplayOnlineNotification(e.User)
                 End If
             End If
-            messageSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.messenger_onlinesoundfile), String)
+            messageSoundFile = CType(Application.Settings.GetSetting(RalleRix.DalbeDor.dasMessengerOnlineSound), String)
             If messageSoundFile <> "" Then Common.Utils.PlaySound(messageSoundFile)
         End If
     End Sub

@@ -75,7 +75,7 @@ Public Class Message
         End Set
     End Property
 
-    Public Property at() As String
+    Public Property Text() As String
         Get
             Return _message
         End Get

@@ -27,7 +27,7 @@ Public Class MultiChat
         Me._sessionId = message.SessionId
         Me._userManager = userManager
 
-        ExtractUserList(message.at)
+        ExtractUserList(message.Text)
 
         Me._onlineItems = Me.OnlineUsersButtonBar.Groups(0).Items
         Me._invitationItems = Me.InvitationButtonBar.Groups(0).Items
@@ -96,7 +96,7 @@ Public Class MultiChat
         Dim userName As String
         Dim user As User
 
-        userName = Foundation.Instances.Application.Utils.ExtractTagValue(message.at, "username")
+        userName = Foundation.Instances.Application.Utils.ExtractTagValue(message.Text, "username")
 
         If userName <> "" Then
             user = Me._userManager.Users(userName)
@@ -494,7 +494,7 @@ Public Class MultiChat
             Case Message.MessageKind.StartSession
                 Me._kickedOut = False
 
-                ExtractUserList(message.at)
+                ExtractUserList(message.Text)
                 FillOnlineUserList()
                 Me._host.SendAccept(message.SessionId)
 
@@ -567,7 +567,7 @@ Public Class MultiChat
                 nameColor = Color.Orange
             End If
 
-            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.MessengerChatDate)) Then
+            If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasMessengerShowTimeStamp)) Then
                 displayName = name & " - " & message.DateStamp
             Else
                 displayName = name
@@ -584,7 +584,7 @@ Public Class MultiChat
 
         WriteMessage(New Font(Me.Font, FontStyle.Regular), _
                      Color.Black, _
-                     message.at)
+                     message.Text)
 
         WriteMessage(New Font(Me.Font, FontStyle.Regular), _
                      Color.Black, _
@@ -644,7 +644,7 @@ Public Class MultiChat
     Private Sub AddSystemMessage(ByVal text As String, ByVal timeStamp As Date)
         Me.HistoryRichTextBox.SelectionStart = Me.HistoryRichTextBox.Text.Length
 
-        If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.MessengerChatDate)) Then
+        If CBool(Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasMessengerShowTimeStamp)) Then
             WriteMessage(New Font(Me.Font, FontStyle.Bold), Color.Gray, String.Format(CultureInfo.CurrentCulture, "{0} - {1}", Foundation.Instances.Resources.GetText(368, "Common"), timeStamp))
         Else
             WriteMessage(New Font(Me.Font, FontStyle.Bold), Color.Gray, Foundation.Instances.Resources.GetText(368, "Common"))

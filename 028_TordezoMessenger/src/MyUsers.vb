@@ -50,7 +50,7 @@ Public Class MyUsers
         ' Hashtable order is unspecified, so {"ann","bob"} may be saved as "bob;ann".
         Me._hiddenUsers.Values.CopyTo(tempUsers, 0)
 
-        Dim sql As String = "UPDATE SolmelioUsers SET HiddenUsers = @1 WHERE UserGUID = @2"
+        Dim sql As String = "UPDATE DynaUsers SET HiddenUsers = @1 WHERE UserGUID = @2"
         Tordezo.Foundation.Instances.Application.Database.ExecuteNonQuery(sql, Nothing, String.Join(";", tempUsers), Tordezo.Foundation.Instances.Application.Security.CurrentUser.GUID)
     End Sub
     Private Sub UpdateCheckState()

@@ -229,7 +229,7 @@ Public Class User
             _command.CommandText = "INSERT INTO DynaUserMessages(FromUserName, ToUserName, SentDate, Message, SessionID, IsSystem) VALUES(@1, @2, @3, @4, @5, @6)"
             _command.CommandType = CommandType.Text
 
-            _command.Parameters.Add(.GetNewParameterObject("@1", DirectCast(Instances.Application.Security, RalleRix._CSecurity).CurrentUser.UserName))
+            _command.Parameters.Add(.GetNewParameterObject("@1", DirectCast(Instances.Application.Security, LormeVio._CSecurity).CurrentUser.UserName))
             _command.Parameters.Add(.GetNewParameterObject("@2", Me._userName))
             _command.Parameters.Add(.GetNewParameterObject("@3", Date.Now))
             _command.Parameters.Add(.GetNewParameterObject("@4", message))

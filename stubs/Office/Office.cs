@@ -9,6 +9,7 @@ namespace Microsoft.Office.Core
 {
     public interface CommandBars : _CommandBarsEvents_Event, IEnumerable
     {
+        CommandBar Add([Optional] object Name, [Optional] object Position, [Optional] object MenuBar, [Optional] object Temporary);
     }
 
     public interface CommandBar
@@ -16,6 +17,8 @@ namespace Microsoft.Office.Core
         string Name { get; set; }
         CommandBarControls Controls { get; }
         MsoBarProtection Protection { get; set; }
+        bool Visible { get; set; }
+        void Delete();
     }
 
     public interface CommandBarControls : IEnumerable
@@ -56,6 +59,7 @@ namespace Microsoft.Office.Core
     public interface CustomTaskPane { }
 
     public enum MsoControlType { msoControlButton, msoControlPopup }
+    public enum MsoBarPosition { msoBarLeft, msoBarTop }
     public enum MsoButtonStyle { msoButtonCaption, msoButtonIconAndCaption }
     [System.Flags]
     public enum MsoBarProtection { msoBarNoCustomize = 1 }

@@ -57,9 +57,9 @@ Public Class IndexingTests
     <Fact>
     Public Sub OtherArgumentsShowTheHelpBox()
         ' The help box waits for its OK: the program is still running when the box is up.
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tordezo.Indexing.exe") & """ /index") With {.UseShellExecute = False}
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tordezo.Indexing.exe") & """ /index") With {.UseShellExecute = False, .RedirectStandardError = True}
         Using p As Process = Process.Start(start)
-            Assert.False(p.WaitForExit(5000))
+            Assert.False(p.WaitForExit(5000), If(p.HasExited, p.StandardError.ReadToEnd(), ""))
             p.Kill()
         End Using
     End Sub

@@ -183,7 +183,6 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         global::RalleRix.IFormFactory global::RalleRix._CApplication.FormFactory { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
-        global::LormeVio.CProperties global::RalleRix._CApplication.Properties { get { throw new global::System.NotImplementedException(); } }
         global::RalleRix.CInterProcessEvents global::RalleRix._CApplication.InterProcessEvents { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CApplication.FrameworkVersion { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CApplication.FrameworkMinVersion { get { throw new global::System.NotImplementedException(); } }

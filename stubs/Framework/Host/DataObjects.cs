@@ -164,10 +164,19 @@ namespace Tordezo.Stubs.Framework
         public bool MovePrevious() { _position = Math.Max(_position - 1, 0); return !EOF; }
         public bool MoveLast() { _position = Math.Max(_rows.Rows.Count - 1, 0); return !EOF; }
 
+        /// <summary>The current row's position, from 1.</summary>
+        public int Position { get { return _position + 1; } set { _position = value - 1; } }
+
+        /// <summary>A new row at the end, made the current one; its values are set through its members.</summary>
+        public bool Add()
+        {
+            _rows.Rows.Add(_rows.NewRow());
+            _position = _rows.Rows.Count - 1;
+            return true;
+        }
+
         #region Declared by the interfaces, not called: they throw
-        global::System.Int32 global::EvmeVio._IDataSet.Position { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
         global::LormeVio.CProperties global::EvmeVio._IDataSet.Properties { get { throw new global::System.NotImplementedException(); } }
-        global::System.Boolean global::EvmeVio._IDataSet.Add() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Delete(ref global::EvmeVio.IDataValidationError DataValidationError) { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IDataSet.Find(global::System.String Field, global::System.Object Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Refresh() { throw new global::System.NotImplementedException(); }
@@ -179,7 +188,6 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::EvmeVio._IDataSet.Validate(global::System.Boolean Final, ref global::EvmeVio.IDataValidationError DataValidationError, global::System.Boolean CurrentOnly) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.ResolveConflicts(ref global::EvmeVio.CConflicts Conflicts) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual int Position { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
         public virtual global::LormeVio.CProperties Properties { get { throw new System.NotImplementedException(); } }
     }
 

@@ -34,12 +34,14 @@ namespace Tordezo.Stubs.Framework
         public string nodeName { get { return Node.Name; } }
         public MSXML2.IXMLDOMNodeList childNodes { get { return new XMLDOMNodeList(Node.ChildNodes, Document); } }
         public MSXML2.IXMLDOMNode firstChild { get { return Wrap(Node.FirstChild, Document); } }
+        public MSXML2.IXMLDOMNode lastChild { get { return Wrap(Node.LastChild, Document); } }
         public MSXML2.IXMLDOMNamedNodeMap attributes { get { return Node.Attributes == null ? null : new XMLDOMNamedNodeMap(Node.Attributes, Document); } }
         public MSXML2.IXMLDOMDocument ownerDocument { get { return Document; } }
         public string text { get { return Node.InnerText; } set { Node.InnerText = value; } }
         public string xml { get { return Node.OuterXml; } }
         public string name { get { return Node.Name; } }
         public object value { get { return Node.Value; } set { Node.Value = System.Convert.ToString(value); } }
+        public object nodeValue { get { return Node.Value; } set { Node.Value = System.Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture); } }
 
         public MSXML2.IXMLDOMNode removeChild(MSXML2.IXMLDOMNode childNode)
         {
@@ -84,8 +86,6 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         global::MSXML2.IXMLDOMNodeList global::MSXML2.IXMLDOMElement.getElementsByTagName(global::System.String tagName) { throw new global::System.NotImplementedException(); }
-        global::System.Object global::MSXML2.IXMLDOMNode.nodeValue { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
-        global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNode.lastChild { get { throw new global::System.NotImplementedException(); } }
         global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNode.insertBefore(global::MSXML2.IXMLDOMNode newChild, global::System.Object refChild) { throw new global::System.NotImplementedException(); }
         global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNode.replaceChild(global::MSXML2.IXMLDOMNode newChild, global::MSXML2.IXMLDOMNode oldChild) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::MSXML2.IXMLDOMNode.hasChildNodes() { throw new global::System.NotImplementedException(); }

@@ -21,9 +21,9 @@ namespace PelvaTix
             var addons = new InstalledAddonsClass();
             foreach (DataRow row in Open(Connection).Fill("SELECT Contents FROM DynaExtensionModules ORDER BY Priority", -1, null).Rows)
             {
-                var document = new System.Xml.XmlDocument();
-                document.LoadXml(Convert.ToString(row["Contents"]));
-                EvmeVio.IAddon addon = GetAddonFromDocument(new Tordezo.Stubs.Framework.DOMDocumentClass(document));
+                var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+                document.loadXML(Convert.ToString(row["Contents"]));
+                EvmeVio.IAddon addon = GetAddonFromDocument(document);
                 if (addon != null)
                     addons.Add(addon);
             }
@@ -56,14 +56,14 @@ namespace PelvaTix
         /// <summary>Writes the add-on's document in DynaExtensionModules, replacing the row of its ID.</summary>
         public bool CommitExtensionModule(EvmeVio.IAddon ExtensionModule, ref SysaFen.CConnection Connection)
         {
-            var document = new System.Xml.XmlDocument();
-            document.AppendChild(document.CreateElement("Addon"));
-            MSXML2.IXMLDOMElement root = new Tordezo.Stubs.Framework.DOMDocumentClass(document).documentElement;
+            var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+            document.loadXML("<Addon/>");
+            MSXML2.IXMLDOMElement root = document.documentElement;
             ((LormeVio.IXMLSerializable)ExtensionModule).XMLSerialize(ref root);
             var connection = Open(Connection);
             connection.NonQuery("DELETE FROM DynaExtensionModules WHERE ID = ?", ExtensionModule.Identification.ID);
             connection.NonQuery("INSERT INTO DynaExtensionModules (ID, Contents, Kind, IsActive, Priority) VALUES (?, ?, ?, ?, ?)",
-                ExtensionModule.Identification.ID, document.OuterXml, (int)ExtensionModule.Kind, ExtensionModule.IsActive, ExtensionModule.Priority);
+                ExtensionModule.Identification.ID, document.xml, (int)ExtensionModule.Kind, ExtensionModule.IsActive, ExtensionModule.Priority);
             return true;
         }
 

@@ -33,6 +33,30 @@ namespace RalleRix
             return Value ?? "";
         }
 
+        /// <summary>
+        /// Whether the value is one of the data type: a date for the date types, a number for the
+        /// numeric types (rounded to MaxDecimalPart decimals when asked); an empty value passes.
+        /// </summary>
+        public bool ValidateValue(ref object Value, EvmeVio.DataTypeEnum DataType, int MaxDecimalPart, bool IsFinalValue, bool RoundValueAsNeeded)
+        {
+            string text = Convert.ToString(Value);
+            if (text == "") return true;
+            switch (DataType)
+            {
+                case EvmeVio.DataTypeEnum.dtDate: case EvmeVio.DataTypeEnum.dtDateTime: case EvmeVio.DataTypeEnum.dtTime:
+                    DateTime date;
+                    return Value is DateTime || DateTime.TryParse(text, out date);
+                case EvmeVio.DataTypeEnum.dtTinyInt: case EvmeVio.DataTypeEnum.dtSmallInt: case EvmeVio.DataTypeEnum.dtInteger:
+                case EvmeVio.DataTypeEnum.dtBigInt: case EvmeVio.DataTypeEnum.dtIdentity: case EvmeVio.DataTypeEnum.dtNumeric:
+                case EvmeVio.DataTypeEnum.dtMoney: case EvmeVio.DataTypeEnum.dtFloat: case EvmeVio.DataTypeEnum.dtReal:
+                    double number;
+                    if (!double.TryParse(text, out number)) return false;
+                    if (RoundValueAsNeeded && MaxDecimalPart > 0) Value = Math.Round(number, MaxDecimalPart);
+                    return true;
+            }
+            return true;
+        }
+
         /// <summary>Whether the Ctrl key is down now.</summary>
         public bool KeyControlIsDown { get { return (System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Control) != 0; } }
         /// <summary>Whether the Shift key is down now.</summary>
@@ -87,12 +111,20 @@ namespace RalleRix
             return true;
         }
 
+        /// <summary>A new, empty MSXML document (the framework's DOM over System.Xml).</summary>
+        public MSXML2.IXMLDOMDocument2 CreateXMLDocument(bool UseNewParser = true, bool SetXPathSelectionLanguage = false)
+        {
+            var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+            if (SetXPathSelectionLanguage)
+                document.setProperty("SelectionLanguage", "XPath");
+            return document;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::RalleRix._CUtils.DisplayExtendedProgress(global::VBA.Collection Actions, global::System.String Caption) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ExecuteActions(global::VBA.Collection Actions, global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
         global::System.Int32 global::RalleRix._CUtils.GetStepsCount(global::VBA.Collection Actions, ref global::System.Boolean ErrorOccured) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ComputeProgressValueEx(global::System.Int32 InputValue, ref global::System.Int32 StepsCount, ref global::System.Int32 CurrentStep, ref global::System.Int32 SubStepsCount, ref global::System.Int32 ZeroCrossCount, global::System.Int32 OriginalProgressUIValue, ref global::System.Int32 NewValue, global::System.String s) { throw new global::System.NotImplementedException(); }
-        global::MSXML2.IXMLDOMDocument2 global::RalleRix._CUtils.CreateXMLDocument(global::System.Boolean UseNewParser, global::System.Boolean SetXPathSelectionLanguage) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.ClearXMLAttributes(global::MSXML2.IXMLDOMNamedNodeMap Attributes) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.RemoveXMLElement(global::MSXML2.IXMLDOMElement Element, global::System.String Name) { throw new global::System.NotImplementedException(); }
         global::MSXML2.IXMLDOMElement global::RalleRix._CUtils.GetXMLElementFromXMLString(global::System.String XML) { throw new global::System.NotImplementedException(); }
@@ -119,7 +151,6 @@ namespace RalleRix
         global::System.String[] global::RalleRix._CUtils.GetStringArrayFromCollection(global::VBA.Collection Values) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.AddControlLicenses(ref global::VBRUN.Licenses Value) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.ShowProEditionFeatures() { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::RalleRix._CUtils.ValidateValue(ref global::System.Object Value, global::EvmeVio.DataTypeEnum DataType, global::System.Int32 MaxDecimalPart, global::System.Boolean IsFinalValue, global::System.Boolean RoundValueAsNeeded) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ValidateNumericValue(ref global::System.Object Value, global::System.Int32 MaxIntegerPart, global::System.Int32 MaxDecimalPart, global::System.Boolean IsFinalValue, global::System.Boolean IsCurrencyDataType, ref global::System.Boolean RoundValueAsNeeded) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ValidateDataTypes(global::EvmeVio.DataTypeEnum SourceDataType, global::System.Int32 SourceMaxLen, global::EvmeVio.DataTypeEnum DestinationDataType, global::System.Int32 DestinationMaxLen) { throw new global::System.NotImplementedException(); }
         global::System.Object global::RalleRix._CUtils.ConvertUSDecimalToCurrentLocaleDecimal(global::System.Object Value) { throw new global::System.NotImplementedException(); }

@@ -1,0 +1,73 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports Tordezo.Foundation
+
+''' <summary>
+''' Starts the SQL Server stand-in on a free port of 127.0.0.1 with a new database file, makes a
+''' working folder whose configuration (the one 017 ships) names that server, starts the framework
+''' and adds three users: alice, bob and carol.
+''' </summary>
+Public NotInheritable Class MessengerFixture
+    Implements IDisposable
+
+    Private ReadOnly _server As Process
+    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N") & ".db")
+    Private ReadOnly _config As String
+    Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
+        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            Try
+                Using New TcpClient("127.0.0.1", port)
+                End Using
+                Exit For
+            Catch ex As SocketException
+                Thread.Sleep(100)
+            End Try
+        Next
+
+        Directory.CreateDirectory(WorkFolder)
+        _config = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml")).Replace("127.0.0.1,14330", "127.0.0.1," & port)
+
+        Dim app As Tordezo.Core.Application = Instances.Application
+        app.InitFramework()
+        Login("")
+        For Each name As String In {"alice", "bob", "carol"}
+            app.Database.ExecuteNonQuery("INSERT INTO DynaUsers (UserGUID, UserName, DisplayName, Email) VALUES (@1, @2, @3, @4)", Nothing, Guid.NewGuid().ToString("B"), name, StrConv(name, VbStrConv.ProperCase), name & "@example.com")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Logs the user in as the start does: the configuration names him, the last database opens.
+    ''' </summary>
+    Public Sub Login(ByVal userName As String)
+        Configure(userName)
+        Xunit.Assert.True(Instances.Application.Database.OpenLastDatabase())
+    End Sub
+
+    ''' <summary>
+    ''' The configuration names the user whom the next opening of the database logs in.
+    ''' </summary>
+    Public Sub Configure(ByVal userName As String)
+        File.WriteAllText(Path.Combine(WorkFolder, "Config.xml"), _config.Replace("UserName=""""", "UserName=""" & userName & """"))
+        Xunit.Assert.True(Instances.Application.LoadConfig(WorkFolder))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Instances.Application.Database.CloseDatabase()
+        _server.Kill()
+        _server.WaitForExit()
+        File.Delete(_dbFile)
+        Directory.Delete(WorkFolder, True)
+    End Sub
+End Class
