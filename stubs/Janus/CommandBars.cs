@@ -432,6 +432,8 @@ namespace Janus.Windows.UI.CommandBars
         public UICommandManager CommandManager { get; set; }
         public string Key { get; set; }
         public VisualStyle VisualStyle { get; set; }
+        /// <summary>The images the menu's commands name by ImageIndex.</summary>
+        public ImageList ImageList { get; set; }
 
         public event CommandEventHandler CommandClick;
 
@@ -446,12 +448,16 @@ namespace Janus.Windows.UI.CommandBars
         {
             using (var strip = new ContextMenuStrip())
             {
+                if (ImageList != null)
+                    foreach (UICommand c in Commands)
+                        if (c.Image == null && c.ImageIndex >= 0 && c.ImageIndex < ImageList.Images.Count) c.Image = ImageList.Images[c.ImageIndex];
                 CommandItems.Fill(strip.Items, Commands, CommandManager, false, command =>
                 {
                     var e = new CommandEventArgs(command);
                     command.OnClick(e);
                     OnCommandClick(e);
-                    CommandManager?.RaiseCommandClick(e);
+                    // A copy of a manager's command (new UICommand(master)) is that manager's command too.
+                    (CommandManager ?? command.Master?.CommandManager)?.RaiseCommandClick(e);
                 });
                 bool closed = false;
                 strip.Closed += (s, e) => closed = true;
