@@ -209,7 +209,16 @@ CREATE TABLE Cust (
     SalesPerson NVARCHAR(100) NULL,
     ExCountryId INT NULL,
     ExTermId INT NULL,
-    ExCurrencyId INT NULL
+    ExCurrencyId INT NULL,
+    Note NTEXT NULL,
+    Web NVARCHAR(255) NULL,
+    Email NVARCHAR(255) NULL,
+    TelExt1 NVARCHAR(10) NULL,
+    Tel2 NVARCHAR(30) NULL,
+    TelExt2 NVARCHAR(10) NULL,
+    ContactTitle NVARCHAR(100) NULL,
+    NameLang NVARCHAR(20) NULL,
+    Attachments NTEXT NULL
 );
 
 CREATE TABLE Supp (
@@ -227,7 +236,16 @@ CREATE TABLE Supp (
     Fax NVARCHAR(30) NULL,
     ExCountryId INT NULL,
     ExTermId INT NULL,
-    ExCurrencyId INT NULL
+    ExCurrencyId INT NULL,
+    Buyer NVARCHAR(100) NULL,
+    Note NTEXT NULL,
+    Email NVARCHAR(255) NULL,
+    TelExt1 NVARCHAR(10) NULL,
+    Tel2 NVARCHAR(30) NULL,
+    TelExt2 NVARCHAR(10) NULL,
+    ContactTitle NVARCHAR(100) NULL,
+    NameLang NVARCHAR(20) NULL,
+    Attachments NTEXT NULL
 );
 
 CREATE TABLE Empl (
@@ -244,7 +262,19 @@ CREATE TABLE Empl (
     Note NTEXT NULL,
     Tel NVARCHAR(30) NULL,
     Custom1 NVARCHAR(100) NULL,
-    Custom2 NVARCHAR(100) NULL
+    Custom2 NVARCHAR(100) NULL,
+    MdleName NVARCHAR(50) NULL,
+    JobName NVARCHAR(100) NULL,
+    BirthDate DATETIME NULL,
+    Attachments NTEXT NULL
+);
+
+CREATE TABLE ToDo (
+    InToDoId INTEGER PRIMARY KEY AUTOINCREMENT,
+    Date DATETIME NULL,
+    Descr NTEXT NULL,
+    Done BIT NULL,
+    ExEntityId INT NULL
 );
 
 CREATE TABLE Addr (

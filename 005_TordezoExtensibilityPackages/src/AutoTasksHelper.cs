@@ -18,9 +18,9 @@ namespace Tordezo.Extensibility.Packages
                 CServers servers = new CServersClass();
                 servers.Load();
                 servers.NotifyServers(serversList);
-                Marshal.ReleaseComObject(servers);
+                if (Marshal.IsComObject(servers)) Marshal.ReleaseComObject(servers);
             }
-            Marshal.ReleaseComObject(serversList);
+            if (Marshal.IsComObject(serversList)) Marshal.ReleaseComObject(serversList);
         }
 
         /// <summary>
@@ -31,7 +31,7 @@ namespace Tordezo.Extensibility.Packages
         public static bool CanImportAutoTask(CAutoTask autoTask, out string message)
         {
             RalleRix.CDataObject dataObject;
-            RalleRix.CUser user = null;
+            RalleRix.CUser user = Instances.Application.Security.CurrentUser;
             bool success = false;
             EvmeVio.CGlobal global = new EvmeVio.CGlobalClass();
             message = string.Empty;
@@ -73,14 +73,14 @@ namespace Tordezo.Extensibility.Packages
             }
             finally
             {
-                Marshal.ReleaseComObject(global);
+                if (Marshal.IsComObject(global)) Marshal.ReleaseComObject(global);
             }
             return success;
         }
 
         public static bool IsAutoTaskAvailable(CAutoTask autoTask)
         {
-            if ((bool)Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.DYNA_APP_OLDAUTOTASK))
+            if ((bool)Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasOldAutoTask))
                 return true;
             else
             {
@@ -110,7 +110,7 @@ namespace Tordezo.Extensibility.Packages
             { }
             finally
             {
-                Marshal.ReleaseComObject(autoTasks);
+                if (Marshal.IsComObject(autoTasks)) Marshal.ReleaseComObject(autoTasks);
             }
             return data;
         }
@@ -146,7 +146,7 @@ namespace Tordezo.Extensibility.Packages
                 }
                 finally
                 {
-                    Marshal.ReleaseComObject(autoTask);
+                    if (Marshal.IsComObject(autoTask)) Marshal.ReleaseComObject(autoTask);
                 }
             }
         }

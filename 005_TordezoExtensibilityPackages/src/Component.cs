@@ -563,7 +563,7 @@ namespace Tordezo.Extensibility.Packages
                 // Single quotes are doubled because the GUID is embedded in the SQL string
                 // literal. Only the count is read, so duplicate rows still count as installed.
                 rs.OpenRS(ref connection, "SELECT COUNT(*) As RecordCount FROM EltaTixs WHERE [GUID] = '" + (_attributes["guid"] ?? String.Empty).Replace("'", "''") + "'",
-                        OpenModeEnum.adOpenForwardOnly, OpenOptionsEnum.adRunAsync, null);
+                        OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault, null);
                 return (((int)rs.Fields["RecordCount"].Value) > 0);
             }
             else
@@ -578,7 +578,7 @@ namespace Tordezo.Extensibility.Packages
                 // The section name is quoted the same way, by doubling single quotes inside the
                 // literal.
                 rs.OpenRS(ref connection, "SELECT COUNT(*) As RecordCount FROM DynaOutlookActions WHERE [SectionName] = '" + _attributes["sectionName"].Replace("'", "''") + "'",
-                        OpenModeEnum.adOpenForwardOnly, OpenOptionsEnum.adRunAsync, null);
+                        OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault, null);
                 return (((int)rs.Fields["RecordCount"].Value) > 0);
             }
             else
@@ -799,7 +799,7 @@ namespace Tordezo.Extensibility.Packages
                                             // GetRecordCriterias knows. Otherwise nothing is
                                             // opened and false is returned.
                                             if ((dataobj != null) && !String.IsNullOrEmpty(recordCriterias))
-                                                if (section.DataSet.OpenObject(OpenModeEnum.adOpenForwardOnly, recordCriterias, 0, String.Empty, OpenOptionsEnum.adRunAsync, null, false))
+                                                if (section.DataSet.OpenObject(OpenModeEnum.omForwardOnly, recordCriterias, 0, String.Empty, OpenOptionsEnum.ooDefault, null, false))
                                                 {
                                                     IDataValidationError error = null;
                                                     if (section.DataSet.Delete(ref error)) return true;
@@ -808,13 +808,13 @@ namespace Tordezo.Extensibility.Packages
                                         }
                                         finally
                                         {
-                                            Marshal.ReleaseComObject(dataobj);
+                                            if (Marshal.IsComObject(dataobj)) Marshal.ReleaseComObject(dataobj);
                                             if (section != null) section.DataSet.CloseObject();
                                         }
                                     }
                                     finally
                                     {
-                                        Marshal.ReleaseComObject(dataObjectProperty);
+                                        if (Marshal.IsComObject(dataObjectProperty)) Marshal.ReleaseComObject(dataObjectProperty);
                                     }
                                 }
                             }
@@ -829,7 +829,7 @@ namespace Tordezo.Extensibility.Packages
                         // Runs on every exit path, including after a successful delete returns
                         // true, so _errorMessage ends up holding this text in all cases.
                         _errorMessage = Lang.GetText(770);
-                        Marshal.ReleaseComObject(xmlDocument);
+                        if (Marshal.IsComObject(xmlDocument)) Marshal.ReleaseComObject(xmlDocument);
                     }
 
                 }
@@ -1000,8 +1000,8 @@ namespace Tordezo.Extensibility.Packages
                                         string recordCriterias = GetRecordCriterias(section.Name, xmlDocument);
                                         
                                         if (section.DataSet.OpenObject(                                        
-                                            OpenModeEnum.adOpenDynamic, recordCriterias,
-                                            0, String.Empty, OpenOptionsEnum.adRunAsync, null, false))
+                                            OpenModeEnum.omDefault, recordCriterias,
+                                            0, String.Empty, OpenOptionsEnum.ooDefault, null, false))
                                         {
                                             // An empty filter, or a filter that matches no row,
                                             // adds a new record. Otherwise the matched record is
@@ -1023,13 +1023,13 @@ namespace Tordezo.Extensibility.Packages
                                     }
                                     finally
                                     {
-                                        Marshal.ReleaseComObject(dataobj);
+                                        if (Marshal.IsComObject(dataobj)) Marshal.ReleaseComObject(dataobj);
                                     }
                                 }
                             }
                             finally
                             {
-                                Marshal.ReleaseComObject(dataObjectProperty);
+                                if (Marshal.IsComObject(dataObjectProperty)) Marshal.ReleaseComObject(dataObjectProperty);
                             }
                         }
                     }
@@ -1041,8 +1041,8 @@ namespace Tordezo.Extensibility.Packages
             }
             finally
             {
-                Marshal.ReleaseComObject(xmlDocument);
-                Marshal.ReleaseComObject(actionFromFile);
+                if (Marshal.IsComObject(xmlDocument)) Marshal.ReleaseComObject(xmlDocument);
+                if (Marshal.IsComObject(actionFromFile)) Marshal.ReleaseComObject(actionFromFile);
             }
             return success;
         }
@@ -1150,7 +1150,7 @@ namespace Tordezo.Extensibility.Packages
                 // Reads the first matching row. The caller only reaches this after IsInstalledTask
                 // found at least one row.
                 rs.OpenRS(ref connection, "SELECT Id FROM EltaTixs WHERE [GUID] = '" + (GUID ?? String.Empty).Replace("'", "''") + "'",
-                      OpenModeEnum.adOpenForwardOnly, OpenOptionsEnum.adRunAsync, null);
+                      OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault, null);
                 return ((int)rs.Fields["ID"].Value);
             }
             else

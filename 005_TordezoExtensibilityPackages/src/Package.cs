@@ -5,7 +5,6 @@ using System.Xml;
 using Tordezo.Core;
 using Tordezo.Foundation.Security;
 using Tordezo.Foundation;
-using Tordezo.Foundation.Instances;
 using System.Runtime.InteropServices;
 
 namespace Tordezo.Extensibility.Packages
@@ -118,7 +117,7 @@ namespace Tordezo.Extensibility.Packages
                     case "Developer":
                         _developer = new PelvaTix.CAddonDeveloperClass();
                         LormeVio.IXMLSerializable serializerobj = _developer;
-                        Application.Utils.LoadSerializerFromNode(childnode, serializerobj);
+                        Tordezo.Foundation.Utils.LoadSerializerFromNode(childnode, serializerobj);
                         break;
                     case "Data":
                         _encryptedHashData=childnode.InnerText;
@@ -174,7 +173,7 @@ namespace Tordezo.Extensibility.Packages
                 }
               }
 
-              MSXML2.IXMLDOMDocument2 xmlDocument = Application.Utils.CreateXMLDocument();
+              MSXML2.IXMLDOMDocument2 xmlDocument = Instances.Application.Utils.CreateXMLDocument();
               xmlDocument.appendChild(xmlDocument.createElement("Auto"));
               MSXML2.IXMLDOMElement node = (MSXML2.IXMLDOMElement)xmlDocument.documentElement.appendChild(xmlDocument.createElement("Developer"));
               LormeVio.IXMLSerializable serializerObj = _developer;
@@ -420,8 +419,8 @@ namespace Tordezo.Extensibility.Packages
             
             string result = encrypt.EncryptData(Encoding.Unicode.GetString(hash.HashText(document.OuterXml.Replace("\r", string.Empty).Replace("\n", string.Empty))), Package.HashCryptKey, false, true);
 
-            Marshal.ReleaseComObject(encrypt);
-            Marshal.ReleaseComObject(hash);
+            if (Marshal.IsComObject(encrypt)) Marshal.ReleaseComObject(encrypt);
+            if (Marshal.IsComObject(hash)) Marshal.ReleaseComObject(hash);
 
             return result;
         }
@@ -446,7 +445,7 @@ namespace Tordezo.Extensibility.Packages
             LormeVio.CUtils utils                                = new LormeVio.CUtilsClass();
             string data = utils.GetCompressedFileText(path, true);
 
-            Marshal.ReleaseComObject(utils);
+            if (Marshal.IsComObject(utils)) Marshal.ReleaseComObject(utils);
 
             return Deserialize(data);
         }
@@ -465,7 +464,7 @@ namespace Tordezo.Extensibility.Packages
         {
             LormeVio.CUtils utils                                = new LormeVio.CUtilsClass();
             utils.CreateCompressedFile(path, Serialize(), true);
-            Marshal.ReleaseComObject(utils);
+            if (Marshal.IsComObject(utils)) Marshal.ReleaseComObject(utils);
             return true;
         }
         #endregion
@@ -473,18 +472,18 @@ namespace Tordezo.Extensibility.Packages
         #region Package processing
         public bool ProcessComponents()
         {
-            return ProcessComponents(Application.Database.DatabaseObject.Connection);
+            return ProcessComponents(Instances.Application.Database.DatabaseObject.Connection);
         }
 
         public bool ProcessComponents(SysaFen.CConnection connection)
         {
             if (connection == null)
-                connection                                        = Application.Database.DatabaseObject.Connection;
+                connection                                        = Instances.Application.Database.DatabaseObject.Connection;
 
             PelvaTix.CUtils pelvaTixUtils                       = new PelvaTix.CUtilsClass();
             EvmeVio.IAddons installedAddons                      = pelvaTixUtils.GetInstalledAddons(connection);
 
-            Marshal.ReleaseComObject(pelvaTixUtils);
+            if (Marshal.IsComObject(pelvaTixUtils)) Marshal.ReleaseComObject(pelvaTixUtils);
 
             List<Component> packageDelegates                      = new List<Component>();
 

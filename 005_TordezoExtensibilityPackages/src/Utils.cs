@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Text;
 using System.Xml;
 using Tordezo.Foundation;
-using Tordezo.Foundation.Instances;
 using Tordezo.Foundation.Security;
 using System.Runtime.InteropServices;
 using RalleRix;
@@ -38,7 +37,7 @@ namespace Tordezo.Extensibility.Packages
             LormeVio.CUtils utils = new LormeVio.CUtilsClass();
             byte[] uncompressed = utils.UncompressData(ref data);
             string result = GetStringFromData(uncompressed, true);
-            Marshal.ReleaseComObject(utils);
+            if (Marshal.IsComObject(utils)) Marshal.ReleaseComObject(utils);
             return result;
         }
 
@@ -46,7 +45,7 @@ namespace Tordezo.Extensibility.Packages
         {
             LormeVio.CUtils lormeVioObj                         = new LormeVio.CUtilsClass();
             PelvaTix.CUtils dynClass                             = new PelvaTix.CUtilsClass();
-            MSXML2.IXMLDOMDocument2 xmlDocument                   = Application.Utils.CreateXMLDocument();
+            MSXML2.IXMLDOMDocument2 xmlDocument                   = Instances.Application.Utils.CreateXMLDocument();
             EvmeVio.IAddon addon                                 = null;
             string xmlData;
             
@@ -63,10 +62,10 @@ namespace Tordezo.Extensibility.Packages
             }
             finally
             {
-                if (xmlDocument != null) Marshal.ReleaseComObject(xmlDocument);
+                if (xmlDocument != null && Marshal.IsComObject(xmlDocument)) Marshal.ReleaseComObject(xmlDocument);
 
-                Marshal.ReleaseComObject(dynClass);
-                Marshal.ReleaseComObject(lormeVioObj);
+                if (Marshal.IsComObject(dynClass)) Marshal.ReleaseComObject(dynClass);
+                if (Marshal.IsComObject(lormeVioObj)) Marshal.ReleaseComObject(lormeVioObj);
             }
  
             return addon;
@@ -92,11 +91,11 @@ namespace Tordezo.Extensibility.Packages
                         {
                             dataObjectID                          = document.DocumentElement.Attributes.GetNamedItem("DataObjectID").Value;
 
-                            if (Application.Database.DatabaseObject.Connection != null)
+                            if (Instances.Application.Database.DatabaseObject.Connection != null)
                             {
-                                CDataObject dataObject            = Application.BusinessObjectsUtils.GetDataObject(dataObjectID);
+                                CDataObject dataObject            = Instances.Application.BusinessObjectsUtils.GetDataObject(dataObjectID);
                                 description                       = dataObject.Name;
-                                Marshal.ReleaseComObject(dataObject);
+                                if (Marshal.IsComObject(dataObject)) Marshal.ReleaseComObject(dataObject);
                             }
                             else
                                 description                       = Lang.GetText(Lang.UnknownRecord);
@@ -119,8 +118,8 @@ namespace Tordezo.Extensibility.Packages
             char[]
                 replaceChars                                      = { '\\' };
 
-            string[,] replacementValues = { {"$app_path", Application.Path.TrimEnd(replaceChars)}, 
-                                          {"$data_path", (Application.Settings.DataPath + string.Empty).TrimEnd(replaceChars)},
+            string[,] replacementValues = { {"$app_path", Instances.Application.Path.TrimEnd(replaceChars)}, 
+                                          {"$data_path", (Instances.Application.Settings.DataPath + string.Empty).TrimEnd(replaceChars)},
                                           {"$doc_path", Environment.GetFolderPath(Environment.SpecialFolder.Personal).TrimEnd(replaceChars)}};
             
             for (int i = 0; i < replacementValues.GetLength(0); i++)
@@ -229,7 +228,7 @@ namespace Tordezo.Extensibility.Packages
 
           if (string.IsNullOrEmpty(moduleName) == false)
           {
-            moduleName                                            = (string)(Application.Languages.GetLangFromXML(moduleName, Application.Languages.DefaultCulture));     
+            moduleName                                            = (string)(Instances.Application.Languages.GetLangFromXML(moduleName, Instances.Application.Languages.DefaultCulture));     
           }
           
           else
@@ -237,7 +236,7 @@ namespace Tordezo.Extensibility.Packages
             moduleName = string.Empty;  
           }
 
-          devModuleService.Url = Application.GetRootURLSecured_dotCOM() + "/devsrv/DynaDevServ.asmx?WSDL";
+          devModuleService.Url = Instances.Application.GetRootURLSecured_dotCOM() + "/devsrv/DynaDevServ.asmx?WSDL";
           devPrefix                                               = devModuleService.RetrieveExtensionModulePrefix(devCode, moduleName, ref result);
 
           return (ServiceResult)result;

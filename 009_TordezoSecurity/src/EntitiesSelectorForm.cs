@@ -101,7 +101,7 @@ namespace Tordezo.Security {
                             }
                         }
                     }
-                    if ((Tordezo.Foundation.Instances.Application.Security as _CSecurity).ExportPermissions(dialog.FileName, ref users, ref roles)) {
+                    if ((Tordezo.Foundation.Instances.Application.Security as LormeVio._CSecurity).ExportPermissions(dialog.FileName, ref users, ref roles)) {
                         Tordezo.Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.ExportSucceed, "Foundation") + " '" + dialog.FileName + "'", Tordezo.Foundation.Instances.Application.Title);
                     }
                     else {
@@ -122,7 +122,7 @@ namespace Tordezo.Security {
         }
 
         private void EntitiesSelectorForm_Load(object sender, EventArgs e) {
-            Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Foundation");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Foundation");
         }
 
         private void IncludeRolesButton_Click(object sender, EventArgs e) {

@@ -4,7 +4,7 @@ using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
 
-using Tordezo.Foundation.Instances;
+using static Tordezo.Foundation.Instances;
 
 namespace Tordezo.Security
 {
@@ -98,12 +98,12 @@ namespace Tordezo.Security
         private void PermissionsAssignmentForm_Load(object sender, EventArgs e)
         {
             PermissionsContextLabel.Text = Lang.GetText(172, "Foundation") + " " + _displayName;
-            Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Foundation");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Foundation");
 
             PermissionsComboBox.Items.Clear();
             foreach (string permissionGUID in _permissionsGUID)
             {
-                PermissionsComboBox.Items.Add(((RalleRix._CSecurity)Tordezo.Foundation.Instances.Application.Security).GetPermissionDescription(permissionGUID));
+                PermissionsComboBox.Items.Add(((LormeVio._CSecurity)Tordezo.Foundation.Instances.Application.Security).GetPermissionDescription(permissionGUID));
             }
             if (PermissionsComboBox.Items.Count > 0)
             {
@@ -183,7 +183,7 @@ namespace Tordezo.Security
                 // Only standard roles and users who are not power users get a tree node. Entities
                 // filtered out here stay in _entities, so SetPermissions still writes their
                 // existing Allow or Deny rows back after its deletes.
-                if (((int)entity.Type == (int)EntityType.Role && (int)entity.RoleType == (int)Roles.RoleType.Standard) || ((int)entity.Type == (int)EntityType.User && !(Common.IsPowerUser(entity.Guid, this._connection))))
+                if (((int)entity.Type == (int)EntityType.Role && (int)entity.RoleType == (int)EvmeVio.RoleTypeEnum.rtUser) || ((int)entity.Type == (int)EntityType.User && !(Common.IsPowerUser(entity.Guid, this._connection))))
                 {
                     permissionSelection = entity.Permission;
                     if ((int)entity.Type == (int)EntityType.Role)
@@ -206,7 +206,7 @@ namespace Tordezo.Security
                                     allowUsersNode = AllowTreeView.Nodes.Add(USER_ROOT_NODE, "Users", "user", "user");
                                 }
                                 currentNode = allowUsersNode.Nodes[entity.Guid];
-                                if ((int)entity.UserType == (int)Users.UserType.Windows)
+                                if ((int)entity.UserType == (int)EvmeVio.UserTypeEnum.utNTUser)
                                 {
                                     currentNode = allowUsersNode.Nodes.Add(entity.Guid, entity.FullName, "user_NT", "user_NT");
                                 }
@@ -233,7 +233,7 @@ namespace Tordezo.Security
                                     denyUsersNode = DenyTreeView.Nodes.Add(USER_ROOT_NODE, "Users", "user", "user");
                                 }
                                 currentNode = denyUsersNode.Nodes[entity.Guid];
-                                if ((int)entity.UserType == (int)Users.UserType.Windows)
+                                if ((int)entity.UserType == (int)EvmeVio.UserTypeEnum.utNTUser)
                                 {
                                     currentNode = denyUsersNode.Nodes.Add(entity.Guid, entity.FullName, "user_NT", "user_NT");
                                 }
@@ -260,7 +260,7 @@ namespace Tordezo.Security
                                     usersNode = RolesAndUsersTreeView.Nodes.Add(USER_ROOT_NODE, "Users", "user", "user");
                                 }
                                 currentNode = usersNode.Nodes[entity.Guid];
-                                if ((int)entity.UserType == (int)Users.UserType.Windows)
+                                if ((int)entity.UserType == (int)EvmeVio.UserTypeEnum.utNTUser)
                                 {
                                     currentNode = usersNode.Nodes.Add(entity.Guid, entity.FullName, "user_NT", "user_NT");
                                 }
@@ -558,7 +558,7 @@ namespace Tordezo.Security
                         // The ControlName and ContextData columns are written only for SOT_Form
                         // objects. Other object types insert rows without them, even when the
                         // delete was filtered by them.
-                        if (_securableObjectType == EvmeVio.SecurableObjectTypeEnum.SOT_Form)
+                        if (_securableObjectType == EvmeVio.SecurableObjectTypeEnum.sotDesignerObject)
                         {
                             fields += ",ControlName,ContextData";
                             fieldValues += ",'" + controlName + "','" + contextData + "'";
@@ -576,7 +576,7 @@ namespace Tordezo.Security
                     {
                         fields = "RoleGUID,SecurableObjectType,SecurableObjectGUID,PermissionGUID";
                         fieldValues = "'" + EscapeSqlValue(entity.Guid) + "'," + (int)_securableObjectType + ",'" + securableObjectGUID + "','" + permissionGUID + "'";
-                        if (_securableObjectType == EvmeVio.SecurableObjectTypeEnum.SOT_Form)
+                        if (_securableObjectType == EvmeVio.SecurableObjectTypeEnum.sotDesignerObject)
                         {
                             fields += ",ControlName,ContextData";
                             fieldValues += ",'" + controlName + "','" + contextData + "'";

@@ -129,7 +129,7 @@ namespace Tordezo.Security
                         e.RoleType = (RoleType)Convert.ToInt32(reader["RoleType"]);
                         // A NULL SecurableObjectType means the join found no row, so the role
                         // inherits; any matching row counts as an override, whatever its value.
-                        e.Permission = (System.DBNull.Value.Equals(reader["SecurableObjectType"])) ? PermissionSelection.Inherited : PermissionSelection.Overriden;                        
+                        e.Permission = (System.DBNull.Value.Equals(reader["SecurableObjectType"])) ? PermissionSelection.Inherited : PermissionSelection.Deny;                        
                         _roles.Add(e);
                     }
                 }

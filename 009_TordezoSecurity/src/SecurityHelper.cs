@@ -57,8 +57,8 @@ namespace Tordezo.Security
             // passes the control name and context data.
             switch (securableObjectType)
             {
-                case SecurableObjectTypeEnum.eFORM:
-                case SecurableObjectTypeEnum.eFORMOBJECTS :
+                case SecurableObjectTypeEnum.sotDesignerObject:
+                case SecurableObjectTypeEnum.sotControl :
                     form = new PermissionsAssignmentForm( displayName,
                                                           securableObjectType,
                                                           securableObjectGUID,

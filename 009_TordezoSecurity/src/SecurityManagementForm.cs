@@ -253,8 +253,8 @@ namespace Tordezo.Security
 				new LinearGradientBrush(TitlePanel.ClientRectangle, Color.FromArgb(255, 97, 145, 219), Color.FromArgb(255, 216, 228, 246), LinearGradientMode.Vertical),
 				TitlePanel.ClientRectangle);
 			e.Graphics.DrawString(Lang.GetText(1304), TitlePanel.Font, new SolidBrush(Color.White), new Point(120, 18));
-			e.Graphics.DrawImage(Resources.Keys, new Rectangle(60, 20, 48, 48));
-			e.Graphics.DrawImage(Resources.Users, new Rectangle(16, 16, 48, 48));
+			e.Graphics.DrawImage(Properties.Resources.Keys, new Rectangle(60, 20, 48, 48));
+			e.Graphics.DrawImage(Properties.Resources.Users, new Rectangle(16, 16, 48, 48));
 		}
 
 		private void TitlePanel_Resize(object sender, EventArgs e)
@@ -392,7 +392,7 @@ namespace Tordezo.Security
 				if (string.Compare(NewEntity.FullName, UsersAndRolesTreeView.Nodes[i].Text) < 0)
 					return i;
 			}
-			return UsersAndRolesTreeView.Nodes.Count - 1;
+			return Math.Max(UsersAndRolesTreeView.Nodes.Count - 1, 0);
 		}
 
 		/// <summary>
@@ -496,7 +496,7 @@ namespace Tordezo.Security
 				// If the setting does not parse as a boolean, deleting a power user is allowed.
 				var user = Instances.Application.Security.CurrentUser;
 				bool allowDeletePowerUser = true;
-				var setting = Instances.Application.Settings.GetSetting(DalbeDor.AllowDeleteLastSecurityAdministrator);
+				var setting = Instances.Application.Settings.GetSetting(DalbeDor.dasAllowDeleteLastSecurityAdministrator);
 				if (!bool.TryParse(setting.ToString(), out allowDeletePowerUser))
 					allowDeletePowerUser = true;
 				// When deletion is allowed, a power user can still be removed only if another
@@ -809,7 +809,7 @@ namespace Tordezo.Security
 						InitializeSecurableObjectOverridesCount(entity, securableObject);
 					// The system-level node reports one less than its stored override count. Every
 					// other node reports the count unchanged.
-					highlightCount = securableObject.SecurableObjectType == SecurableObjectTypeEnum.SystemLevel ? securableObject.OverridesCount - 1 : securableObject.OverridesCount;
+					highlightCount = securableObject.SecurableObjectType == SecurableObjectTypeEnum.sotSystem ? securableObject.OverridesCount - 1 : securableObject.OverridesCount;
 				}
 			}
 		}
@@ -896,7 +896,7 @@ namespace Tordezo.Security
 
 		private void Translate()
 		{
-			Instances.Application.Utils.InitializeForm(this, "Foundation");
+			Utils.InitializeForm(this, "Foundation");
 			NewToolStripMenuItem.Text = Lang.GetText(174, "Foundation");
 			NewUsertoolStripMenuItem.Text = Lang.GetText(676, "Foundation");
 			NewRoletoolStripMenuItem.Text = Lang.GetText(1670, "Foundation");
@@ -1064,7 +1064,7 @@ namespace Tordezo.Security
 		{
 			SecurableObjectsTreeView.Nodes.Clear();
 			_assignedDataObjects.Clear();
-			AddSecurableObjectToTree(null, new SecurableObject(SecurableObjectTypeEnum.SystemLevel, string.Empty, string.Empty, string.Empty, string.Empty, Lang.GetText(290, "Foundation"), Lang.GetText(290, "Foundation"), false), false);
+			AddSecurableObjectToTree(null, new SecurableObject(SecurableObjectTypeEnum.sotSystem, string.Empty, string.Empty, string.Empty, string.Empty, Lang.GetText(290, "Foundation"), Lang.GetText(290, "Foundation"), false), false);
 			// Builds the tree in three passes. First, data objects placed by visible modules at
 			// each available menu location. Next, data objects no module used, under the location
 			// from text 1305. Last, designer objects with no data object. _assignedDataObjects
@@ -1125,8 +1125,8 @@ namespace Tordezo.Security
 			// deeper, under the name from text 334.
 			if (designerObject.MenuLocations.Count == 0)
 				AddDesignerObjectToTreeAtLocation(Lang.GetText(356, "Foundation"), designerObject);
-			else if (designerObject.ObjectType == DynaObjectType.DynaReport
-				|| designerObject.ObjectType == DynaObjectType.WebPage)
+			else if (designerObject.ObjectType == DynaObjectType.dotReport
+				|| designerObject.ObjectType == DynaObjectType.dotWebPage)
 			{
 				foreach (CMenuLocation menuLocation in designerObject.MenuLocations)
 				{
@@ -1153,10 +1153,10 @@ namespace Tordezo.Security
 		private void AddDesignerObjectToTreeAtLocation(string location, IDesignerObject designerObject)
 		{
 			var locationNode = GetLocationNode(location, true);
-			var tableNode = AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.DesignerObject, designerObject.ID, string.Empty, string.Empty, string.Empty, designerObject.Name, designerObject.Name, false), true);
+			var tableNode = AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.sotDesignerObject, designerObject.ID, string.Empty, string.Empty, string.Empty, designerObject.Name, designerObject.Name, false), true);
 
-			if (designerObject.ObjectType == DynaObjectType.DynaReport
-				|| designerObject.ObjectType == DynaObjectType.WebPage)
+			if (designerObject.ObjectType == DynaObjectType.dotReport
+				|| designerObject.ObjectType == DynaObjectType.dotWebPage)
 			{
 				tableNode.ImageKey = "report";
 				tableNode.SelectedImageKey = "report";
@@ -1170,7 +1170,7 @@ namespace Tordezo.Security
 				if (childNode.Tag != null)
 				{
 					var securableObject = (SecurableObject)childNode.Tag;
-					if (securableObject.SecurableObjectType == SecurableObjectTypeEnum.DataObject && string.Compare(securableObject.DataObjectID, dataObjectKey) == 0)
+					if (securableObject.SecurableObjectType == SecurableObjectTypeEnum.sotSection && string.Compare(securableObject.DataObjectID, dataObjectKey) == 0)
 						return true;
 				}
 				else if (childNode.Nodes != null)
@@ -1206,7 +1206,7 @@ namespace Tordezo.Security
 				foreach (ISection section in ((CDataObject)_dataObjects[dataObjectKey]).Sections)
 				{
 					locationNode = GetLocationNode(location + "\\" + section.Description, true);
-					AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.DataObject, string.Empty, dataObjectKey, section.Name, string.Empty, section.Name, section.Description, section.Area == SectionArea.DetailGridSection), false);
+					AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.sotSection, string.Empty, dataObjectKey, section.Name, string.Empty, section.Name, section.Description, section.Area == SectionArea.saDetail), false);
 					// Custom permissions and fields are added only when field-level security is
 					// on. Fields are sorted into data-dictionary order first.
 					if (Instances.Application.Security.AllowFieldLevelSecurity)
@@ -1216,13 +1216,13 @@ namespace Tordezo.Security
 						{
 							if (!string.IsNullOrEmpty(customPermissions.Member))
 							{
-								AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.Member, string.Empty, dataObjectKey, section.Name, customPermissions.Member, customPermissions.Member, customPermissions.Description, false), false);
+								AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.sotMember, string.Empty, dataObjectKey, section.Name, customPermissions.Member, customPermissions.Member, customPermissions.Description, false), false);
 							}
 						}
-						section.Members.Sort(MembersSortKey.DataDictionaryOrderDelegate);
+						section.Members.Sort(MembersSortKey.mskDataDictionaryOrder);
 						foreach (IMember member in section.Members)
 						{
-							AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.Member, string.Empty, dataObjectKey, section.Name, member.Name, member.Name, member.Description, false), false);
+							AddSecurableObjectToTree(locationNode, new SecurableObject(SecurableObjectTypeEnum.sotMember, string.Empty, dataObjectKey, section.Name, member.Name, member.Name, member.Description, false), false);
 						}
 					}
 				}
@@ -1263,11 +1263,11 @@ namespace Tordezo.Security
 
 			switch (securableObjectInfo.SecurableObjectType)
 			{
-				case SecurableObjectTypeEnum.Member:
+				case SecurableObjectTypeEnum.sotMember:
 					securableObjectNode.ImageKey = "member";
 					securableObjectNode.SelectedImageKey = "member";
 					break;
-				case SecurableObjectTypeEnum.DataObject:
+				case SecurableObjectTypeEnum.sotSection:
 					if (string.IsNullOrEmpty(securableObjectInfo.SectionName))
 					{
 						securableObjectNode.ImageKey = "dataobject";
@@ -1284,11 +1284,11 @@ namespace Tordezo.Security
 						securableObjectNode.SelectedImageKey = "header";
 					}
 					break;
-				case SecurableObjectTypeEnum.SystemLevel:
+				case SecurableObjectTypeEnum.sotSystem:
 					securableObjectNode.ImageKey = "system";
 					securableObjectNode.SelectedImageKey = "system";
 					break;
-				case SecurableObjectTypeEnum.DesignerObject:
+				case SecurableObjectTypeEnum.sotDesignerObject:
 					securableObjectNode.ImageKey = "form";
 					securableObjectNode.SelectedImageKey = "form";
 					break;
@@ -1503,7 +1503,7 @@ namespace Tordezo.Security
 		/// </summary>
 		private string GetSecurableObjectPrimaryPermissionGUID(SecurableObject securableObject)
 		{
-			if (securableObject.SecurableObjectType == SecurableObjectTypeEnum.SystemLevel)
+			if (securableObject.SecurableObjectType == SecurableObjectTypeEnum.sotSystem)
 				return Instances.Application.Security.PERMISSION_LOGIN_GUID;
 			return _ilibGlobal.PERMISSION_VIEW;
 		}
@@ -1627,7 +1627,7 @@ namespace Tordezo.Security
 			// Access builds RowKey with IIF/IsNull/CStr, and other databases with ISNULL/CAST to
 			// varchar(100). Both must give the same string GetPermissionRowKey builds. Parts
 			// longer than 100 characters would be cut on the non-Access path.
-			if (Instances.Application.Database.DBMS == DBMSEnum.Access)
+			if (Instances.Application.Database.DBMS == DBMSEnum.deAccess)
 				keyColumnsSql = "SELECT (IIF(IsNull(RoleGUID), '', RoleGUID) + '|' + " +
 								"IIF(IsNull(SecurableObjectType), '', CStr(SecurableObjectType)) + '|' + " +
 								"IIF(IsNull(SecurableObjectGUID), '', SecurableObjectGUID) + '|' + " +
@@ -1666,7 +1666,7 @@ namespace Tordezo.Security
 				CleanupOverridesInitialization(SecurableObjectsTreeView.Nodes);
 				string strSQL = string.Empty;
 				var keyColumnsSql = string.Empty;
-				if (Instances.Application.Database.DBMS == DBMSEnum.Access)
+				if (Instances.Application.Database.DBMS == DBMSEnum.deAccess)
 					keyColumnsSql = "SELECT COUNT(ID) As RecordCount, (IIF(IsNull(UserGUID), '', UserGUID) + '|' + " +
 									"IIF(IsNull(SecurableObjectType), '', CStr(SecurableObjectType)) + '|' + " +
 									"IIF(IsNull(SecurableObjectGUID), '', SecurableObjectGUID) + '|' + " +
@@ -1700,7 +1700,7 @@ namespace Tordezo.Security
 			{
 				string strSQL = string.Empty;
 				var keyColumnsSql = string.Empty;
-				if (Instances.Application.Database.DBMS == DBMSEnum.Access)
+				if (Instances.Application.Database.DBMS == DBMSEnum.deAccess)
 					keyColumnsSql = "SELECT (IIF(IsNull(UserGUID), '', UserGUID) + '|' + " +
 									"IIF(IsNull(SecurableObjectType), '', CStr(SecurableObjectType)) + '|' + " +
 									"IIF(IsNull(SecurableObjectGUID), '', SecurableObjectGUID) + '|' + " +
@@ -1780,19 +1780,19 @@ namespace Tordezo.Security
 
 			switch (securableObject.SecurableObjectType)
 			{
-				case SecurableObjectTypeEnum.DesignerObject:
+				case SecurableObjectTypeEnum.sotDesignerObject:
 					collection = Instances.Application.Security.GetDesignerObjectPermissionGuidListByString(_designerObjects[securableObject.SecurableObjectGUID].ID);
 					break;
-				case SecurableObjectTypeEnum.Member:
+				case SecurableObjectTypeEnum.sotMember:
 					collection = Instances.Application.Security.GetMemberPermissionGuidList(((CDataObject)_dataObjects[securableObject.DataObjectID]).Sections[securableObject.SectionName].Members[securableObject.MemberName]);
 					break;
-				case SecurableObjectTypeEnum.DataObject:
+				case SecurableObjectTypeEnum.sotSection:
 					if (string.IsNullOrEmpty(securableObject.SectionName))
 						collection = Instances.Application.Security.GetSectionPermissionGuidList(((CDataObject)_dataObjects[securableObject.DataObjectID]).Sections.Header);
 					else
 						collection = Instances.Application.Security.GetSectionPermissionGuidList(((CDataObject)_dataObjects[securableObject.DataObjectID]).Sections[securableObject.SectionName]);
 					break;
-				case SecurableObjectTypeEnum.SystemLevel:
+				case SecurableObjectTypeEnum.sotSystem:
 					collection = Instances.Application.Security.GetSystemLevelPermissionsList(false); // we want to get them all
 					break;
 			}
@@ -2321,7 +2321,7 @@ namespace Tordezo.Security
 
 		private void ShowHelp()
 		{
-			CUtils utils = new CUtilsClass();
+			RalleRix.CUtils utils = new RalleRix.CUtilsClass();
 			utils.ShowHelp(198);
 		}
 		#endregion

@@ -189,7 +189,7 @@ namespace Tordezo.Security
                         // it lines up with the UserType column in the field list. The password
                         // parameter that follows lines up with [Password]. Keep the order of
                         // fields and values in step.
-                        values += ("," + Convert.ToInt32(EvmeVio.UserTypeEnum.User) + ",@Password");
+                        values += ("," + Convert.ToInt32(EvmeVio.UserTypeEnum.utTordezo) + ",@Password");
 
                         IDbDataParameter param = cmd.CreateParameter();
                         param.DbType = DbType.Binary;
@@ -207,7 +207,7 @@ namespace Tordezo.Security
                     {
                         // A Windows account gets the NTUser type and no password column at all, so
                         // the stored password stays unset for such rows.
-                        values += "," + Convert.ToInt32(EvmeVio.UserTypeEnum.NTUser);
+                        values += "," + Convert.ToInt32(EvmeVio.UserTypeEnum.utNTUser);
                     }
 
                     sqlStmt = "INSERT INTO DynaUsers (" + fields + ") VALUES (" + values + ")";
@@ -368,7 +368,7 @@ namespace Tordezo.Security
 		//----------------------------------------------------
 		private void UserForm_Load(object sender, System.EventArgs e)
 		{
-			Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Foundation");
+			Tordezo.Foundation.Utils.InitializeForm(this, "Foundation");
 			if(!IsAddMode())
 			{
 				IDbCommand cmd = Connection.CreateCommand();
@@ -389,11 +389,11 @@ namespace Tordezo.Security
 						// The stored UserType picks the radio button. A type other than User,
 						// NTUser or NTGroup leaves both buttons unchecked.
 						this._userType = (EvmeVio.UserTypeEnum)rsUser["UserType"];
-						if(this._userType == EvmeVio.UserTypeEnum.User)
+						if(this._userType == EvmeVio.UserTypeEnum.utTordezo)
 						{
 							this.TordezoAuthRadioButton.Checked = true;
 						}
-						else if(this._userType == EvmeVio.UserTypeEnum.NTGroup || this._userType == EvmeVio.UserTypeEnum.NTUser)
+						else if(this._userType == EvmeVio.UserTypeEnum.utNTGroup || this._userType == EvmeVio.UserTypeEnum.utNTUser)
 						{
 							this.WindowsAuthRadioButton.Checked = true;
 						}
@@ -494,7 +494,7 @@ namespace Tordezo.Security
 		{
 			// Set administrator checkbox state first
 
-            if (this._userType == EvmeVio.UserTypeEnum.NTGroup)
+            if (this._userType == EvmeVio.UserTypeEnum.utNTGroup)
 			{
 				// Do not allow administrator privileges for NT groups.
 				AdministratorCheckBox.Enabled = false;
@@ -559,7 +559,7 @@ namespace Tordezo.Security
 				// Switching to local login also clears the name, so a Windows account name is not
 				// kept as a local user name.
 				this.UserNameTextBox.Text = string.Empty;
-				this._userType = EvmeVio.UserTypeEnum.User;
+				this._userType = EvmeVio.UserTypeEnum.utTordezo;
 			}
 			else
 			{
@@ -627,7 +627,7 @@ namespace Tordezo.Security
 					this.DisplayNameTextBox.Text = users[1].DisplayName;
 					this.EmailTextBox.Text = users[1].Email;
 					this._recordNTGuid = users[1].GUID;
-					this._userType = users[1].UserType;
+					this._userType = (EvmeVio.UserTypeEnum)users[1].UserType;
 					// The picker may return an NT group, for which the admin right is turned off,
 					// so the admin state is recomputed after each pick.
 					this.SetPowerUserState();

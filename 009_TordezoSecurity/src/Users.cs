@@ -48,7 +48,7 @@ namespace Tordezo.Security
                                         "WHERE PermissionGUID = @PermissionGUID " +
                                         "ORDER BY DisplayName";
                 Command.CommandType = CommandType.Text;
-                AddParameter(Command, "@PermissionGUID", (Tordezo.Foundation.Instances.Application.Security as _CSecurity).PERMISSION_POWER_USER.ToString());
+                AddParameter(Command, "@PermissionGUID", (Tordezo.Foundation.Instances.Application.Security as LormeVio._CSecurity).PERMISSION_POWER_USER.ToString());
                 IDataReader reader = Command.ExecuteReader();
                 try
                 {

@@ -15,7 +15,7 @@ using Tordezo.Extensibility.Features.Properties;
 using System.Collections.Generic;
 using PelvaTix;
 using System.Windows.Forms;
-using Application = Tordezo.Foundation.Instances.Application;
+using Application = Tordezo.Foundation.Application;
 
 
 namespace Tordezo.Extensibility.Features
@@ -25,8 +25,8 @@ namespace Tordezo.Extensibility.Features
 	[ComVisible(true)]
 	public class Addon : IAddon, IXMLSerializable, IDisposable, IProperties
 	{
-		private static CUtils _addonUtils;
-		private AddonKind _kind = AddonKind.Standard;
+		private static PelvaTix.CUtils _addonUtils;
+		private AddonKind _kind = AddonKind.akFeatureAddon;
 		private bool _isActive;
 		private int _priority;
 		private Features _features;
@@ -66,11 +66,11 @@ namespace Tordezo.Extensibility.Features
 		{
 			if (!_disposed)
 			{
-				if (_addonUtils != null) Marshal.ReleaseComObject(_addonUtils);
-				if (_addonId != null) Marshal.ReleaseComObject(_addonId);
-				if (_addonDeveloper != null) Marshal.ReleaseComObject(_addonDeveloper);
-				if (_addonLicensing != null) Marshal.ReleaseComObject(_addonLicensing);
-				if (_addonLoader != null) Marshal.ReleaseComObject(_addonLoader);
+				if (_addonUtils != null && Marshal.IsComObject(_addonUtils)) Marshal.ReleaseComObject(_addonUtils);
+				if (_addonId != null && Marshal.IsComObject(_addonId)) Marshal.ReleaseComObject(_addonId);
+				if (_addonDeveloper != null && Marshal.IsComObject(_addonDeveloper)) Marshal.ReleaseComObject(_addonDeveloper);
+				if (_addonLicensing != null && Marshal.IsComObject(_addonLicensing)) Marshal.ReleaseComObject(_addonLicensing);
+				if (_addonLoader != null && Marshal.IsComObject(_addonLoader)) Marshal.ReleaseComObject(_addonLoader);
 
 				System.GC.SuppressFinalize(this);
 			}
@@ -173,13 +173,13 @@ namespace Tordezo.Extensibility.Features
 
 		#region Properties
 
-		private static CUtils PelvaTixUtils
+		private static PelvaTix.CUtils PelvaTixUtils
 		{
 			get
 			{
 				if (_addonUtils == null)
 				{
-					_addonUtils = new CUtilsClass();
+					_addonUtils = new PelvaTix.CUtilsClass();
 				}
 
 				return _addonUtils;
@@ -241,6 +241,11 @@ namespace Tordezo.Extensibility.Features
 		}
 
 		bool _IAddon.UpdateToCurrentVersion()
+		{
+			return true;
+		}
+
+		bool _IAddon.UpdateDatabase()
 		{
 			return true;
 		}
@@ -338,7 +343,7 @@ namespace Tordezo.Extensibility.Features
 
 
 		[DllImport("User32.dll")]
-		static extern Int32 GetFocus();
+		static extern IntPtr GetFocus();
 
 		public Features Features
 		{
@@ -359,7 +364,7 @@ namespace Tordezo.Extensibility.Features
 		private bool InstallFeatureAddons(IAddons InstalledAddons, IProgress Progress)
 		{
 			IAddon addon;
-			DOMDocument40 xmlDocument;
+			IXMLDOMDocument2 xmlDocument;
 			IXMLDOMNode splitNode = null;
 		
 			foreach (Feature feature in _features)
@@ -409,7 +414,7 @@ namespace Tordezo.Extensibility.Features
 			{
 				_isActive = active;
 		
-				using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive = ?, Priority = ? WHERE ID = ?", null, Convert.ToByte(active), _priority, _addonId.ID))
+				using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive = @1, Priority = @2 WHERE ID = @3", null, Convert.ToByte(active), _priority, _addonId.ID))
 				{
 					int records = 0;
 					Application.Database.ExecuteNonQuery(command, ref records);
@@ -420,7 +425,7 @@ namespace Tordezo.Extensibility.Features
 			else return false;
 		}
 		
-		private static bool SignAddon(DOMDocument40 xmlDocument)
+		private static bool SignAddon(IXMLDOMDocument2 xmlDocument)
 		{
 			CHash hash = new CHashClass();
 			CEncrypt encrypt = new CEncryptClass();
@@ -503,7 +508,7 @@ namespace Tordezo.Extensibility.Features
 				}
 				else
 				{
-					using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive=? WHERE ID=?", null, Convert.ToByte(value), feature.ID))
+					using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive=@1 WHERE ID=@2", null, Convert.ToByte(value), feature.ID))
 						Application.Database.ExecuteNonQuery(command, ref records);
 		
 					return Application.Database.SetParam("Feature_" + feature.ID, Convert.ToString(Convert.ToByte(value)), "DynaPhoenixParams");
@@ -511,7 +516,7 @@ namespace Tordezo.Extensibility.Features
 			}
 			else
 			{
-				using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive=? WHERE ID=?", null, Convert.ToByte(value), feature.ID))
+				using (IDbCommand command = Application.Database.GetNewCommandObject("UPDATE DynaExtensionModules SET IsActive=@1 WHERE ID=@2", null, Convert.ToByte(value), feature.ID))
 					Application.Database.ExecuteNonQuery(command, ref records);
 		
 				return Application.Database.SetParam("Feature_" + feature.ID, Convert.ToString(Convert.ToByte(value)), "DynaPhoenixParams");
@@ -520,11 +525,11 @@ namespace Tordezo.Extensibility.Features
 		
 		private static List<IAddon> GetInstalledFeatureAddons()
 		{
-			DOMDocument40 xmlDocument = Application.Utils.CreateXMLDocument();
+			IXMLDOMDocument2 xmlDocument = Application.Utils.CreateXMLDocument();
 			IAddon addon;
 			List<IAddon> addons = new List<IAddon>();
 		
-			using (IDbCommand command = Application.Database.GetNewCommandObject("SELECT ID, Contents, Kind FROM DynaExtensionModules WHERE Kind=?", null, AddonKind.Standard))
+			using (IDbCommand command = Application.Database.GetNewCommandObject("SELECT ID, Contents, Kind FROM DynaExtensionModules WHERE Kind=@1", null, AddonKind.akFeatureAddon))
 			using (IDataReader reader = command.ExecuteReader())
 			{
 				while (reader.Read())

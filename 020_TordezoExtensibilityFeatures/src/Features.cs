@@ -7,7 +7,7 @@ using Tordezo.Extensibility.Features.Properties;
 using Tordezo.Foundation;
 using Tordezo.Core;
 using System.Windows.Forms;
-using Application = Tordezo.Foundation.Instances.Application;
+using Application = Tordezo.Foundation.Application;
 
 namespace Tordezo.Extensibility.Features
 {

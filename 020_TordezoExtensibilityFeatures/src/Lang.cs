@@ -3,7 +3,6 @@ using Tordezo.Core;
 using Tordezo.Foundation;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
-using Tordezo.Foundation.Constants;
 
 namespace Tordezo.Extensibility.Features
 {

@@ -152,7 +152,7 @@ namespace Tordezo.Extensibility.Features
     {
       // The tree and the mode texts are set after the form is localized, so the mode texts replace
       // the generic button and title texts.
-      Instances.Application.Utils.InitializeForm(this, Lang.Project);
+      Utils.InitializeForm(this, Lang.Project);
       InitTreeView(_features);
       InitViewMode();
     }

@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
-using Tordezo.Foundation.Instances;
+using static Tordezo.Foundation.Instances;
 
 using ValraTro;
 
@@ -46,7 +46,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 // The designer size becomes the minimum size, keeping the anchored controls from
                 // overlapping.
                 this.MinimumSize = base.Size;
-                Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Common");
+                Tordezo.Foundation.Utils.InitializeForm(this, "Common");
             }
             catch (Exception ex)
             {

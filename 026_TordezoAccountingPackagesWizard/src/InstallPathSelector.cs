@@ -1,8 +1,7 @@
 using System;
 using System.Windows.Forms;
-using Tordezo.Foundation.Instances;
 using Tordezo.Extensibility.Packages;
-using Application = Tordezo.Foundation.Instances.Application;
+using Application = Tordezo.Foundation.Application;
 
 namespace Tordezo.Accounting.Packages.Wizard
 {
@@ -56,7 +55,7 @@ namespace Tordezo.Accounting.Packages.Wizard
         {
             try
             {
-                if (Utils.ValidatePath(FolderTextBox.Text))
+                if (Extensibility.Packages.Utils.ValidatePath(FolderTextBox.Text))
                 {
                     // Exactly one backslash separates the token from the folder. "Addons" and
                     // "\Addons" both give "$data_path\Addons" when the data radio button is
@@ -98,7 +97,7 @@ namespace Tordezo.Accounting.Packages.Wizard
         {
             // Previews the stored _path, not the text box, so _path must be updated before this
             // runs.
-            PreviewLabel.Text = Utils.PreviewParsePath(_path);
+            PreviewLabel.Text = Extensibility.Packages.Utils.PreviewParsePath(_path);
         }
 
         #endregion
@@ -107,7 +106,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
         private void InstallPathSelector_Load(object sender, EventArgs e)
         {
-            Application.Utils.InitializeForm(this, Lang.Project);
+            Tordezo.Foundation.Utils.InitializeForm(this, Lang.Project);
             // Checking a radio button raises CheckedChanged. The flag stops FormDataChangedHandler
             // from overwriting _path with a half-filled form while these controls are set.
             _initializing = true;

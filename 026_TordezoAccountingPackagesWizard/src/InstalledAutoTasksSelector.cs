@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
-using Tordezo.Foundation.Instances;
+using static Tordezo.Foundation.Instances;
 
 using GarreZo;
 using Tordezo.Extensibility.Packages;
@@ -43,7 +43,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             // The designer size becomes the minimum size, so the anchored list and buttons can
             // grow but never overlap below the initial layout.
             this.MinimumSize    = base.Size ;
-            Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Common");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Common");
         }        
 
         // Properties

@@ -5,7 +5,7 @@ using System.Drawing;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 
-using Tordezo.Foundation.Instances;
+using static Tordezo.Foundation.Instances;
 
 namespace Tordezo.Accounting.Packages.Wizard
 {
@@ -57,7 +57,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             InitializeComponent();
 
             this.MinimumSize = base.Size;
-            Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Common");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Common");
         }
         //---Properties------------------------------
         public List<string> FileNames
@@ -100,7 +100,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             // resources>\resource\x1.sxm". The code does not check that the file exists.
             string filename = System.IO.Path.Combine(
                 System.IO.Path.Combine(
-                    Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath, "resource"), addonId + ".sxm");
+                    Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath(), "resource"), addonId + ".sxm");
            return filename;
         }
 

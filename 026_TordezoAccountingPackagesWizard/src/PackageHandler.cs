@@ -6,7 +6,6 @@ using System.Runtime.InteropServices;
 using Tordezo.Foundation;
 using Tordezo.Extensibility.Packages;
 using Tordezo.Common;
-using Tordezo.Accounting.Packages.Wizard.UI;
 using System.Windows.Forms;
 using RalleRix;
 using SysaFen;
@@ -40,8 +39,8 @@ namespace Tordezo.Accounting.Packages.Wizard
 
             // Attributes are applied only when the package inserted a dynamic collection;
             // otherwise the target keeps its own account links.
-            if(_package.Components.Find(c=>c.Type== Component.ComponentType.DynamicCollection && 
-                c.Action==Component.ComponentAction.Insert) != null)
+            if(_package.Components.Find(c=>c.Type== Component.ComponentType.TemplateRecord && 
+                c.Action==Component.ComponentAction.Install) != null)
                 this.ApplyPackageAttributes();
 
             return true;
@@ -101,12 +100,12 @@ namespace Tordezo.Accounting.Packages.Wizard
             StringBuilder indexBuilder = new StringBuilder(100);
 
             CRecordset rsCRI = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT CurrencyCode, ExGLAcctId, ExCustAcctId, ExSuppAcctId FROM WorldCurrency", OpenModeEnum.adModeForwardOnly, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT CurrencyCode, ExGLAcctId, ExCustAcctId, ExSuppAcctId FROM WorldCurrency", OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault);
 
             // This lookup recordset is not opened forward-only because Find is called on it
             // several times for each currency row.
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.adModeUnknown, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
             while (!rsCRI.EOF)
             {
                 indexBuilder.Append(rsCRI.Fields["CurrencyCode"].Value.ToString());
@@ -140,8 +139,8 @@ namespace Tordezo.Accounting.Packages.Wizard
             }
             // The recordsets are COM objects, so they are released explicitly rather than left to
             // the garbage collector.
-            Marshal.ReleaseComObject(rsGLA);
-            Marshal.ReleaseComObject(rsCRI);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsCRI)) Marshal.ReleaseComObject(rsCRI);
 
             // Drops the trailing ';' so that splitting on ';' yields no empty last element.
             if (indexBuilder.Length > 0)
@@ -159,10 +158,10 @@ namespace Tordezo.Accounting.Packages.Wizard
             StringBuilder indexBuilder = new StringBuilder(200);
 
             CRecordset rsDAP = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT ParamName, ParamValue FROM DynaAcctParams", OpenModeEnum.adModeForwardOnly, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT ParamName, ParamValue FROM DynaAcctParams", OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault);
 
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.adModeUnknown, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
             while (!rsDAP.EOF)
             {
@@ -176,8 +175,8 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
                 rsDAP.MoveNext();
             }
-            Marshal.ReleaseComObject(rsGLA);            
-            Marshal.ReleaseComObject(rsDAP);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsDAP)) Marshal.ReleaseComObject(rsDAP);
 
             if (indexBuilder.Length > 0)
                 indexBuilder.Remove(indexBuilder.Length - 1, 1);
@@ -196,13 +195,13 @@ namespace Tordezo.Accounting.Packages.Wizard
 
             CRecordset rsCOI = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
                 OpenRS("SELECT ExGLAcctIdGainLossERate, ExGLAcctCurrencyId, ExCurrencyId, StrgeCurrencyTrx FROM CieInfo",
-                OpenModeEnum.adModeForwardOnly, OpenOptionsEnum.OP_TABLE);
+                OpenModeEnum.omForwardOnly, OpenOptionsEnum.ooDefault);
 
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct",
-               OpenModeEnum.adModeUnknown, OpenOptionsEnum.OP_TABLE);
+               OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
             CRecordset rsCRI = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.OpenRS("SELECT InCurrencyId, CurrencyCode FROM WorldCurrency",
-               OpenModeEnum.adModeUnknown, OpenOptionsEnum.OP_TABLE);
+               OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
             // With no CieInfo row, the result is an empty string.
             if (!rsCOI.EOF)
@@ -232,9 +231,9 @@ namespace Tordezo.Accounting.Packages.Wizard
                 cieInfoParams.Append(rsCOI.Fields["StrgeCurrencyTrx"].Value.ToString());
             }
             
-            Marshal.ReleaseComObject(rsCRI);
-            Marshal.ReleaseComObject(rsGLA);
-            Marshal.ReleaseComObject(rsCOI);
+            if (Marshal.IsComObject(rsCRI)) Marshal.ReleaseComObject(rsCRI);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsCOI)) Marshal.ReleaseComObject(rsCOI);
             
             return cieInfoParams.ToString();
         }
@@ -251,7 +250,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             int outD = 0, tid = 0; 
 
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.adModeReadWrite, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
             for (int i = 0; i < pList.Length; i += 2)
             {
                 // Find is used here to look up by account number, which is the reverse of the
@@ -262,7 +261,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                         Execute("UPDATE DynaAcctParams SET ParamValue='" + QuoteSql(rsGLA.Fields["InGLAcctId"].Value.ToString()) + "' WHERE ParamName='" + QuoteSql(pList[i]) + "'",
                               ref outD, ref tid, (int)ExecuteOptionEnum.adExecuteNoRecords);
             }
-            Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
         }
      
         /// <summary>
@@ -276,7 +275,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             int wasted1 = 0, wasted2 = 0;
 
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.adModeReadWrite, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
             for (int i = 0; i < pList.Length; i += 7)
             { 
@@ -303,7 +302,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                         " WHERE CurrencyCode='" + QuoteSql(pList[i + 0]) + "'",
                         ref wasted2, ref wasted1, (int)ExecuteOptionEnum.adExecuteNoRecords);
             }
-            Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
         }
 
         /// <summary>
@@ -317,7 +316,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             int outD = 0, tid = 0;
             
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
-                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.adModeReadWrite, OpenOptionsEnum.OP_TABLE);
+                OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
             // Currency ids are resolved by code, because internal ids differ between databases.
             CRecordset rsWCI = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
@@ -357,8 +356,8 @@ namespace Tordezo.Accounting.Packages.Wizard
                         break;
                 }
             }
-            Marshal.ReleaseComObject(rsWCI);    
-            Marshal.ReleaseComObject(rsGLA);
+            if (Marshal.IsComObject(rsWCI)) Marshal.ReleaseComObject(rsWCI);
+            if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
         }
 
         /// <summary>

@@ -11,7 +11,6 @@ using System.Windows.Forms;
 using Tordezo.Extensibility.Packages;
 using Tordezo.Common.Components;
 using Tordezo.Foundation;
-using Tordezo.Interop;
 
 using Action = Tordezo.Extensibility.Packages.Action;
 using Component = Tordezo.Extensibility.Packages.Component;
@@ -70,8 +69,8 @@ namespace Tordezo.Accounting.Packages.Wizard
                 {
                     // Only components being added or removed get a row; any other action is not
                     // shown.
-                    if ((component.Action == Component.ComponentAction.Add) ||
-                        (component.Action == Component.ComponentAction.Remove))
+                    if ((component.Action == Component.ComponentAction.Install) ||
+                        (component.Action == Component.ComponentAction.UnInstall))
                     {
                         this.LoadComponent(component);
                     }
@@ -94,7 +93,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             item.SubItems.Add(string.Empty).Name = "flags";
             
             // NextAction status.
-            if (component.Action == Component.ComponentAction.Add)
+            if (component.Action == Component.ComponentAction.Install)
             {
                 item.SubItems.Add(Lang.GetText(799));
             }
@@ -119,7 +118,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             switch (component.Type)
             {
 				// File.
-                case Component.ComponentType.File:
+                case Component.ComponentType.Binary:
                 {
                     item.ImageKey = "file";
                     item.Group = this.ComponentsListView.Groups["FilesGroup"];
@@ -127,7 +126,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
 
                 // Record.
-                case Component.ComponentType.Record:
+                case Component.ComponentType.TemplateRecord:
                 {
                     item.ImageKey = "record";
                     item.Group = this.ComponentsListView.Groups["RecordsGroup"];
@@ -135,7 +134,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
 
                 // AddOn.
-                case Component.ComponentType.AddOn:
+                case Component.ComponentType.Addon:
                 {
 					// An add-on whose "addonkind" attribute is 2 is listed under Languages; every
 					// other kind goes under Addons.
@@ -153,7 +152,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
 
                 // AutomatedTask.
-                case Component.ComponentType.AutomatedTask:
+                case Component.ComponentType.AutoTask:
                 {
                     item.ImageKey = "autotask";
                     item.Group = this.ComponentsListView.Groups["AutoTasksGroup"];
@@ -161,7 +160,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
 
                 // DataObjOutlook.
-                case Component.ComponentType.DataObjOutlook:
+                case Component.ComponentType.CustomRecord:
                 {
                     // Listed with records and given the record icon; its sub-component failures
                     // are reported like records.
@@ -171,7 +170,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 }
 
 				// AutomatedTaskOutlook
-				case Component.ComponentType.AutomatedTaskOutlook:
+				case Component.ComponentType.DataObjOutlook:
 				{
 					item.ImageKey = "autotask";
 					// This type uses the DataObjOutlooksGroup, not the automated tasks group.
@@ -180,7 +179,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 				}
 
                 // SubComponent.
-                case Component.ComponentType.SubComponent:
+                case Component.ComponentType.None:
                 default:
                 {
 					// The row was already added above, so it is removed before throwing to keep
@@ -227,7 +226,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
         private void PackageInstall_Load(object sender, EventArgs e)
         {
-            Tordezo.Foundation.Instances.Application.Utils.InitializeForm(this, "Common");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Common");
         }
 
         /// <summary>
@@ -308,7 +307,7 @@ namespace Tordezo.Accounting.Packages.Wizard
         {
             // Upgrade components are never loaded into the list (only Add and Remove are), so they
             // have no row to update.
-            if (component.Action != Component.ComponentAction.Upgrade)
+            if (component.Action != Component.ComponentAction.None)
             {
                 ListViewItem item = null;
                 string iconKey = string.Empty;
@@ -344,7 +343,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                                 // Any action other than Add (that is, Remove here) uses text 1084;
                                 // Add uses 1083.
                                 this.ProgressInfoLabel.Text = (
-                                                               (component.Action != Component.ComponentAction.Add)
+                                                               (component.Action != Component.ComponentAction.Install)
                                                                    ? Lang.GetText(1084)
                                                                    : Lang.GetText(1083)
                                                               ) + " " + component.Description;
@@ -382,8 +381,8 @@ namespace Tordezo.Accounting.Packages.Wizard
         {
             // Only record-like components produce sub-component error rows; failures of other
             // types are not listed here.
-            if ((sender.Type == Component.ComponentType.Record) ||
-                (sender.Type == Component.ComponentType.DataObjOutlook))
+            if ((sender.Type == Component.ComponentType.TemplateRecord) ||
+                (sender.Type == Component.ComponentType.CustomRecord))
             {
                 if (sender.ProcessResult == false)
                 {

@@ -56,8 +56,8 @@ namespace Tordezo.Accounting.Packages.Wizard
                 // component, yields an empty string.
                 string dataObjectID =
                     ((_component != null) &&
-                    ((_component.Type == PackageComponent.ComponentType.FrontOfficeDataObject) ||
-                    (_component.Type == PackageComponent.ComponentType.BackOfficeStatement)))
+                    ((_component.Type == PackageComponent.ComponentType.TemplateRecord) ||
+                    (_component.Type == PackageComponent.ComponentType.CustomRecord)))
                     ? _component.Attributes["dataobjectid"]
                     : string.Empty;
 

@@ -240,22 +240,22 @@ namespace Tordezo.Accounting.Packages.Wizard
             // localized label, and TemplateRecord and TemplateScript share text 818.
             switch (component.Type)
             {
-                case Extensibility.Packages.Component.ComponentType.File:
+                case Extensibility.Packages.Component.ComponentType.Binary:
                     result = Extensibility.Packages.Utils.PreviewParsePath(component.InstallPath);
                     break;
                 case Extensibility.Packages.Component.ComponentType.TemplateRecord:
                     result = "<" + Lang.GetText(818) + ">";
                     break;
-                case Extensibility.Packages.Component.ComponentType.TemplateDocument:
+                case Extensibility.Packages.Component.ComponentType.Addon:
                     result = "<" + Lang.GetText(817) + ">";
                     break;
-                case Extensibility.Packages.Component.ComponentType.TemplateSettings:
+                case Extensibility.Packages.Component.ComponentType.AutoTask:
                     result = "<" + Lang.GetText(1251) + ">";
                     break;
-                case Extensibility.Packages.Component.ComponentType.TemplateScript:
+                case Extensibility.Packages.Component.ComponentType.CustomRecord:
                     result = "<" + Lang.GetText(818) + ">";
                     break;
-                case Extensibility.Packages.Component.ComponentType.DatabaseScript:
+                case Extensibility.Packages.Component.ComponentType.DataObjOutlook:
                     result = "<" + Lang.GetText(1281) + ">";
                     break;
                 default:

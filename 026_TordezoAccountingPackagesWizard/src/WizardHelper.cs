@@ -6,13 +6,8 @@ using System.Runtime.InteropServices;
 
 using Tordezo.Extensibility.Packages;
 using Tordezo.Foundation;
-using Tordezo.Foundation.Forms;
 using Tordezo.Foundation.Security;
-using Tordezo.Foundation.Services;
-using Tordezo.Foundation.Services.Security;
-using DynaInterop;
-using Tordezo.Interop;
-using Tordezo.Extensibility.Packages.Component;
+using static Tordezo.Extensibility.Packages.Component;
 
 namespace Tordezo.Accounting.Packages.Wizard
 {
@@ -170,7 +165,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                              // When template records are installable and the package has some,
                              // cancelling is turned off; if template records are not installable,
                              // cancelling is always allowed.
-                             if ((wizard.InstallableTypes & ComponentType.TemplateRecords) == ComponentType.TemplateRecords)
+                             if ((wizard.InstallableTypes & ComponentType.TemplateRecord) == ComponentType.TemplateRecord)
                              {
                                  wizard.AllowCancel = !Utils.PackageHasTemplateRecords(package);
                              }
@@ -333,22 +328,22 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 	        if (this._allowAddons)
 	        {
-                result |= ComponentType.Addons;
+                result |= ComponentType.Addon;
 	        }
 
             if (this._allowTemplateRecords)
 	        {
-                result |= ComponentType.TemplateRecords;
+                result |= ComponentType.TemplateRecord;
 	        }
 
             if (this._allowCustomRecords)
             {
-                result |= ComponentType.CustomRecords;
+                result |= ComponentType.CustomRecord;
             }
 
             if (this._allowFiles)
 	        {
-                result |= ComponentType.Files;
+                result |= ComponentType.Binary;
             }
 
             return result;

@@ -23,8 +23,8 @@ namespace Tordezo.Accounting.Packages.Wizard
         /// Only these component types get an Install or None action; any other type is shown greyed
         /// with "updating not available". A type counts only if all its flag bits are in this mask.
         /// </summary>
-        private Tordezo.Extensibility.Packages.Component.ComponentType _installableTypes = Component.ComponentType.File |
-                                 Component.ComponentType.Record |
+        private Tordezo.Extensibility.Packages.Component.ComponentType _installableTypes = Component.ComponentType.Binary |
+                                 Component.ComponentType.TemplateRecord |
                                  Component.ComponentType.Addon;
 		
 		// Is initialized in this.LoadComponents().
@@ -149,7 +149,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 				// keeps the package order.
 				foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
 					{ return componentDelegate.Type == Component.ComponentType.Addon &&
-						Convert.ToInt32(componentDelegate.Attributes["addonkind"]) == (int)PelvaTix.AddonKind.addonkindInterface; }))
+						Convert.ToInt32(componentDelegate.Attributes["addonkind"]) == (int)EvmeVio.AddonKind.akLanguageAddon; }))
 				{
 					CreateListItemFromComponent(component, _installedAddons);
 				}
@@ -158,25 +158,25 @@ namespace Tordezo.Accounting.Packages.Wizard
                 // action keeps whatever value the package gave it.
                 foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
                     { return componentDelegate.Type == Component.ComponentType.Addon &&
-                        Convert.ToInt32(componentDelegate.Attributes["addonkind"]) == (int)PelvaTix.AddonKind.addonkindWindows; }))
+                        Convert.ToInt32(componentDelegate.Attributes["addonkind"]) == (int)EvmeVio.AddonKind.akExtensionModule; }))
                 {
                     CreateListItemFromComponent(component, _installedAddons);
                 }
 
 				foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
-					{ return componentDelegate.Type == Component.ComponentType.Record; }))
+					{ return componentDelegate.Type == Component.ComponentType.TemplateRecord; }))
 				{
 					CreateListItemFromComponent(component, null);
 				}
 
 				foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
-                    { return componentDelegate.Type == Component.ComponentType.AutoTask; }))
+                    { return componentDelegate.Type == Component.ComponentType.CustomRecord; }))
 				{
 					CreateListItemFromComponent(component, null);
 				}
 
                 foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
-                    { return componentDelegate.Type == Component.ComponentType.Wizard; }))
+                    { return componentDelegate.Type == Component.ComponentType.AutoTask; }))
 				{
 					CreateListItemFromComponent(component, null);
 				}
@@ -188,7 +188,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 				}
 
 				foreach (Component component in _package.Components.FindAll(delegate(Component componentDelegate)
-					{ return componentDelegate.Type == Component.ComponentType.File; }))
+					{ return componentDelegate.Type == Component.ComponentType.Binary; }))
 				{
 					CreateListItemFromComponent(component, null);
 				}
@@ -252,7 +252,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 			switch (component.Type)
 			{
-				case Component.ComponentType.File:
+				case Component.ComponentType.Binary:
 					item.Text = component.Description;
 					item.ImageKey = "file";
 					item.Group = this.ComponentsListView.Groups["FilesGroup"];
@@ -260,7 +260,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 				// Record and AutoTask items share the records group and icon. Their label adds the
 				// sub component count, for example "Customers (12 Records)".
-				case Component.ComponentType.Record:
+				case Component.ComponentType.TemplateRecord:
 					item.Text = component.Description + " (" +
 						component.SubComponents.Count + " " + Lang.GetText((int)LangId.Records) + ")";
 					item.ImageKey = "record";
@@ -269,7 +269,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 				case Component.ComponentType.Addon:
 					item.Text = component.Description;
-					if (Convert.ToInt32(component.Attributes["addonkind"]) == (int)PelvaTix.AddonKind.addonkindInterface)
+					if (Convert.ToInt32(component.Attributes["addonkind"]) == (int)EvmeVio.AddonKind.akLanguageAddon)
 					{
 						item.ImageKey = "language";
 						item.Group = this.ComponentsListView.Groups["LanguagesGroup"];
@@ -281,7 +281,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 					}
 					break;
 
-				case Component.ComponentType.Wizard:
+				case Component.ComponentType.AutoTask:
                     // Wizard descriptions are localized XML text. Other types show Description as
                     // it is.
                     item.Text = Instances.Application.Languages.GetLangFromXML(component.Description, Instances.Application.Languages.DisplayCulture);
@@ -289,7 +289,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 					item.Group = this.ComponentsListView.Groups["AutoTasksGroup"];
 					break;
 
-				case Component.ComponentType.AutoTask:
+				case Component.ComponentType.CustomRecord:
 					item.Text = component.Description + " (" +
 						component.SubComponents.Count + " " + Lang.GetText((int)LangId.Records) + ")";
 					item.ImageKey = "record";
@@ -332,7 +332,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 					else
 						returnValue = Lang.GetText((int)LangId.CANAInstall);
 					break;
-				case Component.ComponentAction.Uninstall:
+				case Component.ComponentAction.UnInstall:
 					returnValue = Lang.GetText((int)LangId.CANAUninstall);
 					break;
 				default:
@@ -357,7 +357,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 			// The helper is released right away. The returned addon list is kept and released in
 			// FormClosed.
-			Marshal.ReleaseComObject(utils);
+			if (Marshal.IsComObject(utils)) Marshal.ReleaseComObject(utils);
 		}
 
 		/// <summary>
@@ -380,7 +380,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 		
         private void WizardInstall_Load(object sender, EventArgs e)
         {
-            Instances.Application.Utils.InitializeForm(this, "Common");
+            Tordezo.Foundation.Utils.InitializeForm(this, "Common");
 
             // Cancel is hidden and the close box is disabled only when both settings ask for it.
             // Install takes Cancel's place so the layout has no gap.
@@ -420,7 +420,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                         // Do not show uninstall option if uninstall is not available.
                         if (isInstalled)
                         {
-                            menuItems.Add("Uninstall", GetActionDescription(Component.ComponentAction.Uninstall, isInstalled), Convert.ToString((byte)Component.ComponentAction.Uninstall));
+                            menuItems.Add("Uninstall", GetActionDescription(Component.ComponentAction.UnInstall, isInstalled), Convert.ToString((byte)Component.ComponentAction.UnInstall));
                         }
 
                         // Always true, since at least None and Install are added.
@@ -502,7 +502,7 @@ namespace Tordezo.Accounting.Packages.Wizard
                 {
                     Instances.Application.AppObject.Properties.SetProperty("IgnoreBackupOnCommit", false);
 
-                    Marshal.ReleaseComObject(editSetHelper);
+                    if (Marshal.IsComObject(editSetHelper)) Marshal.ReleaseComObject(editSetHelper);
                 }
 			}
 			else
@@ -520,7 +520,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 		{
 			// Release installed addons COM object.
 			if (_installedAddons != null)
-				Marshal.ReleaseComObject(_installedAddons);
+				if (Marshal.IsComObject(_installedAddons)) Marshal.ReleaseComObject(_installedAddons);
 		}
 
 		private void UrlValueLabel_Click(object sender, EventArgs e)

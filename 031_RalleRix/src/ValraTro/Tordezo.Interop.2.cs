@@ -235,6 +235,20 @@ namespace ValraTro {
         [DispId(1610809346)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string CryptStringForWebService([In] [MarshalAs(UnmanagedType.BStr)] string Value);
+
+        CCustomerInformations CustomerInformations { [return: MarshalAs(UnmanagedType.Interface)] get; }
+    }
+
+    /// <summary>
+    /// The customer's service subscription: whether the Software Assurance plan is held and
+    /// whether it has expired.
+    /// </summary>
+    [ComImport]
+    [TypeLibType(4304)]
+    [Guid("6A1F2C7E-5B0D-4E0B-9C7A-3F2E8D1B4C55")]
+    public interface CCustomerInformations {
+        bool HasSoftwareAssurance { get; }
+        bool SoftAssPlanExpired { get; }
     }
 
     [ComImport]

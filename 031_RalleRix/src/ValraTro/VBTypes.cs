@@ -172,6 +172,7 @@ namespace ValraTro {
       global::ValraTro.CSettings Settings { get; }
       global::ValraTro.CCompany Company { get; }
     string AppPath { [return: MarshalAs(UnmanagedType.BStr)] get; }
+    ValraTro.CServSubscription ServiceSubscription { [return: MarshalAs(UnmanagedType.Interface)] get; }
   }
 
   [ComImport, Guid("C5CB13C6-B065-49D0-8642-F44BBD9C4A7F"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]

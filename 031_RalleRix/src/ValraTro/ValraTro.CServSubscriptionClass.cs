@@ -20,5 +20,6 @@ namespace ValraTro
         /// </summary>
         [DispId(0x60020002), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string CryptStringForWebService([In, MarshalAs(UnmanagedType.BStr)] string Value);
+        public virtual extern CCustomerInformations CustomerInformations { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
 }

@@ -169,11 +169,17 @@ namespace Tordezo.Stubs.Framework
             }
         }
 
+        /// <summary>The date as an SQL literal: 'yyyy-MM-dd', with the time 'yyyy-MM-dd HH:mm:ss'.</summary>
+        public string FormatSQLDate(object DateValue, bool UseTime = false)
+        {
+            DateTime date = Convert.ToDateTime(DateValue);
+            return "'" + date.ToString(UseTime ? "yyyy-MM-dd HH:mm:ss" : "yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'";
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::SysaFen._CConnection.RefreshCache() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CConnection.CloseConnectionEx(global::System.Boolean DisconnectOnly) { throw new global::System.NotImplementedException(); }
         global::SysaFen.CRecordset global::SysaFen._CConnection.OpenSchema(global::SysaFen.SchemaEnum Schema, ref global::System.Object[] Restrictions) { throw new global::System.NotImplementedException(); }
-        global::System.String global::SysaFen._CConnection.FormatSQLDate(global::System.Object DateValue, global::System.Boolean UseTime) { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CConnection.SyncViewMetaData() { throw new global::System.NotImplementedException(); }
         event global::SysaFen.__CConnection_ExecuteErrorEventHandler global::SysaFen.__CConnection_Event.ExecuteError { add { } remove { } }
         event global::SysaFen.__CConnection_RequestCurrentUserNameEventHandler global::SysaFen.__CConnection_Event.RequestCurrentUserName { add { } remove { } }

@@ -20,7 +20,10 @@ namespace Tordezo.Stubs.Framework
                 {
                     if (type == null || !type.IsClass || type.IsAbstract) continue;
                     var progId = (ProgIdAttribute)Attribute.GetCustomAttribute(type, typeof(ProgIdAttribute));
-                    if (progId != null && string.Equals(progId.Value, name, StringComparison.OrdinalIgnoreCase))
+                    // Where two classes carry the same ProgId, the one that also has that full name is it.
+                    if (progId != null && string.Equals(progId.Value, name, StringComparison.OrdinalIgnoreCase)
+                        && !Array.Exists(types, t => t != null && t != type && string.Equals(t.FullName, name, StringComparison.OrdinalIgnoreCase)
+                                                     && Attribute.GetCustomAttribute(t, typeof(ProgIdAttribute)) is ProgIdAttribute p && string.Equals(p.Value, name, StringComparison.OrdinalIgnoreCase)))
                         return type;
                     if (byName == null && string.Equals(type.FullName, name, StringComparison.OrdinalIgnoreCase) && type.GetConstructor(Type.EmptyTypes) != null)
                         byName = type;

@@ -90,6 +90,14 @@ namespace Tordezo.Stubs.Framework
                 _members.Add(new IMemberClass(_dataSet, column, _members.Count == 0));
         }
 
+        /// <summary>A section over no table: it has no members and its data set no rows.</summary>
+        internal ISectionClass(string name)
+        {
+            Name = name;
+            Area = EvmeVio.SectionArea.saHeader;
+            _dataSet = new IDataSetClass(null, this);
+        }
+
         internal static string Quoted(string name)
         {
             return "[" + name.Replace("]", "]]") + "]";
@@ -170,25 +178,72 @@ namespace Tordezo.Stubs.Framework
         /// <summary>A new row at the end, made the current one; its values are set through its members.</summary>
         public bool Add()
         {
+            if (_rows.Columns.Count == 0)
+                _rows = _connection.Fill("SELECT * FROM " + ISectionClass.Quoted(_section.Name) + " WHERE 1 = 0", -1, null);
             _rows.Rows.Add(_rows.NewRow());
             _position = _rows.Rows.Count - 1;
             return true;
         }
 
+        /// <summary>
+        /// Writes the current row to the section's table: a row made by Add is inserted and given
+        /// the ID the table numbered it with, another one is updated by its ID.
+        /// </summary>
+        public bool Save(int ID, ref EvmeVio.IDataValidationError DataValidationError)
+        {
+            DataRow row = CurrentRow;
+            if (row == null)
+                return false;
+            string id = _section.IDMember.Name;
+            var names = new List<string>();
+            var values = new List<object>();
+            foreach (DataColumn column in _rows.Columns)
+            {
+                if (string.Equals(column.ColumnName, id, StringComparison.OrdinalIgnoreCase)) continue;
+                names.Add(ISectionClass.Quoted(column.ColumnName));
+                values.Add(row[column]);
+            }
+            if (row.RowState == DataRowState.Added)
+            {
+                _connection.NonQuery("INSERT INTO " + ISectionClass.Quoted(_section.Name) + " (" + string.Join(", ", names) + ") VALUES ("
+                    + string.Join(", ", names.ConvertAll(n => "?")) + ")", values.ToArray());
+                row[id] = Convert.ChangeType(_connection.Scalar("SELECT SCOPE_IDENTITY()"), _rows.Columns[id].DataType);
+            }
+            else
+            {
+                values.Add(row[id]);
+                _connection.NonQuery("UPDATE " + ISectionClass.Quoted(_section.Name) + " SET " + string.Join(", ", names.ConvertAll(n => n + " = ?"))
+                    + " WHERE " + ISectionClass.Quoted(id) + " = ?", values.ToArray());
+            }
+            row.AcceptChanges();
+            return true;
+        }
+
+        /// <summary>Deletes the current row from the section's table; the data set keeps it until it is opened again.</summary>
+        public bool Delete(ref EvmeVio.IDataValidationError DataValidationError)
+        {
+            DataRow row = CurrentRow;
+            if (row == null)
+                return false;
+            _connection.NonQuery("DELETE FROM " + ISectionClass.Quoted(_section.Name) + " WHERE " + ISectionClass.Quoted(_section.IDMember.Name) + " = ?", row[_section.IDMember.Name]);
+            return true;
+        }
+
+        readonly CPropertiesClass _properties = new CPropertiesClass();
+
+        /// <summary>Properties the callers hang on the data set.</summary>
+        public LormeVio.CProperties Properties { get { return _properties; } }
+
         #region Declared by the interfaces, not called: they throw
-        global::LormeVio.CProperties global::EvmeVio._IDataSet.Properties { get { throw new global::System.NotImplementedException(); } }
-        global::System.Boolean global::EvmeVio._IDataSet.Delete(ref global::EvmeVio.IDataValidationError DataValidationError) { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IDataSet.Find(global::System.String Field, global::System.Object Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Refresh() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Resync(global::EvmeVio.DataSetResyncEnum ResyncValues, global::System.Boolean ResyncAll) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::EvmeVio._IDataSet.Save(global::System.Int32 ID, ref global::EvmeVio.IDataValidationError DataValidationError) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Cancel() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.CancelUpdate() { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IDataSet.Sort(global::System.String Field) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.Validate(global::System.Boolean Final, ref global::EvmeVio.IDataValidationError DataValidationError, global::System.Boolean CurrentOnly) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::EvmeVio._IDataSet.ResolveConflicts(ref global::EvmeVio.CConflicts Conflicts) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual global::LormeVio.CProperties Properties { get { throw new System.NotImplementedException(); } }
     }
 
     public class IMembersClass : EvmeVio.IMembers
@@ -252,6 +307,8 @@ namespace Tordezo.Stubs.Framework
         public string FullName { get { return Section.Name + "." + Name; } }
         public EvmeVio.ISection Section { get { return _dataSet.Section; } }
         public bool Required { get; set; }
+        /// <summary>The stand-in's company sets no field permissions: every column can be edited.</summary>
+        public bool AllowEdit { get { return true; } }
         public bool Hidden { get { return false; } }
         public bool IsRTF { get { return false; } }
         /// <summary>No decimal limit is kept for a column.</summary>
@@ -287,14 +344,13 @@ namespace Tordezo.Stubs.Framework
         public string DataSource { get { return ""; } }
         public EvmeVio.IValue Value { get { return _value; } }
 
-        /// <summary>A column relates to no other record: it has no subsection.</summary>
+        /// <summary>A column relates to no other record: its subsection holds none.</summary>
         public EvmeVio.ISection SubSection(bool AutoLoad = true)
         {
-            return null;
+            return new ISectionClass(Name);
         }
 
         #region Declared by the interfaces, not called: they throw
-        global::System.Boolean global::EvmeVio._IMember.AllowEdit { get { throw new global::System.NotImplementedException(); } }
         global::System.Boolean global::EvmeVio._IMember.HasDefault { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
         global::System.Object global::EvmeVio._IMember.DefaultValue { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
         global::EvmeVio.IMember global::EvmeVio._IMember.GetClone() { throw new global::System.NotImplementedException(); }
@@ -302,7 +358,6 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::EvmeVio._IMember.IsCustomized() { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IMember.Refresh(global::System.Boolean CurrentOnly) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual bool AllowEdit { get { throw new System.NotImplementedException(); } }
         public virtual bool HasDefault { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
         public virtual object DefaultValue { get { throw new System.NotImplementedException(); } set { throw new System.NotImplementedException(); } }
     }

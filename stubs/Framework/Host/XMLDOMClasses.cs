@@ -79,9 +79,10 @@ namespace Tordezo.Stubs.Framework
             return attribute == null ? null : attribute.Value;
         }
 
+        /// <summary>An enumeration value is written as its number, as a COM VARIANT carries it.</summary>
         public void setAttribute(string name, object value)
         {
-            ((XmlElement)Node).SetAttribute(name, System.Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture));
+            ((XmlElement)Node).SetAttribute(name, System.Convert.ToString(value is System.Enum ? System.Convert.ToInt32(value) : value, System.Globalization.CultureInfo.InvariantCulture));
         }
 
         #region Declared by the interfaces, not called: they throw

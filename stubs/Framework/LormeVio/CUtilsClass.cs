@@ -47,6 +47,18 @@ namespace LormeVio
                     process.WaitForExit();
         }
 
+        /// <summary>A new progress window (Display runs an action under it).</summary>
+        public IProgress ProgressObject { get { return new Tordezo.Stubs.Framework.CProgressClass(); } }
+
+        /// <summary>The text of an RTF value; a value that is not RTF is its own text.</summary>
+        public string ConvertRTF2Text(string Value)
+        {
+            if (Value == null || !Value.TrimStart().StartsWith("{\\rtf"))
+                return Value;
+            using (var box = new System.Windows.Forms.RichTextBox { Rtf = Value })
+                return box.Text;
+        }
+
         public bool FolderExists(string FolderName)
         {
             return System.IO.Directory.Exists(FolderName);
@@ -93,6 +105,13 @@ namespace LormeVio
             }
         }
 
+        /// <summary>Creates the folder and the folders above it that are missing; True when it exists after.</summary>
+        public bool CreateFolder(string Path)
+        {
+            System.IO.Directory.CreateDirectory(Path);
+            return System.IO.Directory.Exists(Path);
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::LormeVio._CUtils.MemberExists(ref global::System.Object Object, global::System.String Member) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.MergeLists(global::System.String List1, global::System.String List2, global::System.String Delimiter, global::System.Boolean RemoveDuplicates) { throw new global::System.NotImplementedException(); }
@@ -137,7 +156,6 @@ namespace LormeVio
         global::System.Boolean global::LormeVio._CUtils.FileIsReadOnly(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::LormeVio._CUtils.FolderExists(global::System.String FolderName) { throw new global::System.NotImplementedException(); }
         global::System.Int32 global::LormeVio._CUtils.GetFolderFilesCount(global::System.String Folder) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::LormeVio._CUtils.CreateFolder(global::System.String Path) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.GetFolderName(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.GetFileName(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.GetFileExtension(global::System.String FileName) { throw new global::System.NotImplementedException(); }
@@ -162,7 +180,6 @@ namespace LormeVio
         global::System.String global::LormeVio._CUtils.FormatISODate(global::System.Object DateValue, global::System.Boolean UseTime) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.FormatDecimal(global::System.Object Value) { throw new global::System.NotImplementedException(); }
         global::System.Object global::LormeVio._CUtils.Evaluate(global::System.String Value) { throw new global::System.NotImplementedException(); }
-        global::System.String global::LormeVio._CUtils.ConvertRTF2Text(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.ConvertText2RTF(global::System.String Value, global::System.Boolean IgnoreRTFSource) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.AppendText2RTF(global::System.String TextRTF, global::System.String TextToAppend, global::System.String SeparatorText) { throw new global::System.NotImplementedException(); }
         global::System.Object global::LormeVio._CUtils.GetRichTextControlInstance() { throw new global::System.NotImplementedException(); }
@@ -265,6 +282,5 @@ namespace LormeVio
         global::System.String global::LormeVio._CUtils.CompressStringToBase64(ref global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.UncompressBase64ToString(ref global::System.String Value) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual global::LormeVio.IProgress ProgressObject { get { throw new System.NotImplementedException(); } }
     }
 }

@@ -67,6 +67,23 @@ namespace PelvaTix
             return true;
         }
 
+        /// <summary>Writes the add-on's activation and priority in its DynaExtensionModules row.</summary>
+        public void SetExtensionPriorityAndActivation(EvmeVio.IAddon Addon)
+        {
+            Open(null).NonQuery("UPDATE DynaExtensionModules SET IsActive = ?, Priority = ? WHERE ID = ?", Addon.IsActive, Addon.Priority, Addon.Identification.ID);
+        }
+
+        /// <summary>Writes the add-on's document to the file.</summary>
+        public bool ExportAddon(EvmeVio.IAddon Addon, string Filename)
+        {
+            var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+            document.loadXML("<Addon/>");
+            MSXML2.IXMLDOMElement root = document.documentElement;
+            ((LormeVio.IXMLSerializable)Addon).XMLSerialize(ref root);
+            System.IO.File.WriteAllText(Filename, document.xml);
+            return true;
+        }
+
         #region Declared by the interfaces, not called: they throw
         string _CUtils.GetInstalledAddonGuids() { throw new NotImplementedException(); }
         bool _CUtils.SelectAddon(ref EvmeVio.IAddon Addon, ref bool Create) { throw new NotImplementedException(); }
@@ -81,8 +98,6 @@ namespace PelvaTix
         void _CUtils.DisplayCustomizationInformationForm(string DesignerObjectID, RalleRix.CModules ExtendedForms, RalleRix.CModules DetailForms, RalleRix.CModules Reports) { throw new NotImplementedException(); }
         VBA.Collection _CUtils.GetAddons(ref bool ValidateLicenses, ref bool ValidateSourceLicense) { throw new NotImplementedException(); }
         EvmeVio.IAddon _CUtils.GetAddonFromFile(string Filename) { throw new NotImplementedException(); }
-        bool _CUtils.ExportAddon(EvmeVio.IAddon Addon, string Filename) { throw new NotImplementedException(); }
-        void _CUtils.SetExtensionPriorityAndActivation(EvmeVio.IAddon Addon) { throw new NotImplementedException(); }
         EditSetComparisonResult _CUtils.CompareAddonVersion(EvmeVio.IAddon Addon) { throw new NotImplementedException(); }
         EditSetComparisonResult _CUtils.CompareEditSetVersion(string EditSetVersion, string EditSetMinVersion, string EditSetMaxVersion) { throw new NotImplementedException(); }
         bool _CUtils.CheckVersionAddon(EvmeVio.IAddon Addon) { throw new NotImplementedException(); }

@@ -39,8 +39,12 @@ namespace ValraTro
         public string TordezoTitle { get { return _framework.Title; } }
         /// <summary>The accounting program's working folder: the folder it was started in.</summary>
         public string AppPath { get { return System.Environment.CurrentDirectory; } }
+        /// <summary>The service subscription: the stand-in's customer holds no Software Assurance plan.</summary>
+        public CServSubscription ServiceSubscription { get { return new Tordezo.Stubs.Framework.CServSubscriptionClass(); } }
         public SyraLia.PhoenixEditionEnum Edition { get; set; }
         public _CDeclares Declares { get { return _declares; } }
+        /// <summary>The company of the open database.</summary>
+        public CCompany Company { get { return new Tordezo.Stubs.Framework.CAccountingCompanyClass(_framework); } }
         public CSettings Settings { get { return _settings; } }
 
         public bool IsExcelAddInLicensed(bool SkipMorePower = false)
@@ -49,7 +53,6 @@ namespace ValraTro
         }
 
         #region Declared by the interfaces, not called: they throw
-        public CCompany Company { get { throw new System.NotImplementedException(); } }
         public void OverrideEdition(SyraLia.PhoenixEditionOverrideEnum OverrideEdition) { throw new System.NotImplementedException(); }
         public string GetEditionDisplayName(SyraLia.PhoenixEditionEnum Edition, bool IsPlatinum, bool IsEnterpriseSQL) { throw new System.NotImplementedException(); }
         public bool IsPerpetualInventoryEnabled() { throw new System.NotImplementedException(); }
@@ -63,17 +66,18 @@ namespace ValraTro
 
 namespace Tordezo.Stubs.Framework
 {
-    // The identifiers of the accounting data objects and forms.
+    // The identifiers of the accounting data objects and forms. A data object's identifier is its
+    // header table's name, as the framework stand-in's data objects are keyed (Host/DataObjects.cs).
     public class CDeclaresClass : ValraTro._CDeclares
     {
-        public string DATA_CUST { get { return "DCust"; } }
-        public string DATA_EMPL { get { return "DEmpl"; } }
+        public string DATA_CUST { get { return "Cust"; } }
+        public string DATA_EMPL { get { return "Empl"; } }
         public string DATA_ITEM { get { return "DItem"; } }
         public string DATA_ITEM_ASSEMBLY_HEADER { get { return "DItemAssemblyHeader"; } }
         public string DATA_PURCHASE_HEADER { get { return "DPurchaseHeader"; } }
-        public string DATA_SUPP { get { return "DSupp"; } }
-        public string DATA_TERM { get { return "DTerm"; } }
-        public string DATA_TO_DO { get { return "DToDo"; } }
+        public string DATA_SUPP { get { return "Supp"; } }
+        public string DATA_TERM { get { return "Term"; } }
+        public string DATA_TO_DO { get { return "ToDo"; } }
         public string FORM_CHQ { get { return "FChq"; } }
         public string FORM_CUST_CONTACT { get { return "FCustContact"; } }
         public string FORM_CUST_INFO { get { return "FCustInfo"; } }

@@ -1,0 +1,74 @@
+// Framework stand-in: DynaSearchLib.CSearchUtils, the suite's record search. ShowQuickList is the
+// record picker: a plain list of the section's rows (those the criteria select), one column per
+// member. OK leaves the section's data set on the chosen row, or, with check boxes, hands back
+// the positions of the checked rows.
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+using VBA;
+
+namespace DynaSearchLib
+{
+    public class CSearchUtilsClass : _CSearchUtils, CSearchUtils
+    {
+        public bool ShowQuickList(string DataObjectKey, EvmeVio.ISection Section, [Optional, DefaultParameterValue(true)] bool Bookmark, [Optional, DefaultParameterValue(true)] bool ScreenLoaded, [DefaultParameterValue(""), Optional] string DefaultScreen, [Optional] IDrillDown DrillDownObject, [Optional, DefaultParameterValue(MultiSelectMode.msmNone)] MultiSelectMode MultiSelect, [Optional] ref Collection SelectedBookmarks, [Optional] string Criterias, [Optional] object Parameters, [Optional] string CreatorFormID, [Optional, DefaultParameterValue(false)] bool FillFilterBookmarks, [Optional] ref Collection FilterBookmarks, [Optional] int SelectedID, string LayoutName = "", string DynamicFilter = "")
+        {
+            EvmeVio.IDataSet dataSet = Section.DataSet;
+            dataSet.OpenObject(EvmeVio.OpenModeEnum.omReadOnly, Criterias ?? "", 0, "", EvmeVio.OpenOptionsEnum.ooDefault, Parameters);
+            bool check = MultiSelect != MultiSelectMode.msmNone;
+
+            using (var form = new Form { Text = Section.Name, StartPosition = FormStartPosition.CenterScreen, Width = 600, Height = 400 })
+            {
+                var list = new ListView { Dock = DockStyle.Fill, View = View.Details, FullRowSelect = true, MultiSelect = false, CheckBoxes = check };
+                foreach (EvmeVio.IMember member in Section.Members)
+                    list.Columns.Add(member.Name);
+                for (bool more = dataSet.MoveFirst(); more; more = dataSet.MoveNext())
+                {
+                    var item = new ListViewItem();
+                    item.SubItems.Clear();
+                    bool first = true;
+                    foreach (EvmeVio.IMember member in Section.Members)
+                    {
+                        string text = System.Convert.ToString(member.Value.CurrentValue);
+                        if (first) item.Text = text; else item.SubItems.Add(text);
+                        first = false;
+                    }
+                    list.Items.Add(item);
+                }
+                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
+                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
+                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
+                buttons.Controls.Add(cancel);
+                buttons.Controls.Add(ok);
+                form.Controls.Add(list);
+                form.Controls.Add(buttons);
+                form.AcceptButton = ok;
+                form.CancelButton = cancel;
+
+                if (form.ShowDialog() != DialogResult.OK)
+                    return false;
+                if (check)
+                {
+                    var positions = new Tordezo.Stubs.Framework.CollectionClass();
+                    foreach (ListViewItem item in list.CheckedItems)
+                        positions.Add(item.Index + 1);
+                    SelectedBookmarks = positions;
+                    return positions.Count() > 0;
+                }
+                if (list.SelectedIndices.Count == 0)
+                    return false;
+                dataSet.Position = list.SelectedIndices[0] + 1;
+                return true;
+            }
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowSimpleQuickList(global::System.String DataObjectKey, global::EvmeVio.ISection Section, global::System.String Title) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowSearch(global::System.String ObjectID, global::System.String DataObjectID, global::EvmeVio.ISection Section, ref global::System.String Query, ref global::System.String QueryName) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowQueryBuilder(global::EvmeVio.ISection Section, ref global::RalleRix.CQuery Query, global::System.Boolean UseSimpleQueryEditor, global::System.Boolean AllowRun, ref global::System.Boolean Run, ref global::System.Boolean Save, global::RalleRix.CDataObjects DataObjects, global::System.Boolean ShowDetailSections, global::System.Boolean ForceValidateSyntax, global::System.Boolean ShowPromptFunctions, global::System.Boolean ShowOrderByKeywords) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.HasDefaultQuery(global::System.String ObjectID) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.ClearDefaultQuery(global::System.String ObjectID) { throw new global::System.NotImplementedException(); }
+        global::System.Boolean global::DynaSearchLib._CSearchUtils.GetDefaultCriterias(global::System.String ObjectID, global::EvmeVio.ISection Section, ref global::System.String Criterias, ref global::System.String QueryName) { throw new global::System.NotImplementedException(); }
+        global::RalleRix.CQueries global::DynaSearchLib._CSearchUtils.LoadUserQueries(global::System.Boolean AlertMode) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+}

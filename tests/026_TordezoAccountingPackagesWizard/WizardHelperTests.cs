@@ -1,0 +1,93 @@
+// The install wizard of packages, opened through WizardHelper as the ERP opens it, on a package
+// the test builds with 005 (one file), on the framework and SQL Server stand-ins.
+using System;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using System.Xml;
+using Tordezo.Extensibility.Packages;
+using Tordezo.Tests;
+using Xunit;
+using Component = Tordezo.Extensibility.Packages.Component;
+
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
+namespace Tordezo.Accounting.Packages.Wizard.Tests
+{
+    public class WizardHelperTests : IClassFixture<ErpFixture>
+    {
+        readonly ErpFixture _erp;
+        public WizardHelperTests(ErpFixture erp) { _erp = erp; }
+
+        /// <summary>
+        /// A package of one file to install in the folder, signed as the publishing service signs
+        /// it: its own hash data in its Data element.
+        /// </summary>
+        string BuildPackage(string file, string folder)
+        {
+            var package = new Package { Name = "<Langs><Lang LCID=\"0409\" Value=\"Sample package\"/></Langs>", Version = "1.0" };
+            var component = new Component();
+            Assert.True(component.Load(Component.ComponentType.Binary, file));
+            component.InstallPath = folder;
+            package.Components.Add(component);
+            string hashData = (string)typeof(Package).GetMethod("GetPackageEncryptedHashData", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(package, null);
+            var document = new XmlDocument();
+            document.LoadXml(package.Serialize());
+            document.DocumentElement.AppendChild(document.CreateElement("Data")).InnerText = hashData;
+            var signed = new Package();
+            signed.Deserialize(document.OuterXml);
+            string path = Path.Combine(_erp.WorkFolder, "sample.pkg");
+            signed.Save(path);
+            return path;
+        }
+
+        static void Click(Form form, string handler)
+        {
+            DialogDriver.Call(form, handler, form, EventArgs.Empty);
+        }
+
+        /// <summary>Answers No to the backup question and closes the progress once done.</summary>
+        static DialogDriver Commit(DialogDriver driver)
+        {
+            return driver
+                .On("MessageBoxForm", f =>
+                {
+                    foreach (Control control in f.Controls)
+                        if (control is Button && control.Text.Replace("&", "") == "No")
+                            ((Button)control).PerformClick();
+                })
+                .On<PackageInstall>(f => Click(f, "OKUIButton_Click"));
+        }
+
+        [Fact]
+        public void PackageIsInstalledAndUninstalled()
+        {
+            string file = Path.Combine(_erp.WorkFolder, "readme.txt"), folder = Path.Combine(_erp.WorkFolder, "installed");
+            File.WriteAllText(file, "Sample");
+            string path = BuildPackage(file, folder);
+            var helper = new WizardHelper();
+
+            Assert.Equal("Sample package", helper.GetPackageName(path));
+            Assert.False(helper.PackageHasRecords(path));
+            bool signed = false, chartMatch = false;
+            Assert.False(helper.ValidatePackageForInstallation(path, 1, ref signed, ref chartMatch));
+            Assert.True(signed);
+
+            bool installed;
+            using (Commit(new DialogDriver().On<WizardInstall>(f => Click(f, "InstallUIButton_Click"))))
+                installed = helper.DisplayInstallWizard(null, path);
+            Assert.True(installed);
+            Assert.Equal("Sample", File.ReadAllText(Path.Combine(folder, "readme.txt")));
+
+            // Installed, the file is offered with no action: the user picks Uninstall.
+            using (Commit(new DialogDriver().On<WizardInstall>(f =>
+            {
+                var item = DialogDriver.Field<ListView>(f, "ComponentsListView").Items[0];
+                ((ComponentInfo)item.Tag).Component.Action = Component.ComponentAction.UnInstall;
+                Click(f, "InstallUIButton_Click");
+            })))
+                helper.DisplayInstallWizard(null, path);
+            Assert.False(File.Exists(Path.Combine(folder, "readme.txt")));
+        }
+    }
+}
