@@ -218,7 +218,16 @@ CREATE TABLE Cust (
     TelExt2 NVARCHAR(10) NULL,
     ContactTitle NVARCHAR(100) NULL,
     NameLang NVARCHAR(20) NULL,
+    MarginType INT NULL,
     Attachments NTEXT NULL
+);
+
+CREATE TABLE Term (
+    InTermId INTEGER PRIMARY KEY AUTOINCREMENT,
+    TermId NVARCHAR(30) NULL,
+    Descr NVARCHAR(100) NULL,
+    DiscPercent FLOAT NULL,
+    Due INT NULL
 );
 
 CREATE TABLE Supp (

@@ -15,7 +15,7 @@ End Class
 Public Class Application
     Inherits Tordezo.Dashboard.Application
 
-    Protected ReadOnly Property AppFolder() As String
+    Protected Overrides ReadOnly Property AppFolder() As String
         Get
             Dim sCommandLine() As String = System.Environment.GetCommandLineArgs
             ' The argument array always holds the executable path, so an upper bound of 0 means no

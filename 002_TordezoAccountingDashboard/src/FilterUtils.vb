@@ -30,7 +30,7 @@ Public Class FilterUtils
         oCol = oFU.GetDateOptions(True, True)
         combo.Items.Add(Instances.Resources.GetText(Lang.All, Lang.Project), CType(OptionAll, DateFilterOption))
         ' The empty entry is offered only for optional members on SQL Server.
-        If Not member.Required AndAlso Instances.Application.Database.DBMS = SysaFen.DBMSEnum.DBMSSQLServer Then
+        If Not member.Required AndAlso Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deSQLServer Then
             combo.Items.Add(Instances.Resources.GetText(Lang.Null, Lang.Project), CType(OptionNone, DateFilterOption))
         End If
         Dim oDateOption As ValraTro.CDateOption
@@ -39,13 +39,13 @@ Public Class FilterUtils
                 ' EmptyRangeDate entries are dropped here. CustomRange is listed under the
                 ' EmptyRangeDate value, and HandleDateOptionChanged maps that value back to
                 ' CustomRange.
-                Case SyraLia.DateListEnum.[EmptyRangeDate]
-                Case SyraLia.DateListEnum.[User]
-                    combo.Items.Add(oDateOption.Description, DateFilterOption.UserRange)
-                Case SyraLia.DateListEnum.[Separator]
-                    combo.Items.Add("----------------------------------------", SyraLia.DateListEnum.Separator)
-                Case SyraLia.DateListEnum.[CustomRange]
-                    combo.Items.Add(oDateOption.Description, SyraLia.DateListEnum.EmptyRangeDate)
+                Case SyraLia.DateListEnum.dlAll
+                Case SyraLia.DateListEnum.dlUndefined
+                    combo.Items.Add(oDateOption.Description, DateFilterOption.Custom)
+                Case SyraLia.DateListEnum.dlSeparator
+                    combo.Items.Add("----------------------------------------", SyraLia.DateListEnum.dlSeparator)
+                Case SyraLia.DateListEnum.dlCustom
+                    combo.Items.Add(oDateOption.Description, SyraLia.DateListEnum.dlAll)
                 Case Else
                     combo.Items.Add(oDateOption.Description, oDateOption.DateOption)
             End Select
@@ -62,9 +62,9 @@ Public Class FilterUtils
                 commandFrom.ControlValue = ""
                 commandTo.ControlValue = ""
                 shouldRefreshData = True
-            Case DateFilterOption.UserRange
+            Case DateFilterOption.Custom
                 shouldRefreshData = False
-            Case SyraLia.DateListEnum.[Separator]
+            Case SyraLia.DateListEnum.dlSeparator
                 ' Selecting the separator moves to index 1. That is the empty entry if it was
                 ' added, otherwise the first period.
                 combo.GetUIComboBox().SelectedIndex = 1
@@ -83,8 +83,8 @@ Public Class FilterUtils
                 If IsDate(commandTo.ControlValue) Then
                     DateEnd = CDate(commandTo.ControlValue)
                 End If
-                If CType(optionValue, Integer) = SyraLia.DateListEnum.EmptyRangeDate Then
-                    oFU.GetDates(SyraLia.DateListEnum.CustomRange, DateStart, DateEnd, DateNewStart, DateNewEnd)
+                If CType(optionValue, Integer) = SyraLia.DateListEnum.dlAll Then
+                    oFU.GetDates(SyraLia.DateListEnum.dlCustom, DateStart, DateEnd, DateNewStart, DateNewEnd)
                 Else
                     oFU.GetDates(CType(optionValue, Integer), DateStart, DateEnd, DateNewStart, DateNewEnd)
                 End If

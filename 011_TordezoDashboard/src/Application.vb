@@ -3,7 +3,6 @@ Imports System.Threading
 Imports System.Runtime.InteropServices
 Imports System.Reflection
 Imports RalleRix
-Imports dotnetCHARTING = dotnetCHARTING.WinForms
 Imports TordeZomon
 
 Public Class Application
@@ -32,7 +31,9 @@ Public Class Application
         Get
             ' Initialize runs once, on first access, before the instance is returned.
             If _appSingleton Is Nothing Then
-                _appSingleton = New Application
+                ' The Application of the program asking, where it derives one from this class.
+                Dim appType As Type = Array.Find(Reflection.Assembly.GetCallingAssembly.GetTypes, Function(t As Type) t.IsSubclassOf(GetType(Application)))
+                _appSingleton = If(appType Is Nothing, New Application, CType(Activator.CreateInstance(appType), Application))
                 _appSingleton.Initialize()
             End If
             Instance = _appSingleton
@@ -53,13 +54,13 @@ Public Class Application
 
     Friend Shared ReadOnly Property UseMultiThreads() As Boolean
         Get
-            UseMultiThreads = Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dynaAppSettingUseMultiThreads)
+            UseMultiThreads = Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardRunRefreshInNewThread)
         End Get
     End Property
 
     Friend Shared ReadOnly Property UseSeparateAppObject() As Boolean
         Get
-            UseSeparateAppObject = Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dynaAppSettingUseSeparateAppObject)
+            UseSeparateAppObject = Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardUseNewAppObjectForEachThread)
         End Get
     End Property
 
@@ -108,14 +109,14 @@ Public Class Application
         ' The first matching case wins. A missing startup document always opens the main
         ' window.
         Select Case True
-            Case startupDocument Is Nothing, startupAction = DashboardActionEnum.Display
+            Case startupDocument Is Nothing, startupAction = DashboardActionEnum.daeAutoConnect
                 If CheckLicense() Then
                     Dim vForm As Main = _classFactory.CreateMainForm()
                     vForm.StartupDocument = startupDocument
                     Windows.Forms.Application.Run(vForm)
                 End If
 
-            Case startupAction = DashboardActionEnum.AutoRun
+            Case startupAction = DashboardActionEnum.daeShowChart
                 If CheckLicense() Then
                     Dim vForm As Main = _classFactory.CreateMainForm()
                     With vForm
@@ -130,14 +131,14 @@ Public Class Application
 
             ' Licences are loaded without CheckLicense, so no dialog appears during unattended
             ' generation.
-            Case startupAction = DashboardActionEnum.AutoGenerate
+            Case startupAction = DashboardActionEnum.daeAutoGenerateLayout
                 If Foundation.Instances.Application.LicensingHelper.LoadLicenses(False, False) Then _
                     AutoGenerateLayout(startupDocument)
         End Select
         Cursor.Current = Cursors.Default
     End Sub
 
-    Protected ReadOnly Property AppFolder() As String
+    Protected Overridable ReadOnly Property AppFolder() As String
         Get
             Dim arrArgs As String() = Environment.GetCommandLineArgs()
             Dim sb As New Text.StringBuilder
@@ -176,7 +177,7 @@ Public Class Application
 
     Private Function RetrieveStartupAction(ByVal startupDocument As MSXML2.IXMLDOMDocument2) As DashboardActionEnum
         If startupDocument Is Nothing Then
-            RetrieveStartupAction = DashboardActionEnum.Display
+            RetrieveStartupAction = DashboardActionEnum.daeAutoConnect
         Else
             ' Without an Action attribute, the enum's default value of zero is returned.
             For Each Attribute As MSXML2.IXMLDOMAttribute In startupDocument.documentElement.attributes
@@ -314,7 +315,7 @@ Public Class Application
                                     ' Exit stops at once. Attributes after Action are not read
                                     ' and nothing is exported.
                                     Dim action As DashboardActionEnum = Attribute.value
-                                    If action = DashboardActionEnum.Exit Then
+                                    If action = DashboardActionEnum.daeStop Then
                                         _stop = True
                                         Exit For
                                     End If
@@ -396,7 +397,7 @@ Public Class Application
                                                 vChart.Export(strFileName)
                                                 xmlChartElement = xmlInfoDocument.CreateElement("Chart")
                                                 xmlChartElement.SetAttribute("FileName", strFileName)
-                                                xmlChartElement.SetAttribute("Title", .Utils.ParseDynamicString(.Languages.GetLangFromXML(vChart.Title, Nothing), StringFormatEnum.formatMessage))
+                                                xmlChartElement.SetAttribute("Title", .Utils.ParseDynamicString(.Languages.GetLangFromXML(vChart.Title, Nothing), StringFormatEnum.sfDefault))
                                                 xmlChartElement.SetAttribute("ID", vChart.ID)
                                                 xmlInfoDocument.DocumentElement.AppendChild(xmlChartElement)
                                             End If

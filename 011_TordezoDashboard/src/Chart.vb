@@ -505,7 +505,7 @@ Partial Public Class Chart
             Dim series As Series
             Dim startTime As DateTime
             Dim processEvents As Boolean
-            If Not _events Is Nothing AndAlso _events.Count > 0 AndAlso CBool(app.Settings.GetSetting(DalbeDor.EnableChartEvents)) _
+            If Not _events Is Nothing AndAlso _events.Count > 0 AndAlso CBool(app.Settings.GetSetting(DalbeDor.dasDashboardProcessEventsActions)) _
                 AndAlso Me._seriesCollection.Count > 0 Then
                 ' The limit level and value text are captured before the refresh, so
                 ' ProcessEventsActions can compare the old state with the new one. Value text is
@@ -599,7 +599,7 @@ Partial Public Class Chart
 
             ' Dynamic strings are expanded first; toolbar filter values are then applied to the
             ' result.
-            cmd = database.GetNewCommandObject(FilterUtils.ParseFilters(_toolbar, chartSeries.Filters, app.Utils.ParseDynamicString(freeQueryInfo.Query)))
+            cmd = database.GetNewCommandObject(FilterUtils.ParseFilters(_toolbar, chartSeries.Filters, app.Utils.ParseDynamicString(freeQueryInfo.Query)), Nothing)
             reader = Nothing
             Try
                 cmd.CommandTimeout = QueryTimeOut
@@ -961,7 +961,7 @@ Partial Public Class Chart
         ' virtual or external members, or a detail-section setup. The caller then caches
         ' UseFreeQuery = No and reads the data object record by record instead.
         If Not memberX Is Nothing Then
-            If memberX.MemberType = MemberTypeEnum.MemberVirtual Then
+            If memberX.MemberType = MemberTypeEnum.mtVirtualField Then
                 GetFreeQueryFromDataObjectInfo = Nothing
                 Exit Function
             End If
@@ -972,7 +972,7 @@ Partial Public Class Chart
         End If
 
         If Not memberY Is Nothing Then
-            If memberY.MemberType = MemberTypeEnum.MemberVirtual Then
+            If memberY.MemberType = MemberTypeEnum.mtVirtualField Then
                 GetFreeQueryFromDataObjectInfo = Nothing
                 Exit Function
             End If
@@ -991,7 +991,7 @@ Partial Public Class Chart
                 Exit Function
             Else
                 'WE ARE NOT WORKING ON SPECIALIZATIONS - WE HAVE TO CONTINUE
-                If memberX.Section.Area = SectionArea.Detail Then
+                If memberX.Section.Area = SectionArea.saDetail Then
                     GetFreeQueryFromDataObjectInfo = Nothing
                     Exit Function
                 End If
@@ -1027,7 +1027,7 @@ Partial Public Class Chart
                 xLastLevelAlias = memberX.Section.Name
             End If
             Select Case memberX.DataType
-                Case DataTypeEnum.DataTypeDate, DataTypeEnum.DataTypeDBDate
+                Case DataTypeEnum.dtDate, DataTypeEnum.dtDateTime
                     xValueField = Instances.Application.Database.GetReplaceNullStatement(xLastLevelAlias & "." & memberX.SourceField, xLastLevelAlias & "." & memberX.SourceField, "''")
                 Case Else
                     xValueField = xLastLevelAlias & "." & memberX.SourceField
@@ -1182,7 +1182,7 @@ Partial Public Class Chart
     ''' must match the database dialect.
     ''' </summary>
     Private Shared Function GetDatePartSeparator() As String
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetDatePartSeparator = " & '" & DateSeparator & "' & "
         Else
             GetDatePartSeparator = " + '" & DateSeparator & "' + "
@@ -1190,7 +1190,7 @@ Partial Public Class Chart
     End Function
 
     Private Shared Function GetTimePartSeparator() As String
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetTimePartSeparator = " & '" & TimeSeparator & "' & "
         Else
             GetTimePartSeparator = " + '" & TimeSeparator & "' + "
@@ -1200,7 +1200,7 @@ Partial Public Class Chart
     Private Shared Function GetYearDatePart(ByVal expr As String) As String
         'Returns the formatted year part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetYearDatePart = "DatePart(""yyyy"", " & expr & ")"
         Else
             ' The year is converted to text so that + with the separator concatenates strings
@@ -1212,7 +1212,7 @@ Partial Public Class Chart
     Private Shared Function GetMonthDatePart(ByVal expr As String) As String
         'Returns the formatted month part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetMonthDatePart = "Format(DatePart(""m"", " & expr & "), ""00"")"
         Else
             ' This pads to two digits: month 3 gives '0' + '3' = '03', month 11 gives '' + '11'.
@@ -1224,7 +1224,7 @@ Partial Public Class Chart
     Private Shared Function GetQuarterDatePart(ByVal expr As String) As String
         'Returns the formatted quarter part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetQuarterDatePart = "DatePart(""q"", " & expr & ")"
         Else
             GetQuarterDatePart = "CONVERT(VARCHAR(2), DatePart(""qq"", " & expr & "))"
@@ -1233,7 +1233,7 @@ Partial Public Class Chart
     Private Shared Function GetWeekDatePart(ByVal expr As String) As String
         'Returns the formatted week of year part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetWeekDatePart = "Format(DatePart(""ww"", " & expr & "), ""00"")"
         Else
             GetWeekDatePart = "REPLICATE('0', 2-LEN(DatePart(""ww"", " & expr & "))) + CONVERT(VARCHAR(2), DatePart(""ww"", " & expr & "))"
@@ -1242,7 +1242,7 @@ Partial Public Class Chart
     Private Shared Function GetDayDatePart(ByVal expr As String) As String
         'Returns the formatted day part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetDayDatePart = "Format(DatePart(""d"", " & expr & "), ""00"")"
         Else
             GetDayDatePart = "REPLICATE('0', 2-LEN(DatePart(""dd"", " & expr & "))) + CONVERT(VARCHAR(2), DatePart(""dd"", " & expr & "))"
@@ -1251,7 +1251,7 @@ Partial Public Class Chart
     Private Shared Function GetHourDatePart(ByVal expr As String) As String
         'Returns the formatted hour part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetHourDatePart = "Format(DatePart(""h"", " & expr & "), ""00"")"
         Else
             GetHourDatePart = "REPLICATE('0', 2-LEN(DatePart(""hh"", " & expr & "))) + CONVERT(VARCHAR(2), DatePart(""hh"", " & expr & "))"
@@ -1260,12 +1260,20 @@ Partial Public Class Chart
     Private Shared Function GetMinuteDatePart(ByVal expr As String) As String
         'Returns the formatted minute part of a Date
         'expr = A valid Date string/expression
-        If Instances.Application.Database.DBMS = DBMSEnum.DBMSAccess Then
+        If Instances.Application.Database.DBMS = DBMSEnum.deAccess Then
             GetMinuteDatePart = "Format(DatePart(""n"", " & expr & "), ""00"")"
         Else
             GetMinuteDatePart = "REPLICATE('0', 2-LEN(DatePart(""mi"", " & expr & "))) + CONVERT(VARCHAR(2), DatePart(""mi"", " & expr & "))"
         End If
     End Function
+    ''' <summary>
+    ''' A section that is no data object of the company database (an external data object's) cannot
+    ''' be joined to its tables in one statement.
+    ''' </summary>
+    Private Shared Function IsExternalSection(ByVal section As EvmeVio.ISection) As Boolean
+        Return Instances.Application.BusinessObjectsUtils.GetDataObjectIDFromSectionName(section.Name) = ""
+    End Function
+
     ''' <summary>
     ''' Builds the comma-joined FROM entries and join conditions that lead from the top section down
     ''' to the member's own section. Example: a member of section C, reached from header H through
@@ -1337,7 +1345,7 @@ Partial Public Class Chart
         dataSet = CType(section, IDataSet)
 
         dataObjectInfo.LastDataUpdatedBy = Instances.Application.Security.CurrentUser.UserName
-        dataSet.OpenObject(OpenModeEnum.OpenNew, FilterUtils.ParseFilters(_toolbar, chartSeries.Filters, Instances.Application.Utils.ParseDynamicString(dataObjectInfo.Criteria)), 0, "", 0) 'Criteria
+        dataSet.OpenObject(OpenModeEnum.omForwardOnly, FilterUtils.ParseFilters(_toolbar, chartSeries.Filters, Instances.Application.Utils.ParseDynamicString(dataObjectInfo.Criteria)), 0, "", 0) 'Criteria
 
         list = New SortedList
         If dataObjectInfo.SummaryType = SummaryType.Average Then countByKeyList = New Hashtable
@@ -1350,7 +1358,7 @@ Partial Public Class Chart
                 If memberX.Section.DataSet.EOF Then
                     key = ""
                 Else
-                    If memberX.DataType = DynaDataTypeEnum.DataTypeDate OrElse memberX.DataType = DynaDataTypeEnum.DataTypeDBDate Then
+                    If memberX.DataType = EvmeVio.DataTypeEnum.dtDate OrElse memberX.DataType = EvmeVio.DataTypeEnum.dtDateTime Then
                         key = RetrieveDatePartValue(dataObjectInfo, CDate(memberX.Value.CurrentValue))
                     Else
                         key = CStr(memberX.Value.FormattedValue) & ""
@@ -1465,7 +1473,7 @@ Partial Public Class Chart
         Else
             section = Nothing
 
-            If member.Section.Area = SectionArea.Header AndAlso member.Section.RelationMember Is Nothing Then
+            If member.Section.Area = SectionArea.saHeader AndAlso member.Section.RelationMember Is Nothing Then
                 section = member.Section.DataSet
             End If
 
@@ -1725,7 +1733,7 @@ Partial Public Class Chart
             ' hit, it receives an empty X and zeros.
             limitLevel = GetHigherLimitLevel(xValue, yValue, limitStart, limitEnd)
 
-            actionEvent.Raise(New LormeVio.CPropertiesClass, Nothing, ChartUtils.GetEventParameters(xValue, yValue, limitStart, limitEnd, limitLevel))
+            actionEvent.Raise(New LormeVio.CProperties, Nothing, ChartUtils.GetEventParameters(xValue, yValue, limitStart, limitEnd, limitLevel))
         End If
     End Sub
 
@@ -2022,8 +2030,8 @@ Partial Public Class Chart
     Sub SetTitle()
         Dim parsedTitle As String
 
-        parsedTitle = Instances.Application.Utils.ParseDynamicString(Instances.Application.Languages.GetLangFromXML(_title), StringFormatEnum.StringFormatNone, Nothing, False, Nothing, True)
-        If parsedTitle <> "" And CBool(Instances.Application.Settings.GetSetting(DalbeDor.ShowGenerationTime)) AndAlso Not _previewMode Then
+        parsedTitle = Instances.Application.Utils.ParseDynamicString(Instances.Application.Languages.GetLangFromXML(_title), StringFormatEnum.sfDefault, Nothing, False, Nothing, True)
+        If parsedTitle <> "" And CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardShowQueryResultTimeStamp)) AndAlso Not _previewMode Then
             ' MinValue means no refresh has finished yet, so no timestamp is added.
             If _lastQueryResultTimeStamp = DateTime.MinValue Then
                 _chart.Title = parsedTitle
@@ -2035,7 +2043,7 @@ Partial Public Class Chart
         End If
 
         If _refreshTotalTime <> 0 Then
-            If CBool(Instances.Application.Settings.GetSetting(DalbeDor.ShowQueryExecutionTime)) AndAlso Not _previewMode Then
+            If CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardShowDatabindingModeInfo)) AndAlso Not _previewMode Then
                 ' The unit is scaled to fit: 250 gives "250 ms", 1234.5 gives "1.23 s", 90000
                 ' gives "1.5 m".
                 Select Case _refreshTotalTime
@@ -2064,7 +2072,7 @@ Partial Public Class Chart
     ''' (undecided or no series).
     ''' </summary>
     Private Sub SetTitleColor()
-        If CBool(Instances.Application.Settings.GetSetting(DalbeDor.ShowQueryExecutionTime)) AndAlso Not _previewMode Then
+        If CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardShowDatabindingModeInfo)) AndAlso Not _previewMode Then
             Dim cs As ChartSeries
             Dim freeQuery As Boolean
             Dim objectBuiltin As Boolean
@@ -2180,9 +2188,9 @@ Partial Public Class Chart
                 GetSeriesMask = Utils.Mask(dataObjectInfo.MemberYDataType, dataObjectInfo.MemberYOutputFormat)
             Case DataBindingMode.FreeQueryMode
                 freeQueryInfo = CType(chartSeries.DataSource, FreeQueryInfo)
-                GetSeriesMask = Utils.Mask(DynaDataTypeEnum.DataTypeDoubleNumeric, freeQueryInfo.OutputFormat)
+                GetSeriesMask = Utils.Mask(EvmeVio.DataTypeEnum.dtNumeric, freeQueryInfo.OutputFormat)
             Case Else
-                GetSeriesMask = Utils.Mask(DynaDataTypeEnum.DataTypeDoubleNumeric, "")
+                GetSeriesMask = Utils.Mask(EvmeVio.DataTypeEnum.dtNumeric, "")
         End Select
     End Function
 
@@ -2448,7 +2456,7 @@ Partial Public Class Chart
     End Function
 
     Private Shared Function GetDrillDownMode() As DashboardDrillDownModeEnum
-        Return Instances.Application.Settings.GetSetting(DalbeDor.ChartDrillDownMode)
+        Return Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardDrillDownMode)
     End Function
 
     ''' <summary>
@@ -2459,7 +2467,7 @@ Partial Public Class Chart
     Private Sub Chartdrilldown(ByVal element As dotnetCHARTING.WinForms.Element, ByVal chartSeries As ChartSeries)
         Dim allowDataObjectDrilldown As Boolean
         Select Case GetDrillDownMode()
-            Case DashboardDrillDownModeEnum.SystemManager
+            Case DashboardDrillDownModeEnum.dddmSystemManager
                 Dim dataObjectInfo As DataObjectInfo
 
                 Select Case chartSeries.DataSourceMode
@@ -2475,7 +2483,7 @@ Partial Public Class Chart
 
         If allowDataObjectDrilldown Then
             DrilldownSystemManager(element, chartSeries)
-        ElseIf (CBool(Instances.Application.Settings.GetSetting(DalbeDor.DrillDownChartInModalHost)) Or Instances.Application.Utils.UtilsObject.KeyControlIsDown) And Not IsModalHost() Then
+        ElseIf (CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardModalDrillDown)) Or Instances.Application.Utils.UtilsObject.KeyControlIsDown) And Not IsModalHost() Then
             DrilldownModal(element, chartSeries)
         Else
             DrilldownModeless(element, chartSeries)
@@ -2671,7 +2679,7 @@ Partial Public Class Chart
             member = Instances.Application.BusinessObjectsUtils.GetMember(section, dataSource.MemberX)
             ' Virtual members and members reached through a sub-section cannot be opened in the
             ' system manager.
-            If Not member Is Nothing AndAlso (member.MemberType = MemberTypeEnum.MemberVirtual Or Not member.Section.RelationMember Is Nothing) Then
+            If Not member Is Nothing AndAlso (member.MemberType = MemberTypeEnum.mtVirtualField Or Not member.Section.RelationMember Is Nothing) Then
                 Return False
             End If
         End If
@@ -2891,7 +2899,7 @@ Partial Public Class Chart
             result = Application.FilterUtils.HandleCommandControlValueChanged(_toolbar, e, b)
             If result Then
                 refresh = b
-                If refresh AndAlso CBool(Instances.Application.Settings.GetSetting(DalbeDor.DrillDownFilterEnabled)) Then
+                If refresh AndAlso CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardAutoRefreshOnFilterComboChanged)) Then
                     RaiseEvent DoRefreshData(Me)
                     e.Command.Control.Focus()
                 End If
@@ -2984,7 +2992,7 @@ Partial Public Class Chart
             If TypeOf hitTestInfo.Object Is Element Then
                 element = CType(hitTestInfo.Object, Element)
                 If AllowDrillDown(GetSeriesFromElement(element)) Then
-                    If _highlighted OrElse IsModalHost() OrElse CBool(Instances.Application.Settings.GetSetting(DalbeDor.ChartAllowDrilldown)) Then
+                    If _highlighted OrElse IsModalHost() OrElse CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardAllowDrillDownOnUnselectedChart)) Then
                         newCursor = Cursors.Hand
                     End If
                 Else

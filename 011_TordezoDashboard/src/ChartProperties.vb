@@ -103,7 +103,7 @@ Public Class ChartProperties
         Me.DataBindingComboBox.Sorted = True
         AddDataSourceMode(Instances.Resources.GetText(153, "Common"), DataBindingMode.DataObjectMode)
         ' Free-query mode is listed up front only in the ProEnt edition.
-        If Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ProEnt Then
+        If Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro Then
             AddDataSourceMode(Instances.Resources.GetText(154, "Common"), DataBindingMode.FreeQueryMode)
         End If
     End Sub
@@ -495,7 +495,7 @@ Public Class ChartProperties
                 ' The edition is checked again because the combo box may hold free-query mode
                 ' added for an existing series. Other editions get a message instead of the
                 ' builder.
-                If Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ProEnt Then
+                If Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro Then
                     Dim queryInfo As FreeQueryInfo
 
                     If _chartSeries.DataSourceMode = DataBindingMode.FreeQueryMode Then
@@ -759,7 +759,7 @@ Public Class ChartProperties
         End If
 
         '--- Shared ---
-        If CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.ShowIndicatorTag)) Then
+        If CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowChartTag)) Then
             TagLabel.Parent = _tabControl.TabPages(TAB_ADVANDED)
             TagTextBox.Parent = _tabControl.TabPages(TAB_ADVANDED)
             TagLabel.Location = New Point(8, 154)
@@ -840,7 +840,7 @@ Public Class ChartProperties
     Private Shared Function IsTabMode() As Boolean
         ' The setting is read on every call, so Load and Closed use the same key only if the
         ' setting does not change while the dialog is open.
-        Return CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.IndicatorPropertiesTabMode))
+        Return CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardTabMode))
     End Function
 
 #End Region
@@ -908,7 +908,7 @@ Public Class ChartProperties
         If IsTabMode() Then
             InitTabMode()
         Else
-            If CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.ShowIndicatorTag)) Then
+            If CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowChartTag)) Then
                 PreviewPictureBox.Height = PreviewPictureBox.Height - TagTextBox.Height - 4
                 TagTextBox.Location = New Point(PreviewPictureBox.Left, PreviewPictureBox.Top + PreviewPictureBox.Height + 4)
                 TagTextBox.Width = PreviewPictureBox.Width

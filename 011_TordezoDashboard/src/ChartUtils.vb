@@ -29,9 +29,9 @@ Public NotInheritable Class ChartUtils
   ''' </summary>
   Public Shared ReadOnly Property DefaultLayoutID() As String
     Get
-      Dim defLayoutID As String = Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.UserRoot, "Dashboard\Options\" + Instances.Application.Database.DatabaseID, "DefaultLayout", "", False)
-      If defLayoutID = "" AndAlso CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.LoadLastLayoutAtStartup)) Then
-        defLayoutID = Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.UserRoot, "Dashboard\Options\" + Instances.Application.Database.DatabaseID, "LastLayout", "", False)
+      Dim defLayoutID As String = Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" + Instances.Application.Database.DatabaseID, "DefaultLayout", "", False)
+      If defLayoutID = "" AndAlso CBool(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardAutoOpenLastLayout)) Then
+        defLayoutID = Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" + Instances.Application.Database.DatabaseID, "LastLayout", "", False)
       End If
       If IsNumeric(defLayoutID) Then Return ""
       Return defLayoutID

@@ -32,7 +32,7 @@ Public Class DataGrid
 	Private _autoRefreshTickCount As Integer
 	Private _columnsCreated As Boolean
 	Private _shortTitle As Boolean
-	Private _lastQueryResultTimeStamp As DateTime
+	Private _lastQueryResultTimeStamp As System.DateTime
 	Private _drillDownValue As String
 	Private _filters As FiltersCollection
 	Private _titleLabel As System.Windows.Forms.Label
@@ -168,7 +168,7 @@ Public Class DataGrid
                l_header = l_dataObject.Sections.Header
 
                Dim l_member As EvmeVio.IMember = app.BusinessObjectUtils.GetMember(l_header, l_dataObjectInfo.MemberX)
-               l_criteria = app.Utils.ParseDynamicString(l_dataObjectInfo.Criteria, RalleRix.StringFormatEnum.Interpreted, Nothing, False, Nothing, False)
+               l_criteria = app.Utils.ParseDynamicString(l_dataObjectInfo.Criteria, RalleRix.StringFormatEnum.sfSQL, Nothing, False, Nothing, False)
                Dim l_customFilter As Boolean = False
 
                'Apply toolbar filters
@@ -232,7 +232,7 @@ Public Class DataGrid
                        l_customFilter = True
                    End If
                End If
-               l_dataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omQuery, l_criteria, 0, "", EvmeVio.OpenOptionsEnum.ooLocalObject, Reflection.Missing.Value, False)
+               l_dataObject.Sections.Header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omReadOnly, l_criteria, 0, "", EvmeVio.OpenOptionsEnum.ooDefault, Reflection.Missing.Value, False)
 
                Dim table As System.Data.DataTable = GetDataTable(app, l_dataObjectInfo, l_header, l_customFilter, l_member)
                ' The table may be built on a worker thread. Binding is marshalled to the UI
@@ -457,7 +457,7 @@ Public Class DataGrid
 			' Tag lets code holding only the control find this indicator.
 			.Tag = Me
 			.ThemedAreas = Janus.Windows.GridEX.ThemedArea.AllAreas
-			.VisualStyle = VisualStyle.Office2003
+			.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2003
 			.AllowAddNew = InheritableBoolean.False
 			.AllowDelete = InheritableBoolean.False
 			.AllowEdit = InheritableBoolean.False
@@ -548,7 +548,7 @@ Public Class DataGrid
 			_dataGrid.Controls.Add(_titleLabel)
 		End If
 
-		l_title = Foundation.Instances.Application.Utils.ParseDynamicString(Foundation.Instances.Application.Languages.GetLangFromXML(_title, Nothing), RalleRix.StringFormatEnum.Formatted, Nothing, False, Nothing, True)
+		l_title = Foundation.Instances.Application.Utils.ParseDynamicString(Foundation.Instances.Application.Languages.GetLangFromXML(_title, Nothing), RalleRix.StringFormatEnum.sfDefault, Nothing, False, Nothing, True)
 		If l_title = "" Then
 			_titleLabel.Visible = False
 		Else
@@ -556,7 +556,7 @@ Public Class DataGrid
 				' _lastQueryResultTimeStamp equals Nothing (DateTime.MinValue) until the first
 				' bind. So the timestamp and the record count, as in "Open orders (42)",
 				' appear only after data has loaded.
-				If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.daAddTimestampToDashboardTitles)) AndAlso _lastQueryResultTimeStamp <> Nothing Then
+				If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowQueryResultTimeStamp)) AndAlso _lastQueryResultTimeStamp <> Nothing Then
 					l_title = l_title + " (" & CStr(_lastQueryResultTimeStamp) & ")"
 				End If
 				If _lastQueryResultTimeStamp <> Nothing Then
@@ -649,7 +649,7 @@ Public Class DataGrid
                    Dim l_header As EvmeVio.ISection = l_dataObject.Sections.Header
                    Dim l_member As EvmeVio.IMember = Foundation.Instances.Application.BusinessObjectsUtils.GetMember(l_header, l_dataObjectInfo.MemberX)
 
-                   l_criteria = Foundation.Instances.Application.Utils.ParseDynamicString(l_dataObjectInfo.Criteria, RalleRix.StringFormatEnum.Interpreted)
+                   l_criteria = Foundation.Instances.Application.Utils.ParseDynamicString(l_dataObjectInfo.Criteria, RalleRix.StringFormatEnum.sfSQL)
 
                    Dim l_customFilter As Boolean = False
                    'Apply toolbar filters
@@ -703,7 +703,7 @@ Public Class DataGrid
 
                Dim l_cursor As Windows.Forms.Cursor = Windows.Forms.Cursor.Current
                Cursor.Current = Cursors.WaitCursor
-               Foundation.Instances.Application.Utils.UtilsObject.ShowObjectInSystemManager(l_formID, EvmeVio.FormOpenModeEnum.omQuery, l_criteria, Nothing, False)
+               Foundation.Instances.Application.Utils.UtilsObject.ShowObjectInSystemManager(l_formID, EvmeVio.FormOpenModeEnum.fomForceCriterias, l_criteria, Nothing, False)
                Cursor.Current = l_cursor
 
                Application.Instance.ProcessingSystemManagerDrilldown = False
@@ -875,7 +875,7 @@ Public Class DataGrid
 		End If
 
 		If l_isNulll Then
-			If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.daUnknownDisplaysFalse)) Then
+			If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasShowFalseInsteadOfNullInQuickList)) Then
 				Return Foundation.Instances.Application.Utils.UtilsObject.Boolean2Textual(False)
 			Else
 				Return ""
@@ -943,15 +943,15 @@ Public Class DataGrid
 
 							Select Case l_master.SummaryType
 								Case SummaryType.Average
-									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.agvFunctionAverage
+									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.daeAvg
 								Case SummaryType.Count
-									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.agvFunctionCount
+									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.daeCount
 								Case SummaryType.Maximum
-									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.agvFunctionMaximum
+									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.daeMax
 								Case SummaryType.Minimum
-									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.agvFunctionMinimum
+									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.daeMin
 								Case SummaryType.Sum
-									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.agvFunctionSum
+									l_columnInfo.AggregateFunction = DynaGridLib.DynaAggregateEnum.daeSum
 							End Select
 						End If
 					End If
@@ -989,8 +989,8 @@ Public Class DataGrid
 	''' </summary>
 	Private Sub CreateTableColumns(ByVal section As EvmeVio.ISection, ByVal table As System.Data.DataTable, ByVal app As RalleRix.CApplication)
 		If _columnsInfo Is Nothing Then
-			_columnsInfo = New DynaGridLib.CColumnsInfoClass
-			_columnsInfo.Mode = DynaGridLib.ColumnsInfoMode.cimSerialized
+			_columnsInfo = New DynaGridLib.CColumnsInfo
+			_columnsInfo.Mode = DynaGridLib.ColumnsInfoMode.cimDashboard
 			If Not _columnsInfo.Load(section, _id, True) Then
 				_columnsInfo.Reset(section)
 
@@ -1038,17 +1038,17 @@ Public Class DataGrid
 	Private Shared Function GetAggregateFunctionValue(ByVal aggregateFunction As DynaGridLib.DynaAggregateEnum) As Janus.Windows.GridEX.AggregateFunction
 		' CR-440 Max/Min function
 		Select Case aggregateFunction
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionAverage
+			Case DynaGridLib.DynaAggregateEnum.daeAvg
 				Return Janus.Windows.GridEX.AggregateFunction.Average
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionCount
+			Case DynaGridLib.DynaAggregateEnum.daeCount
 				Return Janus.Windows.GridEX.AggregateFunction.Count
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionMaximum
+			Case DynaGridLib.DynaAggregateEnum.daeMax
 				Return Janus.Windows.GridEX.AggregateFunction.Max
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionMinimum
+			Case DynaGridLib.DynaAggregateEnum.daeMin
 				Return Janus.Windows.GridEX.AggregateFunction.Min
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionStddev
+			Case DynaGridLib.DynaAggregateEnum.daeStdDev
 				Return Janus.Windows.GridEX.AggregateFunction.StdDev
-			Case DynaGridLib.DynaAggregateEnum.agvFunctionSum
+			Case DynaGridLib.DynaAggregateEnum.daeSum
 				Return Janus.Windows.GridEX.AggregateFunction.Sum
 			Case DynaGridLib.DynaAggregateEnum.agvFunctionVariance
 				Return Janus.Windows.GridEX.AggregateFunction.Var
@@ -1087,9 +1087,9 @@ Public Class DataGrid
 				End If
 
 				Select Case l_columnInfo.SortOrder
-					Case DynaGridLib.DynaSortDirectionEnum.SortDirectionAscending
+					Case DynaGridLib.DynaSortDirectionEnum.dsdeAscending
 						l_sortKey.SortOrder = Janus.Windows.GridEX.SortOrder.Ascending
-					Case DynaGridLib.DynaSortDirectionEnum.SortDirectionDescending
+					Case DynaGridLib.DynaSortDirectionEnum.dsdeDescending
 						l_sortKey.SortOrder = Janus.Windows.GridEX.SortOrder.Descending
 				End Select
 				l_sortKey.Column = l_table.Columns.Item(l_columnInfo.Name)
@@ -1110,9 +1110,9 @@ Public Class DataGrid
 				' Groups reuse the SortOrder field. SaveGridSettings writes a grouped column's
 				' group order over its sort order.
 				Select Case l_columnInfo.SortOrder
-					Case DynaGridLib.DynaSortDirectionEnum.SortDirectionAscending
+					Case DynaGridLib.DynaSortDirectionEnum.dsdeAscending
 						l_group.SortOrder = Janus.Windows.GridEX.SortOrder.Ascending
-					Case DynaGridLib.DynaSortDirectionEnum.SortDirectionDescending
+					Case DynaGridLib.DynaSortDirectionEnum.dsdeDescending
 						l_group.SortOrder = Janus.Windows.GridEX.SortOrder.Descending
 				End Select
 				l_group.Column = l_table.Columns.Item(l_columnInfo.Name)
@@ -1140,7 +1140,7 @@ Public Class DataGrid
 			Next
 
 			For Each l_column As Janus.Windows.GridEX.GridEXColumn In _dataGrid.RootTable.Columns
-				Dim l_columnInfo As DynaGridLib.CColumnInfo = _columnsInfo.ItemByName(l_column.Key)
+				Dim l_columnInfo As DynaGridLib.CColumnInfo = _columnsInfo.get_ItemByName(l_column.Key)
 
 				With l_columnInfo
 					.Visible = l_column.Visible
@@ -1150,9 +1150,9 @@ Public Class DataGrid
 					If Not l_column.SortKey Is Nothing Then
 						Select Case l_column.SortKey.SortOrder
 							Case SortOrder.Ascending
-								.SortOrder = DynaGridLib.DynaSortDirectionEnum.SortDirectionAscending
+								.SortOrder = DynaGridLib.DynaSortDirectionEnum.dsdeAscending
 							Case SortOrder.Descending
-								.SortOrder = DynaGridLib.DynaSortDirectionEnum.SortDirectionDescending
+								.SortOrder = DynaGridLib.DynaSortDirectionEnum.dsdeDescending
 						End Select
 						' The Index is stored plus one, so the first sort key becomes 1 and 0
 						' can mean unsorted.
@@ -1163,9 +1163,9 @@ Public Class DataGrid
 						.GroupPosition = l_column.Group.Index + 1
 						Select Case l_column.Group.SortOrder
 							Case SortOrder.Ascending
-								.SortOrder = DynaGridLib.DynaSortDirectionEnum.SortDirectionAscending
+								.SortOrder = DynaGridLib.DynaSortDirectionEnum.dsdeAscending
 							Case SortOrder.Descending
-								.SortOrder = DynaGridLib.DynaSortDirectionEnum.SortDirectionDescending
+								.SortOrder = DynaGridLib.DynaSortDirectionEnum.dsdeDescending
 						End Select
 					End If
 				End With

@@ -17,7 +17,7 @@ Public Class DataObjectInfo
     Private _useFreeQuery As DynaTriStateBoolean
 
     Private _dataObjectInfoLoaded As Boolean
-    Private _memberYDataType As EvmeVio.DataTypeEnum = EvmeVio.DataTypeEnum.TypeNumeric
+    Private _memberYDataType As EvmeVio.DataTypeEnum = EvmeVio.DataTypeEnum.dtNumeric
     Private _memberYOutputFormat As String = ""
     Private _dataObject As RalleRix.CDataObject
 
@@ -241,7 +241,7 @@ Public Class DataObjectInfo
 
     Private Sub ResetDataObjectInfo()
         _dataObjectInfoLoaded = False
-        _memberYDataType = EvmeVio.DataTypeEnum.TypeNumeric
+        _memberYDataType = EvmeVio.DataTypeEnum.dtNumeric
         _memberYOutputFormat = ""
         _dataObject = Nothing
     End Sub

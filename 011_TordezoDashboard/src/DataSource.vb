@@ -196,7 +196,7 @@ Public Class DataSource
                     DateSplitComboBox.Enabled = False
                 Else
                     Select Case member.DataType
-                        Case DataTypeEnum.DynaDate
+                        Case DataTypeEnum.dtDate
                             ' Enable before filling. Selecting an item fires
                             ' DateSplitComboBox_SelectedIndexChanged, which sees the selection
                             ' only while this combo is enabled.
@@ -205,7 +205,7 @@ Public Class DataSource
                             ' current choice. Choosing X again resets the date split to that
                             ' value.
                             FillDateSplitFunctions(False)
-                        Case DataTypeEnum.DynaDateTime
+                        Case DataTypeEnum.dtDateTime
                             DateSplitComboBox.Enabled = True
                             FillDateSplitFunctions(True)
                         Case Else
@@ -229,7 +229,7 @@ Public Class DataSource
     ''' Returns Nothing, which VB compares equal to "", when there is no data object or no such
     ''' member. sectionArea is then left unchanged.
     ''' </summary>
-    Private Function GetMemberSectionName(ByVal memberName As String, Optional ByRef sectionArea As SectionArea = SectionArea.Header) As String
+    Private Function GetMemberSectionName(ByVal memberName As String, Optional ByRef sectionArea As SectionArea = SectionArea.saHeader) As String
         Dim member As IMember
         Dim dataObject As CDataObject
 
@@ -255,7 +255,7 @@ Public Class DataSource
         ' Also covers an empty member name, so callers clear an already empty box.
         If sectionName = "" Then
             Return False
-        ElseIf sectionArea = SectionArea.Header Then
+        ElseIf sectionArea = SectionArea.saHeader Then
             Return True
         ElseIf sectionName = DetailCombo.Text Then
             Return True
@@ -265,7 +265,7 @@ Public Class DataSource
     End Function
 
     Private Function ShowDataBinding(ByVal control As TextBox, Optional ByVal supportedDataTypes As DataTypeEnum = Nothing) As Boolean
-        Dim dialog As New CUtils
+        Dim dialog As New BrimeNia.CUtils
         Dim dataObject As CDataObject
         Dim selectedMember As String
         Dim selectedDetail As ISection
@@ -438,13 +438,13 @@ Public Class DataSource
     End Sub
 
     Private Sub YFieldLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles YFieldLink.LinkClicked
-        If ShowDataBinding(YFieldTextBox, DataTypeEnum.DynaSecurityLevel Or DataTypeEnum.DynaNumber) Then
+        If ShowDataBinding(YFieldTextBox, DataTypeEnum.dtInteger Or DataTypeEnum.dtNumeric) Then
             SetOKButtonEnableState()
         End If
     End Sub
 
     Private Sub XFieldLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles XFieldLink.LinkClicked
-        If ShowDataBinding(XFieldTextBox, DataTypeEnum.DynaGroup Or DataTypeEnum.DynaTitle Or DataTypeEnum.DynaString Or DataTypeEnum.DynaDate Or DataTypeEnum.DynaDateTime) Then
+        If ShowDataBinding(XFieldTextBox, DataTypeEnum.dtVarchar Or DataTypeEnum.dtVarchar Or DataTypeEnum.dtVarchar Or DataTypeEnum.dtDate Or DataTypeEnum.dtDateTime) Then
             SetDateSplitFunctionsEnabled()
             SetOKButtonEnableState()
         End If
@@ -507,7 +507,7 @@ Public Class DataSource
         For Each module_ In Tordezo.Foundation.Instances.Application.Modules
             ' Only form modules bound to this data object are offered; keys match
             ' case-insensitively.
-            If String.Compare(module_.DataObjectKey, dataObject.ID, True, System.Globalization.CultureInfo.InvariantCulture) = 0 AndAlso module_.ObjectType = DynaObjectType.DynaForm Then
+            If String.Compare(module_.DataObjectKey, dataObject.ID, True, System.Globalization.CultureInfo.InvariantCulture) = 0 AndAlso module_.ObjectType = DynaObjectType.dotForm Then
                 itemIndex = FormIDComboBox.Items.Add(New ToStringWrapper(module_.ID, module_.Name))
                 If _loading AndAlso String.Compare(module_.ID, _formID, True, System.Globalization.CultureInfo.InvariantCulture) = 0 Then
                     FormIDComboBox.SelectedIndex = itemIndex

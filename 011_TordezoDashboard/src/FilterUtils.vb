@@ -62,8 +62,8 @@ Public Class FilterUtils
             ' Control commands for last filter were created in first filter
             If currentFilter.Option <> FilterOption.LastFilter Then
                If currentFilter.Member Is Nothing Then
-                  MessageBox.Show(String.Format(Resources.GetText(193, "Common"), currentFilter.MemberName),
-                    Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                  MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(193, "Common"), currentFilter.MemberName),
+                    Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                   Return False
                End If
 
@@ -100,7 +100,7 @@ Public Class FilterUtils
                         ' here, so no data is filled for them.
                         Case FilterOption.BetweenDate, FilterOption.BetweenDateTime
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
-                           AddLabelCommand(toolbar, currentFilter, Resources.GetText(192, "Common")) ' To
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(192, "Common")) ' To
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
 
                         ' DateFilter layout is the combo at position 1, then From at position 2
@@ -111,9 +111,9 @@ Public Class FilterUtils
                            ' Overrides the width of 70 set in AddFilterCommand so the preset names
                            ' fit.
                            command1.ControlWidth = 200
-                           AddLabelCommand(toolbar, currentFilter, Resources.GetText(191, "Common")) ' From
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(191, "Common")) ' From
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
-                           AddLabelCommand(toolbar, currentFilter, Resources.GetText(192, "Common")) ' To
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(192, "Common")) ' To
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
 
                         Case Else
@@ -193,8 +193,8 @@ Public Class FilterUtils
       command = New Janus.Windows.UI.CommandBars.UICommand(toolbar.Commands.Count)
       command.Tag = currentFilter
       command.Enabled = Janus.Windows.UI.InheritableBoolean.[False]
-      command.Text = Resources.GetText(194, "Common") ' (Invalid filtering definition)
-      command.ToolTipText = Resources.GetText(195, "Common") ' (Invalid filtering definition)
+      command.Text = Foundation.Instances.Resources.GetText(194, "Common") ' (Invalid filtering definition)
+      command.ToolTipText = Foundation.Instances.Resources.GetText(195, "Common") ' (Invalid filtering definition)
       toolbar.Commands.Add(command)
    End Sub
 
@@ -268,9 +268,9 @@ Public Class FilterUtils
       combo.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
       combo.Sorted = False
 
-      dataSource = Application.BusinessObjectsUtils.GetDataSource(member.DataSource, Nothing, True, Nothing, 0, Nothing, Nothing)
-      combo.Items.Add(Resources.GetText(196, "Common"), OptionAll) ' (All)
-      combo.Items.Add(Resources.GetText(190, "Common"), OptionNone) ' (None)
+      dataSource = Foundation.Instances.Application.BusinessObjectsUtils.GetDataSource(member.DataSource, Nothing, True, Nothing, 0, Nothing, Nothing)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(190, "Common"), OptionNone) ' (None)
       dataSource.Sort()
       For Each dataSourceItem In dataSource
          combo.Items.Add(dataSourceItem.Value, dataSourceItem.ID)
@@ -281,13 +281,13 @@ Public Class FilterUtils
       combo.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
       combo.Sorted = False
 
-      combo.Items.Add(Resources.GetText(196, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
       ' The (Null) entry is offered only for non-required members on SQL Server.
-      If Not member.Required AndAlso Application.Database.DBMS = SysaFen.DBMSEnum.SQLServer Then
-         combo.Items.Add(Resources.GetText(197, "Common"), OptionNone) ' (Null)
+      If Not member.Required AndAlso Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deSQLServer Then
+         combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), OptionNone) ' (Null)
       End If
-      combo.Items.Add(Resources.GetText(198, "Common"), 1) ' (True)
-      combo.Items.Add(Resources.GetText(199, "Common"), 2) ' (False)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(198, "Common"), 1) ' (True)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(199, "Common"), 2) ' (False)
    End Sub
 
    ''' <summary>
@@ -302,40 +302,40 @@ Public Class FilterUtils
 
       ' ParseFilter recognises the All and None entries only through the text "-1" and "0". These
       ' option values must convert to the same strings as OptionAll and OptionNone.
-      combo.Items.Add(Resources.GetText(196, "Common"), DateFilterOption.All) ' (All)
-      If Not member.Required AndAlso Application.Database.DBMS = SysaFen.DBMSEnum.SQLServer Then
-         combo.Items.Add(Resources.GetText(197, "Common"), DateFilterOption.None) ' (Null)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), DateFilterOption.All) ' (All)
+      If Not member.Required AndAlso Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deSQLServer Then
+         combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), DateFilterOption.None) ' (Null)
       End If
-      combo.Items.Add(Resources.GetText(200, "Common"), DateFilterOption.Today)
-      combo.Items.Add(Resources.GetText(201, "Common"), DateFilterOption.TodayLastYear)
-      combo.Items.Add(Resources.GetText(202, "Common"), DateFilterOption.Yesterday)
-      combo.Items.Add(Resources.GetText(203, "Common"), DateFilterOption.YesterdayLastYear)
-      combo.Items.Add(Resources.GetText(204, "Common"), DateFilterOption.ThisWeek)
-      combo.Items.Add(Resources.GetText(205, "Common"), DateFilterOption.ThisWeekToDate)
-      combo.Items.Add(Resources.GetText(206, "Common"), DateFilterOption.ThisWeekLastYear)
-      combo.Items.Add(Resources.GetText(207, "Common"), DateFilterOption.ThisWeekToDateLastYear)
-      combo.Items.Add(Resources.GetText(208, "Common"), DateFilterOption.Last7Days)
-      combo.Items.Add(Resources.GetText(209, "Common"), DateFilterOption.Last7DaysLastYear)
-      combo.Items.Add(Resources.GetText(210, "Common"), DateFilterOption.ThisMonth)
-      combo.Items.Add(Resources.GetText(211, "Common"), DateFilterOption.ThisMonthToDate)
-      combo.Items.Add(Resources.GetText(212, "Common"), DateFilterOption.ThisMonthLastYear)
-      combo.Items.Add(Resources.GetText(213, "Common"), DateFilterOption.ThisMonthToDateLastYear)
-      combo.Items.Add(Resources.GetText(214, "Common"), DateFilterOption.Last30Days)
-      combo.Items.Add(Resources.GetText(215, "Common"), DateFilterOption.Last30DaysLastYear)
-      combo.Items.Add(Resources.GetText(216, "Common"), DateFilterOption.LastMonth)
-      combo.Items.Add(Resources.GetText(217, "Common"), DateFilterOption.LastMonthLastYear)
-      combo.Items.Add(Resources.GetText(218, "Common"), DateFilterOption.ThisYear)
-      combo.Items.Add(Resources.GetText(219, "Common"), DateFilterOption.ThisYearToDate)
-      combo.Items.Add(Resources.GetText(220, "Common"), DateFilterOption.LastYear)
-      combo.Items.Add(Resources.GetText(221, "Common"), DateFilterOption.LastYearToDate)
-      combo.Items.Add(Resources.GetText(222, "Common"), DateFilterOption.ThisQuarter)
-      combo.Items.Add(Resources.GetText(223, "Common"), DateFilterOption.ThisQuarterToDate)
-      combo.Items.Add(Resources.GetText(224, "Common"), DateFilterOption.ThisQuarterLastYear)
-      combo.Items.Add(Resources.GetText(225, "Common"), DateFilterOption.ThisQuarterToDateLastYear)
-      combo.Items.Add(Resources.GetText(226, "Common"), DateFilterOption.NextWeek)
-      combo.Items.Add(Resources.GetText(227, "Common"), DateFilterOption.NextMonth)
-      combo.Items.Add(Resources.GetText(228, "Common"), DateFilterOption.NextQuarter)
-      combo.Items.Add(Resources.GetText(229, "Common"), DateFilterOption.Custom)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(200, "Common"), DateFilterOption.Today)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(201, "Common"), DateFilterOption.TodayLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(202, "Common"), DateFilterOption.Yesterday)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(203, "Common"), DateFilterOption.YesterdayLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(204, "Common"), DateFilterOption.ThisWeek)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(205, "Common"), DateFilterOption.ThisWeekToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(206, "Common"), DateFilterOption.ThisWeekLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(207, "Common"), DateFilterOption.ThisWeekToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(208, "Common"), DateFilterOption.Last7Days)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(209, "Common"), DateFilterOption.Last7DaysLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(210, "Common"), DateFilterOption.ThisMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(211, "Common"), DateFilterOption.ThisMonthToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(212, "Common"), DateFilterOption.ThisMonthLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(213, "Common"), DateFilterOption.ThisMonthToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(214, "Common"), DateFilterOption.Last30Days)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(215, "Common"), DateFilterOption.Last30DaysLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(216, "Common"), DateFilterOption.LastMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(217, "Common"), DateFilterOption.LastMonthLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(218, "Common"), DateFilterOption.ThisYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(219, "Common"), DateFilterOption.ThisYearToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(220, "Common"), DateFilterOption.LastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(221, "Common"), DateFilterOption.LastYearToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(222, "Common"), DateFilterOption.ThisQuarter)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(223, "Common"), DateFilterOption.ThisQuarterToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(224, "Common"), DateFilterOption.ThisQuarterLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(225, "Common"), DateFilterOption.ThisQuarterToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(226, "Common"), DateFilterOption.NextWeek)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(227, "Common"), DateFilterOption.NextMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(228, "Common"), DateFilterOption.NextQuarter)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(229, "Common"), DateFilterOption.Custom)
    End Sub
 
    Private Shared Sub FillDropDownListWithUniqueValues(ByVal combo As Janus.Windows.EditControls.UIComboBox, ByVal member As EvmeVio.IMember)
@@ -348,19 +348,19 @@ Public Class FilterUtils
       ' A member without a source field gets a message and an empty list, with no (All) or (Null)
       ' rows.
       If member.SourceField = "" Then
-         MessageBox.Show(String.Format(Resources.GetText(230, "Common"), member.Description),
-           Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+         MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(230, "Common"), member.Description),
+           Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
          '(Operation not allowed for member {0} because it is not related to any field)
          Return
       End If
 
-      combo.Items.Add(Resources.GetText(196, "Common"), OptionAll) ' (All)
-      combo.Items.Add(Resources.GetText(197, "Common"), OptionNone) ' (Null)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), OptionNone) ' (Null)
       'Get Query for unique values
       Try
          ' NULLs are excluded because the (Null) row already covers them, which also keeps CStr
          ' from meeting DBNull. Items are added as text only.
-         table = Application.Database.GetDataTable("SELECT DISTINCT " & member.SourceField &
+         table = Foundation.Instances.Application.Database.GetDataTable("SELECT DISTINCT " & member.SourceField &
            " FROM " & member.Section.Name & " WHERE " & member.SourceField & " IS NOT NULL ORDER BY " & member.SourceField)
 
          If Not table Is Nothing Then
@@ -369,9 +369,9 @@ Public Class FilterUtils
             Next
          End If
       Catch ex As DataException
-         MessageBox.Show(ex.Message, Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+         MessageBox.Show(ex.Message, Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
       Catch ex As Exception
-         Application.ThrowException(ex)
+         Foundation.Instances.Application.ThrowException(ex)
       End Try
    End Sub
 
@@ -491,26 +491,26 @@ Public Class FilterUtils
                               ' March and To 31 March give ">= 1 March AND < 1 April".
                               Case Else
                                  command1 = GetValueCommandFromFilter(toolbar, currentFilter, 2)
-                                 If Application.Utils.UtilsObject.ValidateValue(command1.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command1.ControlValue) <> "" Then
+                                 If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command1.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command1.ControlValue) <> "" Then
                                     command2 = GetValueCommandFromFilter(toolbar, currentFilter, 3)
                                     Try
-                                       If Application.Utils.UtilsObject.ValidateValue(command2.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command2.ControlValue) <> "" Then
+                                       If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command2.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command2.ControlValue) <> "" Then
                                           pattern2 = "(" & _
                                              sourceField & ">=" & _
-                                             Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue), False) & _
+                                             Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue), False) & _
                                              " AND " & sourceField & "<" & _
-                                             Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command2.ControlValue).AddDays(1), False) & _
+                                             Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command2.ControlValue).AddDays(1), False) & _
                                              ")"
                                        Else
-                                          MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                           pattern2 = GetAllValueCriteria(sourceField)
                                        End If
                                     Catch
-                                       MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                       MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                        pattern2 = GetAllValueCriteria(sourceField)
                                     End Try
                                  Else
-                                    MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     pattern2 = GetAllValueCriteria(sourceField)
                                  End If
                            End Select
@@ -519,7 +519,7 @@ Public Class FilterUtils
                            If value1 = "" Then
                               pattern2 = GetAllValueCriteria(sourceField)
                            Else
-                              If Application.Utils.UtilsObject.ValidateValue(command.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) Then
+                              If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) Then
                                  Select Case currentFilter.Option
                                     Case FilterOption.MatchDate
                                        pattern2 = GetDatePartCriteria(DateSplitFunction.YearMonthDay, sourceField, value1)
@@ -527,23 +527,23 @@ Public Class FilterUtils
                                        pattern2 = GetDatePartCriteria(DateSplitFunction.None, sourceField, value1)
                                     Case FilterOption.BetweenDate, FilterOption.BetweenDateTime
                                        command1 = GetValueCommandFromFilter(toolbar, currentFilter, 2)
-                                       If Application.Utils.UtilsObject.ValidateValue(command1.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command1.ControlValue) <> "" Then
+                                       If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command1.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) And CStr(command1.ControlValue) <> "" Then
                                           If currentFilter.Option = FilterOption.BetweenDate Then
-                                             pattern2 = "(" & sourceField & ">=" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value1), False) & " AND " & sourceField & "<" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue).AddDays(1), False) & ")"
+                                             pattern2 = "(" & sourceField & ">=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value1), False) & " AND " & sourceField & "<" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue).AddDays(1), False) & ")"
                                           Else
                                              ' BetweenDateTime passes True to FormatSQLDate and
                                              ' uses an inclusive <= on To without adding a day.
                                              ' BetweenDate uses the half-open next-day bound
                                              ' instead.
-                                             pattern2 = "(" & sourceField & ">=" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value1), True) & " AND " & sourceField & "<=" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue), True) & ")"
+                                             pattern2 = "(" & sourceField & ">=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value1), True) & " AND " & sourceField & "<=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue), True) & ")"
                                           End If
                                        Else
-                                          MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                           pattern2 = GetAllValueCriteria(sourceField)
                                        End If
                                  End Select
                               Else
-                                 MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                  pattern2 = GetAllValueCriteria(sourceField)
                               End If
                            End If
@@ -566,14 +566,14 @@ Public Class FilterUtils
                         useValue = True
                      End If
                      If useValue Then
-                        If Application.BusinessObjectsUtils.IsNumericDataType(currentFilter.Member.DataType) Then
+                        If Foundation.Instances.Application.BusinessObjectsUtils.IsNumericDataType(currentFilter.Member.DataType) Then
                            If value1 = "" Then
                               pattern2 = GetAllValueCriteria(sourceField)
                            Else
-                              If Application.Utils.UtilsObject.ValidateValue(command.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) Then
+                              If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) Then
                                  pattern2 = sourceField & "=" & value1
                               Else
-                                 MessageBox.Show(String.Format(Resources.GetText(231, "Common"), currentFilter.Member.Description), Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                  pattern2 = GetAllValueCriteria(sourceField)
                               End If
                            End If
@@ -628,7 +628,7 @@ Public Class FilterUtils
       filters.Clear()
       If criteria <> "" Then
          'Replace Special variables
-         criteria = Application.Utils.ParseDynamicString(criteria, RalleRix.StringFormatEnum.SQLStatement)
+         criteria = Foundation.Instances.Application.Utils.ParseDynamicString(criteria, RalleRix.StringFormatEnum.sfSQL)
          filters.Load(criteria, sourceObject.Sections.Header)
       End If
    End Function
@@ -872,14 +872,14 @@ Public Class FilterUtils
                command1 = commandArgs.Command.Tag
 
                currentFilter = command1.Tag
-               Application.BusinessObjectsUtils.RetrieveDataSourceSetting(currentFilter.Member.DataSource, fields, Nothing, _
+               Foundation.Instances.Application.BusinessObjectsUtils.RetrieveDataSourceSetting(currentFilter.Member.DataSource, fields, Nothing, _
                   viewField, "", doField, separator, False, doID, "", True, Nothing, Nothing)
-               section = Application.BusinessObjectsUtils.GetSectionFromDataSource(currentFilter.Member.DataSource, "")
+               section = Foundation.Instances.Application.BusinessObjectsUtils.GetSectionFromDataSource(currentFilter.Member.DataSource, "")
 
                searchUtils = New DynaSearchLib.CSearchUtilsClass
                If searchUtils.ShowQuickList(fields, section, False, True, "", Nothing, _
-                  DynaSearchLib.MultiSelectMode.None, Nothing, doID, Nothing, Nothing, False) Then
-                  selectedValue = Application.BusinessObjectsUtils.GetSectionIDValue(section)
+                  DynaSearchLib.MultiSelectMode.msmNone, Nothing, doID, Nothing, Nothing, False) Then
+                  selectedValue = Foundation.Instances.Application.BusinessObjectsUtils.GetSectionIDValue(section)
                   If doField = "" Then
                      selectedDescription = CStr(section.Members(viewField).Value.FormattedValue)
                   Else
@@ -925,7 +925,7 @@ Public Class FilterUtils
    Friend Shared Function GetDatePartCriteria(ByVal splitFunction As DateSplitFunction, ByVal sourceField As String, ByVal value As Object) As String
       Select Case splitFunction
          Case DateSplitFunction.None
-            Return "(" & sourceField & "=" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value), True) & ")"
+            Return "(" & sourceField & "=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value), True) & ")"
          Case DateSplitFunction.Year
             Return "(DatePart(""yyyy"", " & sourceField & ")=" & Left(CStr(value), 4) & ")"
          Case DateSplitFunction.YearQuarter
@@ -933,7 +933,7 @@ Public Class FilterUtils
          Case DateSplitFunction.YearMonth
             Return "(DatePart(""yyyy"", " & sourceField & ")=" & Left(CStr(value), 4) & " AND DatePart(""m"", " & sourceField & ")=" & Right(CStr(value), 2) & ")"
          Case DateSplitFunction.YearMonthDay
-            Return "(" & sourceField & ">=" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value), False) & " AND " & sourceField & "<" & Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value).AddDays(1), False) & ")"
+            Return "(" & sourceField & ">=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value), False) & " AND " & sourceField & "<" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value).AddDays(1), False) & ")"
          Case DateSplitFunction.YearWeek
             Return "(DatePart(""yyyy"", " & sourceField & ")=" & Left(CStr(value), 4) & " AND DatePart(""ww"", " & sourceField & ")=" & Right(CStr(value), 2) & ")"
          Case DateSplitFunction.Quarter
@@ -948,13 +948,13 @@ Public Class FilterUtils
             Return "(DatePart(""d"", " & sourceField & ")=" & CStr(value) & ")"
          Case DateSplitFunction.Hour
             ' Access uses the "h" and "n" part codes; other databases get "hh" and "mi".
-            If Application.Database.DBMS = SysaFen.DBMSEnum.Access Then
+            If Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deAccess Then
                Return "(DatePart(""h"", " & sourceField & ")=" & CStr(value) & ")"
             Else
                Return "(DatePart(""hh"", " & sourceField & ")=" & CStr(value) & ")"
             End If
          Case DateSplitFunction.Time
-            If Application.Database.DBMS = SysaFen.DBMSEnum.Access Then
+            If Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deAccess Then
                Return "(DatePart(""h"", " & sourceField & ")=" & Left(CStr(value), 2) & " AND DatePart(""n"", " & sourceField & ")=" & Right(CStr(value), 2) & ")"
             Else
                Return "(DatePart(""hh"", " & sourceField & ")=" & Left(CStr(value), 2) & " AND DatePart(""mi"", " & sourceField & ")=" & Right(CStr(value), 2) & ")"

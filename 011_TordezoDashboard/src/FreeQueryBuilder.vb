@@ -181,7 +181,7 @@ Public Class FreeQueryBuilder
         If Not dataObject Is Nothing Then
             For Each module_ As RalleRix.IModule In Tordezo.Foundation.Instances.Application.Modules
                 If String.Compare(module_.DataObjectKey, dataObject.ID, True, CultureInfo.InvariantCulture) = 0 AndAlso _
-                    module_.ObjectType = EvmeVio.DynaObjectType.OT_MODULE_FORM Then
+                    module_.ObjectType = EvmeVio.DynaObjectType.dotForm Then
                     nIndex = Me.FormIDComboBox.Items.Add(New ToStringWrapper(module_.ID, module_.Name))
                     If String.Compare(module_.ID, _formID, True, CultureInfo.InvariantCulture) = 0 Then _
                                     Me.FormIDComboBox.SelectedIndex = nIndex

@@ -115,7 +115,7 @@ Public Class LayoutManager
         ' The icon marks the layout named as default in the per-database setting under
         ' HKEY_CURRENT_USER. Index 0 is the default, 2 has no owner, 1 is personal. Commands use
         ' indices 3 to 7 of the same image list.
-        If layout.ID = Instances.Application.Registry.GetSetting(SolmelioRegistry.RegistryRootEnum.HKEY_CURRENT_USER, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "DefaultLayout", "", False) Then
+        If layout.ID = Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "DefaultLayout", "", False) Then
             item.ImageIndex = 0
         ElseIf layout.Owner = "" Then
             item.ImageIndex = 2
@@ -146,7 +146,7 @@ Public Class LayoutManager
 
         layout = Nothing
         ' When set, system layouts can also be exported and deleted.
-        elevate = CType(Instances.Application.Settings.GetSetting(DalbeDor.ElevateSystemLayouts), Boolean)
+        elevate = CType(Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardAllowSystemLayoutsEdition), Boolean)
 
         ' With nothing selected, isSystem and isReadOnly stay False, and the layout Is Nothing
         ' check disables everything.

@@ -43,22 +43,22 @@ Public Class LayoutProperties
 	End Function
 
 	Private Sub LayoutProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		Application.Utils.InitializeForm(Me, "Common")
+		Foundation.Instances.Application.Utils.InitializeForm(Me, "Common")
 
 		If _duplicate Then
-			NameTextBox.Text = _layout.Title & " " & Resources.GetText(242, "Common")
+			NameTextBox.Text = _layout.Title & " " & Foundation.Instances.Resources.GetText(242, "Common")
 		Else
 			NameTextBox.Text = _layout.Name
 		End If
 
-		If Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.dashboardStandard Then
+		If Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddeStandard Then
 			' Standard Edition, disable personal layouts
 			PersonalLayoutCheckBox.Enabled = False
 			PersonalLayoutCheckBox.Checked = False
 		Else
 			' Professional Edition, check the corresponding permissions
-			If Application.Security.CheckSystemAccess(Application.Security.PERMISSION_CREATE_DASHBOARD_GROUP_LAYOUT_GUID, "") Then
-				If Application.Security.CheckSystemAccess(Application.Security.PERMISSION_CREATE_DASHBOARD_PERSONAL_LAYOUT_GUID, "") Then
+			If Foundation.Instances.Application.Security.CheckSystemAccess(Foundation.Instances.Application.Security.PERMISSION_CREATE_DASHBOARD_GROUP_LAYOUT_GUID, "") Then
+				If Foundation.Instances.Application.Security.CheckSystemAccess(Foundation.Instances.Application.Security.PERMISSION_CREATE_DASHBOARD_PERSONAL_LAYOUT_GUID, "") Then
 					' With both rights, the box starts checked only if the layout already has an
 					' owner.
 					PersonalLayoutCheckBox.Checked = (_layout.Owner <> "")
@@ -75,7 +75,7 @@ Public Class LayoutProperties
 		End If
 
 		If _layout.IsSystem And Not _duplicate Then
-			If CBool(Application.Settings.GetSetting(RalleRix.DalbeDor.AllowSystemLayoutCustomization)) = False Then
+			If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardAllowSystemLayoutsEdition)) = False Then
 				NameTextBox.Enabled = False
 				OKButton.Select()
 			End If
@@ -95,8 +95,8 @@ Public Class LayoutProperties
 
 		If PersonalLayoutCheckBox.Checked Then
 			' An existing owner is kept, and only an unowned layout takes the current user.
-			If _layout.Owner = "" Then _layout.Owner = Application.Security.CurrentUser.UserName
-			Application.Security.RemoveDashboardLayoutPermissionsByID(_layout.ID, "", True)
+			If _layout.Owner = "" Then _layout.Owner = Foundation.Instances.Application.Security.CurrentUser.UserName
+			Foundation.Instances.Application.Security.RemoveDashboardLayoutPermissionsByID(_layout.ID, "", True)
 		Else
 			_layout.Owner = ""
 			' The layout's current ID is recorded as the source of the permissions to copy.
@@ -127,6 +127,6 @@ Public Class LayoutProperties
 
 		Cursor.Current = Cursors.Default
 
-		Application.Security.ShowDashboardLayoutPermissions(Resources.GetText(243, "Common"), _layout.ID, "", Application.Security.GetPermissionItems(Application.Utils.GetPermissionViewGUID, Application.Utils.GetPermissionEditGUID))
+		Foundation.Instances.Application.Security.ShowDashboardLayoutPermissions(Foundation.Instances.Resources.GetText(243, "Common"), _layout.ID, "", Foundation.Instances.Application.Security.GetPermissionItems(Foundation.Instances.Application.Utils.GetPermissionViewGUID, Foundation.Instances.Application.Utils.GetPermissionEditGUID))
 	End Sub
 End Class

@@ -45,15 +45,15 @@ Public Class LayoutsCollection
 			' Shared layouts have a null or empty owner, and the current user's own layouts are
 			' added to them.
 			Case Else
-				whereClause = "WHERE Owner Is Null OR Owner='' OR Owner = '" & Replace(Application.Security.CurrentUser.UserName, "'", "''") & "'"
+				whereClause = "WHERE Owner Is Null OR Owner='' OR Owner = '" & Replace(Foundation.Instances.Application.Security.CurrentUser.UserName, "'", "''") & "'"
 
 		End Select
 
 		If loadData Then
-			layoutsTable = Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts " & whereClause, adapter, Nothing)
+			layoutsTable = Foundation.Instances.Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts " & whereClause, adapter, Nothing)
 		Else
 			' Only the metadata columns are read, and the same flag is passed to Layout.Load.
-			layoutsTable = Application.Database.GetDataTable("SELECT ID, IsSystem, Name, Owner, CreatedBy, CreatedDate, UpdatedBy, UpdatedDate From DynaDashboardLayouts " & whereClause, adapter, Nothing)
+			layoutsTable = Foundation.Instances.Application.Database.GetDataTable("SELECT ID, IsSystem, Name, Owner, CreatedBy, CreatedDate, UpdatedBy, UpdatedDate From DynaDashboardLayouts " & whereClause, adapter, Nothing)
 		End If
 
 		If Not layoutsTable Is Nothing Then
@@ -62,7 +62,7 @@ Public Class LayoutsCollection
 				layoutItem.Load(layoutRecord, loadData, True)
 				' Layouts the user cannot view are dropped, so the count may be lower than the row
 				' count. New items are appended to any already held.
-				If Application.Security.CheckDashboardLayoutAccessByID(layoutItem.ID, Application.Utils.GetPermissionViewGUID, "") Then
+				If Foundation.Instances.Application.Security.CheckDashboardLayoutAccessByID(layoutItem.ID, Foundation.Instances.Application.Utils.GetPermissionViewGUID, "") Then
 					InnerList.Add(layoutItem)
 				End If
 			Next

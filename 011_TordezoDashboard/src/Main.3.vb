@@ -59,7 +59,7 @@ Partial Public Class Main
         NotifyIcon.ContextMenu = TrayContextMenu
         ' The tray icon starts with the flag for LimitLevel.None until flags are computed.
         NotifyIcon.Icon = ChartUtils.GetFlag(LimitLevel.None)
-        NotifyIcon.Visible = CBool(Instances.Application.Settings.GetSetting(DalbeDor.SystemTrayIcon))
+        NotifyIcon.Visible = CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardUseSystemTray))
     End Sub
     Private Sub RestoreDashboard()
         Show()
@@ -97,9 +97,9 @@ Partial Public Class Main
     End Sub
     Private Sub SetFormTitle()
         Select Case Instances.Application.LicensingHelper.DashboardEdition
-            Case DashboardEditionEnum.DashboardVessel
+            Case DashboardEditionEnum.ddeStandard
                 Me.Text = Instances.Resources.GetText(374, "Common")
-            Case DashboardEditionEnum.DashboardServer
+            Case DashboardEditionEnum.ddePro
                 Me.Text = Instances.Resources.GetText(373, "Common")
             Case Else
                 Me.Text = Instances.Resources.GetText(375, "Common")
@@ -115,9 +115,9 @@ Partial Public Class Main
     End Sub
     Private Sub _appEvents_ParameterSaved(ByVal Parameter As RalleRix.CParamEditorParameter) Handles _appEvents.ParameterSaved
         ' Only system settings stored in the registry are handled here.
-        If Parameter.DataLocation = RalleRix.DataLocationEnum.deRegistry AndAlso Parameter.SourceType = RalleRix.ParameterSourceTypeEnum.psType_System Then
+        If Parameter.DataLocation = RalleRix.DataLocationEnum.dlFramework AndAlso Parameter.SourceType = RalleRix.ParameterSourceTypeEnum.pstSetting Then
             Select Case CType(Parameter.SourceValue, DalbeDor)
-                Case DalbeDor.ChartAutorefreshGrids, DalbeDor.AutorefreshStartDateTime
+                Case DalbeDor.dasDashboardShowDatabindingModeInfo, DalbeDor.dasDashboardShowQueryResultTimeStamp
                     If Not _layout Is Nothing Then
                         Dim panel As Panel
                         Dim indicator As IIndicator
@@ -137,7 +137,7 @@ Partial Public Class Main
                             Next
                         Next
                     End If
-                Case DalbeDor.CheckSeaMargin
+                Case DalbeDor.dasDashboardShowIndicatorFlags
                     If Not _layout Is Nothing Then
                         ' CheckSeaMargin on recomputes the limit flags, and off clears them.
                         If CBool(Parameter.Value) Then
@@ -146,11 +146,11 @@ Partial Public Class Main
                             ClearFlags()
                         End If
                     End If
-                Case DalbeDor.SystemTrayIcon
+                Case DalbeDor.dasDashboardUseSystemTray
                     NotifyIcon.Visible = CBool(Parameter.Value)
                 Case DalbeDor.SendMailTo, DalbeDor.SendMailSubject
                     RefreshTrayFlag()
-                Case DalbeDor.ChartStopRefresh
+                Case DalbeDor.dasDashboardRunRefreshInNewThread
                     SetStopMenuVisibility()
             End Select
         End If
@@ -185,8 +185,8 @@ Partial Public Class Main
         With Instances.Application.Registry
             ' AutoLogin and the stored password are reset for this database before reopening, so
             ' the login is not taken from the stored values.
-            .SaveSetting(RegistryRootEnum.CurrentUserRoot, "Security\" & databaseID, "AutoLogin", "0")
-            .SaveSetting(RegistryRootEnum.CurrentUserRoot, "Security\" & databaseID, "Password", "")
+            .SaveSetting(RegistryRootEnum.eCURRENT_USER, "Security\" & databaseID, "AutoLogin", "0")
+            .SaveSetting(RegistryRootEnum.eCURRENT_USER, "Security\" & databaseID, "Password", "")
         End With
         Instances.Application.Database.DatabaseObject.OpenDatabase("", "", Nothing, Nothing, Nothing, 30, connectionString, Nothing, -1, -1)
     End Sub
@@ -378,7 +378,7 @@ Partial Public Class Main
         SetMenuState()
         RefreshLayoutInfo()
         Me.Refresh()
-        If CBool(Instances.Application.Settings.GetSetting(DalbeDor.ChartRefreshOnOpen)) Then
+        If CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardAutoRefreshDataOnLayoutOpen)) Then
             RefreshIndicators()
         Else
             ShowFlags()
@@ -499,7 +499,7 @@ Partial Public Class Main
     ''' with unsaved structure changes is left to the prompt in CloseLayout.
     ''' </summary>
     Private Sub AutoSaveLayoutData()
-        If Not _layoutDataChanged OrElse Not CBool(Instances.Application.Settings.GetSetting(DalbeDor.AutoSaveLayoutData)) Then Exit Sub
+        If Not _layoutDataChanged OrElse Not CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardAutoSaveData)) Then Exit Sub
         If _layout Is Nothing Then Exit Sub
         If _layoutIsDirty Then Exit Sub
         If Not _allowLayoutsSave OrElse _layout.ReadOnly Then Exit Sub
@@ -507,7 +507,7 @@ Partial Public Class Main
     End Sub
     Private Function SaveLayout(Optional ByVal showSaveAsDialog As Boolean = False, Optional ByVal silent As Boolean = False, Optional ByVal setUpdatedFields As Boolean = True) As Boolean
 
-        Dim allowSaveSystemLayouts As Boolean = CBool(Instances.Application.Settings.GetSetting(DalbeDor.AllowSaveSystemLayouts))
+        Dim allowSaveSystemLayouts As Boolean = CBool(Instances.Application.Settings.GetSetting(DalbeDor.dasDashboardAllowSystemLayoutsEdition))
 
         If _layout Is Nothing Then Exit Function
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -569,11 +569,11 @@ Partial Public Class Main
         Me.StatusBar.Panels(1).Text = _layout.Title
     End Sub
     Private Shared Sub ClearLastLayoutInfo()
-        Instances.Application.Registry.DeleteSetting(RegistryRootEnum.CurrentUserRoot, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "LastLayout")
+        Instances.Application.Registry.DeleteSetting(RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "LastLayout")
     End Sub
     Private Sub SaveLastUsedLayoutID()
         With _layout
-            Instances.Application.Registry.SaveSetting(RegistryRootEnum.CurrentUserRoot, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "LastLayout", .ID)
+            Instances.Application.Registry.SaveSetting(RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "LastLayout", .ID)
         End With
     End Sub
 #End Region

@@ -232,7 +232,7 @@ Partial Public Class Main
                     appObject = New RalleRix.CAppObject
                     app = appObject.Application
                     With app
-                        .Edition = RalleRix.EditionEnum.editDtaBBasic
+                        .Edition = RalleRix.EditionEnum.eeDashboardThread
                         If .InitFramework() Then
                             If .LoadConfig(Foundation.Instances.Application.Path) Then
                                 If .LicensingHelper.LoadLicenses() Then
@@ -364,7 +364,7 @@ Partial Public Class Main
     Private Sub RefreshFlags()
         ' No layout, or the flags setting off, means nothing to update.
         If _layout Is Nothing OrElse _
-            Not CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashDisplayIndicatorFlags)) Then
+            Not CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowIndicatorFlags)) Then
             Return
         End If
         For Each panel As Panel In _layout.Panels
@@ -379,7 +379,7 @@ Partial Public Class Main
     ' Refresh flags for a given panel
     Private Sub RefreshFlags(ByVal panel As Panel)
         ' With the flags setting off, panel flags are left unchanged.
-        If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashDisplayIndicatorFlags)) Then
+        If CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowIndicatorFlags)) Then
             RefreshFlags(panel, True, True, True)
         End If
     End Sub
@@ -431,7 +431,7 @@ Partial Public Class Main
 
     ' Refresh tray flag
     Private Sub RefreshTrayFlag()
-        RefreshTrayFlag(CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashDisplayIndicatorFlags)))
+        RefreshTrayFlag(CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowIndicatorFlags)))
     End Sub
     Private Sub RefreshTrayFlag(ByVal showIndicatorFlagsSetting As Boolean)
         If Not showIndicatorFlagsSetting Then
@@ -476,7 +476,7 @@ Partial Public Class Main
 
     ' Display indicator flags for all panels
     Private Sub ShowFlags()
-        If Not CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashDisplayIndicatorFlags)) Then
+        If Not CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardShowIndicatorFlags)) Then
             Return
         End If
         If Not _layout Is Nothing Then
@@ -721,15 +721,15 @@ Partial Public Class Main
     ' Get the serial port of the orb
     Private Shared Function GetOrbComPort() As Short
         ' CShort throws an OverflowException if the stored port number is outside the Short range.
-        Dim comPort As Short = CShort(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashOrbComPort))
+        Dim comPort As Short = CShort(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardOrbComPort))
         Return comPort
     End Function
 
     ' Send color and speed to the orb
     Private Shared Sub SendOrbData(ByVal color As OrbColor, ByVal speed As OrbSpeed)
         ' Without the premium edition and the orb setting enabled, this is a silent no-op.
-        If Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.dashEditionPremium AndAlso _
-           CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dashOrbEnabled)) Then
+        If Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro AndAlso _
+           CBool(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardOrbEnabled)) Then
             ' color + 37 * speed is split into two base-94 digits, each offset by 32 into
             ' printable characters. For a value of 200: Int(200 / 94 + 32) = 34 and 200 Mod 94 +
             ' 32 = 44. Int floors before CInt, so CInt's rounding never bumps the high digit.

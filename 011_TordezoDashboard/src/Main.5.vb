@@ -19,7 +19,7 @@ Partial Public Class Main
         Me.ChartCopy.Image = Glyphs.Copy
         Me.ChartPaste.Image = Glyphs.Paste
 
-        Me.LayoutNew.Image = Glyphs.New
+        Me.LayoutNew.Image = Glyphs.[New]
         Me.LayoutClose.Image = Glyphs.Close
         Me.LayoutOpen.Image = Glyphs.Open
         Me.LayoutSave.Image = Glyphs.Save
@@ -43,9 +43,9 @@ Partial Public Class Main
 
     Private Sub SetAllowLayoutSave()
         ' Either the group-layout or the personal-layout permission is enough to allow saving.
-        If Application.Security.CheckSystemAccess(Application.Security.PERMISSION_CREATE_DASHBOARD_GROUP_LAYOUT_GUID, "") Then
+        If Foundation.Instances.Application.Security.CheckSystemAccess(Foundation.Instances.Application.Security.PERMISSION_CREATE_DASHBOARD_GROUP_LAYOUT_GUID, "") Then
             _allowLayoutsSave = True
-        ElseIf Application.Security.CheckSystemAccess(Application.Security.PERMISSION_CREATE_DASHBOARD_PERSONAL_LAYOUT_GUID, "") Then
+        ElseIf Foundation.Instances.Application.Security.CheckSystemAccess(Foundation.Instances.Application.Security.PERMISSION_CREATE_DASHBOARD_PERSONAL_LAYOUT_GUID, "") Then
             _allowLayoutsSave = True
         Else
             _allowLayoutsSave = False
@@ -54,10 +54,10 @@ Partial Public Class Main
 
     Private Sub SetMenuState()
         With Me.CommandManager.Commands
-            Dim boolValue As InheritableBoolean = BooleanToJanusBoolean(Application.Database.Connection IsNot Nothing)
+            Dim boolValue As InheritableBoolean = BooleanToJanusBoolean(Foundation.Instances.Application.Database.Connection IsNot Nothing)
             .Item("FileCloseDatabase").Enabled = boolValue
             ' Switching user is only offered when connected and more than one user exists.
-            .Item("FileChangeUser").Enabled = BooleanToJanusBoolean(boolValue = InheritableBoolean.True AndAlso Application.Security.UserCount > 1)
+            .Item("FileChangeUser").Enabled = BooleanToJanusBoolean(boolValue = InheritableBoolean.True AndAlso Foundation.Instances.Application.Security.UserCount > 1)
             .Item("LayoutNew").Enabled = boolValue
             .Item("LayoutOpen").Enabled = boolValue
             .Item("LayoutClose").Enabled = boolValue
@@ -87,7 +87,7 @@ Partial Public Class Main
         With Me.CommandManager.Commands.Item("LayoutNewPanel")
             ' With no layout open, a new panel is allowed whenever a database is connected;
             ' otherwise the layout must be writable and idle.
-            .Enabled = BooleanToJanusBoolean(If(_layout Is Nothing AndAlso Application.Database.Connection IsNot Nothing, True,
+            .Enabled = BooleanToJanusBoolean(If(_layout Is Nothing AndAlso Foundation.Instances.Application.Database.Connection IsNot Nothing, True,
                                                 If(_layout IsNot Nothing AndAlso Not _layout.ReadOnly AndAlso Not _asyncRefreshInProgress, True, False)))
         End With
         With Me.CommandManager.Commands
@@ -132,7 +132,7 @@ Partial Public Class Main
 
         ' With no layout open, a new chart is allowed whenever a database is connected; otherwise
         ' the layout must be writable. Both cases need no background refresh running.
-        Me.CommandManager.Commands.Item("ChartNew").Enabled = BooleanToJanusBoolean(If(Not _asyncRefreshInProgress AndAlso _layout Is Nothing AndAlso Application.Database.Connection IsNot Nothing, True,
+        Me.CommandManager.Commands.Item("ChartNew").Enabled = BooleanToJanusBoolean(If(Not _asyncRefreshInProgress AndAlso _layout Is Nothing AndAlso Foundation.Instances.Application.Database.Connection IsNot Nothing, True,
                                                                                       If(Not _asyncRefreshInProgress AndAlso _layout IsNot Nothing AndAlso Not _layout.ReadOnly, True, False)))
 
         ' Level Up is offered only while a chart is drilled below its top level.
@@ -167,7 +167,7 @@ Partial Public Class Main
             Case "FileOpenDatabase"
                 ' The new database is opened only if the current one was allowed to close.
                 If AskCloseDatabase() Then
-                    Application.Database.DatabaseObject.OpenDatabase("", "")
+                    Foundation.Instances.Application.Database.DatabaseObject.OpenDatabase("", "")
                 End If
             Case "FileCloseDatabase"
                 CloseDatabase()
@@ -175,7 +175,7 @@ Partial Public Class Main
                 ' The welcome selection also replaces the current database, so it asks first as
                 ' well.
                 If AskCloseDatabase() Then
-                    Application.Database.DatabaseObject.SelectDatabase(30, True)
+                    Foundation.Instances.Application.Database.DatabaseObject.SelectDatabase(30, True)
                 End If
             Case "FileChangeUser"
                 ChangeUSer()
@@ -187,7 +187,7 @@ Partial Public Class Main
                 'disable so to avoid double click
                 e.Command.CommandManager.TopRebar.Enabled = False
                 e.Command.CommandManager.TopRebar.Enabled = True
-                Application.Settings.ShowEditor(Nothing, "Dashboard", "DashboardGeneral", Nothing)
+                Foundation.Instances.Application.Settings.ShowEditor(Nothing, "Dashboard", "DashboardGeneral", Nothing)
 
                 'layout
             Case "LayoutNew"
@@ -239,7 +239,7 @@ Partial Public Class Main
                 RestoreDashboard()
 
             Case "HelpHelp"
-                Application.AppObject.Utils.ShowHelp(0)
+                Foundation.Instances.Application.AppObject.Utils.ShowHelp(0)
         End Select
     End Sub
 
@@ -266,13 +266,13 @@ Partial Public Class Main
         ' A startup document takes priority over the last database. If no database gets connected,
         ' the form closes.
         If _startupDocument Is Nothing Then
-            If Not Application.Database.DatabaseObject.OpenLastDatabase() Then
-                If Not Application.Database.DatabaseObject.SelectDatabase(30, True) Then
+            If Not Foundation.Instances.Application.Database.DatabaseObject.OpenLastDatabase() Then
+                If Not Foundation.Instances.Application.Database.DatabaseObject.SelectDatabase(30, True) Then
                     Me.Close()
                 End If
             End If
         Else
-            If Not Application.Database.DatabaseObject.AutoConnect(_startupDocument) Then
+            If Not Foundation.Instances.Application.Database.DatabaseObject.AutoConnect(_startupDocument) Then
                 Me.Close()
             End If
             ' The document is cleared so it is only used for the first connection.
@@ -291,14 +291,14 @@ Partial Public Class Main
 
         ' Reading Handle here forces the window handle to exist, so the stored value is valid
         ' before any other code uses it.
-        Application.MainFormhWnd = Me.Handle.ToInt32
+        Foundation.Instances.Application.MainFormhWnd = Me.Handle.ToInt32
 
 
         'events
-        _appEvents = Application.Events
+        _appEvents = Foundation.Instances.Application.Events
 
         'database
-        _database = Application.Database.DatabaseObject
+        _database = Foundation.Instances.Application.Database.DatabaseObject
 
         ' SetMenuState comes after InitControls and after _database is set, because it reads the
         ' connection and the active panel and indicator.
@@ -323,7 +323,7 @@ Partial Public Class Main
         MyBase.OnClosed(e)
         ' The database is closed only after the close was not cancelled, and the tray icon is
         ' hidden so it does not linger after exit.
-        Application.Database.DatabaseObject.CloseDatabase()
+        Foundation.Instances.Application.Database.DatabaseObject.CloseDatabase()
         Me.NotifyIcon.Visible = False
     End Sub
 
@@ -335,7 +335,7 @@ Partial Public Class Main
         End If
         ' The window hides only when both minimize-on-close and minimize-in-tray are on; it then
         ' leaves the taskbar and is reached through the tray icon.
-        If CType(Application.Settings.GetSetting(RalleRix.DalbeDor.MinimizeOnClose), Boolean) AndAlso CType(Application.Settings.GetSetting(RalleRix.DalbeDor.MinimizeInTray), Boolean) Then
+        If CType(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardUseSystemTray), Boolean) AndAlso CType(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasDashboardHideWhenMinimized), Boolean) Then
             If Me.WindowState = FormWindowState.Minimized Then Me.Hide()
         End If
     End Sub

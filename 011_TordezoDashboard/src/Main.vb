@@ -33,7 +33,7 @@ Partial Public Class Main
     '''<summary>Start-up chart ID</summary>
     Private _startupChartID As String = ""
     '''<summary>The layout to be displayed</summary>
-    Private _layout As RalleRix.Layout
+    Private _layout As Layout
     '''<summary>The comparison values indicator</summary>
     Private _copyIndicator As IIndicator
     '''<summary>The Progress panel</summary>

@@ -54,7 +54,7 @@ Public Class Panel
     End Property
     Public ReadOnly Property ParsedName() As String
         Get
-            Return Utils.ParseDynamicString(Languages.GetLangFromXML(_name, Nothing), 0)
+            Return Foundation.Instances.Application.Utils.ParseDynamicString(Foundation.Instances.Application.Languages.GetLangFromXML(_name, Nothing), 0)
         End Get
     End Property
 

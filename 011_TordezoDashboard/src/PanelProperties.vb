@@ -29,7 +29,7 @@ Public Class PanelProperties
     Public Function SaveInfo() As Boolean
         ' If the text still equals the translation of the tag, the tag itself is kept so the name
         ' stays translatable; any edit stores the literal text.
-        If String.Compare(Languages.GetLangFromXML(_langTag, Nothing), NameTextBox.Text) = 0 Then
+        If String.Compare(Foundation.Instances.Application.Languages.GetLangFromXML(_langTag, Nothing), NameTextBox.Text) = 0 Then
             '*** Name has not been changed ***
             _panel.Name = _langTag
         Else
@@ -44,11 +44,11 @@ Public Class PanelProperties
 #Region " Method Utils "
 
     Private Sub PanelProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Utils.InitializeForm(Me, "Common")
+        Foundation.Instances.Application.Utils.InitializeForm(Me, "Common")
 
         ' In the development environment or a system layout the name is edited as a language tag
         ' through the link.
-        NameLabel.Visible = Not (AppObject.IsDevEnv Or _isSystemLayout)
+        NameLabel.Visible = Not (Foundation.Instances.Application.AppObject.IsDevEnv Or _isSystemLayout)
         NameLinkLabel.Visible = Not NameLabel.Visible
 
         If NameLabel.Visible Then
@@ -69,8 +69,8 @@ Public Class PanelProperties
     End Sub
 
     Private Sub NameLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles NameLinkLabel.LinkClicked
-        _langTag = Languages.DisplayLangTagEditor(_langTag, Nothing)
-        NameTextBox.Text = Languages.GetLangFromXML(_langTag, Nothing)
+        _langTag = Foundation.Instances.Application.Languages.DisplayLangTagEditor(_langTag, Nothing)
+        NameTextBox.Text = Foundation.Instances.Application.Languages.GetLangFromXML(_langTag, Nothing)
     End Sub
 
 #End Region

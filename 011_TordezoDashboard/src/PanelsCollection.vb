@@ -234,7 +234,7 @@ Public Enum DateSplitFunction
     Hour
 End Enum
 
-Public Enum SolmelioTriStateBoolean
+Public Enum DynaTriStateBoolean
     Unknown
     Yes
     No

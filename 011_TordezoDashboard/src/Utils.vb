@@ -12,7 +12,7 @@ Public NotInheritable Class Utils
     ''' </summary>
     Public Shared ReadOnly Property MaxLayoutCount() As Integer
         Get
-            If Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.Basic Then Return 1
+            If Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddeStandard Then Return 1
             Return 100000
         End Get
     End Property
@@ -23,9 +23,9 @@ Public NotInheritable Class Utils
         ' $, float and double always show 2 to 4 decimals, and other types show 0 to 4.
         If outputFormat = "" Then
             Select Case dataType
-                Case EvmeVio.DataTypeEnum.DataTypeCurrency
+                Case EvmeVio.DataTypeEnum.dtMoney
                     Return "###,###,###,###,###,###,###,##0.00##$"
-                Case EvmeVio.DataTypeEnum.DataTypeFloat, EvmeVio.DataTypeEnum.DataTypeDoublePrecision
+                Case EvmeVio.DataTypeEnum.dtFloat, EvmeVio.DataTypeEnum.dtReal
                     Return "###,###,###,###,###,###,###,##0.00##"
                 Case Else
                     Return "###,###,###,###,###,###,###,##0.####"
@@ -45,18 +45,18 @@ Public NotInheritable Class Utils
     End Function
 
     Public Shared Function IsLimitsAvailable() As Boolean
-        Return Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.Pro
+        Return Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro
     End Function
 
     Public Shared Function IsActionsAvailable() As Boolean
-        Return Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.Pro
+        Return Foundation.Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro
     End Function
 
     Public Shared Function CanCreateNewLayout() As Boolean
         ' Returns False without a connection, so no layout can be created offline.
-        If Application.Database.Connection Is Nothing Then Return False
-        Dim cmd As System.Data.IDbCommand = Application.Database.Connection.CreateCommand
-        cmd.CommandText = "SELECT COUNT(*) FROM SolmelioDashboardLayouts"
+        If Foundation.Instances.Application.Database.Connection Is Nothing Then Return False
+        Dim cmd As System.Data.IDbCommand = Foundation.Instances.Application.Database.Connection.CreateCommand
+        cmd.CommandText = "SELECT COUNT(*) FROM DynaDashboardLayouts"
         cmd.CommandType = CommandType.Text
         Dim iCount As Integer = CInt(cmd.ExecuteScalar)
         ' In the Basic edition, a single existing layout already blocks a new one.
@@ -68,15 +68,15 @@ Public NotInheritable Class Utils
         ' A limit of 1 uses its own message text. Otherwise the limit is formatted into the
         ' message.
         If Utils.MaxLayoutCount = 1 Then
-            msg = Resources.GetText(376, "Common")
+            msg = Foundation.Instances.Resources.GetText(376, "Common")
         Else
-            msg = String.Format(Resources.GetText(377, "Common"), Utils.MaxLayoutCount)
+            msg = String.Format(Foundation.Instances.Resources.GetText(377, "Common"), Utils.MaxLayoutCount)
         End If
-        If MessageBox.Show(msg, Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then ShowProFeaturesPublicity()
+        If MessageBox.Show(msg, Foundation.Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then ShowProFeaturesPublicity()
     End Sub
 
     Public Shared Sub ShowProFeaturesPublicity()
-        Application.Utils.UtilsObject.ShowProEditionFeatures()
+        Foundation.Instances.Application.Utils.UtilsObject.ShowProEditionFeatures()
     End Sub
 
     <CLSCompliant(False)> _

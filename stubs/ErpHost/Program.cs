@@ -13,7 +13,8 @@
 // args       literal values, converted to the parameter's type, or what the ERP hands over:
 //            @owner (the ERP's main window), @dataObjects, @designerObjects (the company's data and
 //            designer objects), @installedAddons, @progress (the ERP's progress), @null,
-//            @resources (the ERP's language resources), @dataSet:<data object> (the open data set of
+//            @resources (the ERP's language resources), @properties (the properties an action is run
+//            with, none set), @dataSet:<data object> (the open data set of
 //            its header, as a form hands a bound control).
 // The result and the values of ref/out parameters are written to the console.
 using System;
@@ -116,6 +117,7 @@ namespace Tordezo.Stubs.ErpHost
                     document.loadXML("<Addon/>");
                     return document.documentElement;
                 case "@resources": return _application.Languages.GetResources();
+                case "@properties": return new LormeVio.CProperties();
                 case "@null": return null;
                 default:
                     // @dataSet:<data object>: the open data set of a data object's header, as a

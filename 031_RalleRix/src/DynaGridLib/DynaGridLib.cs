@@ -58,7 +58,7 @@ namespace DynaGridLib
     /// CoClass maps new CColumnsInfo() to CColumnsInfoClass. IEnumerable is listed again so foreach
     /// works on the coclass interface type.
     /// </summary>
-    [System.Runtime.InteropServices.CoClassAttribute(typeof(CColumnsInfoClass))]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(global::Tordezo.Stubs.Framework.CColumnsInfoClass))]
     [System.Runtime.InteropServices.Guid("2355C7B6-25D3-41D9-9F4C-33FBA98FDD61")]
     public interface CColumnsInfo : _CColumnsInfo, System.Collections.IEnumerable
     {

@@ -37,7 +37,11 @@ namespace Tordezo.Stubs.Framework
         /// <summary>The section's member of that name (case does not matter); Nothing when none.</summary>
         public EvmeVio.IMember GetMember(EvmeVio.ISection Section, string MemberName)
         {
-            return Section == null ? null : Section.Members[MemberName];
+            if (Section == null) return null;
+            // A member may also be named by its full name, "Section.Member".
+            if (MemberName != null && MemberName.StartsWith(Section.Name + ".", System.StringComparison.OrdinalIgnoreCase))
+                MemberName = MemberName.Substring(Section.Name.Length + 1);
+            return Section.Members[MemberName];
         }
 
         /// <summary>Whether values of the data type are numbers.</summary>

@@ -97,6 +97,11 @@ namespace Tordezo.Stubs.Framework
             return Open(database.GetAttribute("ConnectionString"), database.GetAttribute("ID"), database.GetAttribute("UserName"), database.GetAttribute("Password"), false);
         }
 
+        /// <summary>The stand-in's selectors need nothing from the management object they are given.</summary>
+        public void SetDBManagementInfo(SydeTor.CDBManagement DBMnagement)
+        {
+        }
+
         /// <summary>The stand-in has one database to offer: the configured one, opened without a dialog.</summary>
         public bool SelectDatabase(int TimeOut = 30, bool ShowAsWelcome = true)
         {
@@ -172,7 +177,6 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::RalleRix._CDatabase.LogAuditEvent(global::RalleRix.DynaAuditEventEnum AuditEvent, global::System.String Data) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CDatabase.ShowParams(global::System.String TableName, global::System.String ParamName, global::System.String ParamValue) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CDatabase.CreateDatabase(global::System.Int32 TimeOut) { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CDatabase.SetDBManagementInfo(global::SydeTor.CDBManagement DBMnagement) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CDatabase.GetCurrentLogicalPath() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CDatabase.CompactDatabase(global::SysaFen.CConnection Connection, global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CDatabase.BackupDatabase(global::System.String Filename) { throw new global::System.NotImplementedException(); }

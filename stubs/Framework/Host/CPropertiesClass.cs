@@ -11,7 +11,8 @@ namespace Tordezo.Stubs.Framework
         public object GetProperty(string Name, object DefaultValue = null)
         {
             object value;
-            return _values.TryGetValue(Name, out value) ? value : DefaultValue;
+            // A default the caller left out arrives as Missing, and gives Nothing.
+            return _values.TryGetValue(Name, out value) ? value : DefaultValue is System.Reflection.Missing ? null : DefaultValue;
         }
 
         internal void Set(string name, object value)

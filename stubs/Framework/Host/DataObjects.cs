@@ -2,7 +2,8 @@
 // data set, members and values) over the company database. A data object's key names its header
 // table; the header's members are the table's columns, its ID member the first column (the table's
 // identity). OpenObject reads the rows that the criteria select, in ID order, "?" marks filled from
-// Parameters; a member's value is its column in the data set's current row.
+// Parameters; a member's value is its column in the data set's current row. Save writes the current
+// row back (a new one, from Add, inserted), Delete removes it, both with parameters.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -75,9 +76,10 @@ namespace Tordezo.Stubs.Framework
         #endregion
     }
 
-    public class ISectionClass : EvmeVio.ISection
+    /// <summary>A section; it also answers as its data set, as the core's section object does.</summary>
+    public class ISectionClass : EvmeVio.ISection, EvmeVio.IDataSet
     {
-        readonly IMembersClass _members = new IMembersClass();
+        readonly IMembersClass _members;
         readonly IDataSetClass _dataSet;
 
         /// <summary>The members are the table's columns, read from the database's answer to an empty select.</summary>
@@ -85,6 +87,7 @@ namespace Tordezo.Stubs.Framework
         {
             Name = table;
             Area = area;
+            _members = new IMembersClass(this);
             _dataSet = new IDataSetClass(connection, this);
             foreach (DataColumn column in connection.Fill("SELECT * FROM " + Quoted(table) + " WHERE 1 = 0", -1, null).Columns)
                 _members.Add(new IMemberClass(_dataSet, column, _members.Count == 0));
@@ -95,6 +98,7 @@ namespace Tordezo.Stubs.Framework
         {
             Name = name;
             Area = EvmeVio.SectionArea.saHeader;
+            _members = new IMembersClass(this);
             _dataSet = new IDataSetClass(null, this);
         }
 
@@ -109,6 +113,8 @@ namespace Tordezo.Stubs.Framework
         public EvmeVio.IMembers Members { get { return _members; } }
         /// <summary>The section sets no permissions of its own: security decides from the user's.</summary>
         public EvmeVio.IPermissions Permissions { get { return null; } }
+        /// <summary>The stand-in's tables keep no unique indexes besides their IDs: the section lists none.</summary>
+        public EvmeVio.IIndexes Indexes { get { return new IIndexesClass(); } }
         /// <summary>The section is described by its table's name.</summary>
         public string Description { get { return Name; } }
         /// <summary>A header section hangs from no other record.</summary>
@@ -117,15 +123,39 @@ namespace Tordezo.Stubs.Framework
         /// <summary>The ID member: the table's first column.</summary>
         internal IMemberClass IDMember { get { return (IMemberClass)_members[0]; } }
 
+        #region The section's data set
+        EvmeVio.IDataSet D { get { return _dataSet; } }
+        bool EvmeVio._IDataSet.EOF { get { return D.EOF; } }
+        int EvmeVio._IDataSet.Count { get { return D.Count; } }
+        EvmeVio.ISection EvmeVio._IDataSet.Section { get { return this; } }
+        int EvmeVio._IDataSet.Position { get { return D.Position; } set { D.Position = value; } }
+        LormeVio.CProperties EvmeVio._IDataSet.Properties { get { return D.Properties; } }
+        bool EvmeVio._IDataSet.Add() { return D.Add(); }
+        bool EvmeVio._IDataSet.Delete(ref EvmeVio.IDataValidationError DataValidationError) { return D.Delete(ref DataValidationError); }
+        bool EvmeVio._IDataSet.MovePrevious() { return D.MovePrevious(); }
+        bool EvmeVio._IDataSet.MoveNext() { return D.MoveNext(); }
+        bool EvmeVio._IDataSet.MoveFirst() { return D.MoveFirst(); }
+        bool EvmeVio._IDataSet.MoveLast() { return D.MoveLast(); }
+        void EvmeVio._IDataSet.Find(string Field, object Value) { D.Find(Field, Value); }
+        bool EvmeVio._IDataSet.OpenObject(EvmeVio.OpenModeEnum OpenMode, string Criterias, int ParentID, string CustomSelect, EvmeVio.OpenOptionsEnum OpenOptions, object Parameters, bool KeySetMode) { return D.OpenObject(OpenMode, Criterias, ParentID, CustomSelect, OpenOptions, Parameters, KeySetMode); }
+        void EvmeVio._IDataSet.CloseObject() { D.CloseObject(); }
+        bool EvmeVio._IDataSet.Refresh() { return D.Refresh(); }
+        bool EvmeVio._IDataSet.Resync(EvmeVio.DataSetResyncEnum ResyncValues, bool ResyncAll) { return D.Resync(ResyncValues, ResyncAll); }
+        bool EvmeVio._IDataSet.Save(int ID, ref EvmeVio.IDataValidationError DataValidationError) { return D.Save(ID, ref DataValidationError); }
+        bool EvmeVio._IDataSet.Cancel() { return D.Cancel(); }
+        bool EvmeVio._IDataSet.CancelUpdate() { return D.CancelUpdate(); }
+        void EvmeVio._IDataSet.Sort(string Field) { D.Sort(Field); }
+        bool EvmeVio._IDataSet.Validate(bool Final, ref EvmeVio.IDataValidationError DataValidationError, bool CurrentOnly) { return D.Validate(Final, ref DataValidationError, CurrentOnly); }
+        bool EvmeVio._IDataSet.ResolveConflicts(ref EvmeVio.CConflicts Conflicts) { return D.ResolveConflicts(ref Conflicts); }
+        #endregion
+
         #region Declared by the interfaces, not called: they throw
         global::EvmeVio.ISections global::EvmeVio._ISection.Details { get { throw new global::System.NotImplementedException(); } }
-        global::EvmeVio.IIndexes global::EvmeVio._ISection.Indexes { get { throw new global::System.NotImplementedException(); } }
         global::EvmeVio.ISection global::EvmeVio._ISection.Parent { get { throw new global::System.NotImplementedException(); } }
         global::System.Boolean global::EvmeVio._ISection.IsCustomized() { throw new global::System.NotImplementedException(); }
         global::EvmeVio.ISection global::EvmeVio._ISection.SubSection(global::System.Boolean Open) { throw new global::System.NotImplementedException(); }
         #endregion
         public virtual global::EvmeVio.ISections Details { get { throw new System.NotImplementedException(); } }
-        public virtual global::EvmeVio.IIndexes Indexes { get { throw new System.NotImplementedException(); } }
         public virtual global::EvmeVio.ISection Parent { get { throw new System.NotImplementedException(); } }
         public virtual global::EvmeVio.ISection SubSection(bool Open = false) { throw new System.NotImplementedException(); }
     }
@@ -250,6 +280,14 @@ namespace Tordezo.Stubs.Framework
     {
         readonly List<EvmeVio.IMember> _members = new List<EvmeVio.IMember>();
 
+        internal IMembersClass(EvmeVio.ISection section)
+        {
+            Section = section;
+        }
+
+        /// <summary>The section the members belong to.</summary>
+        public EvmeVio.ISection Section { get; private set; }
+
         internal int Count { get { return _members.Count; } }
 
         /// <summary>A member by its position, or by its name (case does not matter); Nothing when none.</summary>
@@ -275,14 +313,12 @@ namespace Tordezo.Stubs.Framework
         }
 
         #region Declared by the interfaces, not called: they throw
-        global::EvmeVio.ISection global::EvmeVio._IMembers.Section { get { throw new global::System.NotImplementedException(); } }
         global::EvmeVio.IMember global::EvmeVio._IMembers.get_MemberFromSourceField(global::System.String SourceField) { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IMembers.Remove(global::System.Object Index) { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IMembers.Clear() { throw new global::System.NotImplementedException(); }
         void global::EvmeVio._IMembers.Sort(global::EvmeVio.MembersSortKey SortKey) { throw new global::System.NotImplementedException(); }
         global::EvmeVio.IMember global::EvmeVio._IMembers.MemberFromSourceField(global::System.String SourceField) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual global::EvmeVio.ISection Section { get { throw new System.NotImplementedException(); } }
         public virtual global::EvmeVio.IMember MemberFromSourceField(string SourceField) { throw new System.NotImplementedException(); }
     }
 
@@ -395,6 +431,22 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::EvmeVio._IValue.CopyValue(global::EvmeVio.IValue Source) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+
+    /// <summary>The indexes of a section (none).</summary>
+    public class IIndexesClass : EvmeVio.IIndexes
+    {
+        public IEnumerator GetEnumerator()
+        {
+            return new List<EvmeVio.IIndex>().GetEnumerator();
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::EvmeVio.IIndexes global::EvmeVio._IIndexes.GetClone() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IIndexes.Add(global::EvmeVio.IIndex Item) { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IIndexes.Clear() { throw new global::System.NotImplementedException(); }
+        void global::EvmeVio._IIndexes.Remove(global::System.Object Index) { throw new global::System.NotImplementedException(); }
         #endregion
     }
 }

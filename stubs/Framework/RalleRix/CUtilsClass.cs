@@ -57,6 +57,38 @@ namespace RalleRix
             return true;
         }
 
+        /// <summary>
+        /// Writes the data to a serial port, the device's (COM n is the machine's n-th serial port:
+        /// /dev/ttyS(n-1) on Unix), with settings "baud,parity,data bits,stop bits"; False when the
+        /// port cannot be opened.
+        /// </summary>
+        public bool SendDataToSerialPort(short ComPort, string Data, string Settings = "19200,n,8,1")
+        {
+            string[] s = (Settings ?? "19200,n,8,1").Split(',');
+            var parity = System.IO.Ports.Parity.None;
+            switch (s[1].Trim().ToLowerInvariant())
+            {
+                case "e": parity = System.IO.Ports.Parity.Even; break;
+                case "o": parity = System.IO.Ports.Parity.Odd; break;
+                case "m": parity = System.IO.Ports.Parity.Mark; break;
+                case "s": parity = System.IO.Ports.Parity.Space; break;
+            }
+            string name = Environment.OSVersion.Platform == PlatformID.Unix ? "/dev/ttyS" + (ComPort - 1) : "COM" + ComPort;
+            try
+            {
+                using (var port = new System.IO.Ports.SerialPort(name, int.Parse(s[0]), parity, int.Parse(s[2]), s[3].Trim() == "2" ? System.IO.Ports.StopBits.Two : System.IO.Ports.StopBits.One))
+                {
+                    port.Open();
+                    port.Write(Data);
+                }
+                return true;
+            }
+            catch (Exception e) when (e is System.IO.IOException || e is UnauthorizedAccessException || e is ArgumentException || e is InvalidOperationException)
+            {
+                return false;
+            }
+        }
+
         /// <summary>Whether the Ctrl key is down now.</summary>
         public bool KeyControlIsDown { get { return (System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Control) != 0; } }
         /// <summary>Whether the Shift key is down now.</summary>
@@ -120,6 +152,19 @@ namespace RalleRix
             return document;
         }
 
+        /// <summary>
+        /// Whether a value of the source type (and length) fits a member of the destination type:
+        /// text fits a text member up to its length (0: no limit), a type fits itself.
+        /// </summary>
+        public bool ValidateDataTypes(EvmeVio.DataTypeEnum SourceDataType, int SourceMaxLen, EvmeVio.DataTypeEnum DestinationDataType, int DestinationMaxLen)
+        {
+            bool sourceText = SourceDataType == EvmeVio.DataTypeEnum.dtVarchar;
+            bool destinationText = DestinationDataType == EvmeVio.DataTypeEnum.dtVarchar;
+            if (sourceText && destinationText)
+                return DestinationMaxLen <= 0 || SourceMaxLen <= DestinationMaxLen;
+            return SourceDataType == DestinationDataType;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::RalleRix._CUtils.DisplayExtendedProgress(global::VBA.Collection Actions, global::System.String Caption) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ExecuteActions(global::VBA.Collection Actions, global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
@@ -152,7 +197,6 @@ namespace RalleRix
         void global::RalleRix._CUtils.AddControlLicenses(ref global::VBRUN.Licenses Value) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.ShowProEditionFeatures() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ValidateNumericValue(ref global::System.Object Value, global::System.Int32 MaxIntegerPart, global::System.Int32 MaxDecimalPart, global::System.Boolean IsFinalValue, global::System.Boolean IsCurrencyDataType, ref global::System.Boolean RoundValueAsNeeded) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::RalleRix._CUtils.ValidateDataTypes(global::EvmeVio.DataTypeEnum SourceDataType, global::System.Int32 SourceMaxLen, global::EvmeVio.DataTypeEnum DestinationDataType, global::System.Int32 DestinationMaxLen) { throw new global::System.NotImplementedException(); }
         global::System.Object global::RalleRix._CUtils.ConvertUSDecimalToCurrentLocaleDecimal(global::System.Object Value) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.AssignValue(ref global::System.Object InValue, ref global::System.Object OutValue) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetSQLSafeString(global::System.String Value) { throw new global::System.NotImplementedException(); }
@@ -187,7 +231,6 @@ namespace RalleRix
         global::System.Boolean global::RalleRix._CUtils.ShowMessengerHistory() { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetObjectTypeName(global::System.Object Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.IsMessengerRunning() { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::RalleRix._CUtils.SendDataToSerialPort(global::System.Int16 ComPort, global::System.String Data, global::System.String Settings) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetXMLDataType(global::EvmeVio.DataTypeEnum DataType) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.RunMessenger() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.RunTranslator() { throw new global::System.NotImplementedException(); }

@@ -12,10 +12,10 @@ namespace Tordezo.Stubs.Framework
         }
 
         public string Name { get { return _framework.Company.Name; } }
+        public ValraTro.CCurrencyInfo CurrencyInfo { get { return new CCurrencyInfoClass(); } }
 
         #region Declared by the interfaces, not called: they throw
         global::System.DateTime global::ValraTro._CCompany.SessionDate { get { throw new global::System.NotImplementedException(); } }
-        global::ValraTro.CCurrencyInfo global::ValraTro._CCompany.CurrencyInfo { get { throw new global::System.NotImplementedException(); } }
         void global::ValraTro._CCompany.ClearCachedDefaultWarehouseID() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::ValraTro._CCompany.get_DelayedCounterFetchOverride() { throw new global::System.NotImplementedException(); }
         void global::ValraTro._CCompany.set_DelayedCounterFetchOverride(ref global::System.Boolean p0) { throw new global::System.NotImplementedException(); }

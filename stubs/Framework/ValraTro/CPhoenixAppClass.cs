@@ -114,6 +114,12 @@ namespace Tordezo.Stubs.Framework
             return CRegistryClass.Read(Microsoft.Win32.Registry.CurrentUser, Section, Setting.ToString());
         }
 
+        /// <summary>A setting of a form (Section) by its key, read from the registry below the accounting settings; else Default.</summary>
+        public object GetCustomSetting(string Section, string Key, bool IsBoolean = false, bool UseDBKey = false, object Default = null)
+        {
+            return CRegistryClass.Read(Microsoft.Win32.Registry.CurrentUser, CAccountingSettingsClass.Section + "\\" + Section, Key) ?? (Default is System.Reflection.Missing ? null : Default);
+        }
+
         public bool LetSetting(ValraTro.DynaPhoenixAppSettings Setting, object Value)
         {
             CRegistryClass.Write(Microsoft.Win32.Registry.CurrentUser, Section, Setting.ToString(), System.Convert.ToString(Value));
@@ -122,7 +128,6 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         public void DeleteSetting(string Section, string Key = null) { throw new System.NotImplementedException(); }
-        public object GetCustomSetting(string Section, string Key, bool IsBoolean = false, bool UseDBKey = false, object Default = null) { throw new System.NotImplementedException(); }
         public bool LetCustomSetting(string Section, string Key, bool IsBoolean, bool UseDBKey, object Value) { throw new System.NotImplementedException(); }
         public bool IsSettingAvailableDisconnected(ValraTro.DynaPhoenixAppSettings Setting) { throw new System.NotImplementedException(); }
         #endregion
