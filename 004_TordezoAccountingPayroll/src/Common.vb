@@ -22,6 +22,6 @@ Public NotInheritable Class Common
 
     '------------------------------------------------------------------------------
     Friend Shared Sub DisplayErrorMessage(ByVal message As String, Optional ByVal Style As MsgBoxStyle = MsgBoxStyle.Critical)
-        MsgBox(message, Style, Application.Title)
+        MsgBox(message, Style, Tordezo.Foundation.Application.Title)
     End Sub
 End Class

@@ -87,7 +87,7 @@ Public Class Login
         Dim result As Boolean
 
         Try
-            Dim request As System.Net.WebRequest = WebRequest.Create(Common.DefaultWebServiceEndPoint)
+            Dim request As System.Net.WebRequest = WebRequest.Create(My.Settings.Tordezo_Accounting_Payroll_WSObtainInfo_Annuaire)
             request.PreAuthenticate = True
 
             Dim response As WebResponse

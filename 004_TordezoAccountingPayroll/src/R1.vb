@@ -1,4 +1,4 @@
-Imports Tordezo.Accounting.Payroll.WSAnnulaire
+Imports Tordezo.Accounting.Payroll.WSObtainInfo
 Imports Tordezo.Accounting.Payroll.WSRights
 Imports Tordezo.Accounting.Payroll.WSSendR1
 Imports RalleRix
@@ -227,10 +227,10 @@ Imports Tordezo.Foundation.Instances
         Try
             If _debugId = SolmelioDebugMode Then
                 canContinue = True
-            ElseIf CType(CType(PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.HasSoftwareAssurance = False _
-                 Or (CType(CType(PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.HasSoftwareAssurance = True _
-                     And CType(CType(PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.SoftAssPlanExpired = True) Then
-                MsgBox(CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(8817),
+            ElseIf CType(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.HasSoftwareAssurance = False _
+                 Or (CType(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.HasSoftwareAssurance = True _
+                     And CType(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).ServiceSubscription, ValraTro._CServSubscription).CustomerInformations.SoftAssPlanExpired = True) Then
+                MsgBox(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(8817),
                        MsgBoxStyle.Information,
                        Application.Title)
                 canContinue = False
@@ -304,7 +304,7 @@ ExitFunc:
                 urlService.Credentials = GetSecurityCredentials()
                 urlService.PreAuthenticate = True
 
-                urlService.ContexteSessionValue = New WSAnnulaire.ContexteSession
+                urlService.ContexteSessionValue = New WSObtainInfo.ContexteSession
                 urlService.ContexteSessionValue.CodeService = UrlServiceCode
                 urlService.ContexteSessionValue.CodeUtilisateur = GetUserCode()
                 urlService.ContexteSessionValue.IdLogiciel = SoftwareID
@@ -347,7 +347,7 @@ ExitFunc:
                     If url.EstDisponibleEnFrancais Or url.EstDisponibleEnAnglais Then
                         _ContRightsUrl = url.UrlService
                     Else
-                        Common.DisplayErrorMessage(CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
+                        Common.DisplayErrorMessage(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
                                                  MsgBoxStyle.Information)
                     End If
                 End If
@@ -379,7 +379,7 @@ ExitFunc:
                     cod = Nothing
                 End If
             Else
-                Common.DisplayErrorMessage(CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
+                Common.DisplayErrorMessage(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
                                                  MsgBoxStyle.Information)
             End If
 
@@ -405,7 +405,7 @@ ExitFunc:
                     If url.EstDisponibleEnFrancais Or url.EstDisponibleEnAnglais Then
                         _SendUrl = url.UrlService
                     Else
-                        Common.DisplayErrorMessage(CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
+                        Common.DisplayErrorMessage(CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(8996, Nothing),
                                                  MsgBoxStyle.Information)
                     End If
                 End If
@@ -543,7 +543,7 @@ ExitFunc:
 
     Private Function GetWebServiceEndPoint() As String
         If _baseUrl = "" Then
-            Return "https://www.services.mrq.gouv.qc.ca/Ws7aExterne/LGSIEE.WSAnnuaire/Annuaire.asmx"
+            Return My.Settings.Tordezo_Accounting_Payroll_WSObtainInfo_Annuaire
         Else
             Return _baseUrl
         End If
@@ -592,16 +592,16 @@ ExitFunc:
                 _SendDate = acknowledge.Reference.DateHeureReference
             End If
             If acknowledge.Messages Is Nothing Then
-                msg = CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(55) & " (ID #" & acknowledge.Reference.IDTransaction & ")" & vbCrLf
-                msg &= CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(1585) & ": " & _SendRefNo & vbCrLf
-                msg &= CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(1973) & ": " & _SendDate & vbCrLf
+                msg = CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(55) & " (ID #" & acknowledge.Reference.IDTransaction & ")" & vbCrLf
+                msg &= CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(1585) & ": " & _SendRefNo & vbCrLf
+                msg &= CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(1973) & ": " & _SendDate & vbCrLf
                 MsgBox(msg, MsgBoxStyle.Information, Application.Title)
                 DisplayReturnMessages = True
             Else
                 Select Case (_sendType)
                     Case SendDocumentType.SlipOneAndSummary
                         If _SendRefNo <> "" Then
-                            msg = CType(PhoenixApplication, ValraTro._CPhoenixApp).GetText(1585) & ": " & _SendRefNo & vbCrLf
+                            msg = CType(Core.PhoenixApplication, ValraTro._CPhoenixApp).GetText(1585) & ": " & _SendRefNo & vbCrLf
                             DisplayReturnMessages = True
                         End If
                     Case Else
@@ -609,7 +609,7 @@ ExitFunc:
                 End Select
                 msg &= ProcessReturnMessages(acknowledge)
                 MsgBox(msg, MsgBoxStyle.Exclamation, Application.Title)
-                Core.Application.LogEvent(msg, EventTypeEnum.DBError)
+                Core.Application.LogEvent(msg, EventTypeEnum.etError)
             End If
         Catch ex As Exception
 
@@ -621,7 +621,7 @@ ExitFunc:
         Dim msg As WSSendR1.Message
         Try
             For Each msg In acknowledge.Messages
-                If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.French Then
+                If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.bcFrench Then
                     str &= (msg.DescriptionFr() & vbCrLf)
                 Else
                     str &= (msg.DescriptionAn() & vbCrLf)
@@ -643,14 +643,14 @@ ExitFunc:
                 str = ""
                 error_msg = True
                 For Each msg In acknowledge.Messages
-                    If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.French Then
+                    If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.bcFrench Then
                         str &= (msg.DescriptionFr() & vbCrLf)
                     Else
                         str &= (msg.DescriptionAn() & vbCrLf)
                     End If
                 Next
                 MsgBox(str, MsgBoxStyle.Exclamation, Application.Title)
-                Core.Application.LogEvent(str, EventTypeEnum.DBError)
+                Core.Application.LogEvent(str, EventTypeEnum.etError)
             End If
         Catch ex As Exception
             Common.DisplayErrorMessage(ex.ToString(), MsgBoxStyle.Critical)
@@ -681,7 +681,7 @@ ExitFunc:
                                     str &= vbCrLf
                                 End If
 
-                                If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.French Then
+                                If Application.Languages.DisplayCulture.GetBaseCulture() = LormeVio.BaseCultureEnum.bcFrench Then
                                     str &= messageElement.Attributes.GetNamedItem("DescriptionFr").Value
                                 Else
                                     str &= messageElement.Attributes.GetNamedItem("DescriptionAn").Value
@@ -692,7 +692,7 @@ ExitFunc:
                 End If
 
                 MsgBox(str, MsgBoxStyle.Exclamation, Application.Title)
-                Core.Application.LogEvent(str, EventTypeEnum.DBError)
+                Core.Application.LogEvent(str, EventTypeEnum.etError)
             End If
         Catch ex2 As Exception
             Common.DisplayErrorMessage(ex.ToString(), MsgBoxStyle.Critical)

@@ -2,7 +2,8 @@ using System;
 using System.IO;
 using System.Reflection;
 using Registry = Microsoft.Win32.Registry;
-using Application = Tordezo.Foundation.Instances.Application;
+using Application = Tordezo.Foundation.Application;
+using UserTypeEnum = RalleRix.UserTypeEnum;
 using System.Runtime.InteropServices;
 using Tordezo.Foundation;
 using Tordezo.Foundation.Security;
@@ -42,7 +43,7 @@ namespace Tordezo.Accounting.API
         string            _username    = string.Empty;
         string            _password    = string.Empty;
 
-        UserTypeEnum      _usertype    = UserTypeEnum.utNormalUser;
+        UserTypeEnum      _usertype    = UserTypeEnum.utTordezo;
         IEventHandler _frameworkEventHandler;
         #endregion member variables
 
@@ -87,7 +88,7 @@ namespace Tordezo.Accounting.API
                 loginInfo = CreateLoginInfo();
             try
             {
-                return Application.Database.DatabaseObject.OpenDatabase(server, database, userID, password, ref networkProtocol, 30, string.Empty, ref loginInfo, SelectCompanyOptionEnum.scSkip, dbms);
+                return Application.Database.DatabaseObject.OpenDatabase(server, database, userID, password, ref networkProtocol, 30, string.Empty, ref loginInfo, SelectCompanyOptionEnum.scoSkip, dbms);
             }
             finally
             {
@@ -102,7 +103,7 @@ namespace Tordezo.Accounting.API
             if (!Initialize())
                 return false;
 
-            NetworkProtocolEnum networkProtocol = NetworkProtocolEnum.nptTCPIP;
+            NetworkProtocolEnum networkProtocol = NetworkProtocolEnum.npeTCPIP;
             string              server    = string.Empty;
             string              database  = string.Empty;
             string              userName  = string.Empty;
@@ -115,7 +116,7 @@ namespace Tordezo.Accounting.API
             // connectionString alone describes the target.
             try
             {
-                return Application.Database.DatabaseObject.OpenDatabase(server, database, userName, password, ref networkProtocol, 30, connectionString, ref loginInfo, SelectCompanyOptionEnum.scSkip, DBMSEnum.ntUndefined);
+                return Application.Database.DatabaseObject.OpenDatabase(server, database, userName, password, ref networkProtocol, 30, connectionString, ref loginInfo, SelectCompanyOptionEnum.scoSkip, DBMSEnum.deUndefined);
             }
             finally
             {
@@ -140,7 +141,7 @@ namespace Tordezo.Accounting.API
                 string          database        = string.Empty;
                 string          userID          = string.Empty;
                 string          password        = string.Empty;
-                NetworkProtocolEnum networkProtocol = NetworkProtocolEnum.nptTCPIP;
+                NetworkProtocolEnum networkProtocol = NetworkProtocolEnum.npeTCPIP;
                 string          connectionString = dbManagement.GetConnectionString(dbms, ref server, ref database, ref userID, ref password, ref networkProtocol, false);
                 // An empty string means no database was chosen, so nothing is opened.
                 if (string.IsNullOrEmpty(connectionString))
@@ -352,7 +353,7 @@ namespace Tordezo.Accounting.API
 
         public IEventHandler FrameworkEventHandler
         {
-            get{ return Tordezo.Foundation.Instances.Application.AppObject.EventHandler; }
+            get{ return Tordezo.Foundation.Instances.Application.AppObject.get_EventHandler(); }
             // The getter reads the framework's handler, so a value set here is stored but never
             // read back.
             set { _frameworkEventHandler=value; }

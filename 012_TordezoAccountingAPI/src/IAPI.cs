@@ -37,7 +37,7 @@ namespace Tordezo.Accounting.API
         string                            Password { get; set; }
 
         [DispId(9)]
-        EvmeVio.UserTypeEnum             UserType { get; set; }
+        RalleRix.UserTypeEnum             UserType { get; set; }
 
        
         [DispId(10)]

@@ -118,7 +118,7 @@ namespace Tordezo.Accounting.API
                                 _developer = new CAddonDeveloperClass();
                                 IXMLSerializable serializable = ((IXMLSerializable)_developer);
                                 
-                                Tordezo.Foundation.Instances.Application.Utils.LoadSerializerFromNode(element, serializable);
+                                Tordezo.Foundation.Utils.LoadSerializerFromNode(element, serializable);
                                 break;
                             case "Script":
                                 _script = null;

@@ -324,7 +324,7 @@ Public Class Schedule
 
     Public ReadOnly Property SupportedDataTypes() As EvmeVio.DataTypeEnum Implements VelviDex.IDataBound.SupportedDataTypes
         Get
-            Return EvmeVio.DataTypeEnum.ebDate
+            Return EvmeVio.DataTypeEnum.dtDate
         End Get
     End Property
 #End Region
@@ -357,7 +357,7 @@ Public Class Schedule
         End Set
     End Property
 
-    Public Sub MuteCustomEvent(ByVal EventName As String, ByVal State As Boolean)
+    Public Sub MuteCustomEvent(ByVal EventName As String, ByVal State As Boolean) Implements VelviDex.IEventSource.MuteCustomEvent
     End Sub
 
 #End Region

@@ -123,7 +123,7 @@ Public Class FieldUpdater
                                         ' continues with the next row.
                                         innercommand.ExecuteNonQuery()
                                     Catch ex As Exception
-                                        Application.AppObject.LogEvent("Tordezo.Accounting.DemoUpdater.Fieldupdater::UpdateRecords: update query failed for field (" + TableName + "." + FieldName + ") with message: " + ex.Message, EventTypeEnum.Warning)
+                                        Application.AppObject.LogEvent("Tordezo.Accounting.DemoUpdater.Fieldupdater::UpdateRecords: update query failed for field (" + TableName + "." + FieldName + ") with message: " + ex.Message, EventTypeEnum.etWarning)
                                     Finally
                                         innercommand.Dispose()
                                     End Try

@@ -54,7 +54,7 @@ Public Class SelectCountry
 
   Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
 
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
     ' OK is enabled only after a selection, so SelectedItem is a CountryItem here.
     Me._result = Me._translator.Translate(Me._connectionString, CType(CType(Me.CountryComboBox.SelectedItem, CountryItem).Value, DynaCountries))
     Me.Close()
@@ -84,14 +84,14 @@ Public Class SelectCountry
 
     Me.ProgressMajor.Value = Percentage
     ' Translate runs synchronously from the OK click; pumping messages here lets the bars repaint.
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
 
   End Sub
 
   Private Sub _translator_ProgressMinor(ByVal Percentage As Integer) Handles _translator.ProgressMinor
 
     Me.ProgressMinor.Value = Percentage
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
 
   End Sub
 

@@ -40,7 +40,7 @@ Public Class Translator
 
         Dim TC As ITranslator = Nothing
         Select Case Country
-            Case DynaCountries.UnitedStates
+            Case DynaCountries.dcUnitedStates
                 TC = New UnitedStatesTranslator
             Case Else
                 TC = Nothing

@@ -317,7 +317,8 @@ namespace Tordezo.Stubs.Outlook
         public DateTime Birthday { get { return Get(nameof(Birthday), NoDate); } set { Set(nameof(Birthday), value); } }
         public string WebPage { get { return Get(nameof(WebPage), ""); } set { Set(nameof(WebPage), value); } }
         public string BusinessHomePage { get { return Get(nameof(BusinessHomePage), ""); } set { Set(nameof(BusinessHomePage), value); } }
-        public string Email1Address { get { return Get(nameof(Email1Address), ""); } set { Set(nameof(Email1Address), value); } }
+        // Outlook records an address it is given as an internet (SMTP) address.
+        public string Email1Address { get { return Get(nameof(Email1Address), ""); } set { Set(nameof(Email1Address), value); Email1AddressType = "SMTP"; } }
         public string Email1AddressType { get { return Get(nameof(Email1AddressType), ""); } set { Set(nameof(Email1AddressType), value); } }
         public string Email1DisplayName { get { return Get(nameof(Email1DisplayName), ""); } set { Set(nameof(Email1DisplayName), value); } }
         public string BusinessTelephoneNumber { get { return Get(nameof(BusinessTelephoneNumber), ""); } set { Set(nameof(BusinessTelephoneNumber), value); } }

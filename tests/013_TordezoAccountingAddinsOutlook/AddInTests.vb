@@ -5,7 +5,7 @@ Imports Xunit
 ''' The add-in as Outlook runs it: connected by the Outlook stand-in, its buttons clicked there.
 ''' Run under xvfb-run (the add-in shows windows).
 ''' </summary>
-Public Class AddInTests
+Partial Public Class AddInTests
     Implements IClassFixture(Of OutlookFixture)
 
     Private ReadOnly _outlook As OutlookFixture

@@ -30,6 +30,8 @@ Public NotInheritable Class OutlookFixture
     Public Shared ReadOnly Forms As New List(Of String)
     ''' <summary>The answers to give the next message boxes (OK once they are used up).</summary>
     Public Shared ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>What the user does in the next other dialogs (Cancel once they are used up).</summary>
+    Public Shared ReadOnly FormActions As New Queue(Of Action(Of Form))
 
     Public Sub New()
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
@@ -55,6 +57,9 @@ Public NotInheritable Class OutlookFixture
         File.WriteAllText(config, Regex.Replace(File.ReadAllText(config), "127\.0\.0\.1,\d+", "127.0.0.1," & port))
         _connectionString = Regex.Match(File.ReadAllText(config), "ConnectionString=""([^""]*)""").Groups(1).Value
 
+        ' The company's customers can get mails as attachments (before anything reads the sections).
+        AddOutlookAction("Cust")
+
         AddHandler Application.Idle, AddressOf AnswerMessageBoxes
 
         Outlook = New OutlookApplication(_dataFolder)
@@ -73,6 +78,36 @@ Public NotInheritable Class OutlookFixture
                 command.ExecuteNonQuery()
             End Using
         End Using
+    End Sub
+
+    ''' <summary>Runs a statement on the company database, its "@p1", "@p2"… filled from the values.</summary>
+    Public Function Execute(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Using connection As New SqlConnection(_connectionString)
+            connection.Open()
+            Using command As New SqlCommand(sql, connection)
+                For i As Integer = 0 To values.Length - 1
+                    command.Parameters.AddWithValue("@p" & (i + 1), values(i))
+                Next
+                Return command.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>The company is opened from the bar when it is not open yet.</summary>
+    Public Sub OpenCompany()
+        If Tordezo.Foundation.Instances.Application.Database.Connection Is Nothing Then Click(TordezoBar(Explorer.Bars), "Open company")
+    End Sub
+
+    ''' <summary>The user ticks (or picks) the rows of the record list that show the text, and clicks OK.</summary>
+    Public Shared Sub PickRecord(ByVal text As String)
+        FormActions.Enqueue(Sub(list As Form)
+                                For Each row As ListViewItem In list.Controls.OfType(Of ListView)().First().Items
+                                    If row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(cell) cell.Text = text) Then
+                                        If row.ListView.CheckBoxes Then row.Checked = True Else row.Selected = True
+                                    End If
+                                Next
+                                list.DialogResult = DialogResult.OK
+                            End Sub)
     End Sub
 
     ''' <summary>The bar the add-in put on the window's command bars.</summary>
@@ -96,7 +131,7 @@ Public NotInheritable Class OutlookFixture
                 box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             ElseIf box.Modal AndAlso box.DialogResult = DialogResult.None Then
                 Forms.Add(box.Text)
-                box.DialogResult = DialogResult.Cancel
+                If FormActions.Count > 0 Then FormActions.Dequeue()(box) Else box.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub

@@ -15,8 +15,8 @@ Imports BelraRen
 Imports System.Text
 
 Namespace AssemblyCreation
-<Tordezo.Core.Actions.Action(RalleRix.EditionEnum.Manufacturing, _
-        DynaObjectType.MRP, GetType(ActionData), GetType(ActionEditor))> _
+<Tordezo.Core.Actions.Action(RalleRix.EditionEnum.eeManufacturing, _
+        DynaObjectType.dotMRP, GetType(ActionData), GetType(ActionEditor))> _
 <ComClass()> _
 Public Class Action
     Inherits Tordezo.Core.Actions.ActionBase
@@ -50,7 +50,7 @@ Public Class Action
 
         ' The item ID is a dynamic string resolved against the current section. A result that is
         ' not an integer makes the action report failure without touching any assembly.
-        If Integer.TryParse(Instances.Application.Utils.ParseDynamicString(Me.ActionData.ItemID, StringFormatEnum.None, ISectionCurrentItem, False, GetStringParserProperties(Properties, DesignerObject)), itemID) Then
+        If Integer.TryParse(Instances.Application.Utils.ParseDynamicString(Me.ActionData.ItemID, StringFormatEnum.sfDefault, ISectionCurrentItem, False, GetStringParserProperties(Properties, DesignerObject)), itemID) Then
 
             CreateAssemblies(itemID)
             Return True
@@ -67,7 +67,7 @@ Public Class Action
 
         ' Static local, so the item data object is fetched once per Action instance and reused on
         ' later runs.
-        Static dataObject As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Application.AppObject.Declares.DATA_ITEM)
+        Static dataObject As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_ITEM)
         Dim validationError As IDataValidationError = Nothing
         Dim ISection As ISection
         Dim dataSet As IDataSet = Nothing
@@ -75,7 +75,7 @@ Public Class Action
 
         ISection = dataObject.Sections.Header
         dataSet = ISection.DataSet
-        dataSet.OpenObject(OpenModeEnum.OpenForSelect, "InItemId=?", 0, "", OpenOptionsEnum.None, itemID, False)
+        dataSet.OpenObject(OpenModeEnum.omReadOnly, "InItemId=?", 0, "", OpenOptionsEnum.ooDefault, itemID, False)
 
         'retrieve recordset
         If dataSet.Count = 1 Then
@@ -143,7 +143,7 @@ Public Class Action
                                         ByVal maximumLevel As Decimal, ByVal itemLog As StringBuilder) As Integer
         Dim qty2Build As Integer
         Dim inventoryHelper As CInventoryHelper = _
-            Application.AppObject.Queries.GetNewInventoryHelper()
+            Tordezo.Accounting.Foundation.Application.AppObject.Queries.GetNewInventoryHelper()
 
         ' On-hand stock is clamped to 0, but reserved and planned quantities are used as returned.
         Dim inStockQty As Integer = Math.Max(0, CInt(inventoryHelper.GetQtyInStockRange( _
@@ -280,7 +280,7 @@ Public Class Action
     Private Sub CreateAssembly(ByVal itemID As Integer, ByVal quantity As Integer, ByVal typeOfAssembly As AssemblyType, ByVal itemLog As StringBuilder)
 
         ' Static, so the header data object is fetched once per Action instance.
-        Static assemblyHeader As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Application.AppObject.Declares.DATA_ITEM_ASSEMBLY_HEADER)
+        Static assemblyHeader As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_ITEM_ASSEMBLY_HEADER)
         Dim validationError As IDataValidationError
         Dim ISection As ISection
         Dim dataSet As IDataSet = Nothing
@@ -299,7 +299,7 @@ Public Class Action
             sql = "ExItemId=? AND AssemblyStatus=? AND (BackOrder=0 OR BackOrder IS NULL)"
         End If
         'open header
-        dataSet.OpenObject(EvmeVio.OpenModeEnum.OpenForUpdate, sql, 0, "", OpenOptionsEnum.None, New Object() {itemID, 1}, False)
+        dataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, sql, 0, "", OpenOptionsEnum.ooDefault, New Object() {itemID, 1}, False)
 
         'get accounting sum up values
         If dataSet.EOF Then

@@ -15,7 +15,7 @@ Namespace PurchaseOrderCreation
 ''' supplied item whose projected stock is below three weeks of consumption.
 ''' </summary>
 <ComClass()> _
-<Tordezo.Core.Actions.ActionAttribute(RalleRix.EditionEnum.Accounting, EvmeVio.DynaObjectType.DYNAOBJ_MRP, GetType(ActionData), GetType(ActionEditor))> _
+<Tordezo.Core.Actions.ActionAttribute(RalleRix.EditionEnum.eeAccounting, EvmeVio.DynaObjectType.dotMRP, GetType(ActionData), GetType(ActionEditor))> _
 Public Class Action
     Inherits ActionBase
     Public Sub New()
@@ -47,7 +47,7 @@ Public Class Action
         End If
 
         Dim supplierID As Integer
-        If Integer.TryParse(Tordezo.Foundation.Instances.Application.Utils.ParseDynamicString(ActionData.SupplierID, RalleRix.StringFormatEnum.sfText, section, False, GetStringParserProperties(Properties, designerObject)), supplierID) Then
+        If Integer.TryParse(Tordezo.Foundation.Instances.Application.Utils.ParseDynamicString(ActionData.SupplierID, RalleRix.StringFormatEnum.sfDefault, section, False, GetStringParserProperties(Properties, designerObject)), supplierID) Then
             ProcessSupplier(supplierID)
             Return True
         End If
@@ -68,7 +68,7 @@ Public Class Action
 
         Dim description As StringBuilder = New StringBuilder
 
-        Dim rows As DataTable = Instances.Application.Database.GetDataTable("SELECT InItemId, ItemId, Descr1, MaxLvl, MinQty, Price, ExpectedDelay FROM Item INNER JOIN ItemPurcPrice ON Item.InItemId = ItemPurcPrice.ExId WHERE ExSuppId=@1", , , supplierID)
+        Dim rows As DataTable = Instances.Application.Database.GetDataTable("SELECT InItemId, ItemId, Descr1, MaxLvl, MinQty, Price, ExpectedDelay FROM Item INNER JOIN ItemPurcPrice ON Item.InItemId = ItemPurcPrice.ExId WHERE ExSuppId=@1", Nothing, Nothing, supplierID)
         For Each row As DataRow In rows.Rows
             Dim delay As Integer
             Dim maximumLevel As Decimal
@@ -208,11 +208,11 @@ Public Class Action
     ''' ProcessSupplier and stops the remaining items.
     ''' </summary>
     Private Sub SendEmailToWarehouse(ByVal itemDescription As String, ByVal itemLog As StringBuilder)
-        Dim smtp As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient(CStr(Instances.Application.Settings.GetSetting(DalbeDor.SMTPServerAddress)), CInt(Instances.Application.Settings.GetSetting(DalbeDor.SMTPServerPort)))
+        Dim smtp As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient(CStr(Instances.Application.Settings.GetSetting(DalbeDor.dasSMTPServer)), CInt(Instances.Application.Settings.GetSetting(DalbeDor.dasSMTPPort)))
 
         Dim email As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage
         With email
-            .From = New System.Net.Mail.MailAddress(CStr(Tordezo.Foundation.Instances.Application.Settings.GetSetting(DalbeDor.EmailAddress)))
+            .From = New System.Net.Mail.MailAddress(CStr(Tordezo.Foundation.Instances.Application.Settings.GetSetting(DalbeDor.dasSMTPSenderEmail)))
             .To.Add(ActionData.WarehouseEmail)
             .Subject = String.Format("La quantité à commander de l'item {0} excède le maximum de l'entrepôt.", itemDescription)
             .Body = itemLog.ToString()
@@ -272,7 +272,7 @@ Public Class Action
                             "WHERE AssemblyStatus=@1 AND AssemblyDet.ExItemId=@2 AND AssemblyDate BETWEEN @3 AND @4 " & _
                             "GROUP BY YEAR(AssemblyDate)"
 
-        Return Instances.Application.Database.GetDataTable(sql, , , 3, itemID, startDate, endDate)
+        Return Instances.Application.Database.GetDataTable(sql, Nothing, Nothing, 3, itemID, startDate, endDate)
     End Function
 
     Private Function GetAssemblyComponentInvoicedQtyDataTable(ByVal itemID As Integer, ByVal startDate As DateTime, ByVal endDate As DateTime) As DataTable
@@ -281,7 +281,7 @@ Public Class Action
         Dim sql As String = "SELECT YEAR(InvoiDate) As TrxYear, SUM(InvoiDet.Qty*ItemKitDet.Qty) As Qty FROM ((InvoiHdr INNER JOIN InvoiDet ON InvoiHdr.InInvoiId=InvoiDet.ExInvoiId) INNER JOIN Item ON InvoiDet.ExItemId=Item.InItemId) INNER JOIN ItemKitDet ON Item.InItemId=ItemKitDet.ExItemKitId " & _
                             "WHERE InvoiType=@1 AND IsAssembly<>0 AND ItemKitDet.ExItemId=@2 AND InvoiDate BETWEEN @3 AND @4 " & _
                             "GROUP BY YEAR(InvoiDate)"
-        Return Instances.Application.Database.GetDataTable(sql, , , 1, itemID, startDate, endDate)
+        Return Instances.Application.Database.GetDataTable(sql, Nothing, Nothing, 1, itemID, startDate, endDate)
     End Function
 
     Private Function GetQtyForYear(ByVal year As Integer, ByVal dataTable As DataTable) As Decimal

@@ -6,7 +6,7 @@ using MSXML2;
 
 namespace RalleRix
 {
-    [CoClass(typeof(global::Tordezo.Stubs.Framework.CCulturesClass))]
+    [CoClass(typeof(CCulturesClass))]
     [Guid("C2B68CD0-82C0-4DF8-8859-C72AF6D3ECFA")]
     [ComImport]
     public interface CCultures : _CCultures, LormeVio._IXMLSerializable, System.Collections.IEnumerable

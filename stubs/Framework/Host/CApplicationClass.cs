@@ -183,9 +183,6 @@ namespace Tordezo.Stubs.Framework
 
         #region Declared by the interfaces, not called: they throw
         global::RalleRix.IFormFactory global::RalleRix._CApplication.FormFactory { get { throw new global::System.NotImplementedException(); } set { throw new global::System.NotImplementedException(); } }
-        global::RalleRix.CInterProcessEvents global::RalleRix._CApplication.InterProcessEvents { get { throw new global::System.NotImplementedException(); } }
-        global::System.String global::RalleRix._CApplication.FrameworkVersion { get { throw new global::System.NotImplementedException(); } }
-        global::System.String global::RalleRix._CApplication.FrameworkMinVersion { get { throw new global::System.NotImplementedException(); } }
         global::System.Boolean global::RalleRix._CApplication.PreLoadConfig(global::System.String AppPath) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CApplication.FinishLoadConfig() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CApplication.ShowWizard(ref global::LormeVio.CProperties Properties, global::System.String WizardPageProgID, global::System.String WizardPageAssembly) { throw new global::System.NotImplementedException(); }

@@ -81,7 +81,6 @@ namespace Tordezo.Stubs.Framework
         public string CustomPrefix { get { return string.Empty; } }
 
         #region Declared by the interfaces, not called: they throw
-        global::System.String global::RalleRix._CBusinessObjectUtils.CustomPrefix { get { throw new global::System.NotImplementedException(); } }
         global::System.String global::RalleRix._CBusinessObjectUtils.MakeCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.HasCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CDataObject global::RalleRix._CBusinessObjectUtils.GetSystemDataObject(global::System.String DataObjectKey) { throw new global::System.NotImplementedException(); }

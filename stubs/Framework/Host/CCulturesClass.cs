@@ -1,4 +1,4 @@
-// Framework stand-in: a list of cultures (RalleRix.CCultures), keyed by LCID (four hex digits) and
+// Framework stand-in: a list of cultures (RalleRix.CCultures, RalleRix.CCulturesClass), keyed by LCID (four hex digits) and
 // add-on id; read from and written to a cultures file such as usercultures.xml:
 // <data><Culture LCIDHex="040C" AddonId="{…}" Name="fr-CA" EnglishName="French" …/>…</data>.
 using System;
@@ -6,9 +6,36 @@ using System.Collections;
 using System.Collections.Generic;
 using System.Xml;
 
-namespace Tordezo.Stubs.Framework
+namespace RalleRix
 {
-    public class CCulturesClass : RalleRix.CCultures
+    /// <summary>
+    /// Framework stand-in: one culture (RalleRix.CCultureClass), as the core creates it with New
+    /// and fills it.
+    /// </summary>
+    public class CCultureClass : Tordezo.Stubs.Framework.CCultureClass, CCulture
+    {
+        public CCultureClass() : base("0000", "")
+        {
+        }
+
+        internal CCultureClass(string lcidHex, string name) : base(lcidHex, name)
+        {
+        }
+
+        #region Declared by the interfaces, not called: they throw
+        global::LormeVio.BaseCultureEnum global::RalleRix._CCulture.GetBaseCulture() { throw new global::System.NotImplementedException(); }
+        global::System.Int16 global::RalleRix._CCulture.Compare(global::LormeVio.IComparable Element) { throw new global::System.NotImplementedException(); }
+        global::System.Int16 global::RalleRix._CCulture.StringCompare(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMElement global::RalleRix._CCulture.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::RalleRix._CCulture.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        global::System.Int16 global::LormeVio._IComparable.Compare(global::LormeVio.IComparable Element) { throw new global::System.NotImplementedException(); }
+        global::System.Int16 global::LormeVio._IComparable.StringCompare(global::System.String Value) { throw new global::System.NotImplementedException(); }
+        global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
+        #endregion
+    }
+
+    public class CCulturesClass : CCultures, LormeVio.IXMLSerializable
     {
         readonly List<LormeVio.ICulture> _cultures = new List<LormeVio.ICulture>();
 
@@ -72,7 +99,7 @@ namespace Tordezo.Stubs.Framework
 
         public VBA.Collection GetSupportedCultures()
         {
-            VBA.Collection collection = new CollectionClass();
+            VBA.Collection collection = new Tordezo.Stubs.Framework.CollectionClass();
             foreach (LormeVio.ICulture culture in _cultures)
             {
                 object item = culture, key = Type.Missing, before = Type.Missing, after = Type.Missing;
@@ -130,7 +157,10 @@ namespace Tordezo.Stubs.Framework
         void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
         #endregion
     }
+}
 
+namespace Tordezo.Stubs.Framework
+{
     /// <summary>
     /// Framework stand-in: the language resources helper (RalleRix.CResourcesHelper): the user
     /// cultures file (usercultures.xml) and the installed cultures of the user resources folder.
@@ -183,7 +213,7 @@ namespace Tordezo.Stubs.Framework
         /// <summary>The add-on id of the file's culture of the LCID; empty when it has none.</summary>
         public string GetCultureAddonId(string Lcid)
         {
-            var cultures = new CCulturesClass();
+            var cultures = new RalleRix.CCulturesClass();
             cultures.LoadFromFile(_file);
             LormeVio.ICulture culture = cultures[Lcid];
             return culture == null ? string.Empty : culture.AddonId;

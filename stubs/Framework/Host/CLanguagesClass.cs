@@ -66,7 +66,7 @@ namespace Tordezo.Stubs.Framework
         {
             get
             {
-                var cultures = new CCulturesClass();
+                var cultures = new RalleRix.CCulturesClass();
                 foreach (CCultureClass culture in _cultures.Values)
                     cultures.Replace(culture);
                 cultures.LoadFromFile(Path.Combine(_path, "usercultures.xml"));
@@ -75,6 +75,12 @@ namespace Tordezo.Stubs.Framework
         }
 
         public RalleRix.CResourcesHelper ResourcesHelper { get { return new CResourcesHelperClass(_path); } }
+
+        /// <summary>The display culture's LCID, followed by its add-on id when NeedFullCultureId is set.</summary>
+        public string GetDisplayLanguageIdent(bool NeedFullCultureId = false)
+        {
+            return _display.LCIDHex + (NeedFullCultureId ? _display.AddonId : "");
+        }
 
         /// <summary>The cultures the user interface can show: those of Cultures.</summary>
         public RalleRix.CCultures GetInstalledLanguages(bool CheckUserCultureLicence = false)
@@ -222,7 +228,6 @@ namespace Tordezo.Stubs.Framework
         void global::RalleRix._CLanguages.RefreshDisplayLanguage() { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.RetrieveSystemLanguage(global::System.Boolean NeedFullCultureId) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CLanguages.ChangeDisplayLanguage(global::System.String Key) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CLanguages.GetDisplayLanguageIdent(global::System.Boolean NeedFullCultureId) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.ResetResources() { throw new global::System.NotImplementedException(); }
         global::System.Int32 global::RalleRix._CLanguages.GetLangIDFromXML(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         #endregion

@@ -89,7 +89,16 @@ namespace LormeVio
         public string GetCompressedFileText(string FileName, bool Decrypt)
         {
             byte[] data = System.IO.File.ReadAllBytes(FileName);
-            string text = System.Text.Encoding.Unicode.GetString(UncompressData(ref data));
+            string text;
+            try
+            {
+                text = System.Text.Encoding.Unicode.GetString(UncompressData(ref data));
+            }
+            catch (System.IO.IOException)
+            {
+                // A file that is not compressed is read as it is.
+                return System.IO.File.ReadAllText(FileName);
+            }
             return Decrypt ? new NorriTo.CEncryptClass().DecryptData(text, FileCryptKey, false, true) : text;
         }
 

@@ -99,7 +99,6 @@ namespace SysaFen
         global::System.Object global::SysaFen._CRecordset.get_GetRows(ref global::System.Int32 Rows, ref global::System.Object Start, ref global::System.Object Fields) { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.ReplaceNull() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::SysaFen._CRecordset.ResolveConflicts(ref global::EvmeVio.CConflicts Conflicts) { throw new global::System.NotImplementedException(); }
-        global::System.Object global::SysaFen._CRecordset.get_Collect(global::System.Object Index, global::ADODB.DataTypeEnum Type) { throw new global::System.NotImplementedException(); }
         #endregion
     }
 }

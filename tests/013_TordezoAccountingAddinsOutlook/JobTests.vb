@@ -1,0 +1,159 @@
+Imports System.Windows.Forms
+Imports Tordezo.Stubs.Outlook
+Imports Xunit
+
+''' <summary>
+''' The add-in's jobs run from their buttons on the Outlook stand-in's items and the company
+''' database. Run under xvfb-run.
+''' </summary>
+Partial Public Class AddInTests
+
+    Private Function Texts(ByVal ParamArray ids() As Integer) As String()
+        Dim application As ValraTro.CPhoenixApp = New ValraTro.CPhoenixAppObject().PhoenixApplication
+        Return ids.Select(Function(id) application.GetText(id)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ImportToDosCopiesTheOpenToDosIntoTheTasksFolder()
+        _outlook.OpenCompany()
+        _outlook.Execute("INSERT INTO ToDo (Date, Descr, Done) VALUES (@p1, @p2, 0)", New Date(2026, 12, 1), "Call Acme")
+        _outlook.Execute("INSERT INTO ToDo (Date, Descr, Done) VALUES (@p1, @p2, 1)", New Date(2026, 12, 2), "Send the quote")
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Tasks)
+            ' The question form is answered Yes.
+            OutlookFixture.FormActions.Enqueue(Sub(question As Form) question.DialogResult = DialogResult.Yes)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Import to-dos")
+
+            Dim task As Task = _outlook.Outlook.Tasks.List.OfType(Of Task)().Single()
+            Assert.Equal("Call Acme", task.Subject)
+            Assert.Equal(New Date(2026, 12, 1), task.DueDate)
+            Assert.False(task.Complete)
+            Assert.NotNull(task.UserProperties.Find("Tordezo.InToDoId"))
+            ' The imported to-do leaves the company's list; the done one stays.
+            Assert.Equal("Send the quote", CStr(_outlook.Execute("SELECT Descr FROM ToDo")))
+        Finally
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportCustomersMakesAContactOfThePickedCustomer()
+        _outlook.OpenCompany()
+        _outlook.Execute("INSERT INTO Cust (CustId, Name, Contact, Email, Tel1, TelExt1) VALUES (@p1, @p2, @p3, @p4, @p5, @p6)", _
+                         "ACME", "Acme Inc.", "Ann Smith", "ann@acme.test", "555-1234", "12")
+        Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'ACME'"))
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
+            Dim customers As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Import contacts from"), Popup)
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("ACME")
+            CType(customers.Items.Find("Customers"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+
+            Assert.Equal(Texts(7167), OutlookFixture.Messages)
+            Dim contact As Contact = _outlook.Outlook.Contacts.List.OfType(Of Contact)().Single(Function(c) c.CompanyName = "Acme Inc.")
+            Assert.Equal("Ann Smith", contact.FullName)
+            Assert.Equal("ann@acme.test", contact.Email1Address)
+            Assert.Equal("555-1234 x12", contact.BusinessTelephoneNumber)
+            Assert.Equal(id, CInt(contact.UserProperties.Find("Tordezo.CustomerID").Value))
+
+            ' Imported again, the contact is found by its ID and is up to date.
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("ACME")
+            CType(customers.Items.Find("Customers"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal(Texts(15875), OutlookFixture.Messages)
+            Assert.Single(_outlook.Outlook.Contacts.List.OfType(Of Contact)().Where(Function(c) c.CompanyName = "Acme Inc."))
+        Finally
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AddAsAttachmentSavesTheSelectedMailOnThePickedRecord()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Attachments-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        _outlook.Execute("INSERT INTO DynaParams (ParamName, ParamValue) VALUES ('DataPath', @p1)", folder)
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('BETA', 'Beta Ltd.')")
+        _outlook.OpenCompany()
+        Dim mail As Mail = CType(_outlook.Outlook.Inbox.Items.Add(), Mail)
+        mail.SenderName = "Carl Beta"
+        mail.Subject = "Invoice 7"
+        mail.ReceivedTime = New Date(2026, 11, 3, 14, 7, 0)
+        mail.Save()
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            _outlook.Explorer.Select(mail)
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("BETA")
+            Dim sections As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Add as attachment to"), Popup)
+            CType(sections.Items.Find("Cust"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+
+            Assert.Equal(Texts(6938), OutlookFixture.Messages)
+            ' The mail is saved as a file in the attachments folder, and listed on the record.
+            Dim name As String = "Mail from Carl Beta 03-11-2026 14h07.msg"
+            Assert.Contains("Subject: Invoice 7", IO.File.ReadAllText(IO.Path.Combine(folder, name)))
+            Assert.Contains("Filename=""" & name & """ Description=""Invoice 7""", CStr(_outlook.Execute("SELECT Attachments FROM Cust WHERE CustId = 'BETA'")))
+        Finally
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+            _outlook.Execute("DELETE FROM DynaParams WHERE ParamName = 'DataPath'")
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AssociateLinksTheOpenContactWithThePickedRecord()
+        _outlook.Execute("INSERT INTO Supp (SuppId, Name) VALUES ('DELTA', 'Delta Parts')")
+        Dim id As Integer = CInt(_outlook.Execute("SELECT InSuppId FROM Supp WHERE SuppId = 'DELTA'"))
+        _outlook.OpenCompany()
+        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
+        contact.FullName = "Dana Delta"
+        contact.Save()
+        Dim inspector As InspectorWindow = _outlook.Outlook.OpenInspector(contact)
+        Try
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("DELTA")
+            Dim records As Popup = CType(OutlookFixture.TordezoBar(inspector.Bars).Items.Find("Associate with"), Popup)
+            CType(records.Items.Find("Supplier"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+
+            Assert.Equal({String.Format(Texts(7293)(0), "Dana Delta")}, OutlookFixture.Messages)
+            Assert.Equal(id, CInt(contact.UserProperties.Find("Tordezo.SupplierID").Value))
+            Assert.Equal(CStr(id), contact.CustomerID)
+        Finally
+            inspector.Close()
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportContactMakesANewCustomerOfTheSelectedContact()
+        _outlook.OpenCompany()
+        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
+        contact.FullName = "Bob Jones"
+        contact.CompanyName = "Jones Tools"
+        contact.Email1Address = "bob@jones.test"
+        contact.Save()
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
+            _outlook.Explorer.Select(contact)
+            OutlookFixture.Messages.Clear()
+            Dim customer As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Export contact to"), Popup)
+            CType(customer.Items.Find("Customer"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+
+            Assert.Equal({String.Format(Texts(7160)(0), Texts(2094)(0))}, OutlookFixture.Messages)
+            Dim id As Object = _outlook.Execute("SELECT InCustId FROM Cust WHERE Name = 'Jones Tools' AND Contact = 'Bob Jones' AND Email = 'bob@jones.test'")
+            Assert.NotNull(id)
+            ' The contact now names the new customer.
+            Assert.Equal(CInt(id), CInt(contact.UserProperties.Find("Tordezo.CustomerID").Value))
+        Finally
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+End Class
