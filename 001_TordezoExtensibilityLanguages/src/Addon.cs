@@ -16,7 +16,7 @@ using _CLanguage = Tordezo.Extensibility.Languages.Resources.Language;
 using MSXML2;
 using System.Runtime.InteropServices;
 using System.IO;
-using Tordezo.Common.Components.StatusAgent;
+using static Tordezo.Common.Components.StatusAgent;
 using System.Web.Services;
 using System.Xml.Schema;
 
@@ -50,7 +50,7 @@ namespace Tordezo.Extensibility.Languages
         private _CLanguage _language;
         private LormeVio.ICulture _culture;
         private string _cultureName;
-        private AddonKind _kind = AddonKind.AddonLanguage;
+        private AddonKind _kind = AddonKind.akLanguageAddon;
         /// <summary>
         /// Passed to Validate on install, and changed only through the ValidateExisting property.
         /// </summary>
@@ -283,7 +283,7 @@ namespace Tordezo.Extensibility.Languages
             if (IsDisplayedCulture)
                 if (resetSysLcid)
                 {
-                    Tordezo.Foundation.Instances.Application.Settings.LetSetting(RalleRix.DalbeDor.DA_OURNATIONALITY, Tordezo.Foundation.Instances.Application.Languages.DefaultCulture.Key);
+                    Tordezo.Foundation.Instances.Application.Settings.LetSetting(RalleRix.DalbeDor.dasSystemLanguage, Tordezo.Foundation.Instances.Application.Languages.DefaultCulture.Key);
                     Tordezo.Foundation.Instances.Application.Events.RaiseDelegateLanguageChange();
                 }
         }
@@ -374,7 +374,7 @@ namespace Tordezo.Extensibility.Languages
             // Without the ask-me setting, the install goes ahead with no backup. Yes makes the
             // outcome depend on the backup, No continues without one, and Cancel or a closed box
             // aborts.
-            if (Convert.ToBoolean(Tordezo.Core.Application.GetInstance().Settings.GetSetting(RalleRix.DalbeDor.DA_SYSTEM_ASKMEFORBACKUP)))
+            if (Convert.ToBoolean(Tordezo.Core.Application.GetInstance().Settings.GetSetting(RalleRix.DalbeDor.dasAskBackupOnCommit)))
                 switch (Tordezo.Foundation.Instances.Application.ShowMessage(Tordezo.Core.Resources.GetInstance().GetText(97, "DesignerLib"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question))
                 {
                     case DialogResult.Yes:
@@ -838,7 +838,7 @@ namespace Tordezo.Extensibility.Languages
             // case-sensitively. A null list does nothing.
             if (InstalledAddons != null)
                 foreach (IAddon addon in InstalledAddons)
-                    if ((addon.Kind == AddonKind.AddonLanguage) && (addon is Addon))
+                    if ((addon.Kind == AddonKind.akLanguageAddon) && (addon is Addon))
                     {
                         Addon installedAddon = (Addon)addon;
 
@@ -900,7 +900,7 @@ namespace Tordezo.Extensibility.Languages
         // ============================================================================
         internal static string GetAddonLanguagePath()
         {
-            return Path.Combine(Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath, DefaultUserResourceFolder);
+            return Path.Combine(Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath(), DefaultUserResourceFolder);
         }
         // ============================================================================
         internal static string GetResourceFilename(Addon addon)

@@ -82,8 +82,8 @@ namespace Tordezo.Extensibility.Languages
             string ret = string.Empty;
             // A cancelled dialog yields an empty string, which ImportDLR treats as nothing to
             // import.
-            if (((_CUtils)Foundation.Instances.Application.AppObject.Utils).
-                ShowOpen(_hWnd, ref ret, EvmeVio.FileType.FileTypeIsNonCompressedXML,
+            if (((RalleRix._CUtils)Foundation.Instances.Application.AppObject.Utils).
+                ShowOpen(_hWnd, ref ret, EvmeVio.FileType.ftDLRLanguage,
                 false, Environment.GetFolderPath(Environment.SpecialFolder.Personal)))
             {
                 return ret;
@@ -275,7 +275,7 @@ namespace Tordezo.Extensibility.Languages
             }
             finally
             {
-                if (helper != null)
+                if (helper != null && Marshal.IsComObject(helper))
                 {
                     Marshal.ReleaseComObject(helper);
                 }
@@ -341,7 +341,7 @@ namespace Tordezo.Extensibility.Languages
             // An empty name opens the dialog. A cancelled dialog leaves the name empty, and the
             // method returns false.
             if (string.IsNullOrEmpty(filename))
-                filename = BrowseForFilename(filename, EvmeVio.FileType.FileTypeIsNonCompressedXML);
+                filename = BrowseForFilename(filename, EvmeVio.FileType.ftDLRLanguage);
             if (!string.IsNullOrEmpty(filename))
             {
                 // The ref name may gain an extension here, so the caller's variable can differ
@@ -367,13 +367,13 @@ namespace Tordezo.Extensibility.Languages
         public static bool SaveSXLToFile(Addon addon, ref string filename)
         {
             if (string.IsNullOrEmpty(filename))
-                filename = BrowseForFilename(filename, EvmeVio.FileType.FileTypeIsCompressedXML);
+                filename = BrowseForFilename(filename, EvmeVio.FileType.ftSXLLanguage);
             if (!string.IsNullOrEmpty(filename))
             {
                 // As with DLR files, the caller's filename may gain ".sxl" here.
                 filename = SetRightExtension(filename, ".sxl");
-                DOMDocument40 _doc = Foundation.Instances.Application.Utils.CreateXMLDocument();
-                CUtils _utils = new CUtils();
+                IXMLDOMDocument2 _doc = Foundation.Instances.Application.Utils.CreateXMLDocument();
+                LormeVio.CUtils _utils = new LormeVio.CUtils();
                 try
                 {
                     // The content is serialized under a root element named Addon, which is the
@@ -384,13 +384,13 @@ namespace Tordezo.Extensibility.Languages
                 }
                 finally
                 {
-                    if (_doc != null)
+                    if (_doc != null && Marshal.IsComObject(_doc))
                     {
                         // The COM objects are released in finally, so they are freed even when
                         // serialization or compression throws.
                         Marshal.ReleaseComObject(_doc);
                     }
-                    if (_utils != null)
+                    if (_utils != null && Marshal.IsComObject(_utils))
                     {
                         Marshal.ReleaseComObject(_utils);
                     }
@@ -416,7 +416,7 @@ namespace Tordezo.Extensibility.Languages
             }
             finally
             {
-                if (encrypt != null)
+                if (encrypt != null && Marshal.IsComObject(encrypt))
                 {
                     // The COM object is released even when encryption throws.
                     Marshal.ReleaseComObject(encrypt);
@@ -439,7 +439,7 @@ namespace Tordezo.Extensibility.Languages
             }
             finally
             {
-                if (encrypt != null)
+                if (encrypt != null && Marshal.IsComObject(encrypt))
                 {
                     Marshal.ReleaseComObject(encrypt);
                 }
@@ -473,11 +473,11 @@ namespace Tordezo.Extensibility.Languages
         /// <returns>The created Addon, or null if there is a problem.</returns>
         private static Addon TryModifyAddon(string filename)
         {
-            CUtils _utils = null;
-            DOMDocument40 _doc = Foundation.Instances.Application.Utils.CreateXMLDocument();
+            LormeVio.CUtils _utils = null;
+            IXMLDOMDocument2 _doc = Foundation.Instances.Application.Utils.CreateXMLDocument();
             try
             {
-                _utils = new CUtils();
+                _utils = new LormeVio.CUtils();
                 string _xml = _utils.GetCompressedFileText(filename, true);
                 if (_doc.loadXML(_xml))
                 {
@@ -497,7 +497,7 @@ namespace Tordezo.Extensibility.Languages
             }
             finally
             {
-                if (_utils != null)
+                if (_utils != null && Marshal.IsComObject(_utils))
                 {
                     Marshal.ReleaseComObject(_utils);
                 }
@@ -655,7 +655,7 @@ namespace Tordezo.Extensibility.Languages
             {
                 // The ID is passed as a parameter rather than joined into the SQL text.
                 rs = Foundation.Instances.Application.AppObject.Database.Connection.OpenRS(
-                    "SELECT ID FROM DynaExtensionModules WHERE ID = ?", EvmeVio.OpenModeEnum.dilmNone,
+                    "SELECT ID FROM DynaExtensionModules WHERE ID = ?", EvmeVio.OpenModeEnum.omDefault,
                     default(EvmeVio.OpenOptionsEnum), key, -1);
                 if (rs != null)
                 {
@@ -674,7 +674,7 @@ namespace Tordezo.Extensibility.Languages
             }
             finally
             {
-                if (rs != null)
+                if (rs != null && Marshal.IsComObject(rs))
                 {
                     Marshal.ReleaseComObject(rs);
                 }
@@ -687,7 +687,7 @@ namespace Tordezo.Extensibility.Languages
         /// </summary>
         /// <param name="doc">The xml to parse</param>
         /// <returns>The Addon type kind, if any</returns>
-        private static string ExtractAddonKind(DOMDocument40 doc)
+        private static string ExtractAddonKind(IXMLDOMDocument2 doc)
         {
             IXMLDOMElement el = FindAddonNode(doc);
             if (el != null)
@@ -709,7 +709,7 @@ namespace Tordezo.Extensibility.Languages
         /// </summary>
         /// <param name="doc">The document to search on</param>
         /// <returns>The resulting element</returns>
-        private static IXMLDOMElement FindAddonNode(DOMDocument40 doc)
+        private static IXMLDOMElement FindAddonNode(IXMLDOMDocument2 doc)
         {
             // The search spans the whole document, and an Addon element takes precedence over the
             // older ExtensionModule element.
@@ -754,7 +754,7 @@ namespace Tordezo.Extensibility.Languages
 
             // If we reached this point, we can call the method directly as we are
             // is the same thread as the Top form.
-            if (((_CUtils)Foundation.Instances.Application.AppObject.Utils).
+            if (((RalleRix._CUtils)Foundation.Instances.Application.AppObject.Utils).
                 ShowOpen(_hWnd, ref filename, fileType, true,
                 Environment.GetFolderPath(Environment.SpecialFolder.Personal)))
             {

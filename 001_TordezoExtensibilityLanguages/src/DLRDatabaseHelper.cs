@@ -54,7 +54,7 @@ namespace Tordezo.Extensibility.Languages
 				// nothing is executed.
 				if (IsSerialized())
 				{
-					if (_languageRecordset != null)
+					if (_languageRecordset != null && Marshal.IsComObject(_languageRecordset))
 						Marshal.ReleaseComObject(_languageRecordset);
 
 					int recordsAffected = 0;
@@ -64,7 +64,7 @@ namespace Tordezo.Extensibility.Languages
 					// GUID becomes an empty string.
 					string guid = string.Concat(resource.Guid).Replace("'", "''");
 
-					connection.Execute("DELETE * FROM [DynaLanguages] WHERE [GUID] = '" + guid + "'", ref recordsAffected, ref affectedTables, options, null, false);
+					connection.Execute("DELETE FROM [DynaLanguages] WHERE [GUID] = '" + guid + "'", ref recordsAffected, ref affectedTables, options, null, false);
 					// Exactly one row must be removed; zero or several rows raise an exception.
 					if (recordsAffected != 1)
 					{
@@ -78,6 +78,23 @@ namespace Tordezo.Extensibility.Languages
 			}
 
 			return false;
+		}
+
+		/// <summary>
+		/// Stores the resource's current contents in its DynaLanguages row, adding the row when
+		/// the company has none under its guid.
+		/// </summary>
+		public void SetDLRXmlDocument(LanguageResource resource)
+		{
+			SysaFen.CConnection connection = GetConnection();
+			if (connection == null) throw new System.Exception("Cannot open company database");
+
+			int recordsAffected = 0;
+			int options = 0;
+			object[] values = new object[] { resource.GetCurrentContents().OuterXml, string.Concat(resource.Guid) };
+			connection.Execute("UPDATE DynaLanguages SET Contents = ? WHERE GUID = ?", ref recordsAffected, ref options, -1, values, false);
+			if (recordsAffected == 0)
+				connection.Execute("INSERT INTO DynaLanguages (Contents, GUID) VALUES (?, ?)", ref recordsAffected, ref options, -1, values, false);
 		}
 
 		public XmlDocument GetDLRXmlDocument()
@@ -127,8 +144,8 @@ namespace Tordezo.Extensibility.Languages
 
 			// Opened once and reused; the resync on every call makes HasRecords and Contents
 			// reflect the current database rows.
-			if (_languageRecordset == null) _languageRecordset = connection.OpenRS("SELECT * FROM DynaLanguages WHERE NOT [Contents] IS NULL", EvmeVio.OpenModeEnum.OpenMode_Normal, EvmeVio.OpenOptionsEnum.Options_None, null, -1);
-			_languageRecordset.Resync(true, EvmeVio.DataSetResyncEnum.Resync_AllValues);
+			if (_languageRecordset == null) _languageRecordset = connection.OpenRS("SELECT * FROM DynaLanguages WHERE NOT [Contents] IS NULL", EvmeVio.OpenModeEnum.omDefault, EvmeVio.OpenOptionsEnum.ooDefault, null, -1);
+			_languageRecordset.Resync(true, EvmeVio.DataSetResyncEnum.dsResyncAllValues);
 
 			return _languageRecordset;
 		}

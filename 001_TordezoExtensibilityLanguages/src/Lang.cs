@@ -1,7 +1,7 @@
 using System.Windows.Forms;
 
-using Tordezo.Foundation.Instances;
-using Application = Tordezo.Foundation.Instances.Application;
+using static Tordezo.Foundation.Instances;
+using Application = Tordezo.Foundation.Application;
 
 namespace Tordezo.Extensibility.Languages
 {

@@ -1,7 +1,7 @@
 using System;
 
 using LormeVio;
-using Tordezo.Foundation.Instances;
+using static Tordezo.Foundation.Instances;
 
 namespace Tordezo.Extensibility.Languages
 {

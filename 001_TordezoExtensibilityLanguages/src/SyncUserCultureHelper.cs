@@ -10,7 +10,7 @@ namespace Tordezo.Extensibility.Languages
     private string _filename;
     private RalleRix.CCultures _cultures;
 
-    public SyncUserCultureHelper() : this(Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath)
+    public SyncUserCultureHelper() : this(Tordezo.Foundation.Instances.Application.Languages.GetUserResourcesPath())
     {
     }
 

@@ -165,7 +165,7 @@ namespace Tordezo.Wizard
 		bool IStatusAgentUI.SetProgressBarCount(ProgressBarCount count)
 		{
 			// Only a single bar is supported, and any other count is declined.
-			return count == ProgressBarCount.pbOne;
+			return count == ProgressBarCount.Single;
 		}
 		
 		void IStatusAgentUI.SetProgressBarValue(int index, double progressValue)

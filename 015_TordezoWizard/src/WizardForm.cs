@@ -1,6 +1,4 @@
 using Tordezo.Foundation;
-using Tordezo.Foundation.Definitions;
-using Tordezo.Foundation.FrameworkSettings;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -25,7 +23,7 @@ namespace Tordezo.Wizard
 
             if (((RalleRix._CApplication)Instances.Application.AppObject).IsFrameworkInitialized)
             {
-                Instances.Application.Utils.InitializeForm(this, string.Empty);
+                Tordezo.Foundation.Utils.InitializeForm(this, string.Empty);
             }
 
             this.Text = Instances.Application.Title;

@@ -1,4 +1,3 @@
-using Tordezo.Foundation.FrameworkSettings;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -161,6 +160,7 @@ namespace Tordezo.Wizard
                             _wizardHost.Hide();
                             break;
                         case PageChangeEnum.pcNext:
+                        case PageChangeEnum.pcPrevious:
                             PageInfo page;
                             this.GetPage(buttonType, out page);
                             ShowPage(page);

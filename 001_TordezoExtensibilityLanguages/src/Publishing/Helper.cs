@@ -3,8 +3,8 @@ using System.IO;
 using System.Windows.Forms;
 using System.Xml;
 
-using Tordezo.Foundation.Instances;
-using Application = Tordezo.Foundation.Instances.Application;
+using static Tordezo.Foundation.Instances;
+using Application = Tordezo.Foundation.Application;
 
 namespace Tordezo.Extensibility.Languages.Publishing
 {
@@ -56,7 +56,7 @@ namespace Tordezo.Extensibility.Languages.Publishing
 		/// </summary>
 		private string GetUrl(string url)
 		{
-			return Application.GetRootURL_dotCOM() + url;
+			return Foundation.Instances.Application.GetRootURL_dotCOM() + url;
 		}
 
 		#endregion

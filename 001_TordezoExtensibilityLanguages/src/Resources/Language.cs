@@ -78,7 +78,7 @@ namespace Tordezo.Extensibility.Languages.Resources
         sysFilename = Instances.Application.Languages.ResourcesHelper.LoadUserCulturesHelper().GetCultureAddonId(DefaultCultureLcid);
         if (sysFilename != string.Empty)
         {
-          sysFilename = Path.Combine(Path.Combine(Instances.Application.Languages.GetUserResourcesPath, @"resource"), sysFilename + @".xml");
+          sysFilename = Path.Combine(Path.Combine(Instances.Application.Languages.GetUserResourcesPath(), @"resource"), sysFilename + @".xml");
           xmlResource = new XmlDocument();
           xmlResource.Load(sysFilename);
         }

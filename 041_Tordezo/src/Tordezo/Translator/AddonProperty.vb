@@ -183,7 +183,7 @@ Public Class AddonProperty
         '
         If Not (id.Category IsNot Nothing AndAlso id.Category <> String.Empty) Then
             ' A category is filled in only when it is missing or empty.
-            id.Category = Instances.Application.Languages.BuildLangsXML(CType(706, Integer), "Common", RalleRix.DataLocationEnum.DATA_LOCATION_CODE_MEMORY)
+            id.Category = Instances.Application.Languages.BuildLangsXML(CType(706, Integer), "Common", RalleRix.DataLocationEnum.dlApplication)
         End If
         '
         ' Default developer data setup
@@ -197,7 +197,7 @@ Public Class AddonProperty
             ' developer code comes from the customer number.
             customPrefix = Instances.Application.BusinessObjectsUtils.CustomPrefix
             If Not String.IsNullOrEmpty(customPrefix) Then
-                _addon.Licensing.RequiresLicense = EvmeVio.LicenseType.LICENSE_STANDARD
+                _addon.Licensing.RequiresLicense = EvmeVio.LicenseType.ltRequired
                 developer.DevCode = Convert.ToString(Instances.Application.Licensing.ProductInfo.Customer)
 
                 prefix = String.Empty
@@ -211,7 +211,7 @@ Public Class AddonProperty
                     Return False
                 End If
             Else
-                _addon.Licensing.RequiresLicense = EvmeVio.LicenseType.LICENSE_NONE
+                _addon.Licensing.RequiresLicense = EvmeVio.LicenseType.ltNoLicense
             End If
         End If
 

@@ -61,7 +61,7 @@ Public Class PublishAddon
     Private Sub HandleRequestFileName(ByVal sender As Object, ByVal e As FileNameEventArgs)
 
         ' can we early exit ?
-        Dim NonNeutralEntriesCount As Integer = _addon.Language.Entries.Count - _addon.Language.WorkProgress.Count(WorkProgessCountInfo.Neutral)
+        Dim NonNeutralEntriesCount As Integer = _addon.Language.Entries.Count - _addon.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfNotEmptyEntries)
         ' No prompt appears when all entries are neutral. Answering No cancels the request.
         If NonNeutralEntriesCount > 1 Then
             e.Cancel = (Instances.Application.ShowMessage(String.Format(Lang.GetText(712), NonNeutralEntriesCount), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No)

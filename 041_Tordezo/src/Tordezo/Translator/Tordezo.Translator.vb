@@ -55,7 +55,7 @@ Public NotInheritable Class Starter
         REM -----------------------------------------------------------------------
         TaskRunner.ExecuteWithProgressBar( _
             New LoadFrameworkTask(), _
-            TaskRunMode.Free, _
+            TaskRunMode.Default, _
             StatusUIDisplayMode.Progressbar, _
             True, _
             caption)
@@ -272,7 +272,7 @@ Friend NotInheritable Class Program
     Private Const DisplayCultureToken As String = "-displayCulture:"
 
     Private Sub InitializeProgram()
-        Dim autoAction As RalleRix.AutoStartActionEnum = RalleRix.AutoStartActionEnum.None REM No auto start
+        Dim autoAction As RalleRix.AutoStartActionEnum = RalleRix.AutoStartActionEnum.asaNone REM No auto start
 
         REM Load and execute the startup document
         Dim documentInfo As MSXML2.IXMLDOMDocument2 = Tordezo.Foundation.Instances.Application.AppObject.Utils.GetStartupDocument(autoAction)

@@ -87,9 +87,9 @@ Namespace Tordezo.Translator
      Private Sub InitializeControls()
 
          'Initiliser les controles graphiques
-         Me._validateMaximumLength = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.ValidateMaximumLength))
-         Me._autoRemoveModifiedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.AutoRemoveModifiedFlag))
-         Me._autoRemoveRevisedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.AutoRemoveRevisedFlag))
+         Me._validateMaximumLength = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorValidateMaximumLength))
+         Me._autoRemoveModifiedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorAutoRemoveModifiedFlag))
+         Me._autoRemoveRevisedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorAutoRemoveRevisedFlag))
 
          'Instanciation du notifier
          Me._notifier = New Dialog.Notifier(Me.WarningPane, Me.ToolTipNotifier)
@@ -149,7 +149,7 @@ Namespace Tordezo.Translator
              Me.ActionMenuToolStrip.Visible = True
              ' Conversion is offered only when product info exists and the distributor is not
              ' Studio.
-             Me.MenuConvertDLRToAddon.Visible = Foundation.Instances.Application.Licensing.ProductInfo IsNot Nothing AndAlso Foundation.Instances.Application.Licensing.ProductInfo.Distributor <> RennoVel.DistributorEnum.DistributorStudio
+             Me.MenuConvertDLRToAddon.Visible = Foundation.Instances.Application.Licensing.ProductInfo IsNot Nothing AndAlso Foundation.Instances.Application.Licensing.ProductInfo.Distributor <> RennoVel.DistributorEnum.dieStudio
          End If
      End Sub
 #End Region
@@ -355,13 +355,13 @@ Namespace Tordezo.Translator
      Private Sub BrowseTordezoWeb()
 
          Dim utils As New LormeVio.CUtils
-         utils.ShellExec(0, 0, "http://www.vendor.example", String.Empty, String.Empty, Win.ESW.ESW_SHOWNORMAL, False)
+         utils.ShellExec(0, 0, "http://www.vendor.example", String.Empty, String.Empty, Win.ESW.SW_SHOWNORMAL, False)
      End Sub
 
      Private Sub BrowseForumWeb()
 
          Dim utils As New LormeVio.CUtils
-         utils.ShellExec(0, 0, "http://community.vendor.example/" & GetForumLanguage(), String.Empty, String.Empty, Win.ESW.ESW_SHOWNORMAL, False)
+         utils.ShellExec(0, 0, "http://community.vendor.example/" & GetForumLanguage(), String.Empty, String.Empty, Win.ESW.SW_SHOWNORMAL, False)
      End Sub
 
      ''' <summary>
@@ -387,7 +387,7 @@ Namespace Tordezo.Translator
 
          ' This counts entries not included in WorkProgress All. Zero skips the confirmation; 1
          ' uses the singular text.
-         Dim countEntries As Integer = _resource.Language.Entries.Count - _resource.Language.WorkProgress.Count(WorkProgessCountInfo.All)
+         Dim countEntries As Integer = _resource.Language.Entries.Count - _resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfNotEmptyEntries)
 
          'Si la traduction est à 100%
          If countEntries = 0 OrElse Foundation.Instances.Application.ShowMessage(If(countEntries = 1, Lang.GetText(713), String.Format(Lang.GetText(712), countEntries)), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -585,7 +585,7 @@ Namespace Tordezo.Translator
          Me.RevisedResourceToolStrip.Text = String.Format(Lang.GetText(1114), GetPercentageRevisedEntries().ToString("##0.00"))
 
          ' The label is hidden when the difference is zero; 1 uses the singular text.
-         Dim CountOldEntries As Integer = Me._entries.TotalCount - Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.Outdated)
+         Dim CountOldEntries As Integer = Me._entries.TotalCount - Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfUpToDateSourceEntries)
          If CountOldEntries <> 0 Then
 
              Me.SourceModifiedEntriesToolStrip.Text = If(CountOldEntries = 1, Lang.GetText(1115), String.Format(Lang.GetText(1116), CountOldEntries))
@@ -601,7 +601,7 @@ Namespace Tordezo.Translator
      ''' </summary>
      Private Function GetPercentageEmptyEntries() As Single
          Dim totalEntriesCount As Integer = Me._entries.TotalCount
-         Return ((totalEntriesCount - Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.All)) / totalEntriesCount * 100)
+         Return ((totalEntriesCount - Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfNotEmptyEntries)) / totalEntriesCount * 100)
      End Function
 
      ''' <summary>
@@ -610,7 +610,7 @@ Namespace Tordezo.Translator
      Private Function GetPercentageRevisedEntries() As Single
          Dim totalEntriesCount As Single = Me._entries.TotalCount
 
-         Return (Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.Revisee) / totalEntriesCount * 100)
+         Return (Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfRevisedEntries) / totalEntriesCount * 100)
      End Function
 
      ''' <summary>
@@ -631,10 +631,10 @@ Namespace Tordezo.Translator
 
          Dim filename As String = String.Empty
 
-         If Foundation.Instances.Application.AppObject.Utils.ShowOpen(Me.Handle.ToInt32(), filename, EvmeVio.FileType.l_DLR Or EvmeVio.FileType.l_Addon, False, Environment.GetFolderPath(Environment.SpecialFolder.Personal)) Then
+         If Foundation.Instances.Application.AppObject.Utils.ShowOpen(Me.Handle.ToInt32(), filename, EvmeVio.FileType.ftLanguage, False, Environment.GetFolderPath(Environment.SpecialFolder.Personal)) Then
 
              Dim task As New ModifyLanguageInterfaceTask(filename)
-             TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.ExecAsync, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
+             TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
 
              Dim result As LanguageInterface = DirectCast(task.GetResult(), LanguageInterface)
              ' A Nothing result leaves the current resource loaded.
@@ -767,7 +767,7 @@ Namespace Tordezo.Translator
          If Succeed Then
 
              Dim task As New SaveResourceToFileTask(Me._resource, Me._filename)
-             TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.ExecAsync, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
+             TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
 
              ' The file name is taken from the task whatever the result. Only a successful save
              ' clears _fileDirty.
@@ -1149,7 +1149,7 @@ Namespace Tordezo.Translator
 
      Private Sub HandleParameterSaved(ByVal Parameter As RalleRix.CParamEditorParameter)
 
-         If Parameter.SourceValue = Convert.ToString(CObj(RalleRix.DalbeDor.ValidateMaximumLength)) Then
+         If Parameter.SourceValue = Convert.ToString(CObj(RalleRix.DalbeDor.dasTranslatorValidateMaximumLength)) Then
 
              Me._validateMaximumLength = Convert.ToBoolean(Parameter.Value)
              Me.ValidateResourceText()
@@ -1221,7 +1221,7 @@ Namespace Tordezo.Translator
      Private Sub HandleExportDlrMenuToolStripClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExportDlrMenuToolStrip.Click
 
          Dim task As New SaveResourceToFileTask(Me._resource, Me._filename)
-         TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.ExecAsync, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
+         TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, True, Lang.GetText(656))
 
          Me._filename = task.GetFilename()
      End Sub
@@ -1321,9 +1321,9 @@ Namespace Tordezo.Translator
      Private Sub HandleMenuOptionsClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuOptions.Click
 
          Foundation.Instances.Application.Settings.ShowEditor(Nothing, "Translator", "TranslatorGeneral", String.Empty)
-         Me._validateMaximumLength = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.ValidateMaximumLength))
-         Me._autoRemoveModifiedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.AutoRemoveModifiedFlag))
-         Me._autoRemoveRevisedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.AutoRemoveRevisedFlag))
+         Me._validateMaximumLength = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorValidateMaximumLength))
+         Me._autoRemoveModifiedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorAutoRemoveModifiedFlag))
+         Me._autoRemoveRevisedFlag = Convert.ToBoolean(Foundation.Instances.Application.Settings.GetSetting(RalleRix.DalbeDor.dasTranslatorAutoRemoveRevisedFlag))
      End Sub
 
      Private Sub HandleMenuPublishAddonClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuPublishAddon.Click

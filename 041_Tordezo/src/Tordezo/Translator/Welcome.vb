@@ -1,7 +1,6 @@
 Imports Tordezo.Wizard
 Imports EvmeVio
 Imports Tordezo.Foundation
-Imports Tordezo.Foundation.Instances
 Imports Tordezo.Common.Components
 Imports Tordezo.Extensibility.Languages
 Imports Tordezo.Translator.Utils
@@ -89,7 +88,7 @@ Public Class Welcome
         DLRCultureListBox.Sorted = True
 
         Dim culture As CultureWrapper
-        For Each culture In Translator.Utils.Culture.GetCopyableCultures
+        For Each culture In Translator.Culture.GetCopyableCultures
             AddonCultureComboBox.Items.Add(culture)
             DLRCultureListBox.Items.Add(culture)
         Next
@@ -194,8 +193,8 @@ Public Class Welcome
 
         TaskRunner.ExecuteWithProgressBar( _
             modifyDLRTask, _
-            TaskRunMode.Asynchroneous, _
-            StatusUIDisplayMode.Dialog, _
+            TaskRunMode.NewThread, _
+            StatusUIDisplayMode.Blocking, _
             True, _
             Lang.GetText(656))
 
@@ -372,14 +371,14 @@ Public Class Welcome
         canChangePage = False
 
         ' Try to open the DLR file to verify if file is valid
-        If Application.AppObject.Utils.ShowOpen(Me.Handle.ToInt32, DLRFile, FileType.Est_Addon, False, System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)) Then
+        If Application.AppObject.Utils.ShowOpen(Me.Handle.ToInt32, DLRFile, FileType.ftSXLLanguage, False, System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)) Then
             Try
                 Dim task As IProgressBarTickerTask = New ModifyLanguageInterfaceTask(DLRFile)
 
                 TaskRunner.ExecuteWithProgressBar( _
                     task, _
-                    TaskRunMode.Synchroneous, _
-                    StatusUIDisplayMode.Dialog, _
+                    TaskRunMode.CurrentThreadWithDoEvents, _
+                    StatusUIDisplayMode.Blocking, _
                     True, _
                     Lang.GetText(656))
 
@@ -509,8 +508,8 @@ Public Class Welcome
 
             TaskRunner.ExecuteWithProgressBar( _
                 task, _
-                TaskRunMode.Synchroneous, _
-                StatusUIDisplayMode.Dialog, _
+                TaskRunMode.CurrentThreadWithDoEvents, _
+                StatusUIDisplayMode.Blocking, _
                 True, _
                 Lang.GetText(656))
 
@@ -545,8 +544,8 @@ Public Class Welcome
 
         TaskRunner.ExecuteWithProgressBar( _
             task, _
-            TaskRunMode.Synchroneous, _
-            StatusUIDisplayMode.Dialog, _
+            TaskRunMode.CurrentThreadWithDoEvents, _
+            StatusUIDisplayMode.Blocking, _
             True, _
             Lang.GetText(656))
 
@@ -764,7 +763,7 @@ Public Class Welcome
         ' StartTranslation, move on. A Back move is never intercepted.
         canChangePage = True
 
-        If Direction = PageChangeEnum.Forward Then
+        If Direction = PageChangeEnum.pcNext Then
 
             Dim result As Boolean = False
             ' Refresh the cursor to wait mode
@@ -819,7 +818,7 @@ Public Class Welcome
     '' Obj.: Defines if the back button should be enabled or not.
     ''---------------------------------------------------------------------------------------------------------------------
     Private Function BackEnabled() As Wizard.ButtonStateEnum Implements Wizard.IWizardPage.BackEnabled
-        Return ButtonStateEnum.Enabled
+        Return ButtonStateEnum.bsEnabled
     End Function
 
     ''---------------------------------------------------------------------------------------------------------------------
@@ -831,9 +830,9 @@ Public Class Welcome
         ' IsPageValid returns True unconditionally, so Next is always enabled. Missing selections
         ' are caught in BeforePageChange, which shows a message instead.
         If IsPageValid() Then
-            Return ButtonStateEnum.Enabled
+            Return ButtonStateEnum.bsEnabled
         Else
-            Return ButtonStateEnum.Disabled
+            Return ButtonStateEnum.bsDisabled
         End If
     End Function
 
@@ -843,7 +842,7 @@ Public Class Welcome
     '' Obj.: Defines if the finshed button should be enabled or not.
     ''---------------------------------------------------------------------------------------------------------------------
     Private Function FinishEnabled() As Wizard.ButtonStateEnum Implements Wizard.IWizardPage.FinishEnabled
-        Return ButtonStateEnum.Enabled
+        Return ButtonStateEnum.bsEnabled
     End Function
 
     ''---------------------------------------------------------------------------------------------------------------------
@@ -853,7 +852,7 @@ Public Class Welcome
     ''      We always enable it cause this page should be cancel
     ''---------------------------------------------------------------------------------------------------------------------
     Private Function CancelEnabled() As Wizard.ButtonStateEnum Implements Wizard.IWizardPage.CancelEnabled
-        Return ButtonStateEnum.Enabled
+        Return ButtonStateEnum.bsEnabled
     End Function
 
 #End Region

@@ -145,4 +145,7 @@ namespace Tordezo.Extensibility.Languages.com.tordezo.www {
             }
         }
     }
+    
+    /// <remarks/>
+    public delegate void PublishPlugInCompletedEventHandler(object sender, PublishPlugInCompletedEventArgs e);
 }

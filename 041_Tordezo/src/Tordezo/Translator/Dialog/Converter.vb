@@ -121,7 +121,7 @@ Namespace Tordezo.Translator.Dialog
 				Dim task As IProgressBarTickerTask = New Utils.ConvertDLRToSXLTask(SaveDLRRadionButton.Checked, DLRFilenameTextBox.Text, _resource, AddonNameTextBox.Text)
 				' This form is the status UI, so the runner's progress reaches _progressPage
 				' through the IStatusAgentUI members below.
-				_addon = CType(TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.Asynchronous, StatusUIDisplayMode.Normal, True, Me), Addon)
+				_addon = CType(TaskRunner.ExecuteWithProgressBar(task, TaskRunMode.NewThread, StatusUIDisplayMode.Normal, True, Me), Addon)
 				_wizard.Refresh(True)
 			End If
 			Return True
@@ -150,7 +150,7 @@ Namespace Tordezo.Translator.Dialog
 		End Sub
 		
 		Sub BeforePageChange(ByVal Direction As PageChangeEnum, ByRef canChangePage As Boolean) Implements IWizardPage.BeforePageChange
-			If Direction = PageChangeEnum.Forward Then
+			If Direction = PageChangeEnum.pcNext Then
 				' Only a forward move runs the step's action; going back never validates.
 				canChangePage = PerformActionForThisStep()
 			Else
@@ -188,7 +188,7 @@ Namespace Tordezo.Translator.Dialog
             End Get
         End Property
 
-        Public ReadOnly Property Context() As Object
+        Public ReadOnly Property Context() As Object Implements IWizardPage.Context
             Get
                 Return _currentStep
             End Get
@@ -212,31 +212,31 @@ Namespace Tordezo.Translator.Dialog
 
         Private Function BackEnabled() As ButtonStateEnum Implements IWizardPage.BackEnabled
             If _currentStep = Steps.Done Then
-                Return ButtonStateEnum.Disabled
+                Return ButtonStateEnum.bsDisabled
             End If
-            Return ButtonStateEnum.Enabled
+            Return ButtonStateEnum.bsEnabled
         End Function
 
         Private Function NextEnabled() As ButtonStateEnum Implements IWizardPage.NextEnabled
             ' Text changes call _wizard.Refresh, which re-evaluates this.
             If IsPageValid() Then
-                Return ButtonStateEnum.Enabled
+                Return ButtonStateEnum.bsEnabled
             End If
-            Return ButtonStateEnum.Disabled
+            Return ButtonStateEnum.bsDisabled
         End Function
 
         Private Function FinishEnabled() As ButtonStateEnum Implements IWizardPage.FinishEnabled
             If _currentStep = Steps.Done Then
-                Return ButtonStateEnum.Enabled
+                Return ButtonStateEnum.bsEnabled
             End If
-            Return ButtonStateEnum.Disabled
+            Return ButtonStateEnum.bsDisabled
         End Function
 
         Private Function CancelEnabled() As ButtonStateEnum Implements IWizardPage.CancelEnabled
             If _currentStep <> Steps.Done Then
-                Return ButtonStateEnum.Enabled
+                Return ButtonStateEnum.bsEnabled
             End If
-            Return ButtonStateEnum.Disabled
+            Return ButtonStateEnum.bsDisabled
         End Function
 
         Private Sub Terminate() Implements IWizardPage.Terminate
@@ -324,7 +324,7 @@ Namespace Tordezo.Translator.Dialog
 
         Private Function SetProgressBarCount(ByVal count As ProgressBarCount) As Boolean Implements IStatusAgentUI.SetProgressBarCount
             ' Only one progress bar is supported; any other count is refused.
-            Return (count = ProgressBarCount.One)
+            Return (count = ProgressBarCount.Single)
         End Function
 
         ''' <summary>

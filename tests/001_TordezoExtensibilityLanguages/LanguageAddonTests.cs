@@ -1,0 +1,137 @@
+using System;
+using System.Diagnostics;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Net.Sockets;
+using System.Threading;
+using System.Windows.Forms;
+using Tordezo.Extensibility.Languages;
+using Xunit;
+
+namespace TordezoExtensibilityLanguages.Tests
+{
+    /// <summary>
+    /// Starts the SQL Server stand-in with a new database and a working folder naming it, installs
+    /// English (the source of the translations) in the framework's language folder as a language
+    /// file listed in usercultures.xml, and starts the framework on the company database.
+    /// </summary>
+    public sealed class FrameworkFixture : IDisposable
+    {
+        const string English = "<language schemaVersion=\"2\" lcid=\"0409\" guid=\"{EN}\"><project name=\"Common\" count=\"2\"><entry id=\"1\" ver=\"1\">Open</entry><entry id=\"2\" ver=\"1\">Save</entry></project></language>";
+        readonly Process _server;
+        readonly string _dbFile = Path.Combine(Path.GetTempPath(), "Languages-" + Guid.NewGuid().ToString("N") + ".db");
+        readonly string _workFolder = Path.Combine(Path.GetTempPath(), "Languages-" + Guid.NewGuid().ToString("N"));
+        public readonly string LanguageFolder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages");
+
+        public FrameworkFixture()
+        {
+            var probe = new TcpListener(IPAddress.Loopback, 0);
+            probe.Start();
+            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe");
+            _server = Process.Start(new ProcessStartInfo("mono", "\"" + exe + "\" " + port + " \"" + _dbFile + "\"") { UseShellExecute = false });
+            for (int i = 0; i < 100; i++)
+            {
+                try { using (new TcpClient("127.0.0.1", port)) { } break; }
+                catch (SocketException) { Thread.Sleep(100); }
+            }
+            Directory.CreateDirectory(_workFolder);
+            string config = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"));
+            File.WriteAllText(Path.Combine(_workFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," + port));
+            Directory.CreateDirectory(Path.Combine(LanguageFolder, "resource"));
+            File.WriteAllText(Path.Combine(LanguageFolder, "resource", "{EN}.xml"), English);
+            File.WriteAllText(Path.Combine(LanguageFolder, "usercultures.xml"), "<data><Culture LCIDHex=\"0409\" AddonId=\"{EN}\" Name=\"en-US\" EnglishName=\"English\" DisplayName=\"English\"/></data>");
+
+            var app = Tordezo.Foundation.Instances.Application;
+            if (!app.InitFramework() || !app.LoadConfig(_workFolder) || !app.Database.OpenLastDatabase())
+                throw new InvalidOperationException("The framework did not start.");
+            // A message box is closed at once, as its user would with OK.
+            Application.Idle += (s, e) =>
+            {
+                foreach (Form box in Application.OpenForms.Cast<Form>().Where(f => f.GetType().Name == "MessageBoxForm").ToList())
+                    box.Close();
+            };
+        }
+
+        public void Dispose()
+        {
+            Tordezo.Foundation.Instances.Application.Database.CloseDatabase();
+            _server.Kill();
+            _server.WaitForExit();
+            File.Delete(_dbFile);
+            Directory.Delete(_workFolder, true);
+            Directory.Delete(Path.Combine(LanguageFolder, "resource"), true);
+            File.Delete(Path.Combine(LanguageFolder, "usercultures.xml"));
+        }
+    }
+
+    /// <summary>
+    /// The company language (DLR) imported from a file, as the host's LanguageHelper does, and a
+    /// language add-on installed into the company, deactivated, activated, updated, stored as its
+    /// document and uninstalled, as the add-on loader does. Run under xvfb-run.
+    /// </summary>
+    public class LanguageAddonTests : IClassFixture<FrameworkFixture>
+    {
+        readonly FrameworkFixture _fixture;
+
+        public LanguageAddonTests(FrameworkFixture fixture)
+        {
+            _fixture = fixture;
+        }
+
+        [Fact]
+        public void DlrFileIsImportedIntoTheCompany()
+        {
+            string file = Path.GetTempFileName();
+            File.WriteAllText(file, "<language schemaVersion=\"2\" lcid=\"040C\" guid=\"{DLR}\"><project name=\"Common\" count=\"1\"><entry id=\"1\" rev=\"1\" ver=\"1\">Ouvrir</entry></project></language>");
+            try
+            {
+                Assert.True(new LanguageHelper().ImportDLR(file));
+                var stored = new LanguageResource();
+                stored.Language.Deserialize();
+                Assert.Equal("{DLR}", stored.Guid);
+                Assert.Equal(new[] { "Ouvrir", "" }, stored.Language.Entries.Select(e => e.Text).ToArray());
+                Assert.False(new LanguageHelper().ImportDLR(file + ".missing"));
+                stored.Remove();
+            }
+            finally
+            {
+                File.Delete(file);
+            }
+        }
+
+        [Fact]
+        public void LanguageAddonIsInstalledAndUninstalled()
+        {
+            var english = Tordezo.Foundation.Instances.Application.Languages.Cultures["0409"];
+            Addon addon = AddonHelper.CreateAddonFromCulture(english);
+            Tordezo.Foundation.Instances.Application.AppObject.Properties.SetProperty("IgnoreBackupOnCommit", true);
+
+            Assert.True(addon.Install());
+            string resourceFile = Path.Combine(_fixture.LanguageFolder, "resource", addon.Identification.ID + ".xml");
+            Assert.True(File.Exists(resourceFile));
+            Assert.Equal(1, Tordezo.Foundation.Instances.Application.AppObject.Database.Connection.ExecuteCount("SELECT COUNT(*) FROM DynaLanguages WHERE GUID = ?", -1, addon.Identification.ID));
+
+            Assert.True(addon.Deactivate(false));
+            Assert.False(File.Exists(resourceFile));
+            Assert.True(addon.Activate(false));
+            Assert.True(File.Exists(resourceFile));
+            Assert.True(addon.UpdateDatabase());
+            Assert.False(addon.UpdateToCurrentVersion());
+
+            // The add-on's document, as the add-on loader stores it, gives the same add-on back.
+            MSXML2.IXMLDOMElement element = Tordezo.Core.Utils.GetInstance().CreateXMLDocument().createElement("Addon");
+            element = addon.XMLSerialize(ref element);
+            var loaded = new Addon(AddonTypeOfAction.DesignOpenAddon);
+            loaded.XMLDeserialize(ref element);
+            Assert.Equal(addon.Identification.ID, loaded.Identification.ID);
+            Assert.Equal("0409", loaded.Language.Lcid);
+
+            Assert.True(addon.Uninstall());
+            Assert.False(File.Exists(resourceFile));
+            Assert.Equal(0, Tordezo.Foundation.Instances.Application.AppObject.Database.Connection.ExecuteCount("SELECT COUNT(*) FROM DynaLanguages WHERE GUID = ?", -1, addon.Identification.ID));
+        }
+    }
+}
