@@ -17,34 +17,14 @@ Public NotInheritable Class ServiceFixture
     Public ReadOnly ServiceID As String = "T" & Guid.NewGuid().ToString("N").Substring(0, 8)
     Public ReadOnly ConnectionString As String
     Public ReadOnly ServerID As Integer
-    Private ReadOnly _server As Process
-    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N") & ".db")
+    Private ReadOnly _standIns As StandInServer
     Private ReadOnly _workFolder As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _configFile As String
 
     Public Sub New()
         Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & Path.Combine(_workFolder, "EventLog"))
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
-        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Thread.Sleep(100)
-            End Try
-        Next
-        ConnectionString = "Data Source=127.0.0.1," & port & ";Initial Catalog=Tordezo;User ID=sa;Password=Tordezo;Pooling=false"
-
-        Directory.CreateDirectory(_workFolder)
-        Dim config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"))
-        File.WriteAllText(Path.Combine(_workFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," & port))
+        _standIns = New StandInServer(_workFolder)
+        ConnectionString = _standIns.ConnectionString
 
         _configFile = Path.Combine(Tordezo.Foundation.Instances.Application.GetDataPath(False), "AutoManConfig." & ServiceID & ".xml")
         Directory.CreateDirectory(Path.GetDirectoryName(_configFile))
@@ -89,11 +69,8 @@ Public NotInheritable Class ServiceFixture
         Try
             Tordezo.Foundation.Instances.Application.Database.DatabaseObject.CloseDatabase()
         Finally
-            _server.Kill()
-            _server.WaitForExit()
+            _standIns.Dispose()
         End Try
-        File.Delete(_dbFile)
         File.Delete(_configFile)
-        Directory.Delete(_workFolder, True)
     End Sub
 End Class

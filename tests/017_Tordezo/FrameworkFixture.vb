@@ -1,48 +1,14 @@
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
-
 ''' <summary>
-''' Starts the SQL Server stand-in on a free port of 127.0.0.1 with a new database file, and
-''' makes a working folder whose configuration (the one 017 ships) names that server.
+''' The SQL Server stand-in with a new database, and a working folder whose configuration names it.
 ''' </summary>
 Public NotInheritable Class FrameworkFixture
     Implements IDisposable
 
-    Private ReadOnly _server As Process
-    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N") & ".db")
-    Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N"))
-
-    Public Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
-        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Thread.Sleep(100)
-            End Try
-        Next
-
-        Directory.CreateDirectory(WorkFolder)
-        Dim config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"))
-        File.WriteAllText(Path.Combine(WorkFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," & port))
-    End Sub
+    Private ReadOnly _standIns As New StandInServer()
+    Public ReadOnly WorkFolder As String = _standIns.WorkFolder
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Tordezo.Foundation.Instances.Application.Database.CloseDatabase()
-        _server.Kill()
-        _server.WaitForExit()
-        File.Delete(_dbFile)
-        Directory.Delete(WorkFolder, True)
+        _standIns.Dispose()
     End Sub
 End Class

@@ -13,32 +13,11 @@ Imports Tordezo.Foundation
 Public NotInheritable Class MessengerFixture
     Implements IDisposable
 
-    Private ReadOnly _server As Process
-    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N") & ".db")
-    Private ReadOnly _config As String
-    Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _standIns As New StandInServer()
+    Private ReadOnly _config As String = _standIns.Config
+    Public ReadOnly WorkFolder As String = _standIns.WorkFolder
 
     Public Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
-        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Thread.Sleep(100)
-            End Try
-        Next
-
-        Directory.CreateDirectory(WorkFolder)
-        _config = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml")).Replace("127.0.0.1,14330", "127.0.0.1," & port)
-
         Dim app As Tordezo.Core.Application = Instances.Application
         app.InitFramework()
         Login("")
@@ -65,9 +44,6 @@ Public NotInheritable Class MessengerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Instances.Application.Database.CloseDatabase()
-        _server.Kill()
-        _server.WaitForExit()
-        File.Delete(_dbFile)
-        Directory.Delete(WorkFolder, True)
+        _standIns.Dispose()
     End Sub
 End Class

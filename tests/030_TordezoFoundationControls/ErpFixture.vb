@@ -11,31 +11,11 @@ Imports System.Threading
 Public NotInheritable Class ErpFixture
     Implements IDisposable
 
-    Private ReadOnly _server As Process
-    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N") & ".db")
-    Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "Tordezo-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _standIns As New StandInServer()
+    Public ReadOnly WorkFolder As String = _standIns.WorkFolder
     Public ReadOnly Application As RalleRix.CApplication
 
     Public Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
-        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Thread.Sleep(100)
-            End Try
-        Next
-        Directory.CreateDirectory(WorkFolder)
-        Dim config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"))
-        File.WriteAllText(Path.Combine(WorkFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," & port))
-
         Application = New RalleRix.CAppObject().Application
         Application.InitFramework()
         Application.LoadConfig(WorkFolder)
@@ -50,9 +30,6 @@ Public NotInheritable Class ErpFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Application.Database.CloseDatabase()
-        _server.Kill()
-        _server.WaitForExit()
-        File.Delete(_dbFile)
-        Directory.Delete(WorkFolder, True)
+        _standIns.Dispose()
     End Sub
 End Class
