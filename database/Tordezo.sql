@@ -257,6 +257,51 @@ CREATE TABLE Supp (
     Attachments NTEXT NULL
 );
 
+-- The contact persons of a customer and of a supplier (detail sections: ExID is the ID of the parent row)
+CREATE TABLE CustContact (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    ExID INT NULL,
+    ContactId NVARCHAR(100) NULL,
+    ContactTitle NVARCHAR(100) NULL,
+    Addr1 NVARCHAR(100) NULL,
+    Addr2 NVARCHAR(100) NULL,
+    City NVARCHAR(50) NULL,
+    Area NVARCHAR(50) NULL,
+    Zip NVARCHAR(20) NULL,
+    ExCountryId INT NULL,
+    Tel1 NVARCHAR(30) NULL,
+    TelExt1 NVARCHAR(10) NULL,
+    Tel2 NVARCHAR(30) NULL,
+    TelExt2 NVARCHAR(10) NULL,
+    Fax NVARCHAR(30) NULL,
+    Email NVARCHAR(255) NULL,
+    Web NVARCHAR(255) NULL,
+    BirthDate DATETIME NULL,
+    Language INT NULL
+);
+
+CREATE TABLE SuppContact (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    ExID INT NULL,
+    ContactId NVARCHAR(100) NULL,
+    ContactTitle NVARCHAR(100) NULL,
+    Addr1 NVARCHAR(100) NULL,
+    Addr2 NVARCHAR(100) NULL,
+    City NVARCHAR(50) NULL,
+    Area NVARCHAR(50) NULL,
+    Zip NVARCHAR(20) NULL,
+    ExCountryId INT NULL,
+    Tel1 NVARCHAR(30) NULL,
+    TelExt1 NVARCHAR(10) NULL,
+    Tel2 NVARCHAR(30) NULL,
+    TelExt2 NVARCHAR(10) NULL,
+    Fax NVARCHAR(30) NULL,
+    Email NVARCHAR(255) NULL,
+    Web NVARCHAR(255) NULL,
+    BirthDate DATETIME NULL,
+    Language INT NULL
+);
+
 CREATE TABLE Empl (
     InEmplId INTEGER PRIMARY KEY AUTOINCREMENT,
     EmplId NVARCHAR(30) NULL,
@@ -342,7 +387,13 @@ CREATE TABLE TaxGroup (
 
 CREATE TABLE AuditTrial (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
-    AuditMessage NTEXT NULL
+    AuditMessage NTEXT NULL,
+    Source NVARCHAR(10) NULL,
+    ExSrcKeyVal INT NULL,
+    OldAmount MONEY NULL,
+    NewAmount MONEY NULL,
+    IsDelete BIT NULL,
+    AuditDate DATETIME NULL
 );
 
 CREATE TABLE Item (
@@ -355,7 +406,8 @@ CREATE TABLE Item (
     MaxLvl DECIMAL(18,4) NULL,
     MinLvl DECIMAL(18,4) NULL,
     QtyOnHandAssemb DECIMAL(18,4) NULL,
-    IsAssembly BIT NULL
+    IsAssembly BIT NULL,
+    Cost MONEY NULL
 );
 
 CREATE TABLE ItemPurcPrice (
@@ -414,11 +466,14 @@ CREATE TABLE PurcHdr (
     POrderStatus INT NULL,
     ExSuppId INT NULL,
     ShipTo NVARCHAR(255) NULL,
-    TotAmnt MONEY NULL
+    TotAmnt MONEY NULL,
+    PurcDate DATETIME NULL,
+    RecvDate DATETIME NULL
 );
 
 CREATE TABLE PurcDet (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    ExPurcId INT NULL,
     ExItemId INT NULL,
     Qty DECIMAL(18,4) NULL,
     UnitPrice MONEY NULL,
@@ -445,4 +500,13 @@ CREATE TABLE DepDet (
 CREATE TABLE RPDPmtDet (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     Description NVARCHAR(255) NULL
+);
+
+-- The stock movements of the items (receipts positive, sales and uses negative).
+CREATE TABLE InventTrx (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    ExItemId INT NULL,
+    ExWarehouseId INT NULL,
+    TrxDate DATETIME NULL,
+    Qty DECIMAL(18,4) NULL
 );

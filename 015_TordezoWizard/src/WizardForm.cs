@@ -40,8 +40,9 @@ namespace Tordezo.Wizard
             Boolean blnCanContinue;
 
             // A user close (title bar or Alt+F4) is always cancelled here and routed as a Cancel
-            // click, so the current page's BeforePageChange decides whether the wizard ends.
-            if (e.CloseReason == CloseReason.UserClosing)
+            // click, so the current page's BeforePageChange decides whether the wizard ends. A form
+            // already hidden by Finish or Cancel has ended (Mono reports that end as a user close).
+            if (e.CloseReason == CloseReason.UserClosing && this.Visible)
             {
                 e.Cancel = true;
                 blnCanContinue = false;

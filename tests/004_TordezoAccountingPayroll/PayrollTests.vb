@@ -96,27 +96,27 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub TheServicesGiveAddressesRightsAndAReference()
-        Dim directory As New WSObtainInfo.Annuaire() With {.Credentials = New NetworkCredential("EMPLOYER", "secret")}
-        directory.ContexteSessionValue = New WSObtainInfo.ContexteSession() With {.CodeService = "SW1000"}
-        Dim urls() As WSObtainInfo.ObtenirUrlService_OUT = directory.ObtenirUrlsServices(New WSObtainInfo.ObtenirUrlService_IN() {New WSObtainInfo.ObtenirUrlService_IN() With {.CodeService = "SW1002"}, New WSObtainInfo.ObtenirUrlService_IN() With {.CodeService = "SW1003"}})
-        Assert.Equal(2, urls.Length)
-        Assert.Equal("SW1003", urls(1).CodeService)
-        Assert.True(urls(1).EstDisponibleEnFrancais)
-
-        Dim rights As New WSRights.DroitTransmission() With {.Url = urls(0).UrlService, .Credentials = directory.Credentials}
-        rights.ContexteSessionValue = New WSRights.ContexteSession() With {.NoUsager = "1234567890RS0001", .TypeSdu = "RS"}
-        Dim retour As WSRights.Retour = rights.ConsulterDroitsCotises(2026, "V")
-        Assert.Null(retour.Messages)
-        Assert.Equal("T20261234567890RS0001", retour.CodTrans)
-
-        Dim reception As New WSSendR1.Reception() With {.Url = urls(1).UrlService, .Credentials = directory.Credentials}
-        Dim document As New Xml.XmlDocument()
-        document.LoadXml(Summary)
-        Dim sent As New WSSendR1.Reception_IN() With {.ContexteSession = New WSSendR1.ContexteSession() With {.CodeService = "SW1003"}, .Document = document.DocumentElement}
-        Dim ack As WSSendR1.Reception_OUT = reception.RecevoirDocument(sent)
-        Assert.Null(ack.Messages)
-        Assert.StartsWith("RQ", ack.Reference.NoReference)
+    Public Sub ADocumentIsValidatedSentAndItsReferenceKept()
+        Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim r1 As New R1() With {.DocumentTypeToSend = R1.SendDocumentType.SlipOneAndSummary, .FiscalYear = 2026}
+        r1.FiscalReferenceType = R1.FiscalRefType.SourceDeductions
+        r1.AuthName = "employer"
+        r1.AuthPassword = "secret"
+        r1.CompanyFileNumber = "1234567890RS0001"
+        Dim shown As New List(Of String)
+        Using CloseMessages(shown)
+            ' As SendXMLDocument goes on once the Software Assurance check lets it: the document gets
+            ' the transmission code of the rights service and is checked, then it is sent to the
+            ' reception service; both addresses come from the directory.
+            Dim document As New Xml.XmlDocument()
+            document.LoadXml(Summary)
+            Assert.True(Check(r1, document))
+            Assert.Equal("T20261234567890RS0001", document.GetElementsByTagName("CodeTransmission")(0).InnerText)
+            Assert.True(CBool(GetType(R1).GetMethod("SendDocument", Flags).Invoke(r1, New Object() {document})))
+        End Using
+        Assert.StartsWith("RQ", r1.ReturnedRefNo)
+        Assert.Equal(Date.Today, r1.ReturnedRefDate.Date)
+        Assert.Single(shown)
     End Sub
 
     <Fact>

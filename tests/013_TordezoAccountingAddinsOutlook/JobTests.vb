@@ -72,6 +72,46 @@ Partial Public Class AddInTests
     End Sub
 
     <Fact>
+    Public Sub CustomerContactPersonsAreImportedAndExported()
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('GAMMA', 'Gamma Co.')")
+        Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'GAMMA'"))
+        _outlook.Execute("INSERT INTO CustContact (ExID, ContactId, Email) VALUES (@p1, 'Gus Gamma', 'gus@gamma.test')", id)
+        _outlook.OpenCompany()
+        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
+        contact.FullName = "Eve Stone"
+        contact.CompanyName = "Gamma Co."
+        contact.Save()
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
+            ' Imported: the picked contact person becomes a contact, under its customer.
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("Gus Gamma")
+            Dim import As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Import contacts from"), Popup)
+            CType(import.Items.Find("Customer contacts"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal(Texts(7167), OutlookFixture.Messages)
+            Dim person As Contact = _outlook.Outlook.Contacts.List.OfType(Of Contact)().Single(Function(c) c.FullName = "Gus Gamma")
+            Assert.Equal("gus@gamma.test", person.Email1Address)
+            Assert.Equal(id, CInt(person.UserProperties.Find("Tordezo.CustomerID").Value))
+
+            ' Exported: the selected contact becomes a contact person of the customer its company names.
+            _outlook.Explorer.Select(contact)
+            OutlookFixture.Messages.Clear()
+            Dim export As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Export contact to"), Popup)
+            CType(export.Items.Find("Customer contact"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal({String.Format(Texts(7160)(0), Texts(13252)(0))}, OutlookFixture.Messages)
+            Dim personId As Object = _outlook.Execute("SELECT ID FROM CustContact WHERE ExID = @p1 AND ContactId = 'Eve Stone'", id)
+            Assert.NotNull(personId)
+            Assert.Equal(CInt(personId), CInt(contact.UserProperties.Find("Tordezo.CustContactID").Value))
+            Assert.Equal(id, CInt(contact.UserProperties.Find("Tordezo.CustomerID").Value))
+        Finally
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AddAsAttachmentSavesTheSelectedMailOnThePickedRecord()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Attachments-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)

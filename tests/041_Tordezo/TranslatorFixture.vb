@@ -7,13 +7,14 @@ Imports System.Threading
 ''' <summary>
 ''' Starts the SQL Server stand-in on a free port with a new database file, makes a working folder
 ''' whose configuration names it, and installs two languages in the framework's language folder:
-''' English, the translation source, and French, each a language file with its add-on id listed
-''' in usercultures.xml. Then the Translator's start: framework, configuration, company database.
+''' English, the translation source (with the editor's status texts), and French, each a language
+''' file with its add-on id listed in usercultures.xml. Then the Translator's start: framework,
+''' configuration, company database, the progress windows' texts.
 ''' </summary>
 Public NotInheritable Class TranslatorFixture
     Implements IDisposable
 
-    Public Const English As String = "<language schemaVersion=""2"" lcid=""0409"" guid=""{EN}""><project name=""Common"" count=""2""><entry id=""1"" ver=""1"">&amp;File/Open {0}&#13;&#10;now</entry><entry id=""2"" ver=""1"">Save</entry></project></language>"
+    Public Const English As String = "<language schemaVersion=""2"" lcid=""0409"" guid=""{EN}""><project name=""Common"" count=""4""><entry id=""1"" ver=""1"">&amp;File/Open {0}&#13;&#10;now</entry><entry id=""2"" ver=""1"">Save</entry><entry id=""1113"" ver=""1"">{0} % empty</entry><entry id=""1114"" ver=""1"">{0} % revised</entry></project></language>"
     Public Const French As String = "<language schemaVersion=""2"" lcid=""040C"" guid=""{FR}""><project name=""Common"" count=""1""><entry id=""1"">&amp;Fichier/Ouvrir {0}&#13;&#10;maintenant</entry></project></language>"
 
     Private ReadOnly _server As Process
@@ -53,6 +54,8 @@ Public NotInheritable Class TranslatorFixture
         If Not app.InitFramework() OrElse Not app.LoadConfig(_workFolder) OrElse Not app.Database.OpenLastDatabase() Then
             Throw New InvalidOperationException("The framework did not start.")
         End If
+        Tordezo.Common.Components.TaskRunner.SetDefaultTexts(Tordezo.Translator.Lang.GetText(1254), Tordezo.Translator.Lang.GetText(1255), Tordezo.Translator.Lang.GetText(1256))
+        Tordezo.Common.Components.TaskRunnerProgressForm.SetDefaultTexts(Tordezo.Translator.Lang.GetText(2), Tordezo.Translator.Lang.GetText(1271))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

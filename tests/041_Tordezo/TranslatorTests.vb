@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Tordezo.Extensibility.Languages
@@ -10,25 +11,76 @@ Imports Xunit
 ''' works on it, on the framework and SQL Server stand-ins. Run under xvfb-run.
 ''' </summary>
 Public Class TranslatorTests
-    Implements IClassFixture(Of TranslatorFixture)
+    Implements IClassFixture(Of TranslatorFixture), IDisposable
 
     Private Const Any As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
+    ''' <summary>The answers waiting for the dialogs of those class names, in order.</summary>
+    Private Shared ReadOnly _answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))()
+
+    Private ReadOnly _timer As New Timer With {.Interval = 100}
+
     Public Sub New(ByVal fixture As TranslatorFixture)
-        ' A message box the editor shows is closed at once, as its user would with OK.
-        AddHandler System.Windows.Forms.Application.Idle, AddressOf CloseMessageBoxes
+        AddHandler _timer.Tick, AddressOf AnswerDialogs
+        _timer.Start()
     End Sub
 
-    Private Shared Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
-        For Each box As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Dispose()
+        _answers.Clear()
+    End Sub
+
+    ''' <summary>The next dialog of that class that the program opens gets the answer.</summary>
+    Private Shared Sub Answer(ByVal formType As String, ByVal answer As Action(Of Form))
+        _answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(formType, answer))
+    End Sub
+
+    ''' <summary>
+    ''' A dialog waiting for its answer gets it; any other message box is closed at once, as its
+    ''' user would with OK.
+    ''' </summary>
+    Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        Dim forms As List(Of Form) = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        If _answers.Count > 0 Then
+            Dim waiting As Form = forms.LastOrDefault(Function(f) f.GetType().Name = _answers.Peek().Key)
+            If waiting IsNot Nothing Then
+                _answers.Dequeue().Value.Invoke(waiting)
+                Return
+            End If
+        End If
+        For Each box As Form In forms.Where(Function(f) f.GetType().Name = "MessageBoxForm")
             box.Close()
         Next
     End Sub
 
-    ''' <summary>The editor's control of that name.</summary>
-    Private Shared Function Item(Of T As Control)(ByVal main As TranslatorMain, ByVal name As String) As T
-        Return DirectCast(main.Controls.Find(name, True)(0), T)
+    ''' <summary>The control of that name on the form.</summary>
+    Private Shared Function Item(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
     End Function
+
+    ''' <summary>The editor's menu or tool bar item of that name.</summary>
+    Private Shared Function Tool(Of T As ToolStripItem)(ByVal main As TranslatorMain, ByVal name As String) As T
+        Return DirectCast(GetType(TranslatorMain).GetProperty(name, Any).GetValue(main, Nothing), T)
+    End Function
+
+    ''' <summary>Clicks the editor's menu or tool bar item of that name.</summary>
+    Private Shared Sub Click(ByVal main As TranslatorMain, ByVal name As String)
+        Tool(Of ToolStripItem)(main, name).PerformClick()
+    End Sub
+
+    ''' <summary>Answers the next file dialog with the file.</summary>
+    Private Shared Sub ChooseFile(ByVal file As String)
+        Answer("DialogForm", Sub(f)
+                                 Dim dialog As Object = f.GetType().GetField("owner", Any).GetValue(f)
+                                 DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Any).GetValue(dialog), ComboBox).Text = file
+                                 DirectCast(GetType(FileDialog).GetField("openSaveButton", Any).GetValue(dialog), Button).PerformClick()
+                             End Sub)
+    End Sub
+
+    ''' <summary>Answers the next message box with Yes.</summary>
+    Private Shared Sub AnswerYes()
+        Answer("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+    End Sub
 
     ''' <summary>Types the translation and gives the warnings the editor then shows.</summary>
     Private Shared Function Warns(ByVal main As TranslatorMain, ByVal text As String) As Integer()
@@ -82,5 +134,192 @@ Public Class TranslatorTests
             Assert.Equal({719}, Warns(main, "&Fichier/Ouvrir {0} a"))
             Assert.Equal({657}, Warns(main, "&Fichier/Ouvrir {0}" & vbCrLf & "maintenant, tout de suite"))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The editor's jobs on the DLR started from French (entries: the French text, then three
+    ''' empty): the status percentages, navigation (next empty, go to, next not revised), find,
+    ''' replace all, the clipboard, the filters (empty translations; a source text through the
+    ''' filter window) and the options, whose revision setting the next move follows; then, on a DLR
+    ''' with a text from an older source, the next modified entry and the modified filter.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorNavigatesFindsReplacesAndFilters()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Using main As New TranslatorMain(resource)
+            main.Show()
+            Dim position As ToolStripItem = Tool(Of ToolStripItem)(main, "ToolPositionTextBox")
+            Dim translation As TextBox = Item(Of TextBox)(main, "TranslationEditBox")
+            Assert.Equal("75.00 % empty", Tool(Of ToolStripItem)(main, "EmptyResourceToolStrip").Text)
+
+            ' Leaving an entry unchanged marks it revised (the default setting).
+            Click(main, "ToolNavigNextEmpty")
+            Assert.Equal("Save", Item(Of TextBox)(main, "SourceEditBox").Text)
+            position.Text = "4"
+            Click(main, "ToolNavigGoto")
+            Assert.Equal("{0} % revised", Item(Of TextBox)(main, "SourceEditBox").Text)
+            Assert.Equal("50.00 % revised", Tool(Of ToolStripItem)(main, "RevisedResourceToolStrip").Text)
+            Click(main, "ToolNavigNotEdited")
+            Assert.Equal("3", position.Text)
+
+            Item(Of RadioButton)(main, "TranslationRadioButton").PerformClick()
+            Item(Of ComboBox)(main, "SearchComboBox").Text = "fichier"
+            Item(Of Button)(main, "FindButton").PerformClick()
+            Assert.Equal("1", position.Text)
+            Item(Of Button)(main, "ButtonFindAndReplace").PerformClick()
+            Using replace As Form = System.Windows.Forms.Application.OpenForms.OfType(Of FindReplace)().Single()
+                Item(Of ComboBox)(replace, "FindTextComboBox").Text = "Fichier"
+                Item(Of ComboBox)(replace, "ReplaceComboBox").Text = "Dossier"
+                Item(Of Button)(replace, "ReplaceAllButton").PerformClick()
+            End Using
+            Assert.Equal("&Dossier/Ouvrir {0}" & vbCrLf & "maintenant", resource.Language.Entries(0).Text)
+            Assert.Equal(resource.Language.Entries(0).Text, translation.Text)
+
+            main.ActiveControl = translation
+            translation.SelectAll()
+            Click(main, "MenuEditCut")
+            Assert.Equal("", translation.Text)
+            Click(main, "MenuEditPaste")
+            Assert.Equal(resource.Language.Entries(0).Text, translation.Text)
+
+            Click(main, "ToolFilterEmpty")
+            Click(main, "ToolNavigMoveLast")
+            Assert.Equal("3", position.Text)
+            Item(Of Button)(main, "ButtonFilterTranslation").PerformClick()
+            Assert.Equal("4", position.Text)
+            Answer("Filter", Sub(f)
+                                 Item(Of ComboBox)(f, "FilterTextComboBox").Text = "save"
+                                 Item(Of Button)(f, "ApplyFilterButton").PerformClick()
+                             End Sub)
+            Item(Of Button)(main, "ButtonFilterSource").PerformClick()
+            Assert.Equal("1", position.Text)
+            Assert.Equal("Save", Item(Of TextBox)(main, "SourceEditBox").Text)
+            Item(Of Button)(main, "ButtonFilterSource").PerformClick()
+
+            Try
+                Answer("Form", Sub(f)
+                                   Item(Of CheckBox)(f, "dasTranslatorAutoRemoveRevisedFlag").Checked = False
+                                   Item(Of Button)(f, "OK").PerformClick()
+                               End Sub)
+                Click(main, "MenuOptions")
+                GetType(Control).GetMethod("OnClick", Any).Invoke(Item(Of CheckBox)(main, "RevisedCheckBox"), New Object() {EventArgs.Empty})
+                Click(main, "ToolNavigMoveFirst")
+                Assert.Equal("75.00 % revised", Tool(Of ToolStripItem)(main, "RevisedResourceToolStrip").Text)
+            Finally
+                Instances.Application.Settings.LetSetting(RalleRix.DalbeDor.dasTranslatorAutoRemoveRevisedFlag, True)
+            End Try
+        End Using
+
+        ' A DLR whose third text was translated from an older source text: the next modified
+        ' entry, the modified filter; leaving the entry unchanged brings it up to date.
+        Dim document As New Xml.XmlDocument()
+        document.LoadXml("<language schemaVersion=""2"" lcid=""040C"" guid=""{DLR}""><project name=""Common"" count=""4""><entry id=""1"" rev=""1"" ver=""1"">Ouvrir</entry><entry id=""2"" rev=""1"" ver=""1"">Enregistrer</entry><entry id=""1113"" rev=""1"" ver=""0"">{0} % vide</entry><entry id=""1114"" rev=""1"" ver=""1"">{0} % revu</entry></project></language>")
+        Dim older As New LanguageResource(document)
+        older.Language.Deserialize()
+        Using main As New TranslatorMain(older)
+            main.Show()
+            Dim position As ToolStripItem = Tool(Of ToolStripItem)(main, "ToolPositionTextBox")
+            Click(main, "ToolNavigNextModified")
+            Assert.Equal("3", position.Text)
+            Assert.True(Item(Of Label)(main, "EntrySourceModifiedLabel").Visible)
+            Click(main, "ToolFilterModified")
+            Assert.Equal("1", position.Text)
+            Assert.Equal("{0} % empty", Item(Of TextBox)(main, "SourceEditBox").Text)
+            Item(Of Button)(main, "ButtonFilterSource").PerformClick()
+            Assert.Equal("3", position.Text)
+            Click(main, "ToolNavigMoveFirst")
+            Click(main, "ToolNavigNextModified")
+            Assert.Equal("1", position.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The File jobs: the edited DLR is saved to a file, opened again, exported, imported into the
+    ''' company (DynaLanguages) and removed from it; a language add-on is saved to its file and
+    ''' opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub LanguagesAreSavedOpenedImportedAndRemoved()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+            resource.Language.Deserialize()
+            Using main As New TranslatorMain(resource)
+                main.Show()
+                Item(Of TextBox)(main, "TranslationEditBox").Text = "&Fichier/Ouvrir {0}" & vbCrLf & "vite"
+                Item(Of Button)(main, "AcceptTranslationButton").PerformClick()
+                ChooseFile(Path.Combine(folder, "company"))
+                Click(main, "toolStripMenuItem1")
+                Assert.True(File.Exists(Path.Combine(folder, "company.dlr")))
+
+                Item(Of TextBox)(main, "TranslationEditBox").Text = ""
+                Item(Of Button)(main, "AcceptTranslationButton").PerformClick()
+                ChooseFile(Path.Combine(folder, "company.dlr"))
+                Click(main, "ToolOpenFileAddon")
+                Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "vite", Item(Of TextBox)(main, "TranslationEditBox").Text)
+
+                ChooseFile(Path.Combine(folder, "export"))
+                Click(main, "ExportDlrMenuToolStrip")
+                ChooseFile(Path.Combine(folder, "export.dlr"))
+                Click(main, "ImportDlrMenuToolStrip")
+                Dim stored As New LanguageResource()
+                stored.Language.Deserialize()
+                Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "vite", stored.Language.Entries(0).Text)
+                AnswerYes()
+                Click(main, "ToolRemoveDLRMenu")
+                Assert.Throws(Of Exception)(Function() New LanguageResource())
+            End Using
+
+            Dim addon As Addon = AddonHelper.CreateAddonFromCulture(Instances.Application.Languages.Cultures("040C"))
+            addon.Identification.Name = "Français du Québec"
+            addon.Identification.Summary = "French"
+            addon.Identification.Details = "French texts"
+            addon.Developer.Author = "Translator"
+            addon.Developer.Website = "http://127.0.0.1/"
+            Using main As New TranslatorMain(addon, Nothing)
+                main.Show()
+                ChooseFile(Path.Combine(folder, "french"))
+                Click(main, "toolStripMenuItem1")
+                ChooseFile(Path.Combine(folder, "french.sxl"))
+                Click(main, "ToolOpenFileAddon")
+                Dim opened As Addon = DirectCast(GetType(TranslatorMain).GetField("_resource", Any).GetValue(main), Addon)
+                Assert.NotSame(addon, opened)
+                Assert.Equal("Français du Québec", opened.Identification.Name)
+                Assert.Equal(addon.Identification.ID, opened.Identification.ID)
+            End Using
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Behind the developer licence (the stand-in refuses it), as the editor's conversion goes on
+    ''' once it passes: the Converter wizard makes an add-on of the DLR, not saving the DLR first,
+    ''' under the name given.
+    ''' </summary>
+    <Fact>
+    Public Sub ConverterMakesAnAddonOfTheDLR()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Dim addon As Addon = Nothing
+        Answer("WizardForm", Sub(f) GetType(Form).GetMethod("OnActivated", Any).Invoke(f, New Object() {EventArgs.Empty}))
+        Answer("WizardForm", Sub(f)
+                                 Item(Of RadioButton)(f, "DonotSaveDLRRadionButton").Checked = True
+                                 Item(Of Button)(f, "cmdNext").PerformClick()
+                             End Sub)
+        Answer("WizardForm", Sub(f)
+                                 Item(Of TextBox)(f, "AddonNameTextBox").Text = "Français"
+                                 Item(Of Button)(f, "cmdNext").PerformClick()
+                             End Sub)
+        Answer("WizardForm", Sub(f)
+                                 Item(Of Button)(f, "cmdNext").PerformClick()
+                                 Item(Of Button)(f, "cmdFinish").PerformClick()
+                             End Sub)
+        Assert.True(Dialog.Converter.Display(resource, Nothing, addon))
+        Assert.Equal("Français", addon.Identification.Name)
+        Assert.Equal("040C", addon.Language.Lcid)
+        Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", addon.Language.Entries(0).Text)
     End Sub
 End Class

@@ -19,13 +19,20 @@ namespace Tordezo.Stubs.Framework
         {
             if (GetDataObjectIDFromSectionName(DataObjectKey) == "")
                 return null;
-            return new CDataObjectClass((CConnectionClass)_application.Database.Connection, DataObjectKey);
+            return AccountingDocuments.Attach(new CDataObjectClass((CConnectionClass)_application.Database.Connection, DataObjectKey));
         }
 
         /// <summary>The name of the section's ID member.</summary>
         public string GetSectionIDName(EvmeVio.ISection Section)
         {
             return ((ISectionClass)Section).IDMember.Name;
+        }
+
+        /// <summary>The detail's column that holds its header row's ID; empty for a header.</summary>
+        public string GetDetailRelationFieldName(EvmeVio.ISection Section)
+        {
+            EvmeVio.IMember relation = Section.RelationMember;
+            return relation == null ? "" : relation.Name;
         }
 
         /// <summary>The ID of the section's current row.</summary>
@@ -117,7 +124,6 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.ShowMemberDescription() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CBusinessObjectUtils.SetSectionsSecurity(global::System.String DataObjectId, global::EvmeVio.ISections Sections, global::System.Boolean ReadOnly) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CBusinessObjectUtils.HandleOptimisticUpdateConflicts(global::EvmeVio.CConflicts Conflicts, global::EvmeVio.ISections Sections) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CBusinessObjectUtils.GetDetailRelationFieldName(global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CBusinessObjectUtils.GetDataObjectHeaderNameByID(global::System.String DataObjectId, global::RalleRix.CDataObjects DataObjects) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.IsSearchSupportedDataType(global::EvmeVio.DataTypeEnum Value, global::System.Boolean SupportExternalID) { throw new global::System.NotImplementedException(); }
         global::System.Object global::RalleRix._CBusinessObjectUtils.ReplaceNull(global::System.Object Value, global::EvmeVio.DataTypeEnum DataType) { throw new global::System.NotImplementedException(); }

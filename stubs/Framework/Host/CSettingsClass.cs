@@ -44,8 +44,44 @@ namespace Tordezo.Stubs.Framework
             get { return new RalleRix.CAppObjectClass().Application.DataPath(); }
         }
 
+        /// <summary>
+        /// The settings editor, on the settings of the category (those named "das" + category): a
+        /// check box for each True/False setting, a text box for the others. OK stores them and
+        /// gives True; Cancel gives False.
+        /// </summary>
+        public bool ShowEditor(RalleRix.CParamEditorParameters Parameters, string InitialCategory, string InitialSubCategory, string Section)
+        {
+            using (var form = new System.Windows.Forms.Form { Text = InitialCategory, AutoSize = true })
+            {
+                var panel = new System.Windows.Forms.FlowLayoutPanel { FlowDirection = System.Windows.Forms.FlowDirection.TopDown, AutoSize = true, Dock = System.Windows.Forms.DockStyle.Fill };
+                var editors = new Dictionary<RalleRix.DalbeDor, System.Windows.Forms.Control>();
+                foreach (string name in _defaults.Keys)
+                {
+                    RalleRix.DalbeDor setting;
+                    if (!name.StartsWith("das" + InitialCategory, System.StringComparison.OrdinalIgnoreCase) || !System.Enum.TryParse(name, out setting)) continue;
+                    string value = System.Convert.ToString(GetSetting(setting));
+                    bool check;
+                    System.Windows.Forms.Control editor = bool.TryParse(value, out check)
+                        ? new System.Windows.Forms.CheckBox { Name = name, Text = name.Substring(3), Checked = check, AutoSize = true }
+                        : (System.Windows.Forms.Control)new System.Windows.Forms.TextBox { Name = name, Text = value };
+                    editors[setting] = editor;
+                    panel.Controls.Add(editor);
+                }
+                var ok = new System.Windows.Forms.Button { Name = "OK", Text = "OK", DialogResult = System.Windows.Forms.DialogResult.OK };
+                var cancel = new System.Windows.Forms.Button { Name = "Cancel", Text = "Cancel", DialogResult = System.Windows.Forms.DialogResult.Cancel };
+                panel.Controls.Add(ok);
+                panel.Controls.Add(cancel);
+                form.Controls.Add(panel);
+                form.AcceptButton = ok;
+                form.CancelButton = cancel;
+                if (form.ShowDialog() != System.Windows.Forms.DialogResult.OK) return false;
+                foreach (var editor in editors)
+                    LetSetting(editor.Key, editor.Value is System.Windows.Forms.CheckBox ? (object)((System.Windows.Forms.CheckBox)editor.Value).Checked : editor.Value.Text);
+                return true;
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
-        global::System.Boolean global::RalleRix._CSettings.ShowEditor(global::RalleRix.CParamEditorParameters Parameters, global::System.String InitialCategory, global::System.String InitialSubCategory, global::System.String Section) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CSettings.IsSettingAvailableDisconnected(global::RalleRix.DalbeDor Setting) { throw new global::System.NotImplementedException(); }
         #endregion
     }

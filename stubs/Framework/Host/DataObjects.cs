@@ -4,6 +4,9 @@
 // identity). OpenObject reads the rows that the criteria select, in ID order, "?" marks filled from
 // Parameters; a member's value is its column in the data set's current row. Save writes the current
 // row back (a new one, from Add, inserted), Delete removes it, both with parameters.
+// A detail section is a table named after the header's table and a word (CustContact for Cust)
+// whose ExID column holds the ID of the header row it hangs from; it is reached by its name.
+// Its data set holds the rows of the header's current row, and saving the header saves them.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -40,16 +43,25 @@ namespace Tordezo.Stubs.Framework
     {
         readonly List<EvmeVio.ISection> _sections = new List<EvmeVio.ISection>();
         readonly EvmeVio.ISection _header;
+        readonly ISectionClass _owner;
 
-        internal ISectionsClass(EvmeVio.ISection header)
+        /// <summary>The sections; a name none of them has is looked up among the owner's details.</summary>
+        internal ISectionsClass(EvmeVio.ISection header, ISectionClass owner = null)
         {
             _header = header;
+            _owner = owner ?? header as ISectionClass;
             if (header != null)
                 _sections.Add(header);
         }
 
         public EvmeVio.ISection Header { get { return _header; } }
-        public EvmeVio.ISections Details { get { return new ISectionsClass(null); } }
+
+        /// <summary>Adds a document's lines section (see ValraTro/AccountingDocuments.cs).</summary>
+        internal void AddDetail(EvmeVio.ISection detail)
+        {
+            _sections.Add(detail);
+        }
+        public EvmeVio.ISections Details { get { return new ISectionsClass(null, _owner); } }
         public int Count { get { return _sections.Count; } }
 
         /// <summary>A section by its position, or by its name (case does not matter); Nothing when none.</summary>
@@ -58,7 +70,8 @@ namespace Tordezo.Stubs.Framework
             get
             {
                 if (Index is string)
-                    return _sections.Find(s => string.Equals(s.Name, (string)Index, StringComparison.OrdinalIgnoreCase));
+                    return _sections.Find(s => string.Equals(s.Name, (string)Index, StringComparison.OrdinalIgnoreCase))
+                        ?? (_owner == null ? null : _owner.Detail((string)Index));
                 int i = Convert.ToInt32(Index);
                 return i >= 0 && i < _sections.Count ? _sections[i] : null;
             }
@@ -81,10 +94,14 @@ namespace Tordezo.Stubs.Framework
     {
         readonly IMembersClass _members;
         readonly IDataSetClass _dataSet;
+        readonly CConnectionClass _connection;
+        readonly Dictionary<string, ISectionClass> _details = new Dictionary<string, ISectionClass>(StringComparer.OrdinalIgnoreCase);
+        ISectionClass _parent;
 
         /// <summary>The members are the table's columns, read from the database's answer to an empty select.</summary>
         internal ISectionClass(CConnectionClass connection, string table, EvmeVio.SectionArea area)
         {
+            _connection = connection;
             Name = table;
             Area = area;
             _members = new IMembersClass(this);
@@ -109,7 +126,8 @@ namespace Tordezo.Stubs.Framework
 
         public string Name { get; private set; }
         public EvmeVio.SectionArea Area { get; private set; }
-        public EvmeVio.IDataSet DataSet { get { return _dataSet; } }
+        /// <summary>The section's data set; a detail's follows its header's current row.</summary>
+        public EvmeVio.IDataSet DataSet { get { if (_parent != null) _dataSet.FollowParent(); return _dataSet; } }
         public EvmeVio.IMembers Members { get { return _members; } }
         /// <summary>The section sets no permissions of its own: security decides from the user's.</summary>
         public EvmeVio.IPermissions Permissions { get { return null; } }
@@ -117,14 +135,49 @@ namespace Tordezo.Stubs.Framework
         public EvmeVio.IIndexes Indexes { get { return new IIndexesClass(); } }
         /// <summary>The section is described by its table's name.</summary>
         public string Description { get { return Name; } }
-        /// <summary>A header section hangs from no other record.</summary>
-        public EvmeVio.IMember RelationMember { get { return null; } }
+        /// <summary>A header section hangs from no other record; a detail from its header's, by ExID.</summary>
+        public EvmeVio.IMember RelationMember { get { return _parent == null ? null : _members["ExID"]; } }
+
+        /// <summary>The header the detail hangs from; Nothing for a header.</summary>
+        internal ISectionClass ParentSection { get { return _parent; } }
+
+        /// <summary>The header's detail section of that name; Nothing when the database has no such detail table.</summary>
+        internal ISectionClass Detail(string name)
+        {
+            ISectionClass detail;
+            if (_details.TryGetValue(name, out detail))
+                return detail;
+            if (_connection == null || _parent != null || name.Length <= Name.Length || !name.StartsWith(Name, StringComparison.OrdinalIgnoreCase))
+                return null;
+            try
+            {
+                detail = new ISectionClass(_connection, name, EvmeVio.SectionArea.saDetail);
+            }
+            catch (Exception)
+            {
+                return null;
+            }
+            if (detail._members["ExID"] == null)
+                return null;
+            detail._parent = this;
+            _details[name] = detail;
+            return detail;
+        }
+
+        /// <summary>Writes the changed current rows of the details, under the header's current row.</summary>
+        internal void SaveDetails()
+        {
+            EvmeVio.IDataValidationError error = null;
+            foreach (ISectionClass detail in _details.Values)
+                if (detail._dataSet.CurrentRow != null && detail._dataSet.CurrentRow.RowState != DataRowState.Unchanged)
+                    detail._dataSet.Save(0, ref error);
+        }
 
         /// <summary>The ID member: the table's first column.</summary>
         internal IMemberClass IDMember { get { return (IMemberClass)_members[0]; } }
 
         #region The section's data set
-        EvmeVio.IDataSet D { get { return _dataSet; } }
+        EvmeVio.IDataSet D { get { return DataSet; } }
         bool EvmeVio._IDataSet.EOF { get { return D.EOF; } }
         int EvmeVio._IDataSet.Count { get { return D.Count; } }
         EvmeVio.ISection EvmeVio._IDataSet.Section { get { return this; } }
@@ -150,13 +203,14 @@ namespace Tordezo.Stubs.Framework
         #endregion
 
         #region Declared by the interfaces, not called: they throw
-        global::EvmeVio.ISections global::EvmeVio._ISection.Details { get { throw new global::System.NotImplementedException(); } }
-        global::EvmeVio.ISection global::EvmeVio._ISection.Parent { get { throw new global::System.NotImplementedException(); } }
+        global::EvmeVio.ISections global::EvmeVio._ISection.Details { get { return Details; } }
+        global::EvmeVio.ISection global::EvmeVio._ISection.Parent { get { return Parent; } }
         global::System.Boolean global::EvmeVio._ISection.IsCustomized() { throw new global::System.NotImplementedException(); }
         global::EvmeVio.ISection global::EvmeVio._ISection.SubSection(global::System.Boolean Open) { throw new global::System.NotImplementedException(); }
         #endregion
-        public virtual global::EvmeVio.ISections Details { get { throw new System.NotImplementedException(); } }
-        public virtual global::EvmeVio.ISection Parent { get { throw new System.NotImplementedException(); } }
+        /// <summary>The header's detail sections, by name.</summary>
+        public virtual global::EvmeVio.ISections Details { get { return new ISectionsClass(null, this); } }
+        public virtual global::EvmeVio.ISection Parent { get { return _parent; } }
         public virtual global::EvmeVio.ISection SubSection(bool Open = false) { throw new System.NotImplementedException(); }
     }
 
@@ -183,12 +237,44 @@ namespace Tordezo.Stubs.Framework
         public bool OpenObject(EvmeVio.OpenModeEnum OpenMode, string Criterias = "", int ParentID = 0, string CustomSelect = "", EvmeVio.OpenOptionsEnum OpenOptions = default(EvmeVio.OpenOptionsEnum), object Parameters = null, bool KeySetMode = false)
         {
             string sql = "SELECT * FROM " + ISectionClass.Quoted(_section.Name);
+            // A detail opens the rows of the given parent, else of its header's current row, if any.
+            _openedFor = ParentID != 0 ? (object)ParentID : ParentIDValue();
+            if (_section.ParentSection != null && _openedFor != null)
+            {
+                var values = new ArrayList { _openedFor };
+                if (Parameters is Array) values.AddRange((Array)Parameters);
+                else if (Parameters != null && !(Parameters is System.Reflection.Missing)) values.Add(Parameters);
+                Parameters = values.ToArray();
+                Criterias = "[ExID] = ?" + (string.IsNullOrEmpty(Criterias) ? "" : " AND (" + Criterias + ")");
+            }
             if (!string.IsNullOrEmpty(Criterias))
                 sql += " WHERE " + Criterias;
             sql += " ORDER BY " + ISectionClass.Quoted(_section.IDMember.Name);
             _rows = _connection.Fill(sql, -1, Parameters);
             _position = 0;
             return true;
+        }
+
+        object _openedFor;
+
+        /// <summary>The ID of the header's current row, for a detail; Nothing when there is none.</summary>
+        object ParentIDValue()
+        {
+            ISectionClass parent = _section.ParentSection;
+            DataRow row = parent == null ? null : ((IDataSetClass)parent.DataSet).CurrentRow;
+            return row == null || row.IsNull(parent.IDMember.Name) ? null : row[parent.IDMember.Name];
+        }
+
+        /// <summary>A detail moved to another header row opens that row's details, unless its own rows have changes.</summary>
+        internal void FollowParent()
+        {
+            object id = ParentIDValue();
+            if (Equals(Convert.ToString(id), Convert.ToString(_openedFor)) || (_rows.GetChanges() != null && _rows.GetChanges().Rows.Count > 0))
+                return;
+            if (id == null)
+                CloseObject();
+            else
+                OpenObject(EvmeVio.OpenModeEnum.omDefault);
         }
 
         public void CloseObject()
@@ -224,6 +310,10 @@ namespace Tordezo.Stubs.Framework
             DataRow row = CurrentRow;
             if (row == null)
                 return false;
+            if (Saving != null)
+                Saving(this);
+            if (_section.ParentSection != null && row.IsNull("ExID"))
+                row["ExID"] = ParentIDValue() ?? DBNull.Value;
             string id = _section.IDMember.Name;
             var names = new List<string>();
             var values = new List<object>();
@@ -246,8 +336,16 @@ namespace Tordezo.Stubs.Framework
                     + " WHERE " + ISectionClass.Quoted(id) + " = ?", values.ToArray());
             }
             row.AcceptChanges();
+            _section.SaveDetails();
+            if (Saved != null)
+                Saved(this);
             return true;
         }
+
+        /// <summary>A document's own work before and after its row is written (ValraTro/AccountingDocuments.cs).</summary>
+        internal Action<IDataSetClass> Saving, Saved;
+
+        internal CConnectionClass Connection { get { return _connection; } }
 
         /// <summary>Deletes the current row from the section's table; the data set keeps it until it is opened again.</summary>
         public bool Delete(ref EvmeVio.IDataValidationError DataValidationError)

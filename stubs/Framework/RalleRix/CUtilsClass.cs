@@ -165,6 +165,33 @@ namespace RalleRix
             return SourceDataType == DestinationDataType;
         }
 
+        /// <summary>
+        /// The open (or save) file dialog for the files of the type, starting in InitDir: True with
+        /// the chosen file in Filename, False when cancelled.
+        /// </summary>
+        public bool ShowOpen(int OwnerhWnd, ref string Filename, EvmeVio.FileType FileType, bool SaveDialog, string InitDir)
+        {
+            string filter;
+            switch (FileType)
+            {
+                case EvmeVio.FileType.ftLanguage: filter = "Language files (*.sxl;*.dlr)|*.sxl;*.dlr"; break;
+                case EvmeVio.FileType.ftSXLLanguage: filter = "Language add-ons (*.sxl)|*.sxl"; break;
+                case EvmeVio.FileType.ftDLRLanguage: filter = "Personalized languages (*.dlr)|*.dlr"; break;
+                case EvmeVio.FileType.ftText: filter = "Text files (*.txt)|*.txt"; break;
+                default: filter = "All files (*.*)|*.*"; break;
+            }
+            using (System.Windows.Forms.FileDialog dialog = SaveDialog ? (System.Windows.Forms.FileDialog)new System.Windows.Forms.SaveFileDialog() : new System.Windows.Forms.OpenFileDialog())
+            {
+                dialog.Filter = filter;
+                dialog.FileName = Filename ?? "";
+                dialog.InitialDirectory = InitDir ?? "";
+                if (dialog.ShowDialog(System.Windows.Forms.Control.FromHandle(new IntPtr(OwnerhWnd))) != System.Windows.Forms.DialogResult.OK)
+                    return false;
+                Filename = dialog.FileName;
+                return true;
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::RalleRix._CUtils.DisplayExtendedProgress(global::VBA.Collection Actions, global::System.String Caption) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ExecuteActions(global::VBA.Collection Actions, global::LormeVio.IProgress Progress) { throw new global::System.NotImplementedException(); }
@@ -174,7 +201,6 @@ namespace RalleRix
         void global::RalleRix._CUtils.RemoveXMLElement(global::MSXML2.IXMLDOMElement Element, global::System.String Name) { throw new global::System.NotImplementedException(); }
         global::MSXML2.IXMLDOMElement global::RalleRix._CUtils.GetXMLElementFromXMLString(global::System.String XML) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.Boolean2Textual(global::System.Boolean Value) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::RalleRix._CUtils.ShowOpen(global::System.Int32 OwnerhWnd, ref global::System.String Filename, global::EvmeVio.FileType FileType, global::System.Boolean SaveDialog, global::System.String InitDir) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.SaveWindowSettings(ref global::System.Object Form, global::System.String RegKey) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.HasSavedWindowSettings(global::System.String RegKey) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.RestoreWindowSettings(ref global::System.Object Form, global::System.String RegKey, global::System.Int32 InitialHeight, global::System.Int32 InitialWidth) { throw new global::System.NotImplementedException(); }

@@ -46,6 +46,8 @@ namespace ValraTro
         /// <summary>The company of the open database.</summary>
         public CCompany Company { get { return new Tordezo.Stubs.Framework.CAccountingCompanyClass(_framework); } }
         public CSettings Settings { get { return _settings; } }
+        /// <summary>The accounting queries (inventory helper…) on the company database.</summary>
+        public AlmeVan.CQueries Queries { get { return new Tordezo.Stubs.Framework.CAccountingQueriesClass(); } }
 
         public bool IsExcelAddInLicensed(bool SkipMorePower = false)
         {
@@ -72,9 +74,9 @@ namespace Tordezo.Stubs.Framework
     {
         public string DATA_CUST { get { return "Cust"; } }
         public string DATA_EMPL { get { return "Empl"; } }
-        public string DATA_ITEM { get { return "DItem"; } }
-        public string DATA_ITEM_ASSEMBLY_HEADER { get { return "DItemAssemblyHeader"; } }
-        public string DATA_PURCHASE_HEADER { get { return "DPurchaseHeader"; } }
+        public string DATA_ITEM { get { return "Item"; } }
+        public string DATA_ITEM_ASSEMBLY_HEADER { get { return "AssemblyHdr"; } }
+        public string DATA_PURCHASE_HEADER { get { return "PurcHdr"; } }
         public string DATA_SUPP { get { return "Supp"; } }
         public string DATA_TERM { get { return "Term"; } }
         public string DATA_TO_DO { get { return "ToDo"; } }
