@@ -1,8 +1,4 @@
-Imports System.Diagnostics
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
 
 ''' <summary>
 ''' Starts the SQL Server stand-in on a free port with a new database file, makes a working folder
@@ -17,32 +13,11 @@ Public NotInheritable Class TranslatorFixture
     Public Const English As String = "<language schemaVersion=""2"" lcid=""0409"" guid=""{EN}""><project name=""Common"" count=""4""><entry id=""1"" ver=""1"">&amp;File/Open {0}&#13;&#10;now</entry><entry id=""2"" ver=""1"">Save</entry><entry id=""1113"" ver=""1"">{0} % empty</entry><entry id=""1114"" ver=""1"">{0} % revised</entry></project></language>"
     Public Const French As String = "<language schemaVersion=""2"" lcid=""040C"" guid=""{FR}""><project name=""Common"" count=""1""><entry id=""1"">&amp;Fichier/Ouvrir {0}&#13;&#10;maintenant</entry></project></language>"
 
-    Private ReadOnly _server As Process
-    Private ReadOnly _dbFile As String = Path.Combine(Path.GetTempPath(), "Translator-" & Guid.NewGuid().ToString("N") & ".db")
-    Private ReadOnly _workFolder As String = Path.Combine(Path.GetTempPath(), "Translator-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _standIns As New StandInServer()
     Private ReadOnly _languages As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages")
     Private ReadOnly _files As String() = {Path.Combine(_languages, "test-en.xml"), Path.Combine(_languages, "usercultures.xml"), Path.Combine(_languages, "resource", "{EN}.xml"), Path.Combine(_languages, "resource", "{FR}.xml")}
 
     Public Sub New()
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
-        _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & _dbFile & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Thread.Sleep(100)
-            End Try
-        Next
-        Directory.CreateDirectory(_workFolder)
-        Dim config As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"))
-        File.WriteAllText(Path.Combine(_workFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," & port))
-
         Directory.CreateDirectory(Path.Combine(_languages, "resource"))
         File.WriteAllText(_files(0), English)
         File.WriteAllText(_files(1), "<data><Culture LCIDHex=""0409"" AddonId=""{EN}"" Name=""en-US"" EnglishName=""English"" DisplayName=""English""/><Culture LCIDHex=""040C"" AddonId=""{FR}"" Name=""fr-CA"" EnglishName=""French"" DisplayName=""Français""/></data>")
@@ -51,7 +26,7 @@ Public NotInheritable Class TranslatorFixture
 
         Dim app As Tordezo.Core.Application = Tordezo.Foundation.Instances.Application
         app.Edition = Tordezo.Core.Editions.Translator
-        If Not app.InitFramework() OrElse Not app.LoadConfig(_workFolder) OrElse Not app.Database.OpenLastDatabase() Then
+        If Not app.InitFramework() OrElse Not app.LoadConfig(_standIns.WorkFolder) OrElse Not app.Database.OpenLastDatabase() Then
             Throw New InvalidOperationException("The framework did not start.")
         End If
         Tordezo.Common.Components.TaskRunner.SetDefaultTexts(Tordezo.Translator.Lang.GetText(1254), Tordezo.Translator.Lang.GetText(1255), Tordezo.Translator.Lang.GetText(1256))
@@ -60,10 +35,7 @@ Public NotInheritable Class TranslatorFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Tordezo.Foundation.Instances.Application.Database.CloseDatabase()
-        _server.Kill()
-        _server.WaitForExit()
-        File.Delete(_dbFile)
-        Directory.Delete(_workFolder, True)
+        _standIns.Dispose()
         For Each file As String In _files
             IO.File.Delete(file)
         Next
