@@ -104,9 +104,8 @@ namespace RalleRix
             try
             {
                 if (!System.IO.File.Exists(file)) return null;
-                var document = new System.Xml.XmlDocument();
-                document.Load(file);
-                return new Tordezo.Stubs.Framework.DOMDocumentClass(document);
+                var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+                return document.load(file) ? document : null;
             }
             catch (Exception e) when (e is System.IO.IOException || e is System.Xml.XmlException)
             {
