@@ -39,8 +39,10 @@ namespace Tordezo.Accounting.API
                 CEncrypt     encrypt      = new CEncryptClass();
                 CBase64      base64       = new CBase64Class();
                 _decryptedData = encrypt.DecryptData(base64.Decode(_encryptedData),"SCRIPT_DATA_KEY_PLACEHOLDER", false, false);
-                Marshal.ReleaseComObject(base64);
-                Marshal.ReleaseComObject(encrypt);
+                if (Marshal.IsComObject(base64))
+                    Marshal.ReleaseComObject(base64);
+                if (Marshal.IsComObject(encrypt))
+                    Marshal.ReleaseComObject(encrypt);
             }
 
             return Deserialize();
@@ -222,8 +224,10 @@ namespace Tordezo.Accounting.API
             CEncrypt encrypt = new CEncryptClass();
             CHash    hash    = new CHashClass();
             string    encryptedHash = encrypt.EncryptData(System.Text.Encoding.Unicode.GetString(hash.HashText(value)), "SCRIPT_HASH_KEY_PLACEHOLDER",false, true);
-            Marshal.ReleaseComObject(encrypt);
-            Marshal.ReleaseComObject(hash);
+            if (Marshal.IsComObject(encrypt))
+                Marshal.ReleaseComObject(encrypt);
+            if (Marshal.IsComObject(hash))
+                Marshal.ReleaseComObject(hash);
             return encryptedHash;
         }
         bool ValidateDeveloperData(IAddonDeveloper developer)

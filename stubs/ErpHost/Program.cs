@@ -3,13 +3,15 @@
 // configuration and opens its company, loads a part's assembly, creates the part's class with
 // CreateObject by its ProgId, hands it what the ERP hands it and makes one call.
 //
-//   mono ErpHost.exe [--work <folder>] [--addon <addon.xml>] [--show]
+//   mono ErpHost.exe [--work <folder>] [--addon <addon.xml>] [--show] [--set <property>=<value>]…
 //                    <assembly path> <ProgId> <method> [args…]
 //
 // --work     the working folder whose Config.xml names the company database (default: current).
 // --addon    an add-on document loaded into the add-on through its Loader before the call, as the
 //            add-on loader of the ERP does.
 // --show     a part that is a control is hosted in the ERP's main window, shown after the call.
+// --set      a property of the part, by its path (ActionData.SupplierID=12), set before the call, as
+//            the designer's editor fills an action's data and the action engine runs the action with it.
 // args       literal values, converted to the parameter's type, or what the ERP hands over:
 //            @owner (the ERP's main window), @dataObjects, @designerObjects (the company's data and
 //            designer objects), @installedAddons, @progress (the ERP's progress), @null,
@@ -36,16 +38,18 @@ namespace Tordezo.Stubs.ErpHost
             string work = Environment.CurrentDirectory;
             string addon = null;
             bool show = false;
+            var settings = new List<string>();
             int i = 0;
             for (; i < args.Length && args[i].StartsWith("--"); i++)
             {
                 if (args[i] == "--work") work = args[++i];
                 else if (args[i] == "--addon") addon = args[++i];
                 else if (args[i] == "--show") show = true;
+                else if (args[i] == "--set") settings.Add(args[++i]);
             }
             if (args.Length - i < 3)
             {
-                Console.Error.WriteLine("ErpHost [--work <folder>] [--addon <addon.xml>] [--show] <assembly path> <ProgId> <method> [args…]");
+                Console.Error.WriteLine("ErpHost [--work <folder>] [--addon <addon.xml>] [--show] [--set <property>=<value>]… <assembly path> <ProgId> <method> [args…]");
                 return 2;
             }
 
@@ -71,10 +75,18 @@ namespace Tordezo.Stubs.ErpHost
             {
                 ((Control)part).Dock = DockStyle.Fill;
                 MainWindow.Controls.Add((Control)part);
-                // A bound control reports its changes to the form through the events object it is handed.
+                // A bound control reports its changes to the form through the events object it is
+                // handed; the form writes the record the control changed.
                 if (part is VelviDex.IEventSource)
-                    ((VelviDex.IEventSource)part).Events1 = new VelviDex.CControlEvents();
+                {
+                    VelviDex.CControlEvents events = new VelviDex.CControlEvents();
+                    events.ValueChange += SaveRecord;
+                    ((VelviDex.IEventSource)part).Events1 = events;
+                }
             }
+
+            foreach (string setting in settings)
+                Set(part, setting);
 
             var values = new List<object>();
             for (int k = i + 3; k < args.Length; k++)
@@ -100,6 +112,16 @@ namespace Tordezo.Stubs.ErpHost
         static Form MainWindow
         {
             get { return _mainWindow ?? (_mainWindow = new Form { Text = _application.Title, WindowState = FormWindowState.Maximized }); }
+        }
+
+        /// <summary>The form writes the current record of the data set the control is bound to.</summary>
+        static void SaveRecord(ref object control)
+        {
+            VelviDex.IDataBound bound = control as VelviDex.IDataBound;
+            EvmeVio.IDataSet dataSet = bound == null ? null : bound.DataSource as EvmeVio.IDataSet;
+            EvmeVio.IDataValidationError error = null;
+            if (dataSet != null)
+                dataSet.Save(0, ref error);
         }
 
         /// <summary>What the ERP hands over for a token, else the literal text.</summary>
@@ -150,6 +172,28 @@ namespace Tordezo.Stubs.ErpHost
                     return property.GetValue(part, null);
             }
             throw new MissingMemberException(part.GetType().FullName, name);
+        }
+
+        /// <summary>
+        /// Sets the property at the path from the part to the value, converted to its type; at each
+        /// step the property that the class nearest declares (one that shadows its base's hides it).
+        /// </summary>
+        static void Set(object part, string setting)
+        {
+            int equals = setting.IndexOf('=');
+            object target = part;
+            PropertyInfo property = null;
+            foreach (string name in setting.Substring(0, equals).Split('.'))
+            {
+                if (property != null)
+                    target = property.GetValue(target, null);
+                property = null;
+                for (Type type = target.GetType(); property == null && type != null; type = type.BaseType)
+                    property = type.GetProperty(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.DeclaredOnly);
+                if (property == null)
+                    throw new MissingMemberException(target.GetType().FullName, name);
+            }
+            property.SetValue(target, Convert.ChangeType(setting.Substring(equals + 1), property.PropertyType), null);
         }
 
         /// <summary>

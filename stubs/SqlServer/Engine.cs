@@ -197,7 +197,8 @@ namespace Tordezo.Stubs.SqlServer
         static void SetType(Column c, string declared, List<object[]> rows, int i)
         {
             string d = (declared ?? "").ToUpperInvariant();
-            if (d.Contains("BIGINT")) c.Type = ColumnType.BigInt;
+            if (d == "UNIQUEIDENTIFIER") c.Type = ColumnType.Guid;
+            else if (d.Contains("BIGINT")) c.Type = ColumnType.BigInt;
             else if (d.Contains("INT")) c.Type = ColumnType.Int;
             else if (d.Contains("BIT") || d == "BOOLEAN") c.Type = ColumnType.Bit;
             else if (d.Contains("FLOAT") || d.Contains("REAL") || d.Contains("DOUBLE")) c.Type = ColumnType.Float;

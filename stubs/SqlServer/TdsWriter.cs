@@ -8,7 +8,7 @@ using System.Text;
 
 namespace Tordezo.Stubs.SqlServer
 {
-    public enum ColumnType { Int, BigInt, Bit, Float, Decimal, DateTime, NVarChar, VarBinary }
+    public enum ColumnType { Int, BigInt, Bit, Float, Decimal, DateTime, NVarChar, VarBinary, Guid }
 
     public class Column
     {
@@ -98,6 +98,7 @@ namespace Tordezo.Stubs.SqlServer
                     case ColumnType.DateTime: Byte(0x6F); Byte(8); break;
                     case ColumnType.NVarChar: Byte(0xE7); UShort(c.Length > 0 ? (ushort)(c.Length * 2) : (ushort)0xFFFF); Bytes(Collation); break;
                     case ColumnType.VarBinary: Byte(0xA5); UShort(0xFFFF); break;
+                    case ColumnType.Guid: Byte(0x24); Byte(16); break;
                 }
                 BVarChar(c.Name);
             }
@@ -173,6 +174,10 @@ namespace Tordezo.Stubs.SqlServer
                         break;
                     case ColumnType.VarBinary:
                         Plp(isNull ? null : v as byte[] ?? Encoding.UTF8.GetBytes(ToText(v)));
+                        break;
+                    case ColumnType.Guid:
+                        Guid guid;
+                        if (isNull || !Guid.TryParse(ToText(v), out guid)) Byte(0); else { Byte(16); Bytes(guid.ToByteArray()); }
                         break;
                 }
             }

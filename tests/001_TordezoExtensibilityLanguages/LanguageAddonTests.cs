@@ -133,5 +133,55 @@ namespace TordezoExtensibilityLanguages.Tests
             Assert.False(File.Exists(resourceFile));
             Assert.Equal(0, Tordezo.Foundation.Instances.Application.AppObject.Database.Connection.ExecuteCount("SELECT COUNT(*) FROM DynaLanguages WHERE GUID = ?", -1, addon.Identification.ID));
         }
+
+        /// <summary>
+        /// Behind the developer licence, as the publish window's page drives the publishing helper:
+        /// the developer's module prefix from the portal's development service (none for an empty
+        /// code), then the add-on, saved to its file, published to the portal, which keeps the file.
+        /// The portal stand-in runs on a free port that the root URL setting names.
+        /// </summary>
+        [Fact]
+        public void AddonIsPublishedToThePortal()
+        {
+            var probe = new TcpListener(IPAddress.Loopback, 0);
+            probe.Start();
+            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            string folder = Path.Combine(Path.GetTempPath(), "Portal-" + Guid.NewGuid().ToString("N"));
+            string file = Path.Combine(Path.GetTempPath(), "Portal-" + Guid.NewGuid().ToString("N") + ".sxl");
+            string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AddonPortal.exe");
+            Process portal = Process.Start(new ProcessStartInfo("mono", "\"" + exe + "\" " + port + " \"" + folder + "\"") { UseShellExecute = false });
+            Microsoft.VisualBasic.Interaction.SaveSetting("Tordezo", "URLs", "RootDotCOM", "http://127.0.0.1:" + port);
+            try
+            {
+                for (int i = 0; i < 100; i++)
+                {
+                    try { using (new TcpClient("127.0.0.1", port)) { } break; }
+                    catch (SocketException) { Thread.Sleep(100); }
+                }
+                var helper = new Tordezo.Extensibility.Languages.Publishing.Helper(new WebBrowser());
+                string prefix = null;
+                Assert.True(helper.RetrieveModuleID("12345", "Languages", ref prefix));
+                Assert.Equal("1234501", prefix);
+                Assert.False(helper.RetrieveModuleID("", "Languages", ref prefix));
+
+                Addon addon = AddonHelper.CreateAddonFromCulture(Tordezo.Foundation.Instances.Application.Languages.Cultures["0409"]);
+                Assert.True(AddonHelper.SaveSXLToFile(addon, ref file));
+                helper.RequestFileName += (s, e) => e.Filename = file;
+                helper.Navigate(addon);
+                Assert.True(helper.PreparePublishingData("<inputs/>"));
+                helper.PublishPlugIn("<publish><data><sxm/></data></publish>");
+                Assert.Equal(File.ReadAllBytes(file), File.ReadAllBytes(Path.Combine(folder, "1-" + Path.GetFileName(file))));
+            }
+            finally
+            {
+                Microsoft.VisualBasic.Interaction.DeleteSetting("Tordezo", "URLs", "RootDotCOM");
+                portal.Kill();
+                portal.WaitForExit();
+                File.Delete(file);
+                if (Directory.Exists(folder))
+                    Directory.Delete(folder, true);
+            }
+        }
     }
 }

@@ -57,6 +57,67 @@ Public Class DashboardTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Starts a timer that works through the program's dialogs one step at a time: each step
+    ''' waits until its dialog is the topmost open window, then acts on it (posted to the dialog,
+    ''' so that a dialog the action opens runs in its own loop while the next steps go on).
+    ''' </summary>
+    Private Shared Function Drive(ByVal ParamArray steps As Func(Of Form, Action)()) As Timer
+        Dim index As Integer = 0
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   Dim forms As FormCollection = Windows.Forms.Application.OpenForms
+                                   If index >= steps.Length OrElse forms.Count = 0 Then Return
+                                   Dim top As Form = forms(forms.Count - 1)
+                                   If Not top.Visible Then Return
+                                   Dim act As Action = steps(index)(top)
+                                   If act IsNot Nothing Then
+                                       index += 1
+                                       top.BeginInvoke(act)
+                                   End If
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    ''' <summary>A step on the program's dialog of type T.</summary>
+    Private Shared Function OnDialog(Of T As Form)(ByVal act As Action(Of T)) As Func(Of Form, Action)
+        Return Function(f) If(TypeOf f Is T, CType(Sub() act(CType(f, T)), Action), Nothing)
+    End Function
+
+    ''' <summary>A step on a dialog of the core (the framework stand-in's plain forms) holding a control of type T.</summary>
+    Private Shared Function OnCoreDialog(Of T As Control)(ByVal act As Action(Of Form)) As Func(Of Form, Action)
+        Return Function(f) If(f.GetType() Is GetType(Form) AndAlso All(Of T)(f).Any(), CType(Sub() act(f), Action), Nothing)
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) If(TypeOf c Is T, {CType(c, T)}, Enumerable.Empty(Of T)).Concat(All(Of T)(c)))
+    End Function
+
+    Private Shared Function Named(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True).Single(), T)
+    End Function
+
+    Private Shared Function Button(ByVal form As Form, ByVal text As String) As Button
+        Return All(Of Button)(form).Single(Function(b) b.Text = text)
+    End Function
+
+    Private Shared Sub ClickLink(ByVal link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    Private Shared Sub SelectItem(ByVal combo As ComboBox, ByVal text As String)
+        combo.SelectedIndex = combo.FindStringExact(text)
+    End Sub
+
+    ''' <summary>In the core's criteria builder: adds "member = value" and hands the criteria back.</summary>
+    Private Shared Sub BuildCriteria(ByVal builder As Form, ByVal member As String, ByVal value As String)
+        SelectItem(All(Of ComboBox)(builder).First(), member)
+        All(Of TextBox)(builder).Single(Function(t) Not t.Multiline).Text = value
+        Button(builder, "Add").PerformClick()
+        Button(builder, "OK").PerformClick()
+    End Sub
+
     <Fact>
     Public Sub LayoutsAreSavedListedOpenedAndDeleted()
         Dim layout As New Layout With {.Name = "Sales"}
@@ -75,6 +136,11 @@ Public Class DashboardTests
         Assert.True(opened.Load(layout.ID))
         Assert.Equal("Invoices", opened.Panels(0).Name)
         Assert.Equal("By sales person", CType(opened.Panels(0).Indicators(0), Chart).Title)
+        opened.Name = "Sales 2"
+        Assert.True(opened.Save())
+        Dim reopened As New Layout
+        Assert.True(reopened.Load(layout.ID))
+        Assert.Equal("Sales 2", reopened.Name)
 
         Assert.True(opened.Delete())
         listed = New LayoutsCollection
@@ -178,6 +244,241 @@ Public Class DashboardTests
         Using image As New Drawing.Bitmap(Path.Combine(DashboardFixture.WorkFolder, "Out", "1.png"))
             Assert.Equal(320, image.Width)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DataSourceDialogTakesTheMemberAndTheCriteriaFromTheCoreDialogs()
+        Dim dataObjectID As String = "", detail As String = "", summary As SummaryType = SummaryType.Count, memberX As String = "", memberY As String = ""
+        Dim criteria As String = "", formID As String = "", dateSplit As DateSplitFunction = DateSplitFunction.None, fillMissing As Boolean = False
+        Dim timer As Timer = Drive(
+            OnDialog(Of DataSource)(Sub(f)
+                                        SelectItem(Named(Of ComboBox)(f, "DataObjectsCombo"), "InvoiHdr")
+                                        ClickLink(Named(Of LinkLabel)(f, "XFieldLink"))
+                                    End Sub),
+            OnCoreDialog(Of ListView)(Sub(picker)
+                                          All(Of ListView)(picker).Single().Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "SalesPerson").Selected = True
+                                          Button(picker, "OK").PerformClick()
+                                      End Sub),
+            OnDialog(Of DataSource)(Sub(f) ClickLink(Named(Of LinkLabel)(f, "CriteriasLink"))),
+            OnCoreDialog(Of TextBox)(Sub(builder) BuildCriteria(builder, "SoldTo", "Acme")),
+            OnDialog(Of DataSource)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()))
+        Dim saved As Boolean = New DataSource().Display(ChartType.HistogramVertical, dataObjectID, detail, summary, memberX, memberY, criteria, formID, dateSplit, fillMissing)
+        timer.Stop()
+
+        Assert.True(saved)
+        Assert.Equal("InvoiHdr", dataObjectID)
+        Assert.Equal("SalesPerson", memberX)
+        Assert.Equal("SoldTo = 'Acme'", criteria)
+        Assert.Equal(SummaryType.Count, summary)
+    End Sub
+
+    <Fact>
+    Public Sub DataGridPropertiesSetTheGridsSourceThroughTheDataSourceDialog()
+        AddInvoices(Date.Today, "Ann", Date.Today, "Bob")
+        Instances.Application.Database.ExecuteNonQuery("UPDATE InvoiHdr SET SoldTo = @1 WHERE SalesPerson = @2", Nothing, "Acme", "Bob")
+        Dim grid As New Tordezo.Dashboard.DataGrid With {.Title = "Invoices"}
+        Dim modified As Boolean
+        Dim timer As Timer = Drive(
+            OnDialog(Of DataGridProperties)(Sub(f) ClickLink(Named(Of LinkLabel)(f, "DataSourceLink"))),
+            OnDialog(Of DataSource)(Sub(f)
+                                        SelectItem(Named(Of ComboBox)(f, "DataObjectsCombo"), "InvoiHdr")
+                                        ClickLink(Named(Of LinkLabel)(f, "CriteriasLink"))
+                                    End Sub),
+            OnCoreDialog(Of TextBox)(Sub(builder) BuildCriteria(builder, "SoldTo", "Acme")),
+            OnDialog(Of DataSource)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()),
+            OnDialog(Of DataGridProperties)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()))
+        Dim saved As Boolean = New DataGridProperties().Display(grid, modified, False)
+        timer.Stop()
+
+        Assert.True(saved)
+        Dim source As DataObjectInfo = CType(grid.DataSource, DataObjectInfo)
+        Assert.Equal("InvoiHdr", source.DataObjectID)
+        Assert.Equal("SoldTo = 'Acme'", source.Criteria)
+        Using host As New Form
+            grid.Attach(host)
+            Assert.True(grid.RefreshData())
+            Assert.Equal(1, CType(grid.Control, Janus.Windows.GridEX.GridEX).RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColumnEditorHidesAndMovesTheGridsColumns()
+        AddInvoices(Date.Today, "Ann")
+        Dim grid As New Tordezo.Dashboard.DataGrid With {.Title = "Invoices"}
+        grid.DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr"}
+        grid.Attach(New Control)
+        Assert.True(grid.RefreshData())
+        Dim columns As Func(Of String()) = Function() CType(grid.Control, Janus.Windows.GridEX.GridEX).RootTable.Columns.Cast(Of Janus.Windows.GridEX.GridEXColumn).Select(Function(c) c.Key).ToArray()
+        Assert.Contains("InvoiHdr.SoldTo", columns())
+
+        Dim timer As Timer = Drive(OnCoreDialog(Of ListView)(Sub(editor)
+                                                                 Dim list As ListView = All(Of ListView)(editor).Single()
+                                                                 list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "InvoiHdr.SoldTo").Checked = False
+                                                                 list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "InvoiHdr.SalesPerson").Selected = True
+                                                                 Button(editor, "Up").PerformClick()
+                                                                 Button(editor, "OK").PerformClick()
+                                                             End Sub))
+        ' The grid's context menu command "ColumnsSelector" (a right click on its header) runs it.
+        GetType(Tordezo.Dashboard.DataGrid).GetMethod("ShowColumnsSelector", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, Nothing)
+        timer.Stop()
+
+        Dim shown As String() = columns()
+        Assert.DoesNotContain("InvoiHdr.SoldTo", shown)
+        Assert.True(Array.IndexOf(shown, "InvoiHdr.SalesPerson") < Array.IndexOf(shown, "InvoiHdr.ShipTo"))
+    End Sub
+
+    <Fact>
+    Public Sub LayoutPermissionsAreStoredForTheLayout()
+        Dim layout As New Layout With {.Name = "Shared"}
+        layout.Save()
+        Dim userGUID As String = Guid.NewGuid().ToString("B")
+        Dim database As Tordezo.Core.Database = Instances.Application.Database
+        database.ExecuteNonQuery("INSERT INTO DynaUsers (UserGUID, UserName) VALUES (@1, @2)", Nothing, userGUID, "Ann")
+        Try
+            Dim timer As Timer = Drive(
+                OnDialog(Of LayoutProperties)(Sub(f) Named(Of Button)(f, "PermissionsButton").PerformClick()),
+                OnCoreDialog(Of ListView)(Sub(permissions)
+                                              All(Of ListView)(permissions).Single().Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Ann" AndAlso i.SubItems(1).Text = "View").Checked = True
+                                              Button(permissions, "OK").PerformClick()
+                                          End Sub),
+                OnDialog(Of LayoutProperties)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()))
+            Assert.True(New LayoutProperties().Display(Nothing, layout))
+            timer.Stop()
+
+            Assert.True(Instances.Application.Security.CheckDashboardLayoutAccessByID(layout.ID, Instances.Application.Utils.GetPermissionViewGUID, userGUID))
+            Assert.False(Instances.Application.Security.CheckDashboardLayoutAccessByID(layout.ID, Instances.Application.Utils.GetPermissionEditGUID, userGUID))
+        Finally
+            database.ExecuteNonQuery("DELETE FROM DynaUsers WHERE UserGUID = @1", Nothing, userGUID)
+            layout.Delete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FreeQueryBuilderKeepsTheQueriesAndTheDataObject()
+        ' The query editors load their language file from the base directory followed by its name;
+        ' the test host's base directory, unlike the program's, ends without a separator.
+        Dim language As String = AppDomain.CurrentDomain.BaseDirectory & "ActiproSoftware.SQL.language"
+        If Not File.Exists(language) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ActiproSoftware.SQL.language"), language)
+        Dim info As New FreeQueryInfo("")
+        Dim timer As Timer = Drive(OnDialog(Of FreeQueryBuilder)(Sub(f)
+                                                                      Named(Of Control)(f, "QueryEditor").Text = "SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson"
+                                                                      Named(Of Control)(f, "DrillDownQueryEditor").Text = "SalesPerson = '%XValue'"
+                                                                      Named(Of TabControl)(f, "FreeQueryTabControl").SelectedTab = Named(Of TabPage)(f, "OptionsPage")
+                                                                      SelectItem(Named(Of ComboBox)(f, "DataObjectsCombo"), "InvoiHdr")
+                                                                      Named(Of Button)(f, "OKButton").PerformClick()
+                                                                  End Sub))
+        Assert.True(New FreeQueryBuilder().Display(Nothing, ChartType.HistogramVertical, info))
+        timer.Stop()
+
+        Assert.Equal("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson", info.Query)
+        Assert.Equal("SalesPerson = '%XValue'", info.DrilldownCriteria)
+        Assert.Equal("InvoiHdr", info.DataObjectID)
+    End Sub
+
+    ''' <summary>The main window (behind the licence check) on the layout.</summary>
+    Private Shared Function OpenMain(ByVal layout As Layout) As Main
+        Dim main As Main = Tordezo.Dashboard.Application.ClassFactory.CreateMainForm()
+        main.StartupLayoutID = layout.ID
+        main.Show()
+        For i As Integer = 1 To 20
+            Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' The program's one main window follows the shared database as long as the process lives;
+    ''' a test's stops following it and is disposed without closing (closing would close the
+    ''' database the other tests read).
+    ''' </summary>
+    Private Shared Sub DisposeMain(ByVal main As Main)
+        GetType(Main).GetProperty("_database", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, Nothing)
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Clicks the main window's menu item of the command (the items carry their commands).</summary>
+    Private Shared Sub ClickCommand(ByVal main As Form, ByVal key As String)
+        Dim items = All(Of ToolStrip)(main).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).SelectMany(Function(i) If(TypeOf i Is ToolStripDropDownItem, {i}.Concat(CType(i, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem)), {i}))
+        items.First(Function(i) TypeOf i.Tag Is Janus.Windows.UI.CommandBars.UICommand AndAlso CType(i.Tag, Janus.Windows.UI.CommandBars.UICommand).Key = key).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub NewChartCommandBuildsTheChartThroughItsPropertiesAndDataSource()
+        AddInvoices(Date.Today, "Ann")
+        Dim layout As New Layout With {.Name = "New chart"}
+        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
+        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+        layout.Panels.Add(panel)
+        layout.Save()
+        Dim main As Main = OpenMain(layout)
+
+        Dim timer As Timer = Drive(
+            OnDialog(Of IndicatorTypeSelector)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()),
+            OnDialog(Of ChartProperties)(Sub(f) ClickLink(Named(Of LinkLabel)(f, "DataSourceLink"))),
+            OnDialog(Of DataSource)(Sub(f)
+                                        SelectItem(Named(Of ComboBox)(f, "DataObjectsCombo"), "InvoiHdr")
+                                        ClickLink(Named(Of LinkLabel)(f, "XFieldLink"))
+                                    End Sub),
+            OnCoreDialog(Of ListView)(Sub(picker)
+                                          All(Of ListView)(picker).Single().Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "SalesPerson").Selected = True
+                                          Button(picker, "OK").PerformClick()
+                                      End Sub),
+            OnDialog(Of DataSource)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()),
+            OnDialog(Of ChartProperties)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()))
+        ClickCommand(main, "ChartNew")
+        timer.Stop()
+
+        Dim opened As Tordezo.Dashboard.Panel = CType(main.MdiChildren.Single().Tag, Tordezo.Dashboard.Panel)
+        Assert.Equal(2, opened.Indicators.Count)
+        Dim created As Chart = CType(opened.Indicators(1), Chart)
+        Assert.Equal("SalesPerson", CType(created.SeriesCollection(0).DataSource, DataObjectInfo).MemberX)
+        Assert.True(created.RefreshData())
+        Assert.Equal({"Ann=1"}, Values(created))
+
+        DisposeMain(main)
+    End Sub
+
+    <Fact>
+    Public Sub DrillDownOpensTheClickedValuesRowsInTheIndicatorHost()
+        AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Ann")
+        Dim source As New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson") With {.DataObjectID = "InvoiHdr", .DrilldownCriteria = "SalesPerson = '%XValue'"}
+        Dim chart As Chart = NewChart("Invoices", source)
+        Assert.True(chart.RefreshData())
+        Dim ann As dotnetCHARTING.WinForms.Element = chart.SeriesCollection(0).Series.Elements.Cast(Of dotnetCHARTING.WinForms.Element).Single(Function(e) e.Name = "Ann")
+        Dim rows As Integer = -1
+        Dim timer As Timer = Drive(OnDialog(Of IndicatorHost)(Sub(host)
+                                                                   rows = All(Of Janus.Windows.GridEX.GridEX)(host).Single().RowCount
+                                                                   host.Close()
+                                                               End Sub))
+        ' A click on a bar with Ctrl held (or the modal drill-down setting) opens it.
+        GetType(Chart).GetMethod("DrilldownModal", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chart, {ann, chart.SeriesCollection(0)})
+        timer.Stop()
+
+        Assert.Equal(2, rows)
+    End Sub
+
+    <Fact>
+    Public Sub IndicatorsAreCopiedIntoANewPanelAndPanelsRemoved()
+        Dim layout As New Layout With {.Name = "Panels"}
+        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
+        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+        layout.Panels.Add(panel)
+        layout.Save()
+        Dim main As Main = OpenMain(layout)
+        Dim first As Form = main.MdiChildren.Single()
+
+        ClickCommand(main, "ChartCopy")
+        ClickCommand(main, "LayoutNewPanel")
+        Dim added As Form = main.MdiChildren.Single(Function(f) f IsNot first)
+        ClickCommand(main, "ChartPaste")
+        Dim pasted As Tordezo.Dashboard.Panel = CType(added.Tag, Tordezo.Dashboard.Panel)
+        Assert.Equal("Existing", CType(pasted.Indicators.Cast(Of IIndicator).Single(), Chart).Title)
+        Assert.Single(CType(first.Tag, Tordezo.Dashboard.Panel).Indicators)
+
+        ClickCommand(main, "LayoutRemovePanel")
+        Assert.Equal({first}, main.MdiChildren)
+        DisposeMain(main)
     End Sub
 
 End Class

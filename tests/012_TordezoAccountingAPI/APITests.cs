@@ -35,6 +35,44 @@ namespace Tordezo.Accounting.API.Tests
         }
 
         [Fact]
+        public void AnAPICallRunsTheScriptStoredUnderItsKey()
+        {
+            // The API add-in's table in the company's parameters sheet, with the scripts its
+            // developer stored.
+            SysaFen.CConnection connection = _erp.Application.Database.Connection;
+            connection.ExecuteScalar("CREATE TABLE x278344156_API (ID INTEGER PRIMARY KEY AUTOINCREMENT, IDKey NVARCHAR(100), ScriptData NTEXT)", null);
+            connection.ExecuteScalar("INSERT INTO x278344156_API (IDKey, ScriptData) VALUES ('Greet', ?)", null, -1,
+                Stored("ReturnValue = Greeting & \" \" & Data & \" from \" & Application.Title"));
+            connection.ExecuteScalar("INSERT INTO x278344156_API (IDKey, ScriptData) VALUES ('Changed', ?)", null, -1, Stored("ReturnValue = 2", "ReturnValue = 1"));
+            connection.ExecuteScalar("INSERT INTO x278344156_API (IDKey, ScriptData) VALUES ('Broken', ?)", null, -1, Stored("ReturnValue = Application.NoSuchMember"));
+
+            var api = new API();
+            var parameters = new LormeVio.CParametersClass();
+            parameters.AddParameter("Greeting", "Hello");
+            string returnValue = null;
+            Assert.True(api.ProcessAPI("Greet", "World", ref returnValue, parameters));
+            Assert.Equal("Hello World from " + _erp.Application.Title, returnValue);
+
+            // A script changed since it was signed is not run, and an error inside a script
+            // reaches the caller as a script error.
+            Assert.Contains("No script to run", Assert.Throws<ScriptErrorException>(() => api.ProcessAPI("Changed", "World", ref returnValue, null)).Message);
+            Assert.Contains("NoSuchMember", Assert.Throws<ScriptErrorException>(() => api.ProcessAPI("Broken", "World", ref returnValue, null)).Message);
+        }
+
+        /// <summary>
+        /// A script as the API add-in's developer stores it (ScriptHandler.Save, behind the developer
+        /// licence): its document signed with the encrypted hash of the document as it was signed,
+        /// encrypted and in Base64.
+        /// </summary>
+        static string Stored(string script, string signedScript = null)
+        {
+            const string document = "<ScriptData version=\"1.0\"><Script><![CDATA[{0}]]></Script>{1}</ScriptData>";
+            var encrypt = new NorriTo.CEncryptClass();
+            string hash = encrypt.EncryptData(System.Text.Encoding.Unicode.GetString(new NorriTo.CHashClass().HashText(string.Format(document, signedScript ?? script, ""))), "SCRIPT_HASH_KEY_PLACEHOLDER", false, true);
+            return new LormeVio.CBase64Class().Encode(encrypt.EncryptData(string.Format(document, script, "<Data>" + hash + "</Data>"), "SCRIPT_DATA_KEY_PLACEHOLDER", false, false));
+        }
+
+        [Fact]
         public void AScriptIsStoredOnlyByALicensedDeveloper()
         {
             var handler = new ScriptHandler();

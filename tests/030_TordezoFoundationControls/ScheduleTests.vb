@@ -21,9 +21,13 @@ Public Class ScheduleTests
         _erp.Application.Database.Connection.ExecuteScalar("INSERT INTO usrPlanifDetail (StartDate, EndDate, Subject, Descr) VALUES ('2026-03-02 09:00', '2026-03-02 10:00', 'Inventory', 'Count the stock')", Nothing)
         Dim dataSet As EvmeVio.IDataSet = _erp.Application.BusinessObjectUtils.GetDataObject("usrPlanifDetail").Sections.Header.DataSet
         dataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault)
+        ' The form writes the record the control reports changed, as ErpHost's form does.
         Dim changes As Integer = 0
         Dim events As New VelviDex.CControlEvents()
-        AddHandler events.ValueChange, Sub(ByRef control As Object) changes += 1
+        AddHandler events.ValueChange, Sub(ByRef control As Object)
+                                           changes += 1
+                                           CType(CType(control, Schedule).DataSource, EvmeVio.IDataSet).Save(0, Nothing)
+                                       End Sub
 
         Using form As New Form()
             Dim schedule As New Schedule()
@@ -47,6 +51,8 @@ Public Class ScheduleTests
             Assert.Equal("Inventory count", dataSet.Section.Members.Item("Subject").Value.CurrentValue)
             Assert.Equal(2, changes)
         End Using
+        Assert.Equal("Inventory count", _erp.Scalar("SELECT Subject FROM usrPlanifDetail WHERE Descr LIKE 'Count the stock'"))
+        Assert.Equal(New Date(2026, 3, 3, 8, 0, 0), _erp.Scalar("SELECT StartDate FROM usrPlanifDetail WHERE Subject = 'Delivery' AND Descr LIKE 'Truck at the dock' AND ExEmplID IS NULL"))
     End Sub
 
 End Class

@@ -214,7 +214,7 @@ Public Class TranslatorTests
         ' A DLR whose third text was translated from an older source text: the next modified
         ' entry, the modified filter; leaving the entry unchanged brings it up to date.
         Dim document As New Xml.XmlDocument()
-        document.LoadXml("<language schemaVersion=""2"" lcid=""040C"" guid=""{DLR}""><project name=""Common"" count=""4""><entry id=""1"" rev=""1"" ver=""1"">Ouvrir</entry><entry id=""2"" rev=""1"" ver=""1"">Enregistrer</entry><entry id=""1113"" rev=""1"" ver=""0"">{0} % vide</entry><entry id=""1114"" rev=""1"" ver=""1"">{0} % revu</entry></project></language>")
+        document.LoadXml("<language schemaVersion=""2"" lcid=""040C"" guid=""{DLR}""><project name=""Common"" count=""4""><entry id=""1"" rev=""1"" ver=""1"">Ouvrir</entry><entry id=""3"" rev=""1"" ver=""1"">Enregistrer</entry><entry id=""1113"" rev=""1"" ver=""0"">{0} % vide</entry><entry id=""1114"" rev=""1"" ver=""1"">{0} % revu</entry></project></language>")
         Dim older As New LanguageResource(document)
         older.Language.Deserialize()
         Using main As New TranslatorMain(older)
@@ -321,5 +321,56 @@ Public Class TranslatorTests
         Assert.Equal("Français", addon.Identification.Name)
         Assert.Equal("040C", addon.Language.Lcid)
         Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", addon.Language.Entries(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Behind the developer licence, the add-on properties of an add-on made from the French
+    ''' culture: Accept keeps the window open while a property (the website) is missing, then takes
+    ''' the properties into the add-on, its language from the list.
+    ''' </summary>
+    <Fact>
+    Public Sub AddonPropertiesAreCheckedAndTaken()
+        Dim addon As Addon = AddonHelper.CreateAddonFromCulture(Instances.Application.Languages.Cultures("040C"))
+        Dim properties As Form = Nothing, keptOpen As Boolean
+        Answer("AddonProperty", Sub(f)
+                                    properties = f
+                                    Item(Of TextBox)(f, "NameEditBox").Text = "Français"
+                                    Item(Of TextBox)(f, "AbstractEditBox").Text = "French"
+                                    Item(Of TextBox)(f, "DescriptionEditBox").Text = "French texts"
+                                    Item(Of TextBox)(f, "AuthorEditBox").Text = "Translator"
+                                    f.BeginInvoke(New Action(AddressOf Item(Of Button)(f, "PropertiesAcceptButton").PerformClick))
+                                End Sub)
+        Answer("MessageBoxForm", Sub(box)
+                                     keptOpen = properties.Visible
+                                     box.Close()
+                                     Item(Of TextBox)(properties, "UrlEditBox").Text = "http://127.0.0.1/"
+                                     properties.BeginInvoke(New Action(AddressOf Item(Of Button)(properties, "PropertiesAcceptButton").PerformClick))
+                                 End Sub)
+        Using form As New AddonProperty()
+            form.Display(addon, AddonProperty.ValidationType.AllProperties)
+        End Using
+        Assert.True(keptOpen)
+        Assert.Equal("Français", addon.Identification.Name)
+        Assert.Equal("French texts", addon.Identification.Details)
+        Assert.Equal("http://127.0.0.1/", addon.Developer.Website)
+        Assert.Equal("040C", addon.Language.Lcid)
+        Assert.Equal(EvmeVio.LicenseType.ltNoLicense, addon.Licensing.RequiresLicense)
+    End Sub
+
+    ''' <summary>The editor's Help opens the Translator's topic (3810) in the host's help viewer.</summary>
+    <Fact>
+    Public Sub HelpShowsTheTranslatorTopic()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Dim output As TextWriter = Console.Out
+        Using main As New TranslatorMain(resource), written As New StringWriter()
+            Console.SetOut(written)
+            Try
+                Click(main, "MenuShowHelp")
+            Finally
+                Console.SetOut(output)
+            End Try
+            Assert.Equal("ShowHelp 3810", written.ToString().Trim())
+        End Using
     End Sub
 End Class

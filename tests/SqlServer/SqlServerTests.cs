@@ -150,6 +150,16 @@ namespace Tordezo.Stubs.SqlServer.Tests
                 parameters.Fill(table);
                 table.Rows[0]["ParamValue"] = "2";
                 Assert.Equal(1, parameters.Update(table));
+
+                // So is a uniqueidentifier.
+                NonQuery(c, "INSERT INTO DynaDashboardLayouts (ID, Name) VALUES (@1, 'L')", "{8454C03A-0000-4000-8000-000000000001}");
+                var layouts = new SqlDataAdapter("SELECT * FROM DynaDashboardLayouts", c);
+                new SqlCommandBuilder(layouts);
+                table = new DataTable();
+                layouts.Fill(table);
+                Assert.Equal(new Guid("{8454C03A-0000-4000-8000-000000000001}"), table.Rows[0]["ID"]);
+                table.Rows[0]["Name"] = "M";
+                Assert.Equal(1, layouts.Update(table));
             }
         }
 

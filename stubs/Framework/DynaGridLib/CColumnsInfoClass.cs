@@ -1,7 +1,8 @@
 // Framework stand-in: the column settings of the suite's grids (DynaGridLib.CColumnsInfo): one
 // column per member of a section, named after the member's full name, with its position,
 // visibility, width (twips), sort, group and aggregate. Save and Load keep them per section and
-// layout name in a file of the user's data folder; Reset starts from the section's members.
+// layout name in a file of the user's data folder; Reset starts from the section's members;
+// ShowEditor is the column editor.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -78,11 +79,69 @@ namespace Tordezo.Stubs.Framework
         public void SortBySortPosition() { _columns = _columns.OrderBy(c => c.SortPosition).ToList(); }
         public void SortByGroupPosition() { _columns = _columns.OrderBy(c => c.GroupPosition).ToList(); }
 
+        /// <summary>
+        /// The column editor: the columns in their order, checked when visible, moved up and down,
+        /// each with its aggregate when asked. OK applies the choices; True when any changed.
+        /// </summary>
+        public bool ShowEditor(EvmeVio.ISection Section, bool ShowAggregateFunctionColumn)
+        {
+            using (var form = new System.Windows.Forms.Form { Text = Section.Name, StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen, Width = 450, Height = 400 })
+            {
+                var list = new System.Windows.Forms.ListView { Dock = System.Windows.Forms.DockStyle.Fill, View = System.Windows.Forms.View.Details, CheckBoxes = true, FullRowSelect = true, MultiSelect = false, HideSelection = false };
+                list.Columns.Add("Column", 250);
+                if (ShowAggregateFunctionColumn) list.Columns.Add("Aggregate", 120);
+                foreach (DynaGridLib.CColumnInfo column in _columns.OrderBy(c => c.Position))
+                {
+                    var item = new System.Windows.Forms.ListViewItem(column.Name) { Checked = column.Visible, Tag = column };
+                    item.SubItems.Add(column.AggregateFunction.ToString());
+                    list.Items.Add(item);
+                }
+                var aggregate = new System.Windows.Forms.ComboBox { DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList, Visible = ShowAggregateFunctionColumn };
+                foreach (object value in Enum.GetValues(typeof(DynaGridLib.DynaAggregateEnum))) aggregate.Items.Add(value.ToString());
+                list.SelectedIndexChanged += (s, e) => { if (list.SelectedItems.Count == 1) aggregate.SelectedItem = list.SelectedItems[0].SubItems[1].Text; };
+                aggregate.SelectedIndexChanged += (s, e) => { if (list.SelectedItems.Count == 1 && aggregate.SelectedItem != null) list.SelectedItems[0].SubItems[1].Text = (string)aggregate.SelectedItem; };
+                var up = new System.Windows.Forms.Button { Text = "Up" };
+                var down = new System.Windows.Forms.Button { Text = "Down" };
+                System.Action<int> move = step =>
+                {
+                    if (list.SelectedItems.Count != 1) return;
+                    var item = list.SelectedItems[0];
+                    int index = item.Index + step;
+                    if (index < 0 || index >= list.Items.Count) return;
+                    list.Items.Remove(item);
+                    list.Items.Insert(index, item);
+                    item.Selected = true;
+                };
+                up.Click += (s, e) => move(-1);
+                down.Click += (s, e) => move(1);
+                var buttons = new System.Windows.Forms.FlowLayoutPanel { Dock = System.Windows.Forms.DockStyle.Bottom, FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, Height = 36 };
+                var cancel = new System.Windows.Forms.Button { Text = "Cancel", DialogResult = System.Windows.Forms.DialogResult.Cancel };
+                var ok = new System.Windows.Forms.Button { Text = "OK", DialogResult = System.Windows.Forms.DialogResult.OK };
+                buttons.Controls.AddRange(new System.Windows.Forms.Control[] { cancel, ok, aggregate, down, up });
+                form.Controls.Add(list);
+                form.Controls.Add(buttons);
+                form.CancelButton = cancel;
+
+                if (form.ShowDialog() != System.Windows.Forms.DialogResult.OK)
+                    return false;
+                bool changed = false;
+                foreach (System.Windows.Forms.ListViewItem item in list.Items)
+                {
+                    var column = (DynaGridLib.CColumnInfo)item.Tag;
+                    var function = (DynaGridLib.DynaAggregateEnum)Enum.Parse(typeof(DynaGridLib.DynaAggregateEnum), item.SubItems[1].Text);
+                    changed |= column.Visible != item.Checked || column.Position != item.Index || column.AggregateFunction != function;
+                    column.Visible = item.Checked;
+                    column.Position = item.Index;
+                    column.AggregateFunction = function;
+                }
+                return changed;
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
         void global::DynaGridLib._CColumnsInfo.Add(ref global::DynaGridLib.CColumnInfo Item) { throw new global::System.NotImplementedException(); }
         void global::DynaGridLib._CColumnsInfo.Remove(global::System.Object Index) { throw new global::System.NotImplementedException(); }
         void global::DynaGridLib._CColumnsInfo.Clear() { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::DynaGridLib._CColumnsInfo.ShowEditor(global::EvmeVio.ISection Section, global::System.Boolean ShowAggregateFunctionColumn) { throw new global::System.NotImplementedException(); }
         void global::DynaGridLib._CColumnsInfo.RaiseResetClick(global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
         void global::DynaGridLib._CColumnsInfo.AddDefaultMembers(global::EvmeVio.ISection Section, global::System.Boolean CheckExisting) { throw new global::System.NotImplementedException(); }
         void global::DynaGridLib._CColumnsInfo.SetDefaultColumnsSize(global::System.Int32 LayoutWidth) { throw new global::System.NotImplementedException(); }

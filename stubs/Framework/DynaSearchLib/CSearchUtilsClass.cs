@@ -1,7 +1,7 @@
 // Framework stand-in: DynaSearchLib.CSearchUtils, the suite's record search. ShowQuickList is the
 // record picker: a plain list of the section's rows (those the criteria select), one column per
 // member. OK leaves the section's data set on the chosen row, or, with check boxes, hands back
-// the positions of the checked rows.
+// the positions of the checked rows. ShowQueryBuilder is the criteria query builder.
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using VBA;
@@ -61,10 +61,64 @@ namespace DynaSearchLib
             }
         }
 
+        const EvmeVio.DataTypeEnum Numbers = EvmeVio.DataTypeEnum.dtBoolean | EvmeVio.DataTypeEnum.dtTinyInt | EvmeVio.DataTypeEnum.dtSmallInt | EvmeVio.DataTypeEnum.dtInteger | EvmeVio.DataTypeEnum.dtBigInt
+            | EvmeVio.DataTypeEnum.dtIdentity | EvmeVio.DataTypeEnum.dtNumeric | EvmeVio.DataTypeEnum.dtMoney | EvmeVio.DataTypeEnum.dtFloat | EvmeVio.DataTypeEnum.dtReal;
+
+        /// <summary>
+        /// The criteria query builder: the query's criteria text, which the user edits or adds
+        /// conditions to ("member operator value" on the section's members, joined by AND; text
+        /// values quoted). OK hands the text back in the query; Cancel leaves the query as it was.
+        /// </summary>
+        public bool ShowQueryBuilder(EvmeVio.ISection Section, ref RalleRix.CQuery Query, bool UseSimpleQueryEditor, bool AllowRun, ref bool Run, ref bool Save, RalleRix.CDataObjects DataObjects, bool ShowDetailSections, bool ForceValidateSyntax, bool ShowPromptFunctions, bool ShowOrderByKeywords)
+        {
+            using (var form = new Form { Text = Section.Name, StartPosition = FormStartPosition.CenterScreen, Width = 600, Height = 400 })
+            {
+                var members = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, Width = 200 };
+                foreach (EvmeVio.IMember member in Section.Members)
+                    members.Items.Add(new MemberItem(member));
+                var operators = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, Width = 70 };
+                operators.Items.AddRange(new object[] { "=", "<>", "<", ">", "<=", ">=", "LIKE" });
+                operators.SelectedIndex = 0;
+                var value = new TextBox { Width = 150 };
+                var add = new Button { Text = "Add" };
+                var criteria = new TextBox { Dock = DockStyle.Fill, Multiline = true, ScrollBars = ScrollBars.Vertical, Text = Query.Query };
+                add.Click += (s, e) =>
+                {
+                    var item = members.SelectedItem as MemberItem;
+                    if (item == null) return;
+                    string text = (item.Member.DataType & Numbers) != 0 ? value.Text : "'" + value.Text.Replace("'", "''") + "'";
+                    string condition = item.Member.SourceField + " " + operators.Text + " " + text;
+                    criteria.Text = criteria.Text.Trim() == "" ? condition : criteria.Text.Trim() + " AND " + condition;
+                };
+                var condition = new FlowLayoutPanel { Dock = DockStyle.Top, Height = 32 };
+                condition.Controls.AddRange(new Control[] { members, operators, value, add });
+                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
+                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
+                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
+                buttons.Controls.Add(cancel);
+                buttons.Controls.Add(ok);
+                form.Controls.Add(criteria);
+                form.Controls.Add(condition);
+                form.Controls.Add(buttons);
+                form.CancelButton = cancel;
+
+                if (form.ShowDialog() != DialogResult.OK)
+                    return false;
+                Query.Query = criteria.Text.Trim();
+                return true;
+            }
+        }
+
+        class MemberItem
+        {
+            public readonly EvmeVio.IMember Member;
+            public MemberItem(EvmeVio.IMember member) { Member = member; }
+            public override string ToString() { return Member.Name; }
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowSimpleQuickList(global::System.String DataObjectKey, global::EvmeVio.ISection Section, global::System.String Title) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowSearch(global::System.String ObjectID, global::System.String DataObjectID, global::EvmeVio.ISection Section, ref global::System.String Query, ref global::System.String QueryName) { throw new global::System.NotImplementedException(); }
-        global::System.Boolean global::DynaSearchLib._CSearchUtils.ShowQueryBuilder(global::EvmeVio.ISection Section, ref global::RalleRix.CQuery Query, global::System.Boolean UseSimpleQueryEditor, global::System.Boolean AllowRun, ref global::System.Boolean Run, ref global::System.Boolean Save, global::RalleRix.CDataObjects DataObjects, global::System.Boolean ShowDetailSections, global::System.Boolean ForceValidateSyntax, global::System.Boolean ShowPromptFunctions, global::System.Boolean ShowOrderByKeywords) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::DynaSearchLib._CSearchUtils.HasDefaultQuery(global::System.String ObjectID) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::DynaSearchLib._CSearchUtils.ClearDefaultQuery(global::System.String ObjectID) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::DynaSearchLib._CSearchUtils.GetDefaultCriterias(global::System.String ObjectID, global::EvmeVio.ISection Section, ref global::System.String Criterias, ref global::System.String QueryName) { throw new global::System.NotImplementedException(); }

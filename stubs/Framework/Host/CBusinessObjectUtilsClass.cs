@@ -1,10 +1,11 @@
 // Framework stand-in: the business object utilities of the suite (RalleRix.CBusinessObjectUtils):
-// the data objects of the open company database (see DataObjects.cs) and their sections' IDs.
+// the data objects of the open company database (see DataObjects.cs), their list, and their sections' IDs.
 namespace Tordezo.Stubs.Framework
 {
     public class CBusinessObjectUtilsClass : RalleRix.CBusinessObjectUtils
     {
         readonly CApplicationClass _application;
+        const string ParametersSheet = "{1219AC89-7A42-4148-B91C-B5140ED52978}";
 
         internal CBusinessObjectUtilsClass(CApplicationClass application)
         {
@@ -13,13 +14,33 @@ namespace Tordezo.Stubs.Framework
 
         /// <summary>
         /// The data object whose header is the table the key names; Nothing when the database has
-        /// no such table, as for a data object that no add-in installed.
+        /// no such table, as for a data object that no add-in installed. The company's parameters
+        /// sheet has no table of its own here: its sections are the tables that add-ins install into
+        /// it (the API's x278344156_API).
         /// </summary>
         public RalleRix.CDataObject GetDataObject(string DataObjectKey)
         {
+            if (DataObjectKey == ParametersSheet)
+                return new CDataObjectClass((CConnectionClass)_application.Database.Connection, DataObjectKey, true);
             if (GetDataObjectIDFromSectionName(DataObjectKey) == "")
                 return null;
             return AccountingDocuments.Attach(new CDataObjectClass((CConnectionClass)_application.Database.Connection, DataObjectKey));
+        }
+
+        /// <summary>The description of a data object in the list of data objects: its key.</summary>
+        class CDataObjectInfoClass : RalleRix.CDataObjectInfo
+        {
+            readonly CBusinessObjectUtilsClass _utils;
+
+            internal CDataObjectInfoClass(CBusinessObjectUtilsClass utils, string id)
+            {
+                _utils = utils;
+                ID = id;
+            }
+
+            public string ID { get; private set; }
+            public string Description { get { return ID; } }
+            public RalleRix.CDataObject GetDataObject() { return _utils.GetDataObject(ID); }
         }
 
         /// <summary>The name of the section's ID member.</summary>
@@ -87,6 +108,19 @@ namespace Tordezo.Stubs.Framework
         /// </summary>
         public string CustomPrefix { get { return string.Empty; } }
 
+        /// <summary>
+        /// The data objects of the open company database: one for each of its tables, as the
+        /// database's catalog lists them (the SQL Server stand-in keeps its tables in SQLite, whose
+        /// catalog is sqlite_master), in the order of their names.
+        /// </summary>
+        public VBA.Collection GetDataObjectsInfo()
+        {
+            var list = new CollectionClass();
+            foreach (System.Data.DataRow table in ((CConnectionClass)_application.Database.Connection).Fill("SELECT name FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%' ORDER BY name", -1, null).Rows)
+                list.Add(new CDataObjectInfoClass(this, (string)table["name"]), (string)table["name"]);
+            return list;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.String global::RalleRix._CBusinessObjectUtils.MakeCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.HasCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
@@ -119,7 +153,6 @@ namespace Tordezo.Stubs.Framework
         void global::RalleRix._CBusinessObjectUtils.ExecuteGlobalEventActions(global::System.String GlobalEvent, global::LormeVio.CParameters Parameters) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CActions global::RalleRix._CBusinessObjectUtils.GetGlobalActionsFromDB(global::SysaFen.CConnection Connection, global::System.String ExtensionModuleID, global::System.Boolean GetAllUnique) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CDataObjects global::RalleRix._CBusinessObjectUtils.GetDataObjects(global::LormeVio.IProgress Progress, global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
-        global::VBA.Collection global::RalleRix._CBusinessObjectUtils.GetDataObjectsInfo() { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CBusinessObjectUtils.GetHeaderCriteria(global::EvmeVio.ISection Header, global::System.String Criteria, global::System.String DefaultOrderBy) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.ShowMemberDescription() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CBusinessObjectUtils.SetSectionsSecurity(global::System.String DataObjectId, global::EvmeVio.ISections Sections, global::System.Boolean ReadOnly) { throw new global::System.NotImplementedException(); }

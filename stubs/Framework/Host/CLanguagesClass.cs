@@ -199,6 +199,23 @@ namespace Tordezo.Stubs.Framework
             return document.DocumentElement.OuterXml;
         }
 
+        /// <summary>
+        /// The multilingual value of the text of the id in the project, with the text of each
+        /// culture whose language file has it: &lt;Langs&gt;&lt;Lang LCID="0409" Value="text"/&gt;…&lt;/Langs&gt;.
+        /// The stand-in's texts all come from one location, whatever DataLocation names.
+        /// </summary>
+        public string BuildLangsXML(int ID, string ProjectName, RalleRix.DataLocationEnum DataLocation)
+        {
+            string contents = "<Langs/>";
+            foreach (KeyValuePair<string, Dictionary<string, string>> culture in _texts)
+            {
+                string text;
+                if (culture.Value.TryGetValue(ProjectName + "|" + ID, out text))
+                    contents = SetLang2XML(contents, text, culture.Key);
+            }
+            return contents;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.String global::RalleRix._CLanguages.GetDLRContents(global::System.String Key) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.RaiseResyncResourceManager() { throw new global::System.NotImplementedException(); }
@@ -210,7 +227,6 @@ namespace Tordezo.Stubs.Framework
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLEx(global::System.String Contents, global::LormeVio.ICulture Culture, global::System.Boolean UseFallbackLanguages) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromXMLOrParent(global::System.String Contents, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.GetLangFromLangs(global::RalleRix.CLangs Langs, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CLanguages.BuildLangsXML(global::System.Int32 ID, global::System.String ProjectName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CLanguages.SetSystemLang2XML(global::System.String English, global::System.String French) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.TranslateForm(ref global::System.Object Form, global::System.String ProjectName, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CLanguages.TranslateControls(ref global::System.Object Controls, global::System.String ProjectName) { throw new global::System.NotImplementedException(); }

@@ -318,9 +318,63 @@ namespace Tordezo.Stubs.Framework
             return true;
         }
 
+        /// <summary>The view and edit permissions of an object, as the permissions dialog offers them.</summary>
+        public VBA.Collection GetPermissionItems(string ViewPermissionGUID, string EditPermissionGUID)
+        {
+            var list = new CollectionClass();
+            foreach (string guid in new[] { ViewPermissionGUID, EditPermissionGUID })
+                list.Add(new CPermissionItemClass(guid, GetPermissionDescription(guid)), guid);
+            return list;
+        }
+
+        /// <summary>
+        /// The permissions dialog of a dashboard layout: one line per user (the one user when
+        /// UserGUID names one) and permission item, checked when it is granted for the layout. OK
+        /// stores the checked ones for the layout (as CheckDashboardLayoutAccessByID reads them)
+        /// and removes the others; False on Cancel.
+        /// </summary>
+        public bool ShowDashboardLayoutPermissions(string Title, string LayoutID, string UserGUID, object PermissionItems)
+        {
+            DataTable users = string.IsNullOrEmpty(UserGUID)
+                ? Connection.Fill("SELECT UserGUID, UserName, DisplayName FROM DynaUsers ORDER BY UserName", -1, null)
+                : Connection.Fill("SELECT UserGUID, UserName, DisplayName FROM DynaUsers WHERE UserGUID = ?", -1, UserGUID);
+            using (var form = new System.Windows.Forms.Form { Text = Title, StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen, Width = 450, Height = 400 })
+            {
+                var list = new System.Windows.Forms.ListView { Dock = System.Windows.Forms.DockStyle.Fill, View = System.Windows.Forms.View.Details, CheckBoxes = true, FullRowSelect = true };
+                list.Columns.Add("User", 200);
+                list.Columns.Add("Permission", 150);
+                foreach (DataRow user in users.Rows)
+                    foreach (EvmeVio.CPermissionItem permission in (System.Collections.IEnumerable)PermissionItems)
+                    {
+                        string name = user["DisplayName"] as string;
+                        var item = new System.Windows.Forms.ListViewItem(string.IsNullOrEmpty(name) ? user["UserName"].ToString() : name) { Tag = new[] { user["UserGUID"].ToString(), permission.GUID } };
+                        item.SubItems.Add(permission.Description);
+                        item.Checked = Granted(user["UserGUID"].ToString(), permission.GUID, LayoutID) == true;
+                        list.Items.Add(item);
+                    }
+                var buttons = new System.Windows.Forms.FlowLayoutPanel { Dock = System.Windows.Forms.DockStyle.Bottom, FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, Height = 36 };
+                var cancel = new System.Windows.Forms.Button { Text = "Cancel", DialogResult = System.Windows.Forms.DialogResult.Cancel };
+                var ok = new System.Windows.Forms.Button { Text = "OK", DialogResult = System.Windows.Forms.DialogResult.OK };
+                buttons.Controls.Add(cancel);
+                buttons.Controls.Add(ok);
+                form.Controls.Add(list);
+                form.Controls.Add(buttons);
+                form.CancelButton = cancel;
+
+                if (form.ShowDialog() != System.Windows.Forms.DialogResult.OK)
+                    return false;
+                foreach (System.Windows.Forms.ListViewItem item in list.Items)
+                {
+                    var keys = (string[])item.Tag;
+                    Connection.NonQuery("DELETE FROM DynaUsersPermissions WHERE UserGUID = ? AND PermissionGUID = ? AND SecurableObjectGUID = ?", keys[0], keys[1], LayoutID);
+                    if (item.Checked)
+                        Connection.NonQuery("INSERT INTO DynaUsersPermissions (UserGUID, SecurableObjectGUID, PermissionGUID, PermissionValue) VALUES (?, ?, ?, ?)", keys[0], LayoutID, keys[1], true);
+                }
+                return true;
+            }
+        }
+
         #region Declared by the interfaces, not called: they throw
-        bool global::LormeVio._CSecurity.ShowDashboardLayoutPermissions(string Title, string LayoutID, string UserGUID, object PermissionItems) { throw new global::System.NotImplementedException(); }
-        global::VBA.Collection global::LormeVio._CSecurity.GetPermissionItems(string ViewPermissionGUID, string EditPermissionGUID) { throw new global::System.NotImplementedException(); }
         #endregion
         public virtual bool CheckSectionAccess(global::EvmeVio.ISection Section, int Permission, string FieldName) { throw new System.NotImplementedException(); }
     }

@@ -25,6 +25,14 @@ namespace Tordezo.Stubs.Framework
             _sections = new ISectionsClass(new ISectionClass(connection, key, EvmeVio.SectionArea.saHeader));
         }
 
+        /// <summary>A data object with no table of its own: its sections are the add-ins' tables, by name.</summary>
+        internal CDataObjectClass(CConnectionClass connection, string key, bool addinSections)
+        {
+            ID = key;
+            Name = key;
+            _sections = new ISectionsClass(new ISectionClass(key), null, connection);
+        }
+
         public string ID { get; private set; }
         public string Name { get; private set; }
         public EvmeVio.ISections Sections { get { return _sections; } }
@@ -44,11 +52,16 @@ namespace Tordezo.Stubs.Framework
         readonly List<EvmeVio.ISection> _sections = new List<EvmeVio.ISection>();
         readonly EvmeVio.ISection _header;
         readonly ISectionClass _owner;
+        readonly CConnectionClass _addins;
 
-        /// <summary>The sections; a name none of them has is looked up among the owner's details.</summary>
-        internal ISectionsClass(EvmeVio.ISection header, ISectionClass owner = null)
+        /// <summary>
+        /// The sections; a name none of them has is looked up among the owner's details, or, for a
+        /// data object with no table of its own, among the add-ins' tables.
+        /// </summary>
+        internal ISectionsClass(EvmeVio.ISection header, ISectionClass owner = null, CConnectionClass addins = null)
         {
             _header = header;
+            _addins = addins;
             _owner = owner ?? header as ISectionClass;
             if (header != null)
                 _sections.Add(header);
@@ -71,9 +84,26 @@ namespace Tordezo.Stubs.Framework
             {
                 if (Index is string)
                     return _sections.Find(s => string.Equals(s.Name, (string)Index, StringComparison.OrdinalIgnoreCase))
-                        ?? (_owner == null ? null : _owner.Detail((string)Index));
+                        ?? (_owner == null ? null : _owner.Detail((string)Index)) ?? AddinSection((string)Index);
                 int i = Convert.ToInt32(Index);
                 return i >= 0 && i < _sections.Count ? _sections[i] : null;
+            }
+        }
+
+        /// <summary>The add-in's table of that name as a section; Nothing when the database has none.</summary>
+        EvmeVio.ISection AddinSection(string name)
+        {
+            if (_addins == null)
+                return null;
+            try
+            {
+                var section = new ISectionClass(_addins, name, EvmeVio.SectionArea.saDetail);
+                _sections.Add(section);
+                return section;
+            }
+            catch (Exception)
+            {
+                return null;
             }
         }
 

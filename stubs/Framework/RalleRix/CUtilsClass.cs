@@ -142,6 +142,15 @@ namespace RalleRix
             return true;
         }
 
+        /// <summary>
+        /// The suite's help viewer is the host's and its help file is not here: the request for the
+        /// topic is written to the standard output, one line, for whoever started the process.
+        /// </summary>
+        public void ShowHelp(int HelpContextID = 0)
+        {
+            Console.WriteLine("ShowHelp " + HelpContextID);
+        }
+
         /// <summary>A new, empty MSXML document (the framework's DOM over System.Xml).</summary>
         public MSXML2.IXMLDOMDocument2 CreateXMLDocument(bool UseNewParser = true, bool SetXPathSelectionLanguage = false)
         {
@@ -240,7 +249,6 @@ namespace RalleRix
         global::System.Boolean global::RalleRix._CUtils.RestoreUsersBlockStatus(ref global::VBA.Collection UsersToUnBlock, global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.ValidateRegionalSettings(global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.ShowEasterEgg() { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CUtils.ShowHelp(global::System.Int32 HelpContextID) { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.SetLabelAsLink(global::System.Object Control, global::System.Boolean AutoSize) { throw new global::System.NotImplementedException(); }
         global::stdole.StdPicture global::RalleRix._CUtils.GetHandCursor() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CUtils.SetLinkAsLabel(global::System.Object Control) { throw new global::System.NotImplementedException(); }
