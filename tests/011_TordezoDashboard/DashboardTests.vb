@@ -375,6 +375,40 @@ Public Class DashboardTests
         Assert.Equal("InvoiHdr", info.DataObjectID)
     End Sub
 
+    <Fact>
+    Public Sub EventsEditorGivesTheEventItsActionsAndTheLayoutKeepsThem()
+        Dim events As RalleRix.CEvents = Nothing
+        Dim timer As Timer = Drive(
+            OnDialog(Of EventsListEditor)(Sub(f)
+                                              Dim list As ListView = Named(Of ListView)(f, "EventsList")
+                                              list.Items.Cast(Of ListViewItem).Single(Function(i) CType(i.Tag, ChartEvent) = ChartEvent.OnRising).Selected = True
+                                              GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {EventArgs.Empty})
+                                          End Sub),
+            OnCoreDialog(Of ListView)(Sub(editor)
+                                          All(Of TextBox)(editor).Single().Text = "ReturnValue = XValue"
+                                          Button(editor, "Add").PerformClick()
+                                          Button(editor, "OK").PerformClick()
+                                      End Sub),
+            OnDialog(Of EventsListEditor)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()))
+        Assert.True(New EventsListEditor().Display(events))
+        timer.Stop()
+
+        ' The chart keeps its events in the layout.
+        Dim layout As New Layout With {.Name = "Events"}
+        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
+        Dim chart As Chart = NewChart("Invoices", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson"))
+        chart.Events = events
+        panel.Indicators.Add(chart)
+        layout.Panels.Add(panel)
+        Assert.True(layout.Save())
+        Dim opened As New Layout
+        Assert.True(opened.Load(layout.ID))
+        layout.Delete()
+        Dim saved As RalleRix.CEvents = CType(opened.Panels(0).Indicators(0), Chart).Events
+        Assert.Equal(1, saved.Count)
+        Assert.Equal("ReturnValue = XValue", saved(CStr(CInt(ChartEvent.OnRising))).Actions.Cast(Of GarnoVo.CScript).Single().Script)
+    End Sub
+
     ''' <summary>The main window (behind the licence check) on the layout.</summary>
     Private Shared Function OpenMain(ByVal layout As Layout) As Main
         Dim main As Main = Tordezo.Dashboard.Application.ClassFactory.CreateMainForm()
@@ -478,6 +512,23 @@ Public Class DashboardTests
 
         ClickCommand(main, "LayoutRemovePanel")
         Assert.Equal({first}, main.MdiChildren)
+        DisposeMain(main)
+    End Sub
+
+    <Fact>
+    Public Sub CopyPngCommandPutsTheActiveChartsPictureOnTheClipboard()
+        Dim layout As New Layout With {.Name = "Copy"}
+        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
+        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+        layout.Panels.Add(panel)
+        layout.Save()
+        Dim main As Main = OpenMain(layout)
+        Clipboard.Clear()
+
+        ClickCommand(main, "ChartCopyPNGToClipboard")
+
+        ' Mono's X11 clipboard says what it holds, but hands no image back to the same process.
+        Assert.True(Clipboard.ContainsImage())
         DisposeMain(main)
     End Sub
 

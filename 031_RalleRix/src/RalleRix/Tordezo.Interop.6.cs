@@ -103,6 +103,14 @@ namespace RalleRix
         bool HasActions();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6003000b)]
         void Terminate();
+        /// <summary>
+        /// The default member: an event by its name (text) or by its position.
+        /// </summary>
+        CEvent this[[In, MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.InternalCall), DispId(0)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030009)] get; }
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6003000a)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        CEvents Clone();
     }
 
     [ComImport, TypeLibType((short) 4304), Guid("82E541BF-3E14-488C-B383-41B09E819872")]

@@ -1,7 +1,11 @@
 // Framework stand-in: BrimeNia.CUtils, the designer's utilities. ShowDataBinding is the member
 // picker: a plain list of the members of the section (and of the detail section, by full name)
 // whose data type is one of the supported ones (all when none is named). OK hands back the chosen
-// member's name; Cancel leaves the selected member as it was.
+// member's name; Cancel leaves the selected member as it was. ShowEventsEditor is the events
+// editor: the event's actions in a list, where a script action (GarnoVo.CScript, the action the
+// stand-in holds) is added from the script typed in, or the selected action removed, the event's
+// custom parameters named as the names the script can read. OK hands the list back as the event's
+// actions; Cancel leaves them as they were.
 using System.Windows.Forms;
 
 namespace BrimeNia
@@ -46,9 +50,61 @@ namespace BrimeNia
             }
         }
 
+        public bool ShowEventsEditor(RalleRix.CEvent SolmelioEvent, LormeVio.CParameters EventCustomParameters = null)
+        {
+            using (var form = new Form { Text = SolmelioEvent.Name, StartPosition = FormStartPosition.CenterScreen, Width = 400, Height = 400 })
+            {
+                var list = new ListView { Dock = DockStyle.Fill, View = View.Details, FullRowSelect = true, MultiSelect = false, HideSelection = false };
+                list.Columns.Add("Action", 350);
+                foreach (RalleRix.IAction action in SolmelioEvent.Actions)
+                    list.Items.Add(new ListViewItem(action.Name) { Tag = action });
+                var names = new System.Collections.Generic.List<string>();
+                if (EventCustomParameters != null)
+                    foreach (LormeVio.CParameterClass parameter in EventCustomParameters)
+                        names.Add(parameter.Name);
+                var script = new TextBox { Dock = DockStyle.Bottom, Multiline = true, Height = 80, ScrollBars = ScrollBars.Vertical };
+                var parameters = new Label { Dock = DockStyle.Bottom, Height = 20, Text = "Parameters: " + string.Join(", ", names) };
+                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
+                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
+                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
+                var remove = new Button { Text = "Remove" };
+                var add = new Button { Text = "Add" };
+                add.Click += (s, e) =>
+                {
+                    if (script.Text.Trim().Length == 0) return;
+                    var action = new GarnoVo.CScriptClass { Name = "Script " + (list.Items.Count + 1), Script = script.Text };
+                    list.Items.Add(new ListViewItem(action.Name) { Tag = action });
+                    script.Clear();
+                };
+                remove.Click += (s, e) =>
+                {
+                    if (list.SelectedItems.Count == 1) list.Items.Remove(list.SelectedItems[0]);
+                };
+                buttons.Controls.AddRange(new Control[] { cancel, ok, remove, add });
+                form.Controls.Add(list);
+                form.Controls.Add(script);
+                form.Controls.Add(parameters);
+                form.Controls.Add(buttons);
+                form.CancelButton = cancel;
+
+                if (form.ShowDialog() != DialogResult.OK)
+                    return false;
+                VBA.Collection actions = SolmelioEvent.Actions;
+                while (actions.Count() > 0)
+                {
+                    object first = 1;
+                    actions.Remove(ref first);
+                }
+                foreach (ListViewItem item in list.Items)
+                {
+                    object action = item.Tag, none = System.Reflection.Missing.Value;
+                    actions.Add(ref action, ref none, ref none, ref none);
+                }
+                return true;
+            }
+        }
+
         #region Declared by the interfaces, not called by a tested job: they throw
-        // The events editor edits an event's actions (RalleRix.CEvent, CActions), which the stand-in does not hold.
-        bool _CUtils.ShowEventsEditor(RalleRix.CEvent SolmelioEvent, LormeVio.CParameters EventCustomParameters) { throw new System.NotImplementedException(); }
         bool _CUtils.ExecuteExclusiveTransactional(LormeVio.ISyncAction Action) { throw new System.NotImplementedException(); }
         #endregion
     }

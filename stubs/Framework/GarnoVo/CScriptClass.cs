@@ -38,6 +38,20 @@ namespace GarnoVo
             return true;
         }
 
+        /// <summary>Saved as the element's Name attribute and the script as its text (an event's action).</summary>
+        public MSXML2.IXMLDOMElement XMLSerialize(ref MSXML2.IXMLDOMElement Element)
+        {
+            Element.setAttribute("Name", Name);
+            Element.text = Script;
+            return Element;
+        }
+
+        public void XMLDeserialize(ref MSXML2.IXMLDOMElement Element)
+        {
+            Name = Convert.ToString(Element.getAttribute("Name"));
+            Script = Element.text;
+        }
+
         /// <summary>The statements of a line, split at the ":" outside strings, without the comment.</summary>
         static IEnumerable<string> Statements(string line)
         {
@@ -198,8 +212,6 @@ namespace GarnoVo
         global::System.Boolean global::RalleRix._IAction.ShowEditor(ref global::System.Boolean AutoCompleted, global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
         global::BelraRen.EvaluationResultEnum global::BelraRen._ICondition.Evaluate(ref global::BelraRen._IDesignerObject DesignerObject, ref global::LormeVio.CProperties Properties, global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::BelraRen._ICondition.ShowEditor(ref global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
-        global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
-        void global::LormeVio._IXMLSerializable.XMLDeserialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix.IAction.Description { get { throw new global::System.NotImplementedException(); } }
         global::RalleRix.SupportedObjectsEnum global::RalleRix.IAction.SupportedObjects { get { throw new global::System.NotImplementedException(); } }
         #endregion
