@@ -98,6 +98,31 @@ Friend NotInheritable Class AttachCommon
 
 	End Sub
 
+	''' <summary>
+	''' Unwires and releases the single button and the popup's buttons that SetAttachButtonsState
+	''' filled, when the toolbar is deleted.
+	''' </summary>
+	Friend Shared Sub DeleteAttachButtons(ByRef attachButton As Office.CommandBarButton, _
+												ByRef attachPopup As Office.CommandBarPopup, _
+												ByVal attachButtons As ArrayList, _
+												ByVal attachButtonClick As Office._CommandBarButtonEvents_ClickEventHandler, _
+												ByVal clickEventHandler As Office._CommandBarButtonEvents_ClickEventHandler)
+
+		If attachButton IsNot Nothing Then RemoveHandler attachButton.Click, attachButtonClick
+		If attachButtons IsNot Nothing Then
+			For Each button As Office.CommandBarButton In attachButtons
+				RemoveHandler button.Click, clickEventHandler
+				AddInCommon.DisposeObject(button)
+			Next
+			attachButtons.Clear()
+		End If
+		AddInCommon.DisposeObject(attachButton)
+		AddInCommon.DisposeObject(attachPopup)
+		attachButton = Nothing
+		attachPopup = Nothing
+
+	End Sub
+
 	Private Shared Sub DetachAttachPopup(ByVal attachPopup As Office.CommandBarPopup)
 
 		Try

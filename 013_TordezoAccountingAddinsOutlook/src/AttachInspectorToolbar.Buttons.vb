@@ -23,18 +23,7 @@ Partial Friend Class AttachInspectorToolbar
   End Sub
 
   Protected Overrides Sub OnDeleteToolbar()
-    If m_AttachButton IsNot Nothing Then RemoveHandler m_AttachButton.Click, AddressOf m_AttachButton_Click
-    If m_AttachButtons IsNot Nothing Then
-      For Each button As CommandBarButton In m_AttachButtons
-        RemoveHandler button.Click, AddressOf AttachPopupClick
-        AddInCommon.DisposeObject(button)
-      Next
-      m_AttachButtons.Clear()
-    End If
-    AddInCommon.DisposeObject(m_AttachButton)
-    AddInCommon.DisposeObject(m_AttachPopup)
-    m_AttachButton = Nothing
-    m_AttachPopup = Nothing
+    AttachCommon.DeleteAttachButtons(m_AttachButton, m_AttachPopup, m_AttachButtons, AddressOf m_AttachButton_Click, AddressOf AttachPopupClick)
   End Sub
 
 End Class

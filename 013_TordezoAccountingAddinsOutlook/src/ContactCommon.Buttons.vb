@@ -13,28 +13,9 @@ Partial Friend NotInheritable Class ContactCommon
                                                ByRef importButton As CommandBarButton, _
                                                ByRef importPopup As CommandBarPopup, _
                                                ByVal importMainButtonClick As _CommandBarButtonEvents_ClickEventHandler) As ArrayList
-        Try
-            importButton = CType(controls.Add(MsoControlType.msoControlButton, , , , True), CommandBarButton)
-            With importButton
-                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(AddInCommon.LanguageConstant.ImportContact, Nothing)
-                .Tag = Guid.NewGuid().ToString
-                .Visible = True
-                .BeginGroup = True
-            End With
-            AddHandler importButton.Click, importMainButtonClick
-
-            importPopup = CType(controls.Add(MsoControlType.msoControlPopup, , , , True), CommandBarPopup)
-            With importPopup
-                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(AddInCommon.LanguageConstant.ImportContactFrom, Nothing)
-                .Visible = False
-                .BeginGroup = True
-            End With
-
-            Return CreateSubButtons(importPopup, ContactWindowType.ContactExplorer, AddressOf ImportSearchButtonClick, False)
-        Catch ex As Exception
-            MsgBox(ex.ToString, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, AddInCommon.GetMessageTitle)
-            Return Nothing
-        End Try
+        Return CreateMainButtonAndPopup(controls, ContactWindowType.ContactExplorer, AddInCommon.LanguageConstant.ImportContact, _
+                                        AddInCommon.LanguageConstant.ImportContactFrom, importButton, importPopup, _
+                                        importMainButtonClick, AddressOf ImportSearchButtonClick, False)
     End Function
 
     ''' <summary>
@@ -47,24 +28,42 @@ Partial Friend NotInheritable Class ContactCommon
                                                ByRef exportButton As CommandBarButton, _
                                                ByRef exportPopup As CommandBarPopup, _
                                                ByVal exportMainButtonClick As _CommandBarButtonEvents_ClickEventHandler) As ArrayList
+        Return CreateMainButtonAndPopup(controls, windowType, AddInCommon.LanguageConstant.ExportContact, _
+                                        AddInCommon.LanguageConstant.ExportContactTo, exportButton, exportPopup, _
+                                        exportMainButtonClick, AddressOf ExportButtonClick, True)
+    End Function
+
+    ''' <summary>
+    ''' The main button, wired to mainButtonClick, and the hidden popup whose sub-buttons
+    ''' (CreateSubButtons with subButtonClick) it returns.
+    ''' </summary>
+    Private Shared Function CreateMainButtonAndPopup(ByVal controls As CommandBarControls, _
+                                                     ByVal windowType As ContactWindowType, _
+                                                     ByVal buttonCaption As AddInCommon.LanguageConstant, _
+                                                     ByVal popupCaption As AddInCommon.LanguageConstant, _
+                                                     ByRef mainButton As CommandBarButton, _
+                                                     ByRef popup As CommandBarPopup, _
+                                                     ByVal mainButtonClick As _CommandBarButtonEvents_ClickEventHandler, _
+                                                     ByVal subButtonClick As _CommandBarButtonEvents_ClickEventHandler, _
+                                                     ByVal singular As Boolean) As ArrayList
         Try
-            exportButton = CType(controls.Add(MsoControlType.msoControlButton, , , , True), CommandBarButton)
-            With exportButton
-                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(AddInCommon.LanguageConstant.ExportContact, Nothing)
+            mainButton = CType(controls.Add(MsoControlType.msoControlButton, , , , True), CommandBarButton)
+            With mainButton
+                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(buttonCaption, Nothing)
                 .Tag = Guid.NewGuid().ToString
                 .Visible = True
                 .BeginGroup = True
             End With
-            AddHandler exportButton.Click, exportMainButtonClick
+            AddHandler mainButton.Click, mainButtonClick
 
-            exportPopup = CType(controls.Add(MsoControlType.msoControlPopup, , , , True), CommandBarPopup)
-            With exportPopup
-                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(AddInCommon.LanguageConstant.ExportContactTo, Nothing)
+            popup = CType(controls.Add(MsoControlType.msoControlPopup, , , , True), CommandBarPopup)
+            With popup
+                .Caption = Tordezo.Accounting.Foundation.Application.AppObject.GetText(popupCaption, Nothing)
                 .Visible = False
                 .BeginGroup = True
             End With
 
-            Return CreateSubButtons(exportPopup, windowType, AddressOf ExportButtonClick, True)
+            Return CreateSubButtons(popup, windowType, subButtonClick, singular)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, AddInCommon.GetMessageTitle)
             Return Nothing

@@ -181,32 +181,8 @@ Public Class ContactSave
             .Body = GetMemberValue(dataSet.Section.Members.Item("Note"))
             .WebPage = GetMemberValue(dataSet.Section.Members.Item("Web"))
 
-            .SelectedMailingAddress = Op.OlMailingAddress.olBusiness
-            .BusinessAddressCity = GetMemberValue(dataSet.Section.Members.Item("City"))
-            .BusinessAddressPostalCode = GetMemberValue(dataSet.Section.Members.Item("Zip"))
-            .BusinessAddressState = GetMemberValue(dataSet.Section.Members.Item("Area"))
-            .BusinessAddressStreet = GetFormatedAddress(GetMemberValue(dataSet.Section.Members.Item("Addr1")), GetMemberValue(dataSet.Section.Members.Item("Addr2")))
-            ' A null country clears the field, so an update does not keep a stale country from
-            ' the earlier save.
-            If Not DirectCast(dataSet.Section.Members.Item("ExCountryId").Value, IValue).IsNull Then
-               .BusinessAddressCountry = CStr(CType(dataSet.Section.Members.Item("ExCountryId").SubSection(True).Members.Item("Description").Value, IValue).FormattedValue)
-            Else
-               .BusinessAddressCountry = Nothing
-            End If
-            .BusinessFaxNumber = GetMemberValue(dataSet.Section.Members.Item("Fax"))
+            SaveBusinessAddress(dataSet, outlookContact)
             .BusinessHomePage = GetMemberValue(dataSet.Section.Members.Item("Web"))
-            ' A non-empty extension is appended after " x", for example "555-1234" and "12"
-            ' give "555-1234 x12".
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt1")) <> "" Then
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt1"))
-            Else
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1"))
-            End If
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt2")) <> "" Then
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt2"))
-            Else
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2"))
-            End If
             ' Email fields are written only when an address exists. An update with an empty
             ' email keeps the address already on the contact. The display name takes the form
             ' "<Name> (<Email>)".
@@ -273,28 +249,8 @@ Public Class ContactSave
             .Body = GetMemberValue(dataSet.Section.Members.Item("Note"))
             .WebPage = GetMemberValue(dataSet.Section.Members.Item("Web"))
 
-            .SelectedMailingAddress = Op.OlMailingAddress.olBusiness
-            .BusinessAddressCity = GetMemberValue(dataSet.Section.Members.Item("City"))
-            .BusinessAddressPostalCode = GetMemberValue(dataSet.Section.Members.Item("Zip"))
-            .BusinessAddressState = GetMemberValue(dataSet.Section.Members.Item("Area"))
-            .BusinessAddressStreet = GetFormatedAddress(GetMemberValue(dataSet.Section.Members.Item("Addr1")), GetMemberValue(dataSet.Section.Members.Item("Addr2")))
-            If Not DirectCast(dataSet.Section.Members.Item("ExCountryId").Value, IValue).IsNull Then
-               .BusinessAddressCountry = CStr(CType(dataSet.Section.Members.Item("ExCountryId").SubSection(True).Members.Item("Description").Value, IValue).FormattedValue)
-            Else
-               .BusinessAddressCountry = Nothing
-            End If
-            .BusinessFaxNumber = GetMemberValue(dataSet.Section.Members.Item("Fax"))
+            SaveBusinessAddress(dataSet, outlookContact)
             .BusinessHomePage = GetMemberValue(dataSet.Section.Members.Item("Web"))
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt1")) <> "" Then
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt1"))
-            Else
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1"))
-            End If
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt2")) <> "" Then
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt2"))
-            Else
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2"))
-            End If
             If GetMemberValue(dataSet.Section.Members.Item("Email")) <> "" Then
                .Email1Address = GetMemberValue(dataSet.Section.Members.Item("Email"))
                .Email1DisplayName = GetMemberValue(dataSet.Section.Members.Item("Name")) & " (" & GetMemberValue(dataSet.Section.Members.Item("Email")) & ")"
@@ -381,6 +337,39 @@ Public Class ContactSave
    End Function
 
    ''' <summary>
+   ''' Writes the record's business address, fax and telephone numbers into the contact.
+   ''' </summary>
+   Private Sub SaveBusinessAddress(ByVal dataSet As IDataSet, ByVal outlookContact As Op.ContactItem)
+      With outlookContact
+         .SelectedMailingAddress = Op.OlMailingAddress.olBusiness
+         .BusinessAddressCity = GetMemberValue(dataSet.Section.Members.Item("City"))
+         .BusinessAddressPostalCode = GetMemberValue(dataSet.Section.Members.Item("Zip"))
+         .BusinessAddressState = GetMemberValue(dataSet.Section.Members.Item("Area"))
+         .BusinessAddressStreet = GetFormatedAddress(GetMemberValue(dataSet.Section.Members.Item("Addr1")), GetMemberValue(dataSet.Section.Members.Item("Addr2")))
+         ' A null country clears the field, so an update does not keep a stale country from
+         ' the earlier save.
+         If Not DirectCast(dataSet.Section.Members.Item("ExCountryId").Value, IValue).IsNull Then
+            .BusinessAddressCountry = CStr(CType(dataSet.Section.Members.Item("ExCountryId").SubSection(True).Members.Item("Description").Value, IValue).FormattedValue)
+         Else
+            .BusinessAddressCountry = Nothing
+         End If
+         .BusinessFaxNumber = GetMemberValue(dataSet.Section.Members.Item("Fax"))
+         ' A non-empty extension is appended after " x", for example "555-1234" and "12"
+         ' give "555-1234 x12".
+         If GetMemberValue(dataSet.Section.Members.Item("TelExt1")) <> "" Then
+            .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt1"))
+         Else
+            .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1"))
+         End If
+         If GetMemberValue(dataSet.Section.Members.Item("TelExt2")) <> "" Then
+            .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt2"))
+         Else
+            .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2"))
+         End If
+      End With
+   End Sub
+
+   ''' <summary>
    ''' Writes a customer's or supplier's contact person (the CustContact or SuppContact detail
    ''' row) into the Outlook contact: its own ID and its parent's ID as user properties, which
    ''' FindContactWithIDParentIDAndDb looks up, and the fields FindDifference compares.
@@ -410,27 +399,7 @@ Public Class ContactSave
                .Email1DisplayName = GetMemberValue(dataSet.Section.Members.Item("ContactId")) & " (" & GetMemberValue(dataSet.Section.Members.Item("Email")) & ")"
             End If
 
-            .SelectedMailingAddress = Op.OlMailingAddress.olBusiness
-            .BusinessAddressCity = GetMemberValue(dataSet.Section.Members.Item("City"))
-            .BusinessAddressPostalCode = GetMemberValue(dataSet.Section.Members.Item("Zip"))
-            .BusinessAddressState = GetMemberValue(dataSet.Section.Members.Item("Area"))
-            .BusinessAddressStreet = GetFormatedAddress(GetMemberValue(dataSet.Section.Members.Item("Addr1")), GetMemberValue(dataSet.Section.Members.Item("Addr2")))
-            If Not DirectCast(dataSet.Section.Members.Item("ExCountryId").Value, IValue).IsNull Then
-               .BusinessAddressCountry = CStr(CType(dataSet.Section.Members.Item("ExCountryId").SubSection(True).Members.Item("Description").Value, IValue).FormattedValue)
-            Else
-               .BusinessAddressCountry = Nothing
-            End If
-            .BusinessFaxNumber = GetMemberValue(dataSet.Section.Members.Item("Fax"))
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt1")) <> "" Then
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt1"))
-            Else
-               .BusinessTelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel1"))
-            End If
-            If GetMemberValue(dataSet.Section.Members.Item("TelExt2")) <> "" Then
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2")) & " x" & GetMemberValue(dataSet.Section.Members.Item("TelExt2"))
-            Else
-               .Business2TelephoneNumber = GetMemberValue(dataSet.Section.Members.Item("Tel2"))
-            End If
+            SaveBusinessAddress(dataSet, outlookContact)
 
             userProperty = .UserProperties.Find("Tordezo.DbId")
             If (userProperty Is Nothing) Then
