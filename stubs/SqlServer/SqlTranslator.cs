@@ -196,6 +196,12 @@ namespace Tordezo.Stubs.SqlServer
                     t[i] = new Token(Kind.Word, "last_insert_rowid()");
                 else if (t[i].Is("SCOPE_IDENTITY"))
                     t[i].Text = "last_insert_rowid";
+                // INFORMATION_SCHEMA.TABLES -> the tables of SQLite's catalog
+                else if (t[i].Is("INFORMATION_SCHEMA") && i + 2 < t.Count && t[i + 1].Text == "." && t[i + 2].Is("TABLES"))
+                {
+                    t[i].Text = "(SELECT name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%')";
+                    t.RemoveRange(i + 1, 2);
+                }
                 // ISNULL(a, b) -> IFNULL(a, b)
                 else if (t[i].Is("ISNULL") && Next(t, i) < t.Count && t[Next(t, i)].Text == "(")
                     t[i].Text = "IFNULL";

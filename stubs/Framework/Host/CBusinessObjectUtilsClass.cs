@@ -110,14 +110,13 @@ namespace Tordezo.Stubs.Framework
 
         /// <summary>
         /// The data objects of the open company database: one for each of its tables, as the
-        /// database's catalog lists them (the SQL Server stand-in keeps its tables in SQLite, whose
-        /// catalog is sqlite_master), in the order of their names.
+        /// database's catalog lists them, in the order of their names.
         /// </summary>
         public VBA.Collection GetDataObjectsInfo()
         {
             var list = new CollectionClass();
-            foreach (System.Data.DataRow table in ((CConnectionClass)_application.Database.Connection).Fill("SELECT name FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%' ORDER BY name", -1, null).Rows)
-                list.Add(new CDataObjectInfoClass(this, (string)table["name"]), (string)table["name"]);
+            foreach (System.Data.DataRow table in ((CConnectionClass)_application.Database.Connection).Fill("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_TYPE = 'BASE TABLE' ORDER BY TABLE_NAME", -1, null).Rows)
+                list.Add(new CDataObjectInfoClass(this, (string)table["TABLE_NAME"]), (string)table["TABLE_NAME"]);
             return list;
         }
 
