@@ -32,15 +32,8 @@ namespace BrimeNia
                         list.Items.Add(item);
                     }
                 }
-                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
-                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
-                buttons.Controls.Add(cancel);
-                buttons.Controls.Add(ok);
                 form.Controls.Add(list);
-                form.Controls.Add(buttons);
-                form.AcceptButton = ok;
-                form.CancelButton = cancel;
+                form.AcceptButton = Tordezo.Stubs.Framework.Dialogs.AddButtons(form);
                 list.DoubleClick += (s, e) => form.DialogResult = DialogResult.OK;
 
                 if (form.ShowDialog() != DialogResult.OK || list.SelectedItems.Count == 0)
@@ -64,9 +57,6 @@ namespace BrimeNia
                         names.Add(parameter.Name);
                 var script = new TextBox { Dock = DockStyle.Bottom, Multiline = true, Height = 80, ScrollBars = ScrollBars.Vertical };
                 var parameters = new Label { Dock = DockStyle.Bottom, Height = 20, Text = "Parameters: " + string.Join(", ", names) };
-                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
-                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
                 var remove = new Button { Text = "Remove" };
                 var add = new Button { Text = "Add" };
                 add.Click += (s, e) =>
@@ -80,12 +70,10 @@ namespace BrimeNia
                 {
                     if (list.SelectedItems.Count == 1) list.Items.Remove(list.SelectedItems[0]);
                 };
-                buttons.Controls.AddRange(new Control[] { cancel, ok, remove, add });
                 form.Controls.Add(list);
                 form.Controls.Add(script);
                 form.Controls.Add(parameters);
-                form.Controls.Add(buttons);
-                form.CancelButton = cancel;
+                Tordezo.Stubs.Framework.Dialogs.AddButtons(form, remove, add);
 
                 if (form.ShowDialog() != DialogResult.OK)
                     return false;

@@ -114,13 +114,8 @@ namespace Tordezo.Stubs.Framework
                 };
                 up.Click += (s, e) => move(-1);
                 down.Click += (s, e) => move(1);
-                var buttons = new System.Windows.Forms.FlowLayoutPanel { Dock = System.Windows.Forms.DockStyle.Bottom, FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new System.Windows.Forms.Button { Text = "Cancel", DialogResult = System.Windows.Forms.DialogResult.Cancel };
-                var ok = new System.Windows.Forms.Button { Text = "OK", DialogResult = System.Windows.Forms.DialogResult.OK };
-                buttons.Controls.AddRange(new System.Windows.Forms.Control[] { cancel, ok, aggregate, down, up });
                 form.Controls.Add(list);
-                form.Controls.Add(buttons);
-                form.CancelButton = cancel;
+                Tordezo.Stubs.Framework.Dialogs.AddButtons(form, aggregate, down, up);
 
                 if (form.ShowDialog() != System.Windows.Forms.DialogResult.OK)
                     return false;

@@ -34,15 +34,8 @@ namespace DynaSearchLib
                     }
                     list.Items.Add(item);
                 }
-                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
-                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
-                buttons.Controls.Add(cancel);
-                buttons.Controls.Add(ok);
                 form.Controls.Add(list);
-                form.Controls.Add(buttons);
-                form.AcceptButton = ok;
-                form.CancelButton = cancel;
+                form.AcceptButton = Tordezo.Stubs.Framework.Dialogs.AddButtons(form);
 
                 if (form.ShowDialog() != DialogResult.OK)
                     return false;
@@ -92,15 +85,9 @@ namespace DynaSearchLib
                 };
                 var condition = new FlowLayoutPanel { Dock = DockStyle.Top, Height = 32 };
                 condition.Controls.AddRange(new Control[] { members, operators, value, add });
-                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel };
-                var ok = new Button { Text = "OK", DialogResult = DialogResult.OK };
-                buttons.Controls.Add(cancel);
-                buttons.Controls.Add(ok);
                 form.Controls.Add(criteria);
                 form.Controls.Add(condition);
-                form.Controls.Add(buttons);
-                form.CancelButton = cancel;
+                Tordezo.Stubs.Framework.Dialogs.AddButtons(form);
 
                 if (form.ShowDialog() != DialogResult.OK)
                     return false;

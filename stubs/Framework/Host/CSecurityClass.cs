@@ -352,14 +352,8 @@ namespace Tordezo.Stubs.Framework
                         item.Checked = Granted(user["UserGUID"].ToString(), permission.GUID, LayoutID) == true;
                         list.Items.Add(item);
                     }
-                var buttons = new System.Windows.Forms.FlowLayoutPanel { Dock = System.Windows.Forms.DockStyle.Bottom, FlowDirection = System.Windows.Forms.FlowDirection.RightToLeft, Height = 36 };
-                var cancel = new System.Windows.Forms.Button { Text = "Cancel", DialogResult = System.Windows.Forms.DialogResult.Cancel };
-                var ok = new System.Windows.Forms.Button { Text = "OK", DialogResult = System.Windows.Forms.DialogResult.OK };
-                buttons.Controls.Add(cancel);
-                buttons.Controls.Add(ok);
                 form.Controls.Add(list);
-                form.Controls.Add(buttons);
-                form.CancelButton = cancel;
+                Dialogs.AddButtons(form);
 
                 if (form.ShowDialog() != System.Windows.Forms.DialogResult.OK)
                     return false;
