@@ -409,8 +409,16 @@ Public Class DashboardTests
         Assert.Equal("ReturnValue = XValue", saved(CStr(CInt(ChartEvent.OnRising))).Actions.Cast(Of GarnoVo.CScript).Single().Script)
     End Sub
 
-    ''' <summary>The main window (behind the licence check) on the layout.</summary>
-    Private Shared Function OpenMain(ByVal layout As Layout) As Main
+    ''' <summary>
+    ''' The main window (behind the licence check) on a new saved layout of one panel, Invoices,
+    ''' that holds one chart, Existing.
+    ''' </summary>
+    Private Shared Function OpenMain(ByVal layoutName As String) As Main
+        Dim layout As New Layout With {.Name = layoutName}
+        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
+        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+        layout.Panels.Add(panel)
+        layout.Save()
         Dim main As Main = Tordezo.Dashboard.Application.ClassFactory.CreateMainForm()
         main.StartupLayoutID = layout.ID
         main.Show()
@@ -440,12 +448,7 @@ Public Class DashboardTests
     <Fact>
     Public Sub NewChartCommandBuildsTheChartThroughItsPropertiesAndDataSource()
         AddInvoices(Date.Today, "Ann")
-        Dim layout As New Layout With {.Name = "New chart"}
-        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
-        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
-        layout.Panels.Add(panel)
-        layout.Save()
-        Dim main As Main = OpenMain(layout)
+        Dim main As Main = OpenMain("New chart")
 
         Dim timer As Timer = Drive(
             OnDialog(Of IndicatorTypeSelector)(Sub(f) Named(Of Button)(f, "OKButton").PerformClick()),
@@ -494,12 +497,7 @@ Public Class DashboardTests
 
     <Fact>
     Public Sub IndicatorsAreCopiedIntoANewPanelAndPanelsRemoved()
-        Dim layout As New Layout With {.Name = "Panels"}
-        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
-        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
-        layout.Panels.Add(panel)
-        layout.Save()
-        Dim main As Main = OpenMain(layout)
+        Dim main As Main = OpenMain("Panels")
         Dim first As Form = main.MdiChildren.Single()
 
         ClickCommand(main, "ChartCopy")
@@ -517,12 +515,7 @@ Public Class DashboardTests
 
     <Fact>
     Public Sub CopyPngCommandPutsTheActiveChartsPictureOnTheClipboard()
-        Dim layout As New Layout With {.Name = "Copy"}
-        Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
-        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
-        layout.Panels.Add(panel)
-        layout.Save()
-        Dim main As Main = OpenMain(layout)
+        Dim main As Main = OpenMain("Copy")
         Clipboard.Clear()
 
         ClickCommand(main, "ChartCopyPNGToClipboard")
