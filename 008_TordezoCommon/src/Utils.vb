@@ -20,7 +20,11 @@ Public Class Utils
     ''' </summary>
     Private Declare Function SndPlaySound Lib "Winmm.dll" Alias "sndPlaySound" (ByVal lpszSound As String, ByVal fuSound As Integer) As Integer
     Private Declare Function SndPlaySound Lib "Winmm.dll" Alias "sndPlaySound" (ByVal ptr As System.IntPtr, ByVal fuSound As Integer) As Integer
-    Private Declare Function FlashWindow Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal bInvert As Integer) As Integer
+    ' User32's FlashWindow is not on Mono: the caption is left as it is, and the answer is, as
+    ' user32's, whether the window was the active one before the call.
+    Private Shared Function FlashWindow(ByVal hwnd As IntPtr, ByVal bInvert As Integer) As Integer
+        Return If(Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.Handle = hwnd, 1, 0)
+    End Function
 
     ''' <summary>
     ''' These values are the sndPlaySound flags for asynchronous playback and for treating the
