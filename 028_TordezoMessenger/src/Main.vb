@@ -180,6 +180,8 @@ Public Class Main
             End If
         End If
 
+        ' Offline is written while the connection is open: ConnectionClosed comes after it is gone.
+        SetUserStatus(User.UserStatus.Offline)
         Application.Database.DatabaseObject.CloseDatabase()
         Return True
     End Function
