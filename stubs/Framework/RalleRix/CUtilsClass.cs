@@ -143,6 +143,34 @@ namespace RalleRix
         }
 
         /// <summary>
+        /// The System Manager is not here: the request to start it is written to the standard
+        /// output, one line with its communication document, for whoever started the process.
+        /// </summary>
+        public void LaunchSystemManager(AutoStartActionEnum Action = AutoStartActionEnum.asaNone, MSXML2.IXMLDOMDocument2 CommunicationDocument = null, bool ForceNewProcess = false, bool Wait = false)
+        {
+            Console.WriteLine("LaunchSystemManager " + Action + " " + (CommunicationDocument == null ? "" : CommunicationDocument.xml));
+        }
+
+        /// <summary>
+        /// The document that hands the open company to another of the suite's programs, as their
+        /// AutoConnect reads it: the working folder, and the company's ID, connection string and user.
+        /// </summary>
+        public MSXML2.IXMLDOMDocument2 CreateCommunicationDocument(LormeVio.CProperties Properties = null)
+        {
+            CApplication application = new CAppObjectClass().Application;
+            var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
+            MSXML2.IXMLDOMElement root = document.createElement("Root");
+            root.setAttribute("Config", application.Path);
+            MSXML2.IXMLDOMElement database = document.createElement("Database");
+            database.setAttribute("ID", application.Database.DatabaseID);
+            database.setAttribute("ConnectionString", application.Database.GetConnectionInfo());
+            database.setAttribute("UserName", application.Security.CurrentUser.UserName);
+            root.appendChild(database);
+            document.appendChild(root);
+            return document;
+        }
+
+        /// <summary>
         /// The suite's help viewer is the host's and its help file is not here: the request for the
         /// topic is written to the standard output, one line, for whoever started the process.
         /// </summary>
@@ -222,7 +250,6 @@ namespace RalleRix
         global::System.Boolean global::RalleRix._CUtils.SendEmail(global::System.String MailFrom, global::System.String MailTo, global::System.String Subject, global::System.String Message, global::System.String MailCC, global::System.String MailBCC, ref global::System.Boolean HTMLMessage, global::System.Boolean IgnoreErrors, global::System.String Attachments) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetABShortcut(global::System.Int16 KeyCode, global::System.Int16 Shift) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CUtils.GetABShortcutValue(global::System.String Value) { throw new global::System.NotImplementedException(); }
-        void global::RalleRix._CUtils.LaunchSystemManager(global::RalleRix.AutoStartActionEnum Action, global::MSXML2.IXMLDOMDocument2 CommunicationDocument, global::System.Boolean ForceNewProcess, global::System.Boolean Wait) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.InitForm(global::System.Object Form, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation, global::LormeVio.ICulture Culture) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.InitUserControl(global::System.Object Controls, global::System.String ResourceName, global::RalleRix.DataLocationEnum DataLocation) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.FixControls(global::System.Object Controls) { throw new global::System.NotImplementedException(); }
@@ -256,7 +283,6 @@ namespace RalleRix
         global::System.String global::RalleRix._CUtils.GetSystemManagerFileName() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.AddToRunOnce(global::RalleRix.AutoStartActionEnum AutoStartAction, global::System.String Application, global::System.String Parameters) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.IsRunOnceConfigured(global::RalleRix.AutoStartActionEnum AutoStartAction) { throw new global::System.NotImplementedException(); }
-        global::MSXML2.IXMLDOMDocument2 global::RalleRix._CUtils.CreateCommunicationDocument(global::LormeVio.CProperties Properties) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.IsMessengerAvailable() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CUtils.IsDashboardAvailable() { throw new global::System.NotImplementedException(); }
         global::System.Object global::RalleRix._CUtils.CreateControl(ref global::System.Object Controls, global::System.String ProgID, global::System.String Name, ref global::System.Object Container) { throw new global::System.NotImplementedException(); }
