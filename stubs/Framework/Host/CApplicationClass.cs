@@ -127,7 +127,8 @@ namespace Tordezo.Stubs.Framework
 
         /// <summary>
         /// The common application data folder of the product (…\Tordezo), with the key and
-        /// major version when includeKeyPath is set; the user's own folder unless allUsers.
+        /// major version when includeKeyPath is set; the user's own folder unless allUsers. It ends
+        /// with a separator, as callers add a file's name to it.
         /// </summary>
         public string DataPath(bool IncludeKeyPath = false, bool AllUsers = true)
         {
@@ -135,7 +136,7 @@ namespace Tordezo.Stubs.Framework
             string path = System.IO.Path.Combine(root, "Tordezo");
             if (IncludeKeyPath)
                 path = System.IO.Path.Combine(System.IO.Path.Combine(path, Key), Version.Split('.')[0] + ".0");
-            return path;
+            return path + System.IO.Path.DirectorySeparatorChar;
         }
 
         public LormeVio.CProperties Config { get { return _config; } }

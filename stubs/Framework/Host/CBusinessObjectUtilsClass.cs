@@ -120,6 +120,15 @@ namespace Tordezo.Stubs.Framework
             return list;
         }
 
+        /// <summary>The data objects of the open company database: one for each of its tables.</summary>
+        public RalleRix.CDataObjects GetDataObjects(LormeVio.IProgress Progress = null, SysaFen.CConnection Connection = null)
+        {
+            var objects = new CDataObjectsClass();
+            foreach (RalleRix.CDataObjectInfo info in GetDataObjectsInfo())
+                objects.Add(info.GetDataObject());
+            return objects;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.String global::RalleRix._CBusinessObjectUtils.MakeCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.HasCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
@@ -151,7 +160,6 @@ namespace Tordezo.Stubs.Framework
         global::System.String[] global::RalleRix._CBusinessObjectUtils.GetGlobalEventActionsList() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CBusinessObjectUtils.ExecuteGlobalEventActions(global::System.String GlobalEvent, global::LormeVio.CParameters Parameters) { throw new global::System.NotImplementedException(); }
         global::RalleRix.CActions global::RalleRix._CBusinessObjectUtils.GetGlobalActionsFromDB(global::SysaFen.CConnection Connection, global::System.String ExtensionModuleID, global::System.Boolean GetAllUnique) { throw new global::System.NotImplementedException(); }
-        global::RalleRix.CDataObjects global::RalleRix._CBusinessObjectUtils.GetDataObjects(global::LormeVio.IProgress Progress, global::SysaFen.CConnection Connection) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CBusinessObjectUtils.GetHeaderCriteria(global::EvmeVio.ISection Header, global::System.String Criteria, global::System.String DefaultOrderBy) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.ShowMemberDescription() { throw new global::System.NotImplementedException(); }
         void global::RalleRix._CBusinessObjectUtils.SetSectionsSecurity(global::System.String DataObjectId, global::EvmeVio.ISections Sections, global::System.Boolean ReadOnly) { throw new global::System.NotImplementedException(); }
