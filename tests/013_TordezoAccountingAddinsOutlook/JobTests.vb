@@ -145,6 +145,47 @@ Partial Public Class AddInTests
     End Sub
 
     <Fact>
+    Public Sub AttachmentOptionsListTheSectionsAndSaveTheUncheckedOnes()
+        Dim file As String = Tordezo.Foundation.Instances.Application.AppObject.DataPath(True, False) & "Outlook/AttachList.xml"
+        Dim listed As New List(Of String)
+        _outlook.OpenCompany()
+        Try
+            ' The user unchecks the employees and clicks OK.
+            OutlookFixture.FormActions.Enqueue(Sub(options As Form)
+                                                   For Each row As ListViewItem In options.Controls.OfType(Of ListView)().First().Items
+                                                       listed.Add(row.Text)
+                                                       row.Checked = row.Text <> "Empl"
+                                                   Next
+                                                   options.Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
+                                               End Sub)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Attachment options")
+            Assert.Equal({"Cust", "Empl", "Supp"}, listed)
+            Assert.Contains("<Section Name=""Empl"" />", IO.File.ReadAllText(file))
+            Assert.DoesNotContain("Cust", IO.File.ReadAllText(file))
+        Finally
+            IO.File.Delete(file)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenTordezoHandsTheOpenCompanyToTheSystemManager()
+        Dim output As IO.TextWriter = Console.Out
+        Dim written As New IO.StringWriter()
+        Console.SetOut(written)
+        Try
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Open Tordezo")
+            Assert.Contains("LaunchSystemManager asaNone <Root Config=", written.ToString())
+            _outlook.OpenCompany()
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Open Tordezo")
+            Assert.Matches("LaunchSystemManager asaAutoConnect <Root .*<Database ID=""Tordezo"" ConnectionString=""Data Source=127\.0\.0\.1,\d+;", written.ToString())
+        Finally
+            Console.SetOut(output)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AssociateLinksTheOpenContactWithThePickedRecord()
         _outlook.Execute("INSERT INTO Supp (SuppId, Name) VALUES ('DELTA', 'Delta Parts')")
         Dim id As Integer = CInt(_outlook.Execute("SELECT InSuppId FROM Supp WHERE SuppId = 'DELTA'"))
