@@ -111,7 +111,7 @@ Public Class MessengerTests
     End Sub
 
     <Fact>
-    Public Sub MultiChatSessionMessagesReachTheSessionWindow()
+    Public Sub MultiChatSessionMessagesReachTheSessionWindowInTheBackground()
         Dim session As Guid = Guid.NewGuid()
         _fixture.Login("alice")
         Dim hostUsers As New UserManager
@@ -128,13 +128,36 @@ Public Class MessengerTests
         Dim chat As MultiChat = conversations.MultiChatSessions(session)
         Try
             GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat, {EventArgs.Empty})
-            conversations.DispatchMessages(alice, New ArrayList, chat, False)
-            Assert.Contains("Hello everyone", Member(Of RichTextBox)(chat, "HistoryRichTextBox").Text)
+            ' Another window is active: the session window flashes and the message is shown once.
+            Dim playSound As Boolean
+            conversations.DispatchMessages(alice, New ArrayList, Nothing, playSound)
+            manager.RefreshUsers(True)
+            conversations.DispatchMessages(alice, New ArrayList, Nothing, playSound)
+            Assert.True(playSound)
+            Assert.Single(Text.RegularExpressions.Regex.Matches(Member(Of RichTextBox)(chat, "HistoryRichTextBox").Text, "Hello everyone"))
             Assert.Equal(session.ToString("B"), Scalar("SELECT SessionID FROM DynaUserMessages WHERE FromUserName = 'bob' AND Message = 'kind=accept;'"))
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DynaUserMessages WHERE ToUserName = 'bob' AND SessionID = @1 AND ReadDate IS NULL", session.ToString("B"))))
         Finally
             chat.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileExitLeavesTheUserOffline()
+        _fixture.Configure("carol")
+        Dim main As New Main()
+        main.Show()
+        Try
+            Assert.Equal(CInt(User.UserStatus.Online), CInt(Scalar("SELECT MessengerStatus FROM DynaUsers WHERE UserName = 'carol'")))
+            ' File > Exit, as the menu gives it.
+            Dim commands As UICommandManager = Member(Of UICommandManager)(main, "CommandManager")
+            GetType(UICommandManager).GetMethod("RaiseCommandClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(commands, {New CommandEventArgs(commands.Commands("FileExit"))})
+            Assert.Null(Instances.Application.Database.Connection)
+        Finally
+            CloseMain(main)
+        End Try
+        _fixture.Login("alice")
+        Assert.Equal(CInt(User.UserStatus.Offline), CInt(Scalar("SELECT MessengerStatus FROM DynaUsers WHERE UserName = 'carol'")))
     End Sub
 
     <Fact>
