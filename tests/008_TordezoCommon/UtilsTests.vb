@@ -97,6 +97,18 @@ Public Class UtilsTests
     End Sub
 
     <Fact>
+    Public Sub FlashWindowLeavesAWindowInTheBackground()
+        Using background As New Windows.Forms.Form(), active As New Windows.Forms.Form()
+            background.Show()
+            active.Show()
+            active.Activate()
+            Utils.FlashWindow(background)
+            Assert.True(background.Visible)
+            Assert.NotSame(background, Windows.Forms.Form.ActiveForm)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GetSortedListIndexOfKeyIgnoresCaseOnlyWhenAsked()
         Dim list As New SortedList()
         list.Add("Beta", 2)
