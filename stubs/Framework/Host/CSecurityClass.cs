@@ -1,8 +1,9 @@
 // Framework stand-in: the security of the suite (LormeVio.CSecurity) over the users of DynaUsers
 // and the permissions of DynaUsersPermissions. A database with no user yet is opened by the
-// built-in administrator; otherwise the user must exist with the password whose hash
-// (NorriTo.CHash) is stored. Administrators (the built-in user, or a user granted
-// PERMISSION_POWER_USER) pass every check.
+// built-in administrator; otherwise the user must exist with the password stored as the Security
+// Center (009) writes it: the hash (NorriTo.CHash) of the upper-cased password encrypted
+// (NorriTo.CEncrypt) with the upper-cased user name. Administrators (the built-in user, or a
+// user granted PERMISSION_POWER_USER) pass every check.
 using System;
 using System.Data;
 
@@ -53,7 +54,8 @@ namespace Tordezo.Stubs.Framework
                 return false;
             DataRow user = users.Rows[0];
             byte[] stored = user["Password"] as byte[] ?? new byte[0];
-            byte[] given = loginInfo.PasswordIsHashed ? FromHex(loginInfo.Password) : new NorriTo.CHashClass().HashText(loginInfo.Password ?? "");
+            byte[] given = loginInfo.PasswordIsHashed ? FromHex(loginInfo.Password)
+                : new NorriTo.CHashClass().HashText(new NorriTo.CEncryptClass().EncryptData((loginInfo.Password ?? "").ToUpper(), loginInfo.UserName.ToUpper(), false, true));
             if (stored.Length > 0 && !Equal(stored, given))
                 return false;
             _currentUser = new CUserClass(user["UserGUID"].ToString(), user["UserName"].ToString(), user["DisplayName"] as string, user["Email"] as string,
@@ -91,12 +93,10 @@ namespace Tordezo.Stubs.Framework
             return value == null || value is DBNull ? (bool?)null : Convert.ToBoolean(value);
         }
 
-        /// <summary>-1 (True) for an administrator, 0 otherwise.</summary>
+        /// <summary>-1 (True) for an administrator (the current user is a power user), 0 otherwise.</summary>
         public int IsAdministrator()
         {
-            if (_currentUser == null) return 0;
-            if (_currentUser.UserType == RalleRix.UserTypeEnum.utBuiltIn) return -1;
-            return Granted(_currentUser.GUID, PERMISSION_POWER_USER, "") == true ? -1 : 0;
+            return _currentUser != null && _currentUser.PowerUser ? -1 : 0;
         }
 
         /// <summary>

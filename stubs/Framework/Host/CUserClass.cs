@@ -17,8 +17,15 @@ namespace Tordezo.Stubs.Framework
         public string DisplayName { get; private set; }
         public string Email { get; private set; }
         public RalleRix.UserTypeEnum UserType { get; private set; }
-        /// <summary>The built-in administrator is the power user.</summary>
-        public bool PowerUser { get { return UserType == RalleRix.UserTypeEnum.utBuiltIn; } }
+        /// <summary>The built-in administrator, or a user granted the power-user permission (as the Security Center grants it).</summary>
+        public bool PowerUser
+        {
+            get
+            {
+                var security = (CSecurityClass)new RalleRix.CAppObjectClass().Application.Security;
+                return UserType == RalleRix.UserTypeEnum.utBuiltIn || security.CheckSystemAccess(security.PERMISSION_POWER_USER, GUID);
+            }
+        }
 
         #region Declared by the interfaces, not called: they throw
         string global::RalleRix._CUser.HashedPasswordStr { get { throw new global::System.NotImplementedException(); } }
