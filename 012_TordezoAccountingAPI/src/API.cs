@@ -169,7 +169,7 @@ namespace Tordezo.Accounting.API
         }
         public void Dispose()
         {
-            if (_phoenixApp != null)
+            if (_phoenixApp != null && Marshal.IsComObject(_phoenixApp))
                 Marshal.ReleaseComObject(_phoenixApp);
         }
         void IDisposable.Dispose()

@@ -60,8 +60,10 @@ namespace Tordezo.Accounting.API
             CBase64  base64   = new CBase64Class();
 
             storedData              = base64.Encode(encrypt.EncryptData(_decryptedData, "SCRIPT_DATA_KEY_PLACEHOLDER",false,false));
-            Marshal.ReleaseComObject(base64);
-            Marshal.ReleaseComObject(encrypt);
+            if (Marshal.IsComObject(base64))
+                Marshal.ReleaseComObject(base64);
+            if (Marshal.IsComObject(encrypt))
+                Marshal.ReleaseComObject(encrypt);
             return true;
         }
         public IAddonDeveloper Developer
