@@ -18,7 +18,8 @@
 //            @resources (the ERP's language resources), @properties (the properties an action is run
 //            with, none set), @dataSet:<data object> (the open data set of
 //            its header, as a form hands a bound control).
-// The result and the values of ref/out parameters are written to the console.
+// The result and the values of ref/out parameters are written to the console; then a part that
+// can be disposed is disposed.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -104,6 +105,9 @@ namespace Tordezo.Stubs.ErpHost
 
             if (show && part is Control)
                 System.Windows.Forms.Application.Run(MainWindow);
+            // The ERP releases the part once it is done with it: a part that can be disposed is.
+            if (part is IDisposable)
+                ((IDisposable)part).Dispose();
             _application.Database.CloseDatabase();
             return 0;
         }
@@ -130,7 +134,12 @@ namespace Tordezo.Stubs.ErpHost
             switch (token)
             {
                 case "@owner": return MainWindow;
-                case "@dataObjects": return new Tordezo.Stubs.Framework.CDataObjectsClass();
+                case "@dataObjects":
+                    // The company's data objects, one for each data object the company lists.
+                    var dataObjects = new Tordezo.Stubs.Framework.CDataObjectsClass();
+                    foreach (RalleRix.CDataObjectInfo info in _application.BusinessObjectUtils.GetDataObjectsInfo())
+                        dataObjects.Add(info.GetDataObject());
+                    return dataObjects;
                 case "@designerObjects": return new Tordezo.Stubs.Framework.CDesignerObjectsClass();
                 case "@installedAddons": return new PelvaTix.CUtilsClass().GetInstalledAddons(_application.Database.Connection);
                 case "@progress": return new ConsoleProgress();
@@ -193,7 +202,8 @@ namespace Tordezo.Stubs.ErpHost
                 if (property == null)
                     throw new MissingMemberException(target.GetType().FullName, name);
             }
-            property.SetValue(target, Convert.ChangeType(setting.Substring(equals + 1), property.PropertyType), null);
+            string value = setting.Substring(equals + 1);
+            property.SetValue(target, property.PropertyType.IsEnum ? Enum.Parse(property.PropertyType, value, true) : Convert.ChangeType(value, property.PropertyType), null);
         }
 
         /// <summary>

@@ -31,8 +31,16 @@ namespace Tordezo.Stubs.Framework
         public int OEMCodePage { get; set; }
         public string AddonLicenseType { get; set; }
 
-        #region Declared by the interfaces, not called: they throw
-        global::LormeVio.BaseCultureEnum global::LormeVio._ICulture.GetBaseCulture() { throw new global::System.NotImplementedException(); }
-        #endregion
+        /// <summary>The culture's language, from the LCID's primary language (English 09, French 0C, Spanish 0A).</summary>
+        public LormeVio.BaseCultureEnum GetBaseCulture()
+        {
+            switch (_lcid & 0x3FF)
+            {
+                case 0x09: return LormeVio.BaseCultureEnum.bcEnglish;
+                case 0x0C: return LormeVio.BaseCultureEnum.bcFrench;
+                case 0x0A: return LormeVio.BaseCultureEnum.bcSpanish;
+                default: return LormeVio.BaseCultureEnum.bcUnknown;
+            }
+        }
     }
 }
