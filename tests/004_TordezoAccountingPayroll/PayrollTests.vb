@@ -46,14 +46,14 @@ Public Class PayrollTests
     Public Sub New(ByVal services As Services)
     End Sub
 
-    ''' <summary>Closes the message boxes the payroll shows, and counts them.</summary>
+    ''' <summary>Closes the message boxes the payroll shows, and keeps their texts.</summary>
     Private Shared Function CloseMessages(ByVal shown As List(Of String)) As System.Windows.Forms.Timer
         Dim timer As New System.Windows.Forms.Timer() With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 For Each form As Form In New List(Of Form)(System.Windows.Forms.Application.OpenForms.Cast(Of Form)())
                     If form.GetType().Name.Contains("MessageBox") AndAlso form.Visible Then
-                        shown.Add(form.Text)
+                        shown.Add(CStr(form.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form)))
                         form.Close()
                     End If
                 Next
@@ -117,6 +117,22 @@ Public Class PayrollTests
         Assert.StartsWith("RQ", r1.ReturnedRefNo)
         Assert.Equal(Date.Today, r1.ReturnedRefDate.Date)
         Assert.Single(shown)
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedRightsRequestShowsTheServicesMessage()
+        ' As GetContributionRights goes on once the Software Assurance check lets it: the rights
+        ' service refuses a request without the employer's file number, and the payroll shows the
+        ' service's own message in the display culture's language.
+        Dim r1 As New R1() With {.FiscalYear = 2026}
+        r1.FiscalReferenceType = R1.FiscalRefType.SourceDeductions
+        r1.AuthName = "employer"
+        r1.AuthPassword = "secret"
+        Dim shown As New List(Of String)
+        Using CloseMessages(shown)
+            Assert.Null(GetType(R1).GetMethod("ObtainCodTrans", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(r1, Nothing))
+        End Using
+        Assert.Equal("Missing file number or year." & vbCrLf, Assert.Single(shown))
     End Sub
 
     <Fact>
