@@ -35,9 +35,22 @@ namespace Tordezo.Security.Tests
             DialogDriver.Field<TextBox>(form, textBox).Text = text;
         }
 
+        /// <summary>The Security Center as the ERP opens it, with the company's data objects.</summary>
         bool ShowSecurityCenter(out bool loginRequired)
         {
-            return new SecurityHelper().DisplaySecurityManagementForm(null, new Tordezo.Stubs.Framework.CDataObjectsClass(), new Tordezo.Stubs.Framework.CDesignerObjectsClass(), out loginRequired);
+            var dataObjects = new Tordezo.Stubs.Framework.CDataObjectsClass();
+            foreach (RalleRix.CDataObjectInfo info in _erp.Application.BusinessObjectUtils.GetDataObjectsInfo())
+                dataObjects.Add(info.GetDataObject());
+            return new SecurityHelper().DisplaySecurityManagementForm(null, dataObjects, new Tordezo.Stubs.Framework.CDesignerObjectsClass(), out loginRequired);
+        }
+
+        /// <summary>True when a node of the tree is the securable section of that name.</summary>
+        static bool Lists(TreeNodeCollection nodes, string section)
+        {
+            foreach (TreeNode node in nodes)
+                if ((node.Tag != null && node.Text == section) || Lists(node.Nodes, section))
+                    return true;
+            return false;
         }
 
         [Fact]
@@ -62,6 +75,26 @@ namespace Tordezo.Security.Tests
             var roles = new Roles();
             roles.Load(Connection);
             Assert.Contains(roles.RolesList, r => r.FullName == "Clerks" && r.RoleType == RoleType.User);
+
+            // He opens the company with the password he was given, and is its administrator.
+            string connectionString = _erp.Application.Database.Connection.ConnectionString;
+            var protocol = SydeTor.NetworkProtocolEnum.npeDefault;
+            RalleRix.CLoginInfo login = new RalleRix.CLoginInfoClass { UserName = "jdoe", Password = "wrong" };
+            Assert.False(_erp.Application.Database.OpenDatabase("", "", "", "", ref protocol, 30, connectionString, ref login));
+            login.Password = "secret";
+            Assert.True(_erp.Application.Database.OpenDatabase("", "", "", "", ref protocol, 30, connectionString, ref login));
+            Assert.Equal("jdoe", _erp.Application.Security.CurrentUser.UserName);
+            Assert.True(_erp.Application.Security.CurrentUser.PowerUser);
+        }
+
+        [Fact]
+        public void TheSecurityCenterListsTheCompanysDataObjects()
+        {
+            bool loginRequired, listed = false;
+            using (new DialogDriver()
+                .On<SecurityManagementForm>(f => { listed = Lists(DialogDriver.Field<TreeView>(f, "SecurableObjectsTreeView").Nodes, "Cust"); f.Close(); }))
+                ShowSecurityCenter(out loginRequired);
+            Assert.True(listed);
         }
 
         [Fact]

@@ -57,6 +57,9 @@ namespace Tordezo.Accounting.API.Tests
             // reaches the caller as a script error.
             Assert.Contains("No script to run", Assert.Throws<ScriptErrorException>(() => api.ProcessAPI("Changed", "World", ref returnValue, null)).Message);
             Assert.Contains("NoSuchMember", Assert.Throws<ScriptErrorException>(() => api.ProcessAPI("Broken", "World", ref returnValue, null)).Message);
+
+            // The caller is done with the API: it lets go of what its calls used.
+            api.Dispose();
         }
 
         /// <summary>
