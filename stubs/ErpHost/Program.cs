@@ -134,12 +134,7 @@ namespace Tordezo.Stubs.ErpHost
             switch (token)
             {
                 case "@owner": return MainWindow;
-                case "@dataObjects":
-                    // The company's data objects, one for each data object the company lists.
-                    var dataObjects = new Tordezo.Stubs.Framework.CDataObjectsClass();
-                    foreach (RalleRix.CDataObjectInfo info in _application.BusinessObjectUtils.GetDataObjectsInfo())
-                        dataObjects.Add(info.GetDataObject());
-                    return dataObjects;
+                case "@dataObjects": return _application.BusinessObjectUtils.GetDataObjects(null, null);
                 case "@designerObjects": return new Tordezo.Stubs.Framework.CDesignerObjectsClass();
                 case "@installedAddons": return new PelvaTix.CUtilsClass().GetInstalledAddons(_application.Database.Connection);
                 case "@progress": return new ConsoleProgress();
