@@ -3,6 +3,7 @@
 using System;
 using System.Data;
 using System.IO;
+using System.Linq;
 using System.Windows.Forms;
 using Tordezo.Tests;
 using Xunit;
@@ -62,6 +63,20 @@ namespace Tordezo.Security.Tests
             var roles = new Roles();
             roles.Load(Connection);
             Assert.Contains(roles.RolesList, r => r.FullName == "Clerks" && r.RoleType == RoleType.User);
+        }
+
+        [Fact]
+        public void SecurityCenterShowsItsTexts()
+        {
+            string[] texts = null;
+            bool loginRequired;
+            using (new DialogDriver().On<SecurityManagementForm>(f =>
+            {
+                texts = new[] { "NewToolStripMenuItem", "NewUsertoolStripMenuItem", "ExpandAllToolStripMenuItem" }.Select(n => DialogDriver.Field<ToolStripItem>(f, n).Text).ToArray();
+                f.Close();
+            }))
+                ShowSecurityCenter(out loginRequired);
+            Assert.Equal(new[] { "Add", "User", "Expand all" }, texts);
         }
 
         [Fact]
