@@ -2,10 +2,11 @@
 // the language files of the framework's Languages folder, in the format that 034 reads:
 // <language schemaVersion="2" lcid="0409"><project name="Common"><entry id="256">text</entry>…
 // defaultlanguage.xml holds the default culture; a text missing in the display culture is taken
-// from it.
+// from it, and the other files of its culture (language add-ons) take precedence over it.
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Xml;
 
 namespace Tordezo.Stubs.Framework
@@ -27,7 +28,7 @@ namespace Tordezo.Stubs.Framework
             _path = path;
             _events = events;
             if (Directory.Exists(path))
-                foreach (string file in Directory.GetFiles(path, "*.xml"))
+                foreach (string file in Directory.GetFiles(path, "*.xml").OrderBy(f => !string.Equals(Path.GetFileName(f), DefaultFile, StringComparison.OrdinalIgnoreCase)))
                 {
                     CCultureClass culture = Load(file);
                     if (culture != null && string.Equals(Path.GetFileName(file), DefaultFile, StringComparison.OrdinalIgnoreCase))
