@@ -3,6 +3,7 @@
 using System;
 using System.Data;
 using System.IO;
+using System.Linq;
 using System.Windows.Forms;
 using Tordezo.Tests;
 using Xunit;
@@ -95,6 +96,20 @@ namespace Tordezo.Security.Tests
                 .On<SecurityManagementForm>(f => { listed = Lists(DialogDriver.Field<TreeView>(f, "SecurableObjectsTreeView").Nodes, "Cust"); f.Close(); }))
                 ShowSecurityCenter(out loginRequired);
             Assert.True(listed);
+        }
+
+        [Fact]
+        public void SecurityCenterShowsItsTexts()
+        {
+            string[] texts = null;
+            bool loginRequired;
+            using (new DialogDriver().On<SecurityManagementForm>(f =>
+            {
+                texts = new[] { "NewToolStripMenuItem", "NewUsertoolStripMenuItem", "ExpandAllToolStripMenuItem" }.Select(n => DialogDriver.Field<ToolStripItem>(f, n).Text).ToArray();
+                f.Close();
+            }))
+                ShowSecurityCenter(out loginRequired);
+            Assert.Equal(new[] { "Add", "User", "Expand all" }, texts);
         }
 
         [Fact]
