@@ -12,12 +12,16 @@ namespace Tordezo.AdminTool.Tests
     /// </summary>
     public class AdminToolTests
     {
-        static int Run(params string[] args)
+        static int Run(params string[] args) => Run(out _, args);
+
+        /// <summary>Runs the tool; <paramref name="error"/> is what it and the programs it starts wrote to standard error.</summary>
+        static int Run(out string error, params string[] args)
         {
             string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TordezoAdminTool.exe");
-            var info = new ProcessStartInfo("mono", "\"" + exe + "\" " + string.Join(" ", Array.ConvertAll(args, a => "\"" + a + "\""))) { UseShellExecute = false };
+            var info = new ProcessStartInfo("mono", "\"" + exe + "\" " + string.Join(" ", Array.ConvertAll(args, a => "\"" + a + "\""))) { UseShellExecute = false, RedirectStandardError = true };
             using (Process process = Process.Start(info))
             {
+                error = process.StandardError.ReadToEnd();
                 process.WaitForExit();
                 return (sbyte)process.ExitCode;
             }
@@ -33,6 +37,15 @@ namespace Tordezo.AdminTool.Tests
             // A missing parameter, and a service that cannot be reached, report minus one.
             Assert.Equal(-1, Run("-rUnregisterOfficeAddin"));
             Assert.Equal(-1, Run("-rStartService", "-p.", "-pTordezo Automation Manager"));
+        }
+
+        [Fact]
+        public void ReinstallServiceRunsTheUninstallerAndReportsItsFailure()
+        {
+            // The uninstaller, beside the framework, asks Mono's Service Control Manager for its services, which
+            // Mono does not implement: it fails, and the reinstall reports minus one.
+            Assert.Equal(-1, Run(out string error, "-rReinstallService"));
+            Assert.Contains("Tordezo.Automation.Manager.Uninstall.Uninstall.Main", error);
         }
 
         [Fact]

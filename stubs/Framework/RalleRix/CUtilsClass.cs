@@ -125,11 +125,16 @@ namespace RalleRix
             RunProgram("Tordezo.Automation.Manager.Uninstall.exe");
         }
 
+        /// <summary>Runs the program to its end; one that ends in failure (exit code not 0) is reported as an error.</summary>
         static void RunProgram(string fileName)
         {
             string path = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(typeof(CUtilsClass).Assembly.Location), fileName);
             using (System.Diagnostics.Process process = System.Diagnostics.Process.Start(path))
+            {
                 process.WaitForExit();
+                if (process.ExitCode != 0)
+                    throw new InvalidOperationException(fileName + " ended with exit code " + process.ExitCode + ".");
+            }
         }
 
         /// <summary>
