@@ -134,8 +134,9 @@ Imports System.Diagnostics
             m_LogEntries.Add(objEntry)
             ' Index is taken from Count right after Add, so it equals the entry's 1-based
             ' position.
-            ' Mono's EventLogEntry.Equals throws on Nothing where .NET's returns False.
-            If CurrentObject IsNot Nothing AndAlso objEntry.Equals(CurrentObject) Then
+            ' Matched by the entry's Index: Mono's EventLogEntry.Equals compares its arrays by reference,
+            ' and throws on Nothing where .NET's returns False.
+            If CurrentObject IsNot Nothing AndAlso objEntry.Index = CurrentObject.Index Then
               m_Index = m_LogEntries.Count
             End If
           End If

@@ -44,5 +44,11 @@ Public Class EventLogManagerTests
         Assert.Equal(2, manager.EntryIndex)
         Assert.Equal("failed", manager.LogEntry.Message)
         Assert.True(manager.LogEntry.IsError)
+
+        ' The cursor follows its entry across a Refresh that brings an earlier one in.
+        manager.ShowWarning = True
+        manager.Refresh()
+        Assert.Equal(3, manager.EntryIndex)
+        Assert.Equal("failed", manager.LogEntry.Message)
     End Sub
 End Class
