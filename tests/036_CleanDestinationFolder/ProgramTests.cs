@@ -1,51 +1,62 @@
 using System;
 using System.Diagnostics;
 using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Microsoft.Win32;
 using Xunit;
 
 public class ProgramTests
 {
-    static Process Start(string args, string tools = null)
-    {
-        string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CleanDestinationFolder.exe");
-        var info = new ProcessStartInfo("mono", "\"" + exe + "\" " + args) { UseShellExecute = false, RedirectStandardError = true };
-        info.EnvironmentVariables["MONO_IOMAP"] = "all";
-        if (tools != null)
-            info.EnvironmentVariables["PATH"] = tools + Path.PathSeparator + info.EnvironmentVariables["PATH"];
-        return Process.Start(info);
-    }
-
     [Fact]
-    public void RunsTheRegFileThenDeletesTheListedFilesAndTheList()
+    public void RemovesTheRegFilesKeysThenDeletesTheListedFilesAndTheList()
     {
         string dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "dest dir");
-        string tools = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
         Directory.CreateDirectory(Path.Combine(dir, "sub"));
-        Directory.CreateDirectory(tools);
-        // regedit is not here: a script in its place records how it is called.
-        string regedit = Path.Combine(tools, "regedit.exe");
-        File.WriteAllText(regedit, "#!/bin/sh\necho \"$@\" > \"" + tools + "/args\"\n");
-        Process.Start("chmod", "+x \"" + regedit + "\"").WaitForExit();
-        File.WriteAllText(Path.Combine(dir, "RemoveRegKeys.re_"), "[-HKEY_CURRENT_USER\\Software\\Tordezo]");
+        string key = @"Software\Tordezo.Tests." + Guid.NewGuid().ToString("N");
+        using (RegistryKey old = Registry.CurrentUser.CreateSubKey(key + @"\Old"))
+            old.SetValue("Version", "1");
+        Registry.CurrentUser.Flush();
+        File.WriteAllText(Path.Combine(dir, "RemoveRegKeys.re_"), "Windows Registry Editor Version 5.00\r\n\r\n[-HKEY_CURRENT_USER\\" + key + "]\r\n");
         File.WriteAllText(Path.Combine(dir, "updater.tx_"), "old.dll\r\nsub\\old.ocx\r\ngone.dll\r\n");
         foreach (string f in new[] { "old.dll", "sub/old.ocx", "keep.dll" })
             File.WriteAllText(Path.Combine(dir, f), "x");
 
-        using (Process p = Start("\"-p" + dir + "\"", tools))
+        // The start as the README gives it: in the folder of the regedit stand-in, which is built beside the tests.
+        string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CleanDestinationFolder.exe");
+        var info = new ProcessStartInfo("mono", "\"" + exe + "\" \"-p" + dir + "\"") { UseShellExecute = false, WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory };
+        info.EnvironmentVariables["MONO_IOMAP"] = "all";
+        using (Process p = Process.Start(info))
             p.WaitForExit();
 
-        Assert.Equal("/S " + dir + "\\RemoveRegKeys.re_", File.ReadAllText(Path.Combine(tools, "args")).Trim());
+        Assert.Null(Registry.CurrentUser.OpenSubKey(key));
         Assert.Equal(new[] { Path.Combine(dir, "keep.dll") }, Directory.GetFiles(dir, "*", SearchOption.AllDirectories));
     }
 
     [Fact]
     public void WithoutAPathItShowsTheSyntaxBox()
     {
-        // Needs a display (xvfb-run): the box stays up until OK is pressed.
-        using (Process p = Start("-x"))
+        // The program's own Main, in this process (under xvfb-run): the box is read and closed as it comes up.
+        string text = null;
+        EventHandler answer = (s, e) =>
         {
-            Assert.False(p.WaitForExit(3000), p.HasExited ? p.StandardError.ReadToEnd() : "");
-            p.Kill();
+            foreach (Form box in Application.OpenForms.Cast<Form>().Where(f => f.GetType().Name == "MessageBoxForm").ToList())
+            {
+                text = (string)box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(box);
+                box.Close();
+            }
+        };
+        Application.Idle += answer;
+        try
+        {
+            Type program = Type.GetType("CleanDestinationFolder.Program, CleanDestinationFolder");
+            program.GetMethod("Main", BindingFlags.Static | BindingFlags.NonPublic).Invoke(null, new object[] { new[] { "-x" } });
         }
+        finally
+        {
+            Application.Idle -= answer;
+        }
+        Assert.Equal("Invalid Params: -x\nSyntax: CleanDestinationFolder -pPath\n Options:\n          -pPath   Path to clean", text);
     }
 }
