@@ -1,5 +1,6 @@
-Imports System.Diagnostics
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
@@ -56,11 +57,21 @@ Public Class IndexingTests
 
     <Fact>
     Public Sub OtherArgumentsShowTheHelpBox()
-        ' The help box waits for its OK: the program is still running when the box is up.
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tordezo.Indexing.exe") & """ /index") With {.UseShellExecute = False, .RedirectStandardError = True}
-        Using p As Process = Process.Start(start)
-            Assert.False(p.WaitForExit(5000), If(p.HasExited, p.StandardError.ReadToEnd(), ""))
-            p.Kill()
-        End Using
+        ' The program's own Main, in this process (under xvfb-run): its command line is the test host's, not the three
+        ' arguments Main takes. The box is read and closed as it comes up.
+        Dim text As String = Nothing
+        Dim answer As EventHandler = Sub()
+                                         For Each box As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
+                                             text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+                                             box.Close()
+                                         Next
+                                     End Sub
+        AddHandler System.Windows.Forms.Application.Idle, answer
+        Try
+            Type.GetType("Tordezo.Indexing.Main, Tordezo.Indexing").GetMethod("Main").Invoke(Nothing, Nothing)
+        Finally
+            RemoveHandler System.Windows.Forms.Application.Idle, answer
+        End Try
+        Assert.Equal("Tordezo.Indexing.exe {/register|/unregister|/index} [path to application] [database connection string]", text)
     End Sub
 End Class

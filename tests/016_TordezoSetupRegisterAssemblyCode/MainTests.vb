@@ -3,21 +3,30 @@ Imports System.IO
 Imports Xunit
 
 Public Class MainTests
-    Private Shared Function Run(ByVal args As String) As Integer
+    ''' <summary>
+    ''' Runs the program under Mono's exception trace and returns what it printed. Mono has no COM registration: each
+    ''' member of RegistrationServices throws NotImplementedException, which the code's own Catch takes; the trace of
+    ''' that exception names the member the program asked for.
+    ''' </summary>
+    Private Shared Function Run(ByVal args As String) As String
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TordezoSetupRegisterAssemblyCode.exe")
-        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & args)
+        Dim info As New ProcessStartInfo("mono", "--trace=E:System.NotImplementedException """ & exe & """ " & args)
         info.UseShellExecute = False
+        info.RedirectStandardOutput = True
         Using p As Process = Process.Start(info)
+            Dim output As String = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
-            Return p.ExitCode
+            Assert.Equal(0, p.ExitCode)
+            Return output
         End Using
     End Function
 
     <Fact>
-    Public Sub RunsOnAnAssemblyWithOrWithoutUnregister()
-        ' Mono has no COM registration (RegistrationServices throws NotImplementedException): the code's own Catch takes it.
+    Public Sub RegistersOrUnregistersTheAssemblyItIsGiven()
         Dim assembly As String = """" & GetType(MainTests).Assembly.Location & """"
-        Assert.Equal(0, Run(assembly))
-        Assert.Equal(0, Run(assembly & " /UNREGISTER"))
+        Assert.Contains("RegistrationServices.RegisterAssembly (System.Reflection.Assembly,System.Runtime.InteropServices.AssemblyRegistrationFlags)", Run(assembly))
+        Assert.Contains("RegistrationServices.UnregisterAssembly (System.Reflection.Assembly)", Run(assembly & " /UNREGISTER"))
+        ' An assembly that cannot be loaded asks for nothing.
+        Assert.DoesNotContain("RegistrationServices", Run("""" & Path.Combine(Path.GetTempPath(), "none.dll") & """"))
     End Sub
 End Class
