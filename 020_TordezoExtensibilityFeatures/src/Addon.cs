@@ -342,8 +342,13 @@ namespace Tordezo.Extensibility.Features
 		#endregion
 
 
-		[DllImport("User32.dll")]
-		static extern IntPtr GetFocus();
+		// User32's GetFocus is not on Mono: the window that has the focus is the active form's
+		// focused control, else the active form; none when no form of the process is active.
+		static IntPtr GetFocus()
+		{
+			Form form = Form.ActiveForm;
+			return form == null ? IntPtr.Zero : (form.ActiveControl ?? form).Handle;
+		}
 
 		public Features Features
 		{
@@ -501,7 +506,7 @@ namespace Tordezo.Extensibility.Features
 							foreach (Feature depFeature in features)
 								SetFeatureEnabledState(depFeature, value, false);
 		
-							return true;
+							return SetFeatureEnabledState(feature, value, false);
 						}
 						else return false;
 					}

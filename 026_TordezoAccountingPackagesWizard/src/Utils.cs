@@ -28,36 +28,48 @@ namespace Tordezo.Accounting.Packages.Wizard
 
         private const int MF_BYPOSITION = 0x400;
 
-        /// <summary>
-        /// The ANSI entry point matches CharSet.Ansi, so pszText is marshalled as an ANSI string.
-        /// Only the state fields matter here because the mask is LVIF_STATE.
-        /// </summary>
-        [DllImport(
-            "user32",
-            EntryPoint = "SendMessageA",
-            ExactSpelling = true,
-            CharSet = CharSet.Ansi,
-            SetLastError = true)]
-        private static extern int SendMessage(
+        // User32's SendMessage is not on Mono: the cut state that LVM_SETITEM sets is drawn as the
+        // item's dimmed text, as the list view draws a cut item.
+        private static int SendMessage(
             IntPtr hwnd,
             int wMsg,
             int wParam,
-            ref LVITEM lParam);
+            ref LVITEM lParam)
+        {
+            ListView listView = Control.FromHandle(hwnd) as ListView;
+            if (listView == null || wMsg != LVM_SETITEM || (lParam.mask & LVIF_STATE) == 0 || (lParam.stateMask & LVIS_CUT) == 0)
+                return 0;
+            listView.Items[lParam.iItem].ForeColor = (lParam.state & LVIS_CUT) != 0 ? System.Drawing.SystemColors.GrayText : listView.ForeColor;
+            return 1;
+        }
 
-        [DllImport("User32")]
-        private static extern int RemoveMenu(
+        // User32's system menu is not on Mono: a form's system menu is the form itself, whose one
+        // item, Close, goes with the form's control box (its close button).
+        private static int RemoveMenu(
             IntPtr hMenu,
             int nPosition,
-            int wFlags);
+            int wFlags)
+        {
+            Form form = Control.FromHandle(hMenu) as Form;
+            if (form == null || nPosition != 0 || wFlags != MF_BYPOSITION || !form.ControlBox)
+                return 0;
+            form.ControlBox = false;
+            return 1;
+        }
 
-        [DllImport("User32")]
-        private static extern IntPtr GetSystemMenu(
+        private static IntPtr GetSystemMenu(
             IntPtr hWnd,
-            bool bRevert);
+            bool bRevert)
+        {
+            return hWnd;
+        }
 
-        [DllImport("User32")]
-        private static extern int GetMenuItemCount(
-            IntPtr hWnd);
+        private static int GetMenuItemCount(
+            IntPtr hWnd)
+        {
+            Form form = Control.FromHandle(hWnd) as Form;
+            return form != null && form.ControlBox ? 1 : 0;
+        }
 
         public const int LVM_SETITEM = 0x1000 + 6;
         public const int LVIS_CUT = 0x0004;

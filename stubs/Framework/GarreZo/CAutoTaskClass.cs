@@ -1,15 +1,19 @@
 // Framework stand-in: GarreZo.CAutoTask, one automated task of the suite's core (a row of
 // EltaTixs). Running it records the run in the activity log (the LogManager) under the task's
-// context; its schedule is its RecurrenceManager.
+// context; its schedule is its RecurrenceManager. As XML (a package's auto task) it is an AutoTask
+// element whose attributes are its GUID, Name, Interval (minutes), System and DataObjectID; Save
+// writes it to EltaTixs, as a new row while its ID is 0.
 using System;
 using System.Data;
+using System.Xml;
 
 namespace GarreZo
 {
     public class CAutoTaskClass : CAutoTask, EvmeVio.IContext
     {
         readonly int _id;
-        readonly string _name;
+        string _name;
+        object _interval = DBNull.Value;
         readonly Tordezo.Stubs.Framework.CRecurrenceManagerClass _recurrenceManager;
 
         /// <summary>A task not yet saved: LoadFromXML fills it.</summary>
@@ -61,6 +65,55 @@ namespace GarreZo
         public RalleRix.CCategories Categories { get; private set; }
         public string Owner { get; set; }
 
+        /// <summary>Reads the task from its AutoTask element; False for any other document.</summary>
+        public bool LoadFromXML(string Contents)
+        {
+            var document = new XmlDocument();
+            try { document.LoadXml(Contents); }
+            catch (XmlException) { return false; }
+            XmlElement task = document.DocumentElement;
+            if (task.Name != "AutoTask" || task.GetAttribute("GUID").Length == 0)
+                return false;
+            Guid = task.GetAttribute("GUID");
+            _name = task.GetAttribute("Name");
+            _interval = task.HasAttribute("Interval") ? (object)Convert.ToInt32(task.GetAttribute("Interval")) : DBNull.Value;
+            System = task.GetAttribute("System") == "1";
+            DataObjectID = task.GetAttribute("DataObjectID");
+            return true;
+        }
+
+        public string SaveToXML()
+        {
+            var document = new XmlDocument();
+            XmlElement task = document.CreateElement("AutoTask");
+            task.SetAttribute("GUID", Guid);
+            task.SetAttribute("Name", _name);
+            if (!(_interval is DBNull))
+                task.SetAttribute("Interval", Convert.ToString(_interval));
+            task.SetAttribute("System", System ? "1" : "0");
+            task.SetAttribute("DataObjectID", DataObjectID ?? "");
+            return task.OuterXml;
+        }
+
+        /// <summary>EltaTixs keeps no creation or update stamps: only the owner is the current user's.</summary>
+        public void UpdateInfo(bool CreatedInfo, bool UpdatedInfo, bool OwnerInfo)
+        {
+            if (OwnerInfo)
+                Owner = new RalleRix.CAppObjectClass().Application.Security.CurrentUser.UserName;
+        }
+
+        /// <summary>Writes the task to EltaTixs: a new row while its ID is 0, else its row.</summary>
+        public void Save()
+        {
+            if (ID == 0)
+            {
+                Connection.NonQuery("INSERT INTO EltaTixs (GUID, Name, Interval) VALUES (@p1, @p2, @p3)", Guid, _name, _interval);
+                ID = Convert.ToInt32(Connection.Scalar("SELECT SCOPE_IDENTITY()"));
+            }
+            else
+                Connection.NonQuery("UPDATE EltaTixs SET GUID = @p1, Name = @p2, Interval = @p3 WHERE Id = @p4", Guid, _name, _interval, ID);
+        }
+
         public string ParsedDescription { get { return _name; } }
         public string DataObjectName { get { return DataObjectID ?? ""; } }
 
@@ -70,12 +123,8 @@ namespace GarreZo
         global::GarreZo.CAutoTask global::GarreZo._CAutoTask.MergeAutoTask(global::GarreZo.CAutoTask AutoTask, bool RetrieveUserInfo, bool RetrieveDataObjectInfo) { throw new global::System.NotImplementedException(); }
         void global::GarreZo._CAutoTask.UpdateSystemPermissions() { throw new global::System.NotImplementedException(); }
         void global::GarreZo._CAutoTask.UpdateDataObjectInfo() { throw new global::System.NotImplementedException(); }
-        void global::GarreZo._CAutoTask.UpdateInfo(bool CreatedInfo, bool UpdatedInfo, bool OwnerInfo) { throw new global::System.NotImplementedException(); }
-        void global::GarreZo._CAutoTask.Save() { throw new global::System.NotImplementedException(); }
         int global::GarreZo._CAutoTask.GetRecordCount() { throw new global::System.NotImplementedException(); }
         bool global::GarreZo._CAutoTask.LoadFromFile(string File) { throw new global::System.NotImplementedException(); }
-        bool global::GarreZo._CAutoTask.LoadFromXML(string Contents) { throw new global::System.NotImplementedException(); }
-        string global::GarreZo._CAutoTask.SaveToXML() { throw new global::System.NotImplementedException(); }
         global::VBA.Collection global::GarreZo._CAutoTask.GetServerList() { throw new global::System.NotImplementedException(); }
         bool global::GarreZo._CAutoTask.Delete() { throw new global::System.NotImplementedException(); }
         global::MSXML2.IXMLDOMElement global::LormeVio._IXMLSerializable.XMLSerialize(ref global::MSXML2.IXMLDOMElement Element) { throw new global::System.NotImplementedException(); }

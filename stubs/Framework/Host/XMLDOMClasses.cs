@@ -223,10 +223,13 @@ namespace Tordezo.Stubs.Framework
                 yield return XMLDOMNode.Wrap(node, _document);
         }
 
-        #region Declared by the interfaces, not called: they throw
-        global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNamedNodeMap.this[global::System.Int32 index] { get { throw new global::System.NotImplementedException(); } }
-        global::System.Int32 global::MSXML2.IXMLDOMNamedNodeMap.length { get { throw new global::System.NotImplementedException(); } }
-        global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNamedNodeMap.getNamedItem(global::System.String name) { throw new global::System.NotImplementedException(); }
-        #endregion
+        public MSXML2.IXMLDOMNode this[int index] { get { return XMLDOMNode.Wrap(_attributes[index], _document); } }
+        public int length { get { return _attributes.Count; } }
+
+        /// <summary>The attribute of that name; Nothing when the element has none.</summary>
+        public MSXML2.IXMLDOMNode getNamedItem(string name)
+        {
+            return XMLDOMNode.Wrap(_attributes[name], _document);
+        }
     }
 }

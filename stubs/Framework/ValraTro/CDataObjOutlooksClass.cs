@@ -1,7 +1,8 @@
 // Framework stand-in: the sections that mails can be attached to from Outlook
 // (ValraTro.CDataObjOutlooks), one per row of the open company's DynaOutlookActions. A section
 // left unchecked in the Outlook add-in's attachment options (Outlook\AttachList.xml of the user's
-// data folder) is hidden.
+// data folder) is hidden. As XML (a package's Outlook actions) one is a DataObjOutlook element
+// whose SectionName attribute names its section.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -93,14 +94,49 @@ namespace ValraTro
         {
         }
 
+        /// <summary>Reads the section from a DataObjOutlook element; False for any other document.</summary>
+        public bool LoadFromXML(string XML)
+        {
+            var document = new XmlDocument();
+            try { document.LoadXml(XML); }
+            catch (XmlException) { return false; }
+            if (document.DocumentElement.Name != "DataObjOutlook" || document.DocumentElement.GetAttribute("SectionName").Length == 0)
+                return false;
+            SectionName = document.DocumentElement.GetAttribute("SectionName");
+            return true;
+        }
+
+        public string SaveToXML()
+        {
+            XmlElement element = new XmlDocument().CreateElement("DataObjOutlook");
+            element.SetAttribute("SectionName", SectionName);
+            return element.OuterXml;
+        }
+
+        /// <summary>The company keeps no actions of a section besides its name: its XML is the section's.</summary>
+        public string LoadActionsAndSaveToXML()
+        {
+            return SaveToXML();
+        }
+
+        /// <summary>Adds the section to the company's DynaOutlookActions, unless it is there already.</summary>
+        public bool Save()
+        {
+            var connection = (Tordezo.Stubs.Framework.CConnectionClass)new RalleRix.CAppObjectClass().Application.Database.Connection;
+            if (Convert.ToInt32(connection.Scalar("SELECT COUNT(*) FROM DynaOutlookActions WHERE SectionName = @p1", SectionName)) == 0)
+                connection.NonQuery("INSERT INTO DynaOutlookActions (SectionName) VALUES (@p1)", SectionName);
+            return true;
+        }
+
+        public void DeleteRecord()
+        {
+            var connection = (Tordezo.Stubs.Framework.CConnectionClass)new RalleRix.CAppObjectClass().Application.Database.Connection;
+            connection.NonQuery("DELETE FROM DynaOutlookActions WHERE SectionName = @p1", SectionName);
+        }
+
         #region Declared by the interfaces, not called: they throw
         public EvmeVio.ISection get_Section() { throw new NotImplementedException(); }
         public void set_Section(ref EvmeVio.ISection p0) { throw new NotImplementedException(); }
-        public bool LoadFromXML(string XML) { throw new NotImplementedException(); }
-        public string LoadActionsAndSaveToXML() { throw new NotImplementedException(); }
-        public bool Save() { throw new NotImplementedException(); }
-        public string SaveToXML() { throw new NotImplementedException(); }
-        public void DeleteRecord() { throw new NotImplementedException(); }
         public bool ImportFile(string File) { throw new NotImplementedException(); }
         public bool ImportFileAndSave(string File) { throw new NotImplementedException(); }
         public bool ExportToFile(string File) { throw new NotImplementedException(); }
