@@ -21,9 +21,12 @@ namespace Tordezo.Stubs.Framework
             Document = document;
         }
 
+        /// <summary>One wrapper a node, so that the same node is the same object, as MSXML hands it out.</summary>
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<XmlNode, XMLDOMNode> Wrappers = new System.Runtime.CompilerServices.ConditionalWeakTable<XmlNode, XMLDOMNode>();
+
         internal static XMLDOMNode Wrap(XmlNode node, XMLDOMDocument document)
         {
-            return node == null ? null : node is XmlDocument ? document : new XMLDOMNode(node, document);
+            return node == null ? null : node is XmlDocument ? document : Wrappers.GetValue(node, n => new XMLDOMNode(n, document));
         }
 
         internal static XmlNode Unwrap(MSXML2.IXMLDOMNode node)
@@ -125,7 +128,7 @@ namespace Tordezo.Stubs.Framework
 
         public MSXML2.IXMLDOMElement createElement(string tagName)
         {
-            return new XMLDOMNode(Xml.CreateElement(tagName), this);
+            return (MSXML2.IXMLDOMElement)Wrap(Xml.CreateElement(tagName), this);
         }
 
         public bool loadXML(string bstrXML)
