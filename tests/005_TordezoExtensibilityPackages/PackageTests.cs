@@ -1,5 +1,7 @@
 // Packages (005) built by the test: saved and read back, their signature, and the install of
-// their file components, on the framework and SQL Server stand-ins.
+// their file, record, auto task, Outlook action and add-on components, on the framework and SQL
+// Server stand-ins.
+using System;
 using System.IO;
 using System.Reflection;
 using System.Xml;
@@ -60,6 +62,61 @@ namespace Tordezo.Extensibility.Packages.Tests
             Assert.True(File.Exists(Path.Combine(folder, "readme.txt")));
             Assert.False(outside.ProcessResult);
             Assert.False(File.Exists(Path.Combine(_erp.WorkFolder, "escaped.txt")));
+        }
+
+        static string Scalar(string sql)
+        {
+            var command = Foundation.Instances.Application.Database.Connection.CreateCommand();
+            command.CommandText = sql;
+            return Convert.ToString(command.ExecuteScalar());
+        }
+
+        Component XmlComponent(Component.ComponentType type, string xml)
+        {
+            string file = Path.Combine(_erp.WorkFolder, type + ".xml");
+            File.WriteAllText(file, xml);
+            var component = new Component();
+            Assert.True(component.Load(type, file));
+            return component;
+        }
+
+        [Fact]
+        public void EveryKindOfComponentIsInstalledInTheCompany()
+        {
+            var application = Foundation.Instances.Application;
+            application.Database.SetParam("CurrentFeatureEdition", "1", "DynaPhoenixParams");
+            application.Security.SetSystemAccess(new EvmeVio.CGlobalClass().PERMISSION_CREATE_GROUP_AUTOTASK, true, application.Security.CurrentUser.GUID);
+            var package = new Package();
+            // A template record names its data object; its ID is the company's to give.
+            var record = new Component(Component.ComponentType.TemplateRecord)
+            {
+                Data = System.Text.Encoding.Default.GetBytes("<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><InTermId>99</InTermId><TermId>N30</TermId><Due>30</Due></Record>")
+            };
+            package.Components.Add(record);
+            package.Components.Add(XmlComponent(Component.ComponentType.AutoTask, "<AutoTask GUID=\"{B0000000-0000-4000-8000-000000000001}\" Name=\"Reminders\" Interval=\"60\"/>"));
+            package.Components.Add(XmlComponent(Component.ComponentType.DataObjOutlook, "<DataObjOutlook SectionName=\"Cust\"/>"));
+            // An add-on travels deflated; its class is found by its ProgId in the ERP's folder.
+            var deflated = new MemoryStream();
+            using (var deflate = new System.IO.Compression.DeflateStream(deflated, System.IO.Compression.CompressionMode.Compress))
+            {
+                byte[] document = System.Text.Encoding.Unicode.GetBytes("<Addon Kind=\"3\" ProgId=\"Tordezo.Extensibility.Features.Addon.11\"><Details>" +
+                    "<Identification ID=\"{A0000000-0000-4000-8000-000000000001}\" Name=\"Shipping\" Version=\"1.0\"/><Developer/><Licensing/>" +
+                    "<Features><Feature id=\"{A0000000-0000-4000-8000-000000000001}\" name=\"Shipping\" editions=\"0\" version=\"1.0\"/></Features></Details><Signature Value=\"\"/></Addon>");
+                deflate.Write(document, 0, document.Length);
+            }
+            var addon = new Component();
+            Assert.True(addon.Load(Component.ComponentType.Addon, deflated.ToArray()));
+            addon.Attributes["addonkind"] = "1";
+            package.Components.Add(addon);
+            foreach (Component component in package.Components)
+                component.Action = Component.ComponentAction.Install;
+
+            Assert.True(package.ProcessComponents());
+            Assert.All(package.Components, c => Assert.True(c.ProcessResult, c.Type + ": " + c.ErrorMessage));
+            Assert.Equal("N30 30", Scalar("SELECT TermId + ' ' + CAST(Due AS NVARCHAR(10)) FROM Term WHERE InTermId <> 99"));
+            Assert.Equal("Reminders", Scalar("SELECT Name FROM EltaTixs WHERE GUID = '{B0000000-0000-4000-8000-000000000001}'"));
+            Assert.Equal("1", Scalar("SELECT COUNT(*) FROM DynaOutlookActions WHERE SectionName = 'Cust'"));
+            Assert.Equal("1", Scalar("SELECT COUNT(*) FROM DynaExtensionModules WHERE ID = '{A0000000-0000-4000-8000-000000000001}' AND IsActive = 1"));
         }
     }
 }

@@ -14,7 +14,7 @@ namespace Tordezo.Stubs.Framework
     {
         internal static Type Find(string name)
         {
-            var folders = new List<string> { Path.GetDirectoryName(typeof(ClassFactory).Assembly.Location) };
+            var folders = new List<string> { Folder(typeof(ClassFactory).Assembly) };
             return Find(name, AppDomain.CurrentDomain.GetAssemblies(), folders) ?? Find(name, SuiteAssemblies(folders), folders);
         }
 
@@ -31,8 +31,8 @@ namespace Tordezo.Stubs.Framework
                     if (type == null || !type.IsClass || type.IsAbstract) continue;
                     var progId = (ProgIdAttribute)Attribute.GetCustomAttribute(type, typeof(ProgIdAttribute));
                     if (progId != null && !assembly.IsDynamic && !assembly.GlobalAssemblyCache && assembly.Location.Length > 0
-                        && !folders.Contains(Path.GetDirectoryName(assembly.Location)))
-                        folders.Add(Path.GetDirectoryName(assembly.Location));
+                        && !folders.Contains(Folder(assembly)))
+                        folders.Add(Folder(assembly));
                     // Where two classes carry the same ProgId, the one that also has that full name is it.
                     if (progId != null && string.Equals(progId.Value, name, StringComparison.OrdinalIgnoreCase)
                         && !Array.Exists(types, t => t != null && t != type && string.Equals(t.FullName, name, StringComparison.OrdinalIgnoreCase)
@@ -43,6 +43,12 @@ namespace Tordezo.Stubs.Framework
                 }
             }
             return byName;
+        }
+
+        /// <summary>The folder the assembly was loaded from (not its shadow copy's).</summary>
+        static string Folder(Assembly assembly)
+        {
+            return Path.GetDirectoryName(new Uri(assembly.CodeBase).LocalPath);
         }
 
         /// <summary>The assemblies of the suite's folders that the process has not loaded, loaded one by one.</summary>
