@@ -1,5 +1,5 @@
-// The install wizard of packages, opened through WizardHelper as the ERP opens it, on a package
-// the test builds with 005 (one file), on the framework and SQL Server stand-ins.
+// The install wizard of packages, opened through WizardHelper as the ERP opens it, on packages
+// the test builds with 005 (one file; one template record), on the framework and SQL Server stand-ins.
 using System;
 using System.IO;
 using System.Reflection;
@@ -20,15 +20,12 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
         public WizardHelperTests(ErpFixture erp) { _erp = erp; }
 
         /// <summary>
-        /// A package of one file to install in the folder, signed as the publishing service signs
-        /// it: its own hash data in its Data element.
+        /// A package of one component, signed as the publishing service signs it: its own hash
+        /// data in its Data element.
         /// </summary>
-        string BuildPackage(string file, string folder)
+        string BuildPackage(Component component)
         {
             var package = new Package { Name = "<Langs><Lang LCID=\"0409\" Value=\"Sample package\"/></Langs>", Version = "1.0" };
-            var component = new Component();
-            Assert.True(component.Load(Component.ComponentType.Binary, file));
-            component.InstallPath = folder;
             package.Components.Add(component);
             string hashData = (string)typeof(Package).GetMethod("GetPackageEncryptedHashData", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(package, null);
             var document = new XmlDocument();
@@ -64,7 +61,10 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
         {
             string file = Path.Combine(_erp.WorkFolder, "readme.txt"), folder = Path.Combine(_erp.WorkFolder, "installed");
             File.WriteAllText(file, "Sample");
-            string path = BuildPackage(file, folder);
+            var component = new Component();
+            Assert.True(component.Load(Component.ComponentType.Binary, file));
+            component.InstallPath = folder;
+            string path = BuildPackage(component);
             var helper = new WizardHelper();
 
             Assert.Equal("Sample package", helper.GetPackageName(path));
@@ -88,6 +88,32 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
             })))
                 helper.DisplayInstallWizard(null, path);
             Assert.False(File.Exists(Path.Combine(folder, "readme.txt")));
+        }
+
+        [Fact]
+        public void TemplateRecordsAreInstalledWithNoWayToCancel()
+        {
+            var record = new Component(Component.ComponentType.TemplateRecord)
+            {
+                Data = System.Text.Encoding.Default.GetBytes("<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><TermId>N45</TermId><Due>45</Due></Record>")
+            };
+            string path = BuildPackage(record);
+            var helper = new WizardHelper();
+            Assert.True(helper.PackageHasRecords(path));
+
+            bool installed;
+            // With no way to cancel, no backup is offered either.
+            using (new DialogDriver().On<WizardInstall>(f =>
+            {
+                Assert.False(f.ControlBox);
+                Assert.False(DialogDriver.Field<Control>(f, "CancelUIButton").Visible);
+                Click(f, "InstallUIButton_Click");
+            }).On<PackageInstall>(f => Click(f, "OKUIButton_Click")))
+                installed = helper.DisplayInstallWizard(null, path);
+            Assert.True(installed);
+            var command = Foundation.Instances.Application.Database.Connection.CreateCommand();
+            command.CommandText = "SELECT COUNT(*) FROM Term WHERE TermId = 'N45' AND Due = 45";
+            Assert.Equal(1, Convert.ToInt32(command.ExecuteScalar()));
         }
     }
 }
