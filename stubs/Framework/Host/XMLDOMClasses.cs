@@ -21,9 +21,12 @@ namespace Tordezo.Stubs.Framework
             Document = document;
         }
 
+        /// <summary>One wrapper a node, so that the same node is the same object, as MSXML hands it out.</summary>
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<XmlNode, XMLDOMNode> Wrappers = new System.Runtime.CompilerServices.ConditionalWeakTable<XmlNode, XMLDOMNode>();
+
         internal static XMLDOMNode Wrap(XmlNode node, XMLDOMDocument document)
         {
-            return node == null ? null : node is XmlDocument ? document : new XMLDOMNode(node, document);
+            return node == null ? null : node is XmlDocument ? document : Wrappers.GetValue(node, n => new XMLDOMNode(n, document));
         }
 
         internal static XmlNode Unwrap(MSXML2.IXMLDOMNode node)
@@ -125,7 +128,7 @@ namespace Tordezo.Stubs.Framework
 
         public MSXML2.IXMLDOMElement createElement(string tagName)
         {
-            return new XMLDOMNode(Xml.CreateElement(tagName), this);
+            return (MSXML2.IXMLDOMElement)Wrap(Xml.CreateElement(tagName), this);
         }
 
         public bool loadXML(string bstrXML)
@@ -223,10 +226,13 @@ namespace Tordezo.Stubs.Framework
                 yield return XMLDOMNode.Wrap(node, _document);
         }
 
-        #region Declared by the interfaces, not called: they throw
-        global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNamedNodeMap.this[global::System.Int32 index] { get { throw new global::System.NotImplementedException(); } }
-        global::System.Int32 global::MSXML2.IXMLDOMNamedNodeMap.length { get { throw new global::System.NotImplementedException(); } }
-        global::MSXML2.IXMLDOMNode global::MSXML2.IXMLDOMNamedNodeMap.getNamedItem(global::System.String name) { throw new global::System.NotImplementedException(); }
-        #endregion
+        public MSXML2.IXMLDOMNode this[int index] { get { return XMLDOMNode.Wrap(_attributes[index], _document); } }
+        public int length { get { return _attributes.Count; } }
+
+        /// <summary>The attribute of that name; Nothing when the element has none.</summary>
+        public MSXML2.IXMLDOMNode getNamedItem(string name)
+        {
+            return XMLDOMNode.Wrap(_attributes[name], _document);
+        }
     }
 }
