@@ -153,7 +153,8 @@ CREATE TABLE usrPlanifDetail (
     ExEmplID INT NULL
 );
 
--- Business tables
+-- Business tables. The records' tables (identity In<Name>Id) keep the time each row was last written,
+-- SolmelioStamp: the OLE Automation date (UTC) that the data layer stamps on insert and update.
 
 CREATE TABLE CieInfo (
     Name NVARCHAR(100) NULL,
@@ -175,13 +176,15 @@ CREATE TABLE WorldCurrency (
     CurrencyCode NVARCHAR(10) NULL,
     ExGLAcctId INT NULL,
     ExCustAcctId INT NULL,
-    ExSuppAcctId INT NULL
+    ExSuppAcctId INT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE GLAcct (
     InGLAcctId INTEGER PRIMARY KEY AUTOINCREMENT,
     GLAcctId NVARCHAR(30) NULL,
-    Descr NVARCHAR(100) NULL
+    Descr NVARCHAR(100) NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE GLDet (
@@ -219,7 +222,8 @@ CREATE TABLE Cust (
     ContactTitle NVARCHAR(100) NULL,
     NameLang NVARCHAR(20) NULL,
     MarginType INT NULL,
-    Attachments NTEXT NULL
+    Attachments NTEXT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE Term (
@@ -227,7 +231,8 @@ CREATE TABLE Term (
     TermId NVARCHAR(30) NULL,
     Descr NVARCHAR(100) NULL,
     DiscPercent FLOAT NULL,
-    Due INT NULL
+    Due INT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE Supp (
@@ -254,7 +259,8 @@ CREATE TABLE Supp (
     TelExt2 NVARCHAR(10) NULL,
     ContactTitle NVARCHAR(100) NULL,
     NameLang NVARCHAR(20) NULL,
-    Attachments NTEXT NULL
+    Attachments NTEXT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 -- The contact persons of a customer and of a supplier (detail sections: ExID is the ID of the parent row)
@@ -320,7 +326,8 @@ CREATE TABLE Empl (
     MdleName NVARCHAR(50) NULL,
     JobName NVARCHAR(100) NULL,
     BirthDate DATETIME NULL,
-    Attachments NTEXT NULL
+    Attachments NTEXT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE ToDo (
@@ -328,7 +335,8 @@ CREATE TABLE ToDo (
     Date DATETIME NULL,
     Descr NTEXT NULL,
     Done BIT NULL,
-    ExEntityId INT NULL
+    ExEntityId INT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE Addr (
@@ -342,7 +350,8 @@ CREATE TABLE Addr (
     Zip NVARCHAR(20) NULL,
     Contact NVARCHAR(100) NULL,
     AddrFax NVARCHAR(30) NULL,
-    ExCountryId INT NULL
+    ExCountryId INT NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE Warehouse (
@@ -354,7 +363,8 @@ CREATE TABLE Warehouse (
     City NVARCHAR(50) NULL,
     Area NVARCHAR(50) NULL,
     Cntry NVARCHAR(50) NULL,
-    Zip NVARCHAR(20) NULL
+    Zip NVARCHAR(20) NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE Category (
@@ -407,7 +417,8 @@ CREATE TABLE Item (
     MinLvl DECIMAL(18,4) NULL,
     QtyOnHandAssemb DECIMAL(18,4) NULL,
     IsAssembly BIT NULL,
-    Cost MONEY NULL
+    Cost MONEY NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE ItemPurcPrice (
@@ -432,7 +443,8 @@ CREATE TABLE InvoiHdr (
     InvoiDate DATETIME NULL,
     SoldTo NVARCHAR(255) NULL,
     ShipTo NVARCHAR(255) NULL,
-    SalesPerson NVARCHAR(100) NULL
+    SalesPerson NVARCHAR(100) NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE InvoiDet (
@@ -468,7 +480,8 @@ CREATE TABLE PurcHdr (
     ShipTo NVARCHAR(255) NULL,
     TotAmnt MONEY NULL,
     PurcDate DATETIME NULL,
-    RecvDate DATETIME NULL
+    RecvDate DATETIME NULL,
+    SolmelioStamp FLOAT NULL
 );
 
 CREATE TABLE PurcDet (

@@ -20,8 +20,7 @@ Public NotInheritable Class IndexingFixture
     Public ReadOnly ConnectionString As String = _standIns.ConnectionString
 
     Public Sub New()
-        ' The records to index: customers, with the stamp that the data layer keeps on each row.
-        Execute("ALTER TABLE Cust ADD SolmelioStamp FLOAT")
+        ' The records to index: customers.
         Execute("INSERT INTO DynaParams (ParamName, ParamValue) VALUES (@p1, @p2)", "IndexingConfiguration." & Environment.MachineName,
                 "<IndexingConfiguration><DataObjects><DataObject DataObjectKey=""Cust"" TitleMember=""Name"" Criterias="""" FormId=""frmCust"" /></DataObjects></IndexingConfiguration>")
     End Sub

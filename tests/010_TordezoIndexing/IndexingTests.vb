@@ -55,6 +55,30 @@ Public Class IndexingTests
     End Sub
 
     <Fact>
+    Public Sub IndexWritesACustomersContactsAsItsDetails()
+        Dim lastUpdate As String = "IndexingLastUpdate." & Environment.MachineName
+        _fixture.Execute("DELETE FROM Cust")
+        _fixture.Execute("DELETE FROM DynaParams WHERE ParamName = @p1", lastUpdate)
+        _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C3', 'Gamma', @p1)", Date.UtcNow.ToOADate())
+        _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C4', 'Delta', @p1)", Date.UtcNow.ToOADate())
+        _fixture.Execute("INSERT INTO CustContact (ExID, ContactId) SELECT InCustId, 'Gus Gamma' FROM Cust WHERE CustId = 'C3'")
+        _fixture.Index("/register")
+        File.Delete(Path.Combine(_fixture.GoogleFolder, "Index.xml"))
+
+        Assert.Equal(0, _fixture.Index("/index"))
+        Dim records As New Dictionary(Of String, Xml.XmlDocument)
+        For Each indexed As Xml.XmlNode In _fixture.GoogleStore("Index.xml").SelectNodes("/Index/Event")
+            Dim content As String = indexed.SelectSingleNode("Property[@Name='content']").InnerText
+            Dim record As New Xml.XmlDocument()
+            record.LoadXml(content.Substring(content.IndexOf("<Record", StringComparison.Ordinal)).Replace("</div>", ""))
+            records.Add(indexed.SelectSingleNode("Property[@Name='title']").InnerText, record)
+        Next
+        Assert.Equal("Gus Gamma", records("Gamma").SelectSingleNode("/Record/Header/Details/Detail/Rows/Row/ContactId").InnerText)
+        ' A customer with no contacts has no Details.
+        Assert.Null(records("Delta").SelectSingleNode("//Details"))
+    End Sub
+
+    <Fact>
     Public Sub OtherArgumentsShowTheHelpBox()
         ' The help box waits for its OK: the program is still running when the box is up.
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tordezo.Indexing.exe") & """ /index") With {.UseShellExecute = False, .RedirectStandardError = True}

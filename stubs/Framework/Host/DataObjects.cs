@@ -74,7 +74,18 @@ namespace Tordezo.Stubs.Framework
         {
             _sections.Add(detail);
         }
-        public EvmeVio.ISections Details { get { return new ISectionsClass(null, _owner); } }
+        /// <summary>The details: the sections added besides the header, then the owner's detail tables.</summary>
+        public EvmeVio.ISections Details
+        {
+            get
+            {
+                var details = _owner == null ? new ISectionsClass(null) : (ISectionsClass)_owner.Details;
+                foreach (EvmeVio.ISection section in _sections)
+                    if (section != _header && details[section.Name] == null)
+                        details.AddDetail(section);
+                return details;
+            }
+        }
         public int Count { get { return _sections.Count; } }
 
         /// <summary>A section by its position, or by its name (case does not matter); Nothing when none.</summary>
@@ -238,8 +249,25 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::EvmeVio._ISection.IsCustomized() { throw new global::System.NotImplementedException(); }
         global::EvmeVio.ISection global::EvmeVio._ISection.SubSection(global::System.Boolean Open) { throw new global::System.NotImplementedException(); }
         #endregion
-        /// <summary>The header's detail sections, by name.</summary>
-        public virtual global::EvmeVio.ISections Details { get { return new ISectionsClass(null, this); } }
+        /// <summary>
+        /// The header's detail sections: the database's tables that are its details (see Detail), in
+        /// the order of their names; others are reached by name.
+        /// </summary>
+        public virtual global::EvmeVio.ISections Details
+        {
+            get
+            {
+                var details = new ISectionsClass(null, this);
+                if (_connection != null && _parent == null)
+                    foreach (DataRow table in _connection.Fill("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_TYPE = 'BASE TABLE' ORDER BY TABLE_NAME", -1, null).Rows)
+                    {
+                        ISectionClass detail = Detail((string)table["TABLE_NAME"]);
+                        if (detail != null)
+                            details.AddDetail(detail);
+                    }
+                return details;
+            }
+        }
         public virtual global::EvmeVio.ISection Parent { get { return _parent; } }
         public virtual global::EvmeVio.ISection SubSection(bool Open = false) { throw new System.NotImplementedException(); }
     }
@@ -344,6 +372,9 @@ namespace Tordezo.Stubs.Framework
                 Saving(this);
             if (_section.ParentSection != null && row.IsNull("ExID"))
                 row["ExID"] = ParentIDValue() ?? DBNull.Value;
+            // A table that keeps its rows' stamp gets the time of the write (OLE Automation date, UTC).
+            if (_rows.Columns.Contains("SolmelioStamp"))
+                row["SolmelioStamp"] = DateTime.UtcNow.ToOADate();
             string id = _section.IDMember.Name;
             var names = new List<string>();
             var values = new List<object>();
