@@ -83,6 +83,17 @@ namespace dotnetCHARTING.WinForms
         public Background Background { get; set; } = new Background();
         public LegendEntry LegendEntry { get; set; } = new LegendEntry();
 
+        /// <summary>
+        /// Gives each element the default element's custom attributes that it does not set itself, as
+        /// the chart does when it draws the series (its color is taken where the series is drawn).
+        /// </summary>
+        internal void ApplyDefaultElement()
+        {
+            foreach (Element e in Elements)
+                foreach (DictionaryEntry a in DefaultElement.CustomAttributes)
+                    if (!e.CustomAttributes.ContainsKey(a.Key)) e.CustomAttributes[a.Key] = a.Value;
+        }
+
         /// <summary>Sorts the elements on their x value (their name where they have none), "ASC" or "DESC".</summary>
         public void Sort(ElementValue by, string order)
         {
@@ -192,6 +203,7 @@ namespace dotnetCHARTING.WinForms
                 top += font.Height + 6;
             }
             var series = SeriesCollection.Cast<Series>().ToList();
+            foreach (var s in series) s.ApplyDefaultElement();
             var plot = Rectangle.FromLTRB(area.Left + 40, top, area.Right - (LegendBox != null && LegendBox.Visible ? 110 : 10), area.Bottom - font.Height - 8);
             if (series.Sum(s => s.Elements.Count) == 0 || plot.Width < 10 || plot.Height < 10)
             {

@@ -263,7 +263,7 @@ namespace ActiproSoftware.SyntaxEditor
             var lines = _editor.Document.Indicators.Marks.Where(m => m.Item1 == name).Select(m => m.Item2).OrderBy(l => l).ToList();
             if (lines.Count == 0) return;
             int target = next ? lines.Where(l => l > line).DefaultIfEmpty(lines.First()).First() : lines.Where(l => l < line).DefaultIfEmpty(lines.Last()).Last();
-            _editor.Select(_editor.GetFirstCharIndexFromLine(target), 0);
+            _editor.Select(SyntaxEditor.LineStart(_editor, target), 0);
             _editor.ScrollToCaret();
         }
 
@@ -273,10 +273,9 @@ namespace ActiproSoftware.SyntaxEditor
             int first = Selection.FirstPosition.Line, last = Selection.EndPosition.Line;
             var lines = _editor.Lines;
             for (int i = first; i <= last && i < lines.Length; i++) lines[i] = change(lines[i]);
-            int start = _editor.GetFirstCharIndexFromLine(first);
+            int start = SyntaxEditor.LineStart(_editor, first);
             _editor.Text = string.Join(Environment.NewLine, lines);
-            int end = _editor.GetFirstCharIndexFromLine(Math.Min(last + 1, lines.Length - 1));
-            _editor.Select(start, last + 1 < lines.Length ? end - start : _editor.TextLength - start);
+            _editor.Select(start, (last + 1 < lines.Length ? SyntaxEditor.LineStart(_editor, last + 1) : _editor.TextLength) - start);
         }
     }
 
@@ -567,10 +566,28 @@ namespace ActiproSoftware.SyntaxEditor
 
         internal static bool IsWordChar(char c) => char.IsLetterOrDigit(c) || c == '_';
 
+        /// <summary>The line (from 0) and column of an offset, counted on the text's own line breaks.</summary>
         internal static Position PositionOf(TextBox box, int offset)
         {
-            int line = box.GetLineFromCharIndex(offset);
-            return new Position(line, offset - box.GetFirstCharIndexFromLine(line));
+            string text = box.Text;
+            offset = Math.Min(offset, text.Length);
+            int line = 0;
+            for (int i = 0; i < offset; i++) if (text[i] == '\n') line++;
+            return new Position(line, offset - LineStart(box, line));
+        }
+
+        /// <summary>The offset where a line (from 0) begins; the text's end past its last line.</summary>
+        internal static int LineStart(TextBox box, int line)
+        {
+            string text = box.Text;
+            int at = 0;
+            for (int i = 0; i < line; i++)
+            {
+                int end = text.IndexOf('\n', at);
+                if (end < 0) return text.Length;
+                at = end + 1;
+            }
+            return at;
         }
     }
 }

@@ -120,6 +120,18 @@ namespace Tordezo.Stubs.Framework
             return list;
         }
 
+        /// <summary>A member's name as a text shows it: a full name, "Section.Member", without its section.</summary>
+        public string FormatMemberName(string Name)
+        {
+            return Name.Substring(Name.LastIndexOf('.') + 1);
+        }
+
+        /// <summary>A section's name as a text shows it: its table's name.</summary>
+        public string FormatSectionName(string Name)
+        {
+            return Name;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.String global::RalleRix._CBusinessObjectUtils.MakeCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.HasCustomPrefix(global::System.String Value) { throw new global::System.NotImplementedException(); }
@@ -129,8 +141,6 @@ namespace Tordezo.Stubs.Framework
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.IsTableWithSafeID(global::System.String SourceTable) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.IsSectionReadOnly(global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::RalleRix._CBusinessObjectUtils.IsViewSection(global::EvmeVio.ISection Section) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CBusinessObjectUtils.FormatMemberName(global::System.String Name) { throw new global::System.NotImplementedException(); }
-        global::System.String global::RalleRix._CBusinessObjectUtils.FormatSectionName(global::System.String Name) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CBusinessObjectUtils.GetDataTypeDesc(global::EvmeVio.DataTypeEnum DataType) { throw new global::System.NotImplementedException(); }
         global::System.String global::RalleRix._CBusinessObjectUtils.GetDataTypeSQL(global::EvmeVio.DataTypeEnum DataType) { throw new global::System.NotImplementedException(); }
         global::System.Object global::RalleRix._CBusinessObjectUtils.BuildDataSourceString(global::System.String DataObjectKey, global::System.String Section, global::System.String Member, global::System.String ParentMember, global::System.String Criterias, global::System.Boolean CascadeDelete, global::System.String SecondDisplayMember, global::System.String SecondDisplayMemberSeparator, global::System.String FormID, global::System.String ThirdDisplayMember, global::System.String ThirdDisplayMemberSeparator) { throw new global::System.NotImplementedException(); }
