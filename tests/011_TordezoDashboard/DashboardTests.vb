@@ -411,12 +411,12 @@ Public Class DashboardTests
 
     ''' <summary>
     ''' The main window (behind the licence check) on a new saved layout of one panel, Invoices,
-    ''' that holds one chart, Existing.
+    ''' that holds one chart, Existing (on the source given, else on a free query).
     ''' </summary>
-    Private Shared Function OpenMain(ByVal layoutName As String) As Main
+    Private Shared Function OpenMain(ByVal layoutName As String, Optional ByVal source As IDataSource = Nothing) As Main
         Dim layout As New Layout With {.Name = layoutName}
         Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
-        panel.Indicators.Add(NewChart("Existing", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+        panel.Indicators.Add(NewChart("Existing", If(source, New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson"))))
         layout.Panels.Add(panel)
         layout.Save()
         Dim main As Main = Tordezo.Dashboard.Application.ClassFactory.CreateMainForm()
@@ -510,6 +510,41 @@ Public Class DashboardTests
 
         ClickCommand(main, "LayoutRemovePanel")
         Assert.Equal({first}, main.MdiChildren)
+        DisposeMain(main)
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesCommandShowsTheDataObjectChartsSource()
+        Dim main As Main = OpenMain("Properties", New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "InvoiHdr.SalesPerson", .SummaryType = SummaryType.Count})
+        Dim shown As String = Nothing
+        Dim timer As Timer = Drive(OnDialog(Of ChartProperties)(Sub(f)
+                                                                     shown = Named(Of TextBox)(f, "DataSourceTextBox").Text
+                                                                     Named(Of Button)(f, "CloseButton").PerformClick()
+                                                                 End Sub))
+        ClickCommand(main, "ChartProperties")
+        timer.Stop()
+
+        Assert.Equal("Count of InvoiHdr grouped by SalesPerson", shown)
+        DisposeMain(main)
+    End Sub
+
+    <Fact>
+    Public Sub HoverAndClickOnABarDrillDownToItsRows()
+        AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Ann")
+        Dim main As Main = OpenMain("Drill down", New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "SalesPerson", .SummaryType = SummaryType.Count})
+        Dim drawn As dotnetCHARTING.WinForms.Chart = All(Of dotnetCHARTING.WinForms.Chart)(main).Single()
+        ClickCommand(main, "ChartRefresh")
+        drawn.Refresh()
+        Dim bar As Drawing.Point = (From x In Enumerable.Range(0, drawn.Width) From y In Enumerable.Range(0, drawn.Height) Let hit = TryCast(drawn.HitTest(x, y).Object, dotnetCHARTING.WinForms.Element)
+                                    Where hit IsNot Nothing AndAlso hit.Name = "Ann" Select New Drawing.Point(x, y)).First()
+        Dim raise = Sub(name As String, args As MouseEventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(drawn, {args})
+
+        raise("OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, bar.X, bar.Y, 0))
+        Assert.Same(Cursors.Hand, drawn.Cursor)
+        Cursor.Position = drawn.PointToScreen(bar)
+        raise("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, bar.X, bar.Y, 0))
+
+        Assert.Equal(2, All(Of Janus.Windows.GridEX.GridEX)(main).Single().RowCount)
         DisposeMain(main)
     End Sub
 
