@@ -141,6 +141,19 @@ Public Class ScriptEditorTests
     End Sub
 
     <Fact>
+    Public Sub StatusBarAndCommentSelectionFollowTheCaretsLine()
+        Using form As ScriptEditor = OpenEditor("x = 1" & vbCrLf & "y = 2")
+            Editor(form).Select(9, 0)
+            Invoke(Editor(form), "OnKeyUp", New KeyEventArgs(Keys.Right))
+            Assert.StartsWith("Ln 2" & vbTab & "Col 3", CType(GetType(ScriptEditor).GetProperty("positionPanel", Any).GetValue(form, Nothing), StatusBarPanel).Text)
+
+            Editor(form).Select(0, 0)
+            Click(form, "editCommentSelectionMenuItem")
+            Assert.Equal({"'x = 1", "y = 2"}, Editor(form).Lines)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ScriptIsImportedAndExported()
         ' The files stay in the temporary folder, which the file dialogs then remember.
         Dim name As String = Path.Combine(Path.GetTempPath(), "Script-" & Guid.NewGuid().ToString("N"))
