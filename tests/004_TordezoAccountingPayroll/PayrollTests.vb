@@ -122,12 +122,14 @@ Public Class PayrollTests
     <Fact>
     Public Sub TheSignInIsAcceptedByTheService()
         Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim captions As String = ""
         Using login As New Login()
             Dim timer As New System.Windows.Forms.Timer() With {.Interval = 200}
             AddHandler timer.Tick,
                 Sub()
                     If login.Visible Then
                         timer.Stop()
+                        captions = login.Text & "|" & CType(GetType(Login).GetProperty("UsernameLabel", Flags).GetValue(login, Nothing), Label).Text
                         CType(GetType(Login).GetProperty("PasswordTextBox", Flags).GetValue(login, Nothing), TextBox).Text = "secret"
                         CType(GetType(Login).GetProperty("OK", Flags).GetValue(login, Nothing), Button).PerformClick()
                     End If
@@ -137,6 +139,8 @@ Public Class PayrollTests
             Assert.True(CBool(GetType(Login).GetMethod("Display", Flags).Invoke(login, New Object() {"employer"})))
             Assert.Equal("EMPLOYER", CType(GetType(Login).GetProperty("Authentification", Flags).GetValue(login, Nothing), NetworkCredential).UserName)
         End Using
+        ' The dialog's words come from the accounting application's texts.
+        Assert.Equal("Revenu Québec sign-in|User name", captions)
     End Sub
 
 End Class

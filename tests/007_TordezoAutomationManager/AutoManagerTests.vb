@@ -67,6 +67,13 @@ Public Class AutoManagerTests
             Assert.True(_fixture.WaitForRun(taskID))
             Dim lastRun As Date = CDate(_fixture.Execute("SELECT LastRun FROM EltaTixs WHERE Id = @p1", taskID))
             Assert.Equal(lastRun.AddMinutes(60), CDate(_fixture.Execute("SELECT NextRun FROM EltaTixs WHERE Id = @p1", taskID)))
+            ' The log lines are the framework's texts: the file-based ones of Foundation.Resources
+            ' and the language file's.
+            Using log As New EventLog("Tordezo")
+                Dim messages As List(Of String) = log.Entries.Cast(Of EventLogEntry)().Select(Function(e) e.Message).ToList()
+                Assert.Contains(messages, Function(m) m.StartsWith("Opening database..."))
+                Assert.Contains("Task 'Nightly export' has started processing.", messages)
+            End Using
         Finally
             service.Halt()
         End Try
