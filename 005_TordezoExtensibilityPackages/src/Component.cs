@@ -893,7 +893,7 @@ namespace Tordezo.Extensibility.Packages
                         return true;
                     }
                     else
-                        _errorMessage = Lang.GetText(192);
+                        _errorMessage = Lang.GetText(Lang.AutoTaskDoesNotExist, Lang.AutoTaskProject);
                 }
             }
             return false;
