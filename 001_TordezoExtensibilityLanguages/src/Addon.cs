@@ -729,9 +729,9 @@ namespace Tordezo.Extensibility.Languages
             tempElement = Element.ownerDocument.createElement("Licensing");
             Details.appendChild(serializable.XMLSerialize(ref tempElement));
 
-            // If only the header has been read, the full content is loaded first so the language
-            // element is complete. The flag stays off afterwards.
-            if (_param.ProcessHeaderOnly && _param.HeaderProcessed) {
+            // If only the header has been read, or nothing yet, the full content is loaded first
+            // so the language element is complete. The flag stays off afterwards.
+            if (_param.ProcessHeaderOnly) {
                 _param.ProcessHeaderOnly = false;
                 _language.Deserialize();
             }

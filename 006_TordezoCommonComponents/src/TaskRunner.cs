@@ -413,17 +413,24 @@ namespace Tordezo.Common.Components
             finally
             {
                 StatusAgent.SetText(_finishedMessage);
-                // Set before closing the form so waiters are released even if closing fails.
-                _taskEndedEvent.Set();
-                if (_progForm != null)
+                try
                 {
-                    // If the status agent cannot close the form, it is restored as active and
-                    // closed through the UI dispatcher.
-                    if(!StatusAgent.Close(_progForm))
+                    if (_progForm != null)
                     {
-                        StatusAgent.RestoreActiveAgent(_progForm);
-                        new StatusAgentUIDispatcher(_progForm).Close();
+                        // If the status agent cannot close the form, it is restored as active and
+                        // closed through the UI dispatcher.
+                        if(!StatusAgent.Close(_progForm))
+                        {
+                            StatusAgent.RestoreActiveAgent(_progForm);
+                            new StatusAgentUIDispatcher(_progForm).Close();
+                        }
                     }
+                }
+                finally
+                {
+                    // Set once the form's close is posted, so that a box the caller opens next
+                    // comes after it, and set even if closing fails, so waiters are released.
+                    _taskEndedEvent.Set();
                 }
                 // Cleared so a later Cancel or run does not touch a closed form.
                 _progForm = null;

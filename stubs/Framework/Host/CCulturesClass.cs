@@ -1,6 +1,6 @@
 // Framework stand-in: a list of cultures (RalleRix.CCultures, RalleRix.CCulturesClass), keyed by LCID (four hex digits) and
 // add-on id; read from and written to a cultures file such as usercultures.xml:
-// <data><Culture LCIDHex="040C" AddonId="{…}" Name="fr-CA" EnglishName="French" …/>…</data>.
+// <data><Culture LCID-Hex="040C" AddonId="{…}" Name="fr-CA" EnglishName="French" …/>…</data>.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -39,7 +39,7 @@ namespace RalleRix
     {
         readonly List<LormeVio.ICulture> _cultures = new List<LormeVio.ICulture>();
 
-        static readonly string[] Fields = { "EnglishName", "DisplayName", "Name", "LCIDHex", "AddonId", "ParentCulture", "FallbackCulture", "Version", "AddonLicenseType" };
+        static readonly string[] Fields = { "EnglishName", "DisplayName", "Name", "LCID-Hex", "AddonId", "ParentCulture", "FallbackCulture", "Version", "AddonLicenseType" };
 
         public string GetCultureKey(string Lcid, string AddonId = "")
         {
@@ -121,7 +121,7 @@ namespace RalleRix
             }
             foreach (XmlElement element in document.DocumentElement.SelectNodes("Culture"))
             {
-                var culture = new CCultureClass(element.GetAttribute("LCIDHex"), element.GetAttribute("Name"));
+                var culture = new CCultureClass(element.GetAttribute("LCID-Hex"), element.GetAttribute("Name"));
                 culture.EnglishName = element.GetAttribute("EnglishName");
                 culture.DisplayName = element.GetAttribute("DisplayName");
                 culture.AddonId = element.GetAttribute("AddonId");

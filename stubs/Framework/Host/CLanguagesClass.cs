@@ -2,9 +2,11 @@
 // the language files of the framework's Languages folder, in the format that 034 reads:
 // <language schemaVersion="2" lcid="0409"><project name="Common"><entry id="256">text</entry>…
 // defaultlanguage.xml holds the default culture; a text missing in the display culture is taken
-// from it.
+// from it. An installed language add-on's texts are its resource file, resource/<AddonId>.xml,
+// which usercultures.xml names. The system's cultures are those that .NET knows.
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Xml;
 
@@ -47,29 +49,59 @@ namespace Tordezo.Stubs.Framework
             if (language.Name != "language" || language.GetAttribute("schemaVersion") != "2")
                 return null;
             string lcid = language.GetAttribute("lcid");
-            Dictionary<string, string> texts;
-            if (!_texts.TryGetValue(lcid, out texts))
-                _texts[lcid] = texts = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-            foreach (XmlElement project in language.SelectNodes("project"))
-                foreach (XmlElement entry in project.SelectNodes("entry"))
-                    texts[project.GetAttribute("name") + "|" + entry.GetAttribute("id")] = entry.InnerText;
+            Read(language, lcid);
             CCultureClass culture;
             if (!_cultures.TryGetValue(lcid, out culture))
                 _cultures[lcid] = culture = new CCultureClass(lcid, language.GetAttribute("name"));
             return culture;
         }
 
+        /// <summary>Adds the texts of the language element to those of the key (an LCID, or an LCID and add-on id).</summary>
+        void Read(XmlElement language, string key)
+        {
+            Dictionary<string, string> texts;
+            if (!_texts.TryGetValue(key, out texts))
+                _texts[key] = texts = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            foreach (XmlElement project in language.SelectNodes("project"))
+                foreach (XmlElement entry in project.SelectNodes("entry"))
+                    texts[project.GetAttribute("name") + "|" + entry.GetAttribute("id")] = entry.InnerText;
+        }
+
+        /// <summary>The key of an installed add-on culture's texts, read from its resource file on first use; null for a culture with no add-on.</summary>
+        string AddonKey(LormeVio.ICulture culture)
+        {
+            if (string.IsNullOrEmpty(culture.AddonId))
+                return null;
+            string key = culture.LCIDHex + culture.AddonId, file = Path.Combine(Path.Combine(_path, "resource"), culture.AddonId + ".xml");
+            if (!_texts.ContainsKey(key) && File.Exists(file))
+            {
+                var document = new XmlDocument();
+                document.Load(file);
+                Read(document.DocumentElement, key);
+            }
+            return key;
+        }
+
         public string LanguagePath { get { return _path; } }
 
-        /// <summary>The cultures of the language files, then those of the user cultures file.</summary>
+        static List<RalleRix.CCultureClass> _systemCultures;
+
+        /// <summary>The installed cultures, then the system's other cultures.</summary>
         public RalleRix.CCultures Cultures
         {
             get
             {
-                var cultures = new RalleRix.CCulturesClass();
-                foreach (CCultureClass culture in _cultures.Values)
-                    cultures.Replace(culture);
-                cultures.LoadFromFile(Path.Combine(_path, "usercultures.xml"));
+                var cultures = (RalleRix.CCulturesClass)GetInstalledLanguages();
+                if (_systemCultures == null)
+                {
+                    _systemCultures = new List<RalleRix.CCultureClass>();
+                    foreach (CultureInfo info in CultureInfo.GetCultures(CultureTypes.AllCultures))
+                        if (info.LCID > 0 && info.LCID < 0x1000 && info.LCID != CultureInfo.InvariantCulture.LCID)
+                            _systemCultures.Add(new RalleRix.CCultureClass(info.LCID.ToString("X4"), info.Name) { EnglishName = info.EnglishName, DisplayName = info.NativeName, OEMCodePage = info.TextInfo.OEMCodePage });
+                }
+                foreach (RalleRix.CCultureClass culture in _systemCultures)
+                    if (!_cultures.ContainsKey(culture.LCIDHex))
+                        cultures.Add(culture);
                 return cultures;
             }
         }
@@ -82,10 +114,14 @@ namespace Tordezo.Stubs.Framework
             return _display.LCIDHex + (NeedFullCultureId ? _display.AddonId : "");
         }
 
-        /// <summary>The cultures the user interface can show: those of Cultures.</summary>
+        /// <summary>The cultures the user interface can show: those of the language files, then those of the user cultures file.</summary>
         public RalleRix.CCultures GetInstalledLanguages(bool CheckUserCultureLicence = false)
         {
-            return Cultures;
+            var cultures = new RalleRix.CCulturesClass();
+            foreach (CCultureClass culture in _cultures.Values)
+                cultures.Replace(culture);
+            cultures.LoadFromFile(Path.Combine(_path, "usercultures.xml"));
+            return cultures;
         }
         public string GetUserResourcesPath() { return _path; }
         public LormeVio.IResources GetResources() { return new ResourcesClass(this); }
@@ -94,18 +130,21 @@ namespace Tordezo.Stubs.Framework
         public LormeVio.ICulture XMLCulture { get { return _xml; } }
 
         /// <summary>
-        /// The text of the id in the project, in the culture (Nothing: the display culture), else
-        /// in the default culture; Nothing when neither has it. Variables fill {0}, {1}….
+        /// The text of the id in the project, in the culture (Nothing: the display culture): its
+        /// add-on's, else its language file's; else in the default culture; Nothing when none has
+        /// it. Variables fill {0}, {1}….
         /// </summary>
         internal string Find(int id, string projectName, LormeVio.ICulture culture, object[] variables)
         {
             string key = projectName + "|" + id;
             string text = null;
-            Dictionary<string, string> texts;
-            if (_texts.TryGetValue(((CCultureClass)(culture ?? _display)).Key, out texts))
-                texts.TryGetValue(key, out text);
-            if (text == null && _texts.TryGetValue(_default.Key, out texts))
-                texts.TryGetValue(key, out text);
+            culture = culture ?? _display;
+            foreach (string textsKey in new[] { AddonKey(culture), culture.LCIDHex, _default.Key })
+            {
+                Dictionary<string, string> texts;
+                if (text == null && textsKey != null && _texts.TryGetValue(textsKey, out texts))
+                    texts.TryGetValue(key, out text);
+            }
             if (text != null && variables != null && variables.Length > 0)
                 text = string.Format(text, variables);
             return text;
@@ -210,7 +249,7 @@ namespace Tordezo.Stubs.Framework
             foreach (KeyValuePair<string, Dictionary<string, string>> culture in _texts)
             {
                 string text;
-                if (culture.Value.TryGetValue(ProjectName + "|" + ID, out text))
+                if (_cultures.ContainsKey(culture.Key) && culture.Value.TryGetValue(ProjectName + "|" + ID, out text))
                     contents = SetLang2XML(contents, text, culture.Key);
             }
             return contents;

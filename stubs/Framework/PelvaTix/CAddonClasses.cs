@@ -1,7 +1,7 @@
 // Framework stand-in: the parts of an add-on that the core lends it (PelvaTix.CAddonId,
 // CAddonLicensing, CAddonLoader): its identification, its licensing, which the stand-in never
 // grants, and the loader that reads the add-on from its document. Each is written to and read
-// from its element's attributes.
+// from its element's attributes; an add-on's languages are one attribute, Languages="040C;0409".
 using System;
 using System.Runtime.InteropServices;
 
@@ -72,6 +72,11 @@ namespace PelvaTix
         {
             foreach (string name in Attributes)
                 Element.setAttribute(name, Get(name) ?? "");
+            var languages = new System.Collections.Generic.List<string>();
+            if (Languages != null)
+                foreach (object language in Languages)
+                    languages.Add(Convert.ToString(language));
+            Element.setAttribute("Languages", string.Join(";", languages));
             return Element;
         }
 
@@ -83,6 +88,14 @@ namespace PelvaTix
                 if (value != null && !(value is DBNull))
                     Set(name, Convert.ToString(value));
             }
+            object languages = Element.getAttribute("Languages");
+            Languages = new Tordezo.Stubs.Framework.CollectionClass();
+            if (languages != null && !(languages is DBNull))
+                foreach (string language in Convert.ToString(languages).Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries))
+                {
+                    object item = language, key = Type.Missing, before = Type.Missing, after = Type.Missing;
+                    Languages.Add(ref item, ref key, ref before, ref after);
+                }
         }
     }
 

@@ -1185,7 +1185,7 @@ Namespace Tordezo.Translator
          If Me.WarningPane.Visible Then
 
              'Soustrait la hauteur du tooltip de ce controle
-             If (Me.TranslationEditBox.Top + Me.TranslationEditBox.Height) = (Me.WarningPane.Top + WarningPane.Height) Then
+             If (Me.TranslationEditBox.Top + Me.TranslationEditBox.Height) > Me.WarningPane.Top Then
 
                  Me.TranslationEditBox.Height -= Me.WarningPane.Height - 1
              End If

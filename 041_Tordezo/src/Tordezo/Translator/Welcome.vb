@@ -842,7 +842,8 @@ Public Class Welcome
     '' Obj.: Defines if the finshed button should be enabled or not.
     ''---------------------------------------------------------------------------------------------------------------------
     Private Function FinishEnabled() As Wizard.ButtonStateEnum Implements Wizard.IWizardPage.FinishEnabled
-        Return ButtonStateEnum.bsEnabled
+        ' Each step goes on with Next; the step that opens the editor finishes the wizard itself.
+        Return ButtonStateEnum.bsDisabled
     End Function
 
     ''---------------------------------------------------------------------------------------------------------------------
