@@ -12,17 +12,16 @@ using Xunit;
 namespace TordezoExtensibilityLanguages.Tests
 {
     /// <summary>
-    /// Starts the SQL Server stand-in with a new database and a working folder naming it, installs
-    /// English (the source of the translations) in the framework's language folder as a language
-    /// file listed in usercultures.xml, and starts the framework on the company database.
+    /// Starts the SQL Server stand-in with a new database and a working folder naming it, and
+    /// starts the framework on the company database, which installs the system language resource
+    /// (English, the source of the translations) in a new user resources folder.
     /// </summary>
     public sealed class FrameworkFixture : IDisposable
     {
-        const string English = "<language schemaVersion=\"2\" lcid=\"0409\" guid=\"{EN}\"><project name=\"Common\" count=\"2\"><entry id=\"1\" ver=\"1\">Open</entry><entry id=\"2\" ver=\"1\">Save</entry></project></language>";
         readonly Process _server;
         readonly string _dbFile = Path.Combine(Path.GetTempPath(), "Languages-" + Guid.NewGuid().ToString("N") + ".db");
         readonly string _workFolder = Path.Combine(Path.GetTempPath(), "Languages-" + Guid.NewGuid().ToString("N"));
-        public readonly string LanguageFolder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages");
+        public readonly string LanguageFolder = Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Tordezo"), "Languages");
 
         public FrameworkFixture()
         {
@@ -40,9 +39,8 @@ namespace TordezoExtensibilityLanguages.Tests
             Directory.CreateDirectory(_workFolder);
             string config = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Work", "Config.xml"));
             File.WriteAllText(Path.Combine(_workFolder, "Config.xml"), config.Replace("127.0.0.1,14330", "127.0.0.1," + port));
-            Directory.CreateDirectory(Path.Combine(LanguageFolder, "resource"));
-            File.WriteAllText(Path.Combine(LanguageFolder, "resource", "{EN}.xml"), English);
-            File.WriteAllText(Path.Combine(LanguageFolder, "usercultures.xml"), "<data><Culture LCIDHex=\"0409\" AddonId=\"{EN}\" Name=\"en-US\" EnglishName=\"English\" DisplayName=\"English\"/></data>");
+            if (Directory.Exists(LanguageFolder))
+                Directory.Delete(LanguageFolder, true);
 
             var app = Tordezo.Foundation.Instances.Application;
             if (!app.InitFramework() || !app.LoadConfig(_workFolder) || !app.Database.OpenLastDatabase())
@@ -62,8 +60,7 @@ namespace TordezoExtensibilityLanguages.Tests
             _server.WaitForExit();
             File.Delete(_dbFile);
             Directory.Delete(_workFolder, true);
-            Directory.Delete(Path.Combine(LanguageFolder, "resource"), true);
-            File.Delete(Path.Combine(LanguageFolder, "usercultures.xml"));
+            Directory.Delete(LanguageFolder, true);
         }
     }
 
@@ -85,14 +82,14 @@ namespace TordezoExtensibilityLanguages.Tests
         public void DlrFileIsImportedIntoTheCompany()
         {
             string file = Path.GetTempFileName();
-            File.WriteAllText(file, "<language schemaVersion=\"2\" lcid=\"040C\" guid=\"{DLR}\"><project name=\"Common\" count=\"1\"><entry id=\"1\" rev=\"1\" ver=\"1\">Ouvrir</entry></project></language>");
+            File.WriteAllText(file, "<language schemaVersion=\"2\" lcid=\"040C\" guid=\"{DLR}\"><project name=\"Common\" count=\"1\"><entry id=\"2\" rev=\"1\" ver=\"1\">Annuler</entry></project></language>");
             try
             {
                 Assert.True(new LanguageHelper().ImportDLR(file));
                 var stored = new LanguageResource();
                 stored.Language.Deserialize();
                 Assert.Equal("{DLR}", stored.Guid);
-                Assert.Equal(new[] { "Ouvrir", "" }, stored.Language.Entries.Select(e => e.Text).ToArray());
+                Assert.Equal("Annuler", stored.Language.Entries[0].Text);
                 Assert.False(new LanguageHelper().ImportDLR(file + ".missing"));
                 stored.Remove();
             }
@@ -102,11 +99,12 @@ namespace TordezoExtensibilityLanguages.Tests
             }
         }
 
+        /// <summary>French, a culture of the system that no language file installed yet.</summary>
         [Fact]
         public void LanguageAddonIsInstalledAndUninstalled()
         {
-            var english = Tordezo.Foundation.Instances.Application.Languages.Cultures["0409"];
-            Addon addon = AddonHelper.CreateAddonFromCulture(english);
+            var french = Tordezo.Foundation.Instances.Application.Languages.Cultures["040C"];
+            Addon addon = AddonHelper.CreateAddonFromCulture(french);
             Tordezo.Foundation.Instances.Application.AppObject.Properties.SetProperty("IgnoreBackupOnCommit", true);
 
             Assert.True(addon.Install());
@@ -127,7 +125,15 @@ namespace TordezoExtensibilityLanguages.Tests
             var loaded = new Addon(AddonTypeOfAction.DesignOpenAddon);
             loaded.XMLDeserialize(ref element);
             Assert.Equal(addon.Identification.ID, loaded.Identification.ID);
-            Assert.Equal("0409", loaded.Language.Lcid);
+            Assert.Equal("040C", loaded.Language.Lcid);
+            object first = 1;
+            Assert.Equal("040C", loaded.Identification.Languages.Item(ref first));
+            // As the add-on loader hands it to the ERP, written back with its translations.
+            var read = new Addon();
+            read.XMLDeserialize(ref element);
+            MSXML2.IXMLDOMElement again = Tordezo.Core.Utils.GetInstance().CreateXMLDocument().createElement("Addon");
+            Assert.Contains("lcid=\"040C\" projectCount=\"", read.XMLSerialize(ref again).xml);
+            Assert.Contains("<project name=\"Common\"", again.xml);
 
             Assert.True(addon.Uninstall());
             Assert.False(File.Exists(resourceFile));

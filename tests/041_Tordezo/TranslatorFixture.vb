@@ -2,10 +2,11 @@ Imports System.IO
 
 ''' <summary>
 ''' Starts the SQL Server stand-in on a free port with a new database file, makes a working folder
-''' whose configuration names it, and installs two languages in the framework's language folder:
-''' English, the translation source (with the editor's status texts), and French, each a language
-''' file with its add-on id listed in usercultures.xml. Then the Translator's start: framework,
-''' configuration, company database, the progress windows' texts.
+''' whose configuration names it, puts English (with the editor's status texts) in the framework's
+''' language folder and installs two languages in the user resources folder: English, the
+''' translation source, and French, a copyable add-on, each a resource file with its add-on id
+''' listed in usercultures.xml. Then the Translator's start: framework, configuration, company database, the
+''' progress windows' texts.
 ''' </summary>
 Public NotInheritable Class TranslatorFixture
     Implements IDisposable
@@ -14,16 +15,15 @@ Public NotInheritable Class TranslatorFixture
     Public Const French As String = "<language schemaVersion=""2"" lcid=""040C"" guid=""{FR}""><project name=""Common"" count=""1""><entry id=""1"">&amp;Fichier/Ouvrir {0}&#13;&#10;maintenant</entry></project></language>"
 
     Private ReadOnly _standIns As New StandInServer()
-    Private ReadOnly _languages As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages")
-    Private ReadOnly _files As String() = {Path.Combine(_languages, "test-en.xml"), Path.Combine(_languages, "usercultures.xml"), Path.Combine(_languages, "resource", "{EN}.xml"), Path.Combine(_languages, "resource", "{FR}.xml")}
+    Private ReadOnly _english As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages", "test-en.xml")
+    Private ReadOnly _languages As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Tordezo", "Languages")
 
     Public Sub New()
+        File.WriteAllText(_english, English)
         Directory.CreateDirectory(Path.Combine(_languages, "resource"))
-        File.WriteAllText(_files(0), English)
-        File.WriteAllText(_files(1), "<data><Culture LCIDHex=""0409"" AddonId=""{EN}"" Name=""en-US"" EnglishName=""English"" DisplayName=""English""/><Culture LCIDHex=""040C"" AddonId=""{FR}"" Name=""fr-CA"" EnglishName=""French"" DisplayName=""Français""/></data>")
-        File.WriteAllText(_files(2), English)
-        File.WriteAllText(_files(3), French)
-
+        File.WriteAllText(Path.Combine(_languages, "usercultures.xml"), "<data><Culture LCID-Hex=""0409"" AddonId=""{EN}"" Name=""en-US"" EnglishName=""English"" DisplayName=""English""/><Culture LCID-Hex=""040C"" AddonId=""{FR}"" Name=""fr-CA"" EnglishName=""French"" DisplayName=""Français"" AddonLicenseType=""" & Tordezo.Extensibility.Languages.AddonHelper.EncryptLicenseType("0@") & """/></data>")
+        File.WriteAllText(Path.Combine(_languages, "resource", "{EN}.xml"), English)
+        File.WriteAllText(Path.Combine(_languages, "resource", "{FR}.xml"), French)
         Dim app As Tordezo.Core.Application = Tordezo.Foundation.Instances.Application
         app.Edition = Tordezo.Core.Editions.Translator
         If Not app.InitFramework() OrElse Not app.LoadConfig(_standIns.WorkFolder) OrElse Not app.Database.OpenLastDatabase() Then
@@ -36,8 +36,7 @@ Public NotInheritable Class TranslatorFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         Tordezo.Foundation.Instances.Application.Database.CloseDatabase()
         _standIns.Dispose()
-        For Each file As String In _files
-            IO.File.Delete(file)
-        Next
+        File.Delete(_english)
+        Directory.Delete(_languages, True)
     End Sub
 End Class

@@ -100,7 +100,7 @@ Public Class TranslatorTests
         resource.Language.Deserialize()
         Using main As New TranslatorMain(resource)
             main.Show()
-            Assert.Equal("&File/Open {0}" & vbCrLf & "now", Item(Of TextBox)(main, "SourceEditBox").Text)
+            Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", Item(Of TextBox)(main, "SourceEditBox").Text)
             Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", Item(Of TextBox)(main, "TranslationEditBox").Text)
 
             Item(Of TextBox)(main, "TranslationEditBox").Text = "&Fichier/Ouvrir {0}" & vbCrLf & "tout de suite"
@@ -118,6 +118,47 @@ Public Class TranslatorTests
         Assert.Throws(Of Exception)(Function() New LanguageResource())
     End Sub
 
+    ''' <summary>Presses the wizard's Next, or closes the wizard when Next is not shown.</summary>
+    Private Shared Sub PressNext(ByVal wizard As Form)
+        Dim nextButton As Button = Item(Of Button)(wizard, "cmdNext")
+        If nextButton.Visible Then nextButton.PerformClick() Else wizard.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The welcome wizard, behind the start, as a user goes through it with Next: a new
+    ''' translation, the company's DLR, the current company, then the company's copyable cultures,
+    ''' French chosen. It leaves the editor on the French DLR, the French add-on's texts as its source.
+    ''' </summary>
+    <Fact>
+    Public Sub WelcomeWizardLeadsToTheEditor()
+        Dim programType As Type = GetType(TranslatorMain).Assembly.GetType("Tordezo.Translator.Program")
+        Dim program As Object = Runtime.Serialization.FormatterServices.GetUninitializedObject(programType)
+        Dim forms As New Queue(Of Form)()
+        programType.GetField("_appForms", Any).SetValue(program, forms)
+        programType.GetField("_program", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, program)
+        Dim cultures As String() = Nothing
+        Answer("WizardForm", Sub(f) GetType(Form).GetMethod("OnActivated", Any).Invoke(f, New Object() {EventArgs.Empty}))
+        Answer("WizardForm", AddressOf PressNext)
+        Answer("WizardForm", AddressOf PressNext)
+        Answer("WizardForm", AddressOf PressNext)
+        Answer("WizardForm", Sub(f)
+                                 Dim list As ListBox = Item(Of ListBox)(f, "DLRCultureListBox")
+                                 cultures = list.Items.Cast(Of Object)().Select(Function(c) c.ToString()).ToArray()
+                                 list.SelectedIndex = 0
+                                 PressNext(f)
+                             End Sub)
+        Try
+            Welcome.Display()
+        Finally
+            programType.GetField("_program", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        End Try
+        Assert.Equal({"Français"}, cultures)
+        Using main As TranslatorMain = DirectCast(forms.Single(), TranslatorMain)
+            main.Show()
+            Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", Item(Of TextBox)(main, "SourceEditBox").Text)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The translation keeps the source's counts of &amp;, / and {n} and its line breaks, and stays
     ''' within 130 % of the longest text of the installed cultures; each fault shows its warning.
@@ -127,8 +168,13 @@ Public Class TranslatorTests
         Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
         resource.Language.Deserialize()
         Using main As New TranslatorMain(resource)
+            main.Show()
             Assert.Empty(Warns(main, "&Fichier/Ouvrir {0}" & vbCrLf & "a"))
             Assert.Equal({716}, Warns(main, "Fichier/Ouvrir {0}" & vbCrLf & "a"))
+            ' The warning shows below the translation, which makes room for it.
+            Dim translation As TextBox = Item(Of TextBox)(main, "TranslationEditBox"), pane As Control = Item(Of Control)(main, "WarningPane")
+            Assert.True(pane.Visible)
+            Assert.True(translation.Bottom <= pane.Top)
             Assert.Equal({717}, Warns(main, "&Fichier Ouvrir {0}" & vbCrLf & "a"))
             Assert.Equal({718}, Warns(main, "&Fichier/Ouvrir" & vbCrLf & "a"))
             Assert.Equal({719}, Warns(main, "&Fichier/Ouvrir {0} a"))

@@ -2,8 +2,10 @@
 // the language files of the framework's Languages folder, in the format that 034 reads:
 // <language schemaVersion="2" lcid="0409"><project name="Common"><entry id="256">text</entry>…
 // defaultlanguage.xml holds the default culture; a text missing in the display culture is taken
-// from it. An installed language add-on's texts are its resource file, resource/<AddonId>.xml,
-// which usercultures.xml names. The system's cultures are those that .NET knows.
+// from it. The user resources folder (~/.config/Tordezo/Languages, shared by the programs) holds
+// the installed cultures, usercultures.xml, and their texts, resource/<AddonId>.xml; the first
+// start installs there the framework's own (the system language resource). The system's cultures
+// are those that .NET knows.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -16,6 +18,7 @@ namespace Tordezo.Stubs.Framework
     {
         const string DefaultFile = "defaultlanguage.xml";
         readonly string _path;
+        readonly string _userPath = Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Tordezo"), "Languages");
         readonly CAppEventsClass _events;
         // lcid hex -> "project|id" -> text
         readonly Dictionary<string, Dictionary<string, string>> _texts = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
@@ -28,6 +31,13 @@ namespace Tordezo.Stubs.Framework
         {
             _path = path;
             _events = events;
+            if (!File.Exists(Path.Combine(_userPath, "usercultures.xml")) && File.Exists(Path.Combine(path, "usercultures.xml")))
+            {
+                Directory.CreateDirectory(Path.Combine(_userPath, "resource"));
+                foreach (string file in Directory.GetFiles(Path.Combine(path, "resource")))
+                    File.Copy(file, Path.Combine(Path.Combine(_userPath, "resource"), Path.GetFileName(file)), true);
+                File.Copy(Path.Combine(path, "usercultures.xml"), Path.Combine(_userPath, "usercultures.xml"));
+            }
             if (Directory.Exists(path))
                 foreach (string file in Directory.GetFiles(path, "*.xml"))
                 {
@@ -72,7 +82,7 @@ namespace Tordezo.Stubs.Framework
         {
             if (string.IsNullOrEmpty(culture.AddonId))
                 return null;
-            string key = culture.LCIDHex + culture.AddonId, file = Path.Combine(Path.Combine(_path, "resource"), culture.AddonId + ".xml");
+            string key = culture.LCIDHex + culture.AddonId, file = Path.Combine(Path.Combine(_userPath, "resource"), culture.AddonId + ".xml");
             if (!_texts.ContainsKey(key) && File.Exists(file))
             {
                 var document = new XmlDocument();
@@ -106,7 +116,7 @@ namespace Tordezo.Stubs.Framework
             }
         }
 
-        public RalleRix.CResourcesHelper ResourcesHelper { get { return new CResourcesHelperClass(_path); } }
+        public RalleRix.CResourcesHelper ResourcesHelper { get { return new CResourcesHelperClass(_userPath); } }
 
         /// <summary>The display culture's LCID, followed by its add-on id when NeedFullCultureId is set.</summary>
         public string GetDisplayLanguageIdent(bool NeedFullCultureId = false)
@@ -120,10 +130,10 @@ namespace Tordezo.Stubs.Framework
             var cultures = new RalleRix.CCulturesClass();
             foreach (CCultureClass culture in _cultures.Values)
                 cultures.Replace(culture);
-            cultures.LoadFromFile(Path.Combine(_path, "usercultures.xml"));
+            cultures.LoadFromFile(Path.Combine(_userPath, "usercultures.xml"));
             return cultures;
         }
-        public string GetUserResourcesPath() { return _path; }
+        public string GetUserResourcesPath() { return _userPath; }
         public LormeVio.IResources GetResources() { return new ResourcesClass(this); }
         public LormeVio.ICulture DefaultCulture { get { return _default; } }
         public LormeVio.ICulture DisplayCulture { get { return _display; } }
