@@ -64,6 +64,19 @@ namespace Tordezo.Common.Components.Tests
             Assert.Empty(Application.OpenForms.OfType<TaskRunnerProgressForm>());
         }
 
+        /// <summary>As the Translator saves: the progress window is gone before the caller opens its next box.</summary>
+        [Fact]
+        public void ProgressWindowIsClosedBeforeTheCallerGoesOn()
+        {
+            TaskRunner.SetDefaultTexts_English();
+            for (int i = 0; i < 5; i++)
+            {
+                TaskRunner.ExecuteWithProgressBar((IProgressBarTickerTask)new StepsTask(), TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, true, "Saving");
+                Application.DoEvents();
+                Assert.Empty(Application.OpenForms.OfType<TaskRunnerProgressForm>());
+            }
+        }
+
         [Fact]
         public void CancelButtonStopsTheRemainingSubTasks()
         {

@@ -112,6 +112,28 @@ public class ManagerViewTests
         Assert.Equal("Store the customer", save.GetPropertyByName("ToolTipText").Translations.Single().Text);
     }
 
+    // A text typed in a cell marks the file unsaved: Close asks (the box closed as Cancel keeps the window), Save writes it.
+    [Fact]
+    public void TypedEditIsAskedAboutOnCloseAndSaved()
+    {
+        string file = Write022File();
+        using (ManagerView view = Open(file))
+        {
+            var grid = Get<DataGridView>(view, "dataGridView");
+            grid.CurrentCell = Row(view, "cmdSave", "ToolTip").Cells["1036"];
+            grid.BeginEdit(true);
+            grid.EditingControl.Text = "Enregistrer le client";
+            grid.EndEdit();
+            Assert.True(view.IsDirty);
+            view.Close();
+            Assert.True(view.Visible);
+            Call(view, "saveToolStripMenuItem_Click", view, EventArgs.Empty);
+        }
+
+        TranslatedControl save = ResourcesXmlManager.CreateRootsControlsFromXmlDocument(file).Get(0).GetChildControl("cmdSave");
+        Assert.Equal(new[] { "Save the customer", "Enregistrer le client" }, save.GetPropertyByName("ToolTipText").Translations.Select(t => t.Text));
+    }
+
     [Fact]
     public void TransferFillsOnlyTheEmptyCellsOfTheCheckedLanguage()
     {
