@@ -204,9 +204,17 @@ namespace Tordezo.Stubs.Framework
             _file = file;
         }
 
-        /// <summary>The product's own cultures carry no add-on id; an add-on's culture does.</summary>
+        /// <summary>
+        /// The product's own cultures carry no add-on id, or, as the system language resource, no
+        /// add-on licence type; an installed add-on's culture has both.
+        /// </summary>
         public bool IsTordezoAddon(string AddonId)
         {
+            var cultures = new RalleRix.CCulturesClass();
+            cultures.LoadFromFile(_file);
+            foreach (LormeVio.ICulture culture in cultures)
+                if (!string.IsNullOrEmpty(AddonId) && culture.AddonId == AddonId)
+                    return string.IsNullOrEmpty(culture.AddonLicenseType);
             return string.IsNullOrEmpty(AddonId);
         }
 
