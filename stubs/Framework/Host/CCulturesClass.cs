@@ -1,6 +1,6 @@
 // Framework stand-in: a list of cultures (RalleRix.CCultures, RalleRix.CCulturesClass), keyed by LCID (four hex digits) and
 // add-on id; read from and written to a cultures file such as usercultures.xml:
-// <data><Culture LCIDHex="040C" AddonId="{…}" Name="fr-CA" EnglishName="French" …/>…</data>.
+// <data><Culture LCID-Hex="040C" AddonId="{…}" Name="fr-CA" EnglishName="French" …/>…</data>.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -39,7 +39,7 @@ namespace RalleRix
     {
         readonly List<LormeVio.ICulture> _cultures = new List<LormeVio.ICulture>();
 
-        static readonly string[] Fields = { "EnglishName", "DisplayName", "Name", "LCIDHex", "AddonId", "ParentCulture", "FallbackCulture", "Version", "AddonLicenseType" };
+        static readonly string[] Fields = { "EnglishName", "DisplayName", "Name", "LCID-Hex", "AddonId", "ParentCulture", "FallbackCulture", "Version", "AddonLicenseType" };
 
         public string GetCultureKey(string Lcid, string AddonId = "")
         {
@@ -121,7 +121,7 @@ namespace RalleRix
             }
             foreach (XmlElement element in document.DocumentElement.SelectNodes("Culture"))
             {
-                var culture = new CCultureClass(element.GetAttribute("LCIDHex"), element.GetAttribute("Name"));
+                var culture = new CCultureClass(element.GetAttribute("LCID-Hex"), element.GetAttribute("Name"));
                 culture.EnglishName = element.GetAttribute("EnglishName");
                 culture.DisplayName = element.GetAttribute("DisplayName");
                 culture.AddonId = element.GetAttribute("AddonId");
@@ -204,9 +204,17 @@ namespace Tordezo.Stubs.Framework
             _file = file;
         }
 
-        /// <summary>The product's own cultures carry no add-on id; an add-on's culture does.</summary>
+        /// <summary>
+        /// The product's own cultures carry no add-on id, or, as the system language resource, no
+        /// add-on licence type; an installed add-on's culture has both.
+        /// </summary>
         public bool IsTordezoAddon(string AddonId)
         {
+            var cultures = new RalleRix.CCulturesClass();
+            cultures.LoadFromFile(_file);
+            foreach (LormeVio.ICulture culture in cultures)
+                if (!string.IsNullOrEmpty(AddonId) && culture.AddonId == AddonId)
+                    return string.IsNullOrEmpty(culture.AddonLicenseType);
             return string.IsNullOrEmpty(AddonId);
         }
 
