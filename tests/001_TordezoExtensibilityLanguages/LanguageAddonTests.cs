@@ -89,7 +89,7 @@ namespace TordezoExtensibilityLanguages.Tests
                 var stored = new LanguageResource();
                 stored.Language.Deserialize();
                 Assert.Equal("{DLR}", stored.Guid);
-                Assert.Equal("Annuler", stored.Language.Entries[0].Text);
+                Assert.Equal("Annuler", stored.Language.Entries.First(entry => entry.Id == 2).Text);
                 Assert.False(new LanguageHelper().ImportDLR(file + ".missing"));
                 stored.Remove();
             }
