@@ -85,13 +85,11 @@ namespace Tordezo.Extensibility.Packages.Tests
         {
             var application = Foundation.Instances.Application;
             application.Database.SetParam("CurrentFeatureEdition", "1", "DynaPhoenixParams");
-            application.Security.SetSystemAccess(new EvmeVio.CGlobalClass().PERMISSION_CREATE_GROUP_AUTOTASK, true, application.Security.CurrentUser.GUID);
             var package = new Package();
-            // A template record names its data object; its ID is the company's to give.
-            var record = new Component(Component.ComponentType.TemplateRecord)
-            {
-                Data = System.Text.Encoding.Default.GetBytes("<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><InTermId>99</InTermId><TermId>N30</TermId><Due>30</Due></Record>")
-            };
+            // A template record names its data object; its ID is the company's to give. The
+            // built-in Administrator installs the auto task with no permission of its own.
+            Component record = XmlComponent(Component.ComponentType.TemplateRecord, "<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><InTermId>99</InTermId><TermId>N30</TermId><Due>30</Due></Record>");
+            Assert.Equal("Term", record.Attributes["dataobjectid"]);
             package.Components.Add(record);
             package.Components.Add(XmlComponent(Component.ComponentType.AutoTask, "<AutoTask GUID=\"{B0000000-0000-4000-8000-000000000001}\" Name=\"Reminders\" Interval=\"60\"/>"));
             package.Components.Add(XmlComponent(Component.ComponentType.DataObjOutlook, "<DataObjOutlook SectionName=\"Cust\"/>"));

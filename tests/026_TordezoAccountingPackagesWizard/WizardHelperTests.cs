@@ -93,10 +93,10 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
         [Fact]
         public void TemplateRecordsAreInstalledWithNoWayToCancel()
         {
-            var record = new Component(Component.ComponentType.TemplateRecord)
-            {
-                Data = System.Text.Encoding.Default.GetBytes("<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><TermId>N45</TermId><Due>45</Due></Record>")
-            };
+            string file = Path.Combine(_erp.WorkFolder, "term.xml");
+            File.WriteAllText(file, "<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><TermId>N45</TermId><Due>45</Due></Record>");
+            var record = new Component();
+            Assert.True(record.Load(Component.ComponentType.TemplateRecord, file));
             string path = BuildPackage(record);
             var helper = new WizardHelper();
             Assert.True(helper.PackageHasRecords(path));

@@ -100,7 +100,8 @@ namespace Tordezo.Stubs.Framework
         }
 
         /// <summary>
-        /// True when the user (the current one when UserGUID is empty) holds the system permission.
+        /// True when the user (the current one when UserGUID is empty) holds the system permission;
+        /// an administrator (the built-in user, or one granted the power-user permission) holds them all.
         /// </summary>
         public bool CheckSystemAccess(string PermissionGUID, string UserGUID = "")
         {
@@ -110,6 +111,7 @@ namespace Tordezo.Stubs.Framework
                 if (IsAdministrator() != 0) return true;
                 UserGUID = _currentUser.GUID;
             }
+            if (UserGUID == BuiltInAdministratorGUID || Granted(UserGUID, PERMISSION_POWER_USER, "") == true) return true;
             return Granted(UserGUID, PermissionGUID, "") == true;
         }
 

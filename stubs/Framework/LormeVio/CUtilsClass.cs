@@ -121,6 +121,19 @@ namespace LormeVio
             return System.IO.Directory.Exists(Path);
         }
 
+        /// <summary>The number as ValDouble reads it: the locale's decimal separator made a point.</summary>
+        public string ValString(string Expression)
+        {
+            return (Expression ?? "").Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".");
+        }
+
+        /// <summary>The number written with a point for decimals (as ValString gives it); 0 when it is none.</summary>
+        public double ValDouble(string Expression)
+        {
+            double value;
+            return double.TryParse(Expression, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out value) ? value : 0;
+        }
+
         #region Declared by the interfaces, not called: they throw
         global::System.Boolean global::LormeVio._CUtils.MemberExists(ref global::System.Object Object, global::System.String Member) { throw new global::System.NotImplementedException(); }
         global::System.String global::LormeVio._CUtils.MergeLists(global::System.String List1, global::System.String List2, global::System.String Delimiter, global::System.Boolean RemoveDuplicates) { throw new global::System.NotImplementedException(); }
@@ -249,9 +262,7 @@ namespace LormeVio
         global::System.Int16 global::LormeVio._CUtils.DecimalsCount(global::System.Object Expression) { throw new global::System.NotImplementedException(); }
         void global::LormeVio._CUtils.OpenExcel(global::System.String FileName) { throw new global::System.NotImplementedException(); }
         global::System.Decimal global::LormeVio._CUtils.ValCurrency(global::System.String Expression) { throw new global::System.NotImplementedException(); }
-        global::System.Double global::LormeVio._CUtils.ValDouble(global::System.String Expression) { throw new global::System.NotImplementedException(); }
         global::System.Object global::LormeVio._CUtils.ValDecimal(global::System.String Expression) { throw new global::System.NotImplementedException(); }
-        global::System.String global::LormeVio._CUtils.ValString(global::System.String Expression) { throw new global::System.NotImplementedException(); }
         void global::LormeVio._CUtils.AutoSizeDropDownList(global::System.Int32 hWnd) { throw new global::System.NotImplementedException(); }
         global::System.DateTime global::LormeVio._CUtils.ConvertLocalTimeFromGMT(global::System.Int32 GMT, global::System.Object localTime) { throw new global::System.NotImplementedException(); }
         global::System.DateTime global::LormeVio._CUtils.ConvertLocalTimeToGMT(global::System.Object localTime) { throw new global::System.NotImplementedException(); }
