@@ -20,9 +20,10 @@ Public NotInheritable Class IndexingFixture
     Public ReadOnly ConnectionString As String = _standIns.ConnectionString
 
     Public Sub New()
-        ' The records to index: customers.
+        ' The records to index: customers and invoices.
         Execute("INSERT INTO DynaParams (ParamName, ParamValue) VALUES (@p1, @p2)", "IndexingConfiguration." & Environment.MachineName,
-                "<IndexingConfiguration><DataObjects><DataObject DataObjectKey=""Cust"" TitleMember=""Name"" Criterias="""" FormId=""frmCust"" /></DataObjects></IndexingConfiguration>")
+                "<IndexingConfiguration><DataObjects><DataObject DataObjectKey=""Cust"" TitleMember=""Name"" Criterias="""" FormId=""frmCust"" />" &
+                "<DataObject DataObjectKey=""InvoiHdr"" TitleMember=""SoldTo"" Criterias="""" FormId=""frmInvoi"" /></DataObjects></IndexingConfiguration>")
     End Sub
 
     Public Function Execute(ByVal sql As String, ByVal ParamArray values() As Object) As Object

@@ -33,6 +33,7 @@ Public Class IndexingTests
     Public Sub IndexSendsTheRowsChangedSinceTheLastRunAndMovesTheTimestamp()
         Dim lastUpdate As String = "IndexingLastUpdate." & Environment.MachineName
         _fixture.Execute("DELETE FROM Cust")
+        _fixture.Execute("DELETE FROM InvoiHdr")
         _fixture.Execute("DELETE FROM DynaParams WHERE ParamName = @p1", lastUpdate)
         _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C1', 'Alpha', @p1)", Date.UtcNow.AddDays(-1).ToOADate())
         _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C2', 'Beta Ltd', @p1)", Date.UtcNow.AddDays(-1).ToOADate())
@@ -56,13 +57,15 @@ Public Class IndexingTests
     End Sub
 
     <Fact>
-    Public Sub IndexWritesACustomersContactsAsItsDetails()
+    Public Sub IndexWritesTheDetailRowsOfACustomerAndOfAnInvoice()
         Dim lastUpdate As String = "IndexingLastUpdate." & Environment.MachineName
         _fixture.Execute("DELETE FROM Cust")
         _fixture.Execute("DELETE FROM DynaParams WHERE ParamName = @p1", lastUpdate)
         _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C3', 'Gamma', @p1)", Date.UtcNow.ToOADate())
         _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES ('C4', 'Delta', @p1)", Date.UtcNow.ToOADate())
         _fixture.Execute("INSERT INTO CustContact (ExID, ContactId) SELECT InCustId, 'Gus Gamma' FROM Cust WHERE CustId = 'C3'")
+        _fixture.Execute("INSERT INTO InvoiHdr (SoldTo, SolmelioStamp) VALUES ('Gamma''s invoice', @p1)", Date.UtcNow.ToOADate())
+        _fixture.Execute("INSERT INTO InvoiDet (ExInvoiId, Descr) SELECT InInvoiId, 'Saw' FROM InvoiHdr")
         _fixture.Index("/register")
         File.Delete(Path.Combine(_fixture.GoogleFolder, "Index.xml"))
 
@@ -77,6 +80,8 @@ Public Class IndexingTests
         Assert.Equal("Gus Gamma", records("Gamma").SelectSingleNode("/Record/Header/Details/Detail/Rows/Row/ContactId").InnerText)
         ' A customer with no contacts has no Details.
         Assert.Null(records("Delta").SelectSingleNode("//Details"))
+        ' An invoice's lines hang from it by their ExInvoiId.
+        Assert.Equal("Saw", records("Gamma's invoice").SelectSingleNode("/Record/Header/Details/Detail[@Table='InvoiDet']/Rows/Row/Descr").InnerText)
     End Sub
 
     <Fact>

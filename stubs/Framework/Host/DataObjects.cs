@@ -4,8 +4,10 @@
 // identity). OpenObject reads the rows that the criteria select, in ID order, "?" marks filled from
 // Parameters; a member's value is its column in the data set's current row. Save writes the current
 // row back (a new one, from Add, inserted), Delete removes it, both with parameters.
-// A detail section is a table named after the header's table and a word (CustContact for Cust)
-// whose ExID column holds the ID of the header row it hangs from; it is reached by its name.
+// A detail section is a table named after the header's table, less its "Hdr", and a word (CustContact
+// for Cust, InvoiDet for InvoiHdr) whose link column holds the ID of the header row it hangs from:
+// Ex, its own name less "Det", Id (InvoiDet's ExInvoiId, ItemKitDet's ExItemKitId for Item), else
+// ExID (CustContact, AssemblyDet); it is reached by its name.
 // Its data set holds the rows of the header's current row, and saving the header saves them.
 using System;
 using System.Collections;
@@ -176,8 +178,8 @@ namespace Tordezo.Stubs.Framework
         public EvmeVio.IIndexes Indexes { get { return new IIndexesClass(); } }
         /// <summary>The section is described by its table's name.</summary>
         public string Description { get { return Name; } }
-        /// <summary>A header section hangs from no other record; a detail from its header's, by ExID.</summary>
-        public EvmeVio.IMember RelationMember { get { return _parent == null ? null : _members["ExID"]; } }
+        /// <summary>A header section hangs from no other record; a detail from its header's, by its link column.</summary>
+        public EvmeVio.IMember RelationMember { get; private set; }
 
         /// <summary>The header the detail hangs from; Nothing for a header.</summary>
         internal ISectionClass ParentSection { get { return _parent; } }
@@ -188,7 +190,8 @@ namespace Tordezo.Stubs.Framework
             ISectionClass detail;
             if (_details.TryGetValue(name, out detail))
                 return detail;
-            if (_connection == null || _parent != null || name.Length <= Name.Length || !name.StartsWith(Name, StringComparison.OrdinalIgnoreCase))
+            string stem = Name.EndsWith("Hdr", StringComparison.OrdinalIgnoreCase) ? Name.Substring(0, Name.Length - 3) : Name;
+            if (_connection == null || _parent != null || name.Length <= stem.Length || !name.StartsWith(stem, StringComparison.OrdinalIgnoreCase))
                 return null;
             try
             {
@@ -198,7 +201,9 @@ namespace Tordezo.Stubs.Framework
             {
                 return null;
             }
-            if (detail._members["ExID"] == null)
+            string word = name.EndsWith("Det", StringComparison.OrdinalIgnoreCase) ? name.Substring(0, name.Length - 3) : name;
+            detail.RelationMember = detail._members["Ex" + word + "Id"] ?? detail._members["ExID"];
+            if (detail.RelationMember == null)
                 return null;
             detail._parent = this;
             _details[name] = detail;
@@ -303,7 +308,7 @@ namespace Tordezo.Stubs.Framework
                 if (Parameters is Array) values.AddRange((Array)Parameters);
                 else if (Parameters != null && !(Parameters is System.Reflection.Missing)) values.Add(Parameters);
                 Parameters = values.ToArray();
-                Criterias = "[ExID] = ?" + (string.IsNullOrEmpty(Criterias) ? "" : " AND (" + Criterias + ")");
+                Criterias = ISectionClass.Quoted(_section.RelationMember.Name) + " = ?" + (string.IsNullOrEmpty(Criterias) ? "" : " AND (" + Criterias + ")");
             }
             if (!string.IsNullOrEmpty(Criterias))
                 sql += " WHERE " + Criterias;
@@ -370,8 +375,8 @@ namespace Tordezo.Stubs.Framework
                 return false;
             if (Saving != null)
                 Saving(this);
-            if (_section.ParentSection != null && row.IsNull("ExID"))
-                row["ExID"] = ParentIDValue() ?? DBNull.Value;
+            if (_section.ParentSection != null && row.IsNull(_section.RelationMember.Name))
+                row[_section.RelationMember.Name] = ParentIDValue() ?? DBNull.Value;
             // A table that keeps its rows' stamp gets the time of the write (OLE Automation date, UTC).
             if (_rows.Columns.Contains("SolmelioStamp"))
                 row["SolmelioStamp"] = DateTime.UtcNow.ToOADate();
