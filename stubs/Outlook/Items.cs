@@ -318,8 +318,9 @@ namespace Tordezo.Stubs.Outlook
         public string WebPage { get { return Get(nameof(WebPage), ""); } set { Set(nameof(WebPage), value); } }
         public string BusinessHomePage { get { return Get(nameof(BusinessHomePage), ""); } set { Set(nameof(BusinessHomePage), value); } }
         // Outlook records an address it is given as an internet (SMTP) address.
+        // An address kept with no type (as a Contacts.xml written by hand has it) is an Internet (SMTP) one.
         public string Email1Address { get { return Get(nameof(Email1Address), ""); } set { Set(nameof(Email1Address), value); Email1AddressType = "SMTP"; } }
-        public string Email1AddressType { get { return Get(nameof(Email1AddressType), ""); } set { Set(nameof(Email1AddressType), value); } }
+        public string Email1AddressType { get { return Get(nameof(Email1AddressType), Email1Address != "" ? "SMTP" : ""); } set { Set(nameof(Email1AddressType), value); } }
         public string Email1DisplayName { get { return Get(nameof(Email1DisplayName), ""); } set { Set(nameof(Email1DisplayName), value); } }
         public string BusinessTelephoneNumber { get { return Get(nameof(BusinessTelephoneNumber), ""); } set { Set(nameof(BusinessTelephoneNumber), value); } }
         public string Business2TelephoneNumber { get { return Get(nameof(Business2TelephoneNumber), ""); } set { Set(nameof(Business2TelephoneNumber), value); } }
