@@ -300,6 +300,10 @@ namespace Tordezo.Common.Components
                     {
                         Application.DoEvents();
                     }
+
+                    // The form's close was posted before the end was signalled; it runs here, before
+                    // the caller goes on, since a form that a later dialog disables is not closed.
+                    Application.DoEvents();
                 }
                 else
                 {

@@ -72,7 +72,6 @@ namespace Tordezo.Common.Components.Tests
             for (int i = 0; i < 5; i++)
             {
                 TaskRunner.ExecuteWithProgressBar((IProgressBarTickerTask)new StepsTask(), TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, true, "Saving");
-                Application.DoEvents();
                 Assert.Empty(Application.OpenForms.OfType<TaskRunnerProgressForm>());
             }
         }
