@@ -112,10 +112,13 @@ namespace Tordezo.Stubs.ErpHost
             return 0;
         }
 
-        /// <summary>The ERP's main window, made when a call needs it (a display is then needed).</summary>
+        /// <summary>
+        /// The ERP's main window, made when a call needs it (a display is then needed). It covers the screen, as the
+        /// ERP's maximized window does, so that a dialog centred on it is on the screen even when it is not shown.
+        /// </summary>
         static Form MainWindow
         {
-            get { return _mainWindow ?? (_mainWindow = new Form { Text = _application.Title, WindowState = FormWindowState.Maximized }); }
+            get { return _mainWindow ?? (_mainWindow = new Form { Text = _application.Title, Bounds = Screen.PrimaryScreen.WorkingArea, WindowState = FormWindowState.Maximized }); }
         }
 
         /// <summary>The form writes the current record of the data set the control is bound to.</summary>
