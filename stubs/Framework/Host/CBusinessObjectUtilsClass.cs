@@ -115,8 +115,8 @@ namespace Tordezo.Stubs.Framework
         public VBA.Collection GetDataObjectsInfo()
         {
             var list = new CollectionClass();
-            foreach (System.Data.DataRow table in ((CConnectionClass)_application.Database.Connection).Fill("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_TYPE = 'BASE TABLE' ORDER BY TABLE_NAME", -1, null).Rows)
-                list.Add(new CDataObjectInfoClass(this, (string)table["TABLE_NAME"]), (string)table["TABLE_NAME"]);
+            foreach (string table in ((CConnectionClass)_application.Database.Connection).TableNames())
+                list.Add(new CDataObjectInfoClass(this, table), table);
             return list;
         }
 

@@ -109,6 +109,13 @@ namespace Tordezo.Stubs.Framework
             return table;
         }
 
+        /// <summary>The names of the database's tables, as its catalog lists them, in order.</summary>
+        internal System.Collections.Generic.IEnumerable<string> TableNames()
+        {
+            foreach (DataRow table in Fill("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_TYPE = 'BASE TABLE' ORDER BY TABLE_NAME", -1, null).Rows)
+                yield return (string)table["TABLE_NAME"];
+        }
+
         /// <summary>The first value of the first row, or FailValue when there is none.</summary>
         public object ExecuteScalar(string CommandText, object FailValue, int TimeOut = -1, object Parameters = null)
         {

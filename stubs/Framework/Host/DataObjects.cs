@@ -264,9 +264,9 @@ namespace Tordezo.Stubs.Framework
             {
                 var details = new ISectionsClass(null, this);
                 if (_connection != null && _parent == null)
-                    foreach (DataRow table in _connection.Fill("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_TYPE = 'BASE TABLE' ORDER BY TABLE_NAME", -1, null).Rows)
+                    foreach (string table in _connection.TableNames())
                     {
-                        ISectionClass detail = Detail((string)table["TABLE_NAME"]);
+                        ISectionClass detail = Detail(table);
                         if (detail != null)
                             details.AddDetail(detail);
                     }
