@@ -12,9 +12,11 @@ Partial Friend Class AttachExplorerToolbar
   End Sub
 
   ''' <summary>
-  ''' The popup is shown, filled with the sections, while a company is open.
+  ''' The popup is shown, filled with the sections, while a company is open. Hiding it first
+  ''' empties it, so a refresh (Attachment options' OK) rebuilds it from the current list.
   ''' </summary>
   Protected Overrides Sub OnRefreshToolbar()
+    AttachCommon.SetAttachButtonsState(ConnectionManager, Nothing, False, m_AttachButton, m_AttachPopup, m_AttachButtons, Nothing)
     AttachCommon.SetAttachButtonsState(ConnectionManager, ActiveExplorer.CurrentFolder, ConnectionManager.Connected, _
       m_AttachButton, m_AttachPopup, m_AttachButtons, AddressOf AttachPopupClick)
   End Sub

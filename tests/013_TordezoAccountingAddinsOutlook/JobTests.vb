@@ -169,6 +169,47 @@ Partial Public Class AddInTests
     End Sub
 
     <Fact>
+    Public Sub AttachmentOptionsRebuildTheSectionsPopupThatAttachesAtOnce()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Attachments-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        _outlook.Execute("INSERT INTO DynaParams (ParamName, ParamValue) VALUES ('DataPath', @p1)", folder)
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('DELTA', 'Delta Inc.')")
+        _outlook.AddOutlookAction("Supp")
+        _outlook.OpenCompany()
+        Dim mail As Mail = CType(_outlook.Outlook.Inbox.Items.Add(), Mail)
+        mail.Subject = "Order 9"
+        mail.Save()
+        _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+        Dim bar As Bar = OutlookFixture.TordezoBar(_outlook.Explorer.Bars)
+        Try
+            ' The user unchecks the suppliers and clicks OK, then attaches a mail to a customer.
+            OutlookFixture.FormActions.Enqueue(Sub(options As Form)
+                                                   For Each row As ListViewItem In options.Controls.OfType(Of ListView)().First().Items
+                                                       row.Checked = row.Text <> "Supp"
+                                                   Next
+                                                   options.Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
+                                               End Sub)
+            OutlookFixture.Click(bar, "Attachment options")
+            Dim sections As Popup = CType(bar.Items.Find("Add as attachment to"), Popup)
+            Assert.Null(sections.Items.Find("Supp"))
+
+            _outlook.Explorer.Select(mail)
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("DELTA")
+            CType(sections.Items.Find("Cust"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal(Texts(6938), OutlookFixture.Messages)
+            Assert.Contains("Description=""Order 9""", CStr(_outlook.Execute("SELECT Attachments FROM Cust WHERE CustId = 'DELTA'")))
+        Finally
+            IO.File.Delete(Tordezo.Foundation.Instances.Application.AppObject.DataPath(True, False) & "Outlook/AttachList.xml")
+            _outlook.Execute("DELETE FROM DynaOutlookActions WHERE SectionName = 'Supp'")
+            OutlookFixture.Click(bar, "Close company")
+            _outlook.Execute("DELETE FROM DynaParams WHERE ParamName = 'DataPath'")
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpenTordezoHandsTheOpenCompanyToTheSystemManager()
         Dim output As IO.TextWriter = Console.Out
         Dim written As New IO.StringWriter()
