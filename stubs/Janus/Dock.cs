@@ -119,7 +119,7 @@ namespace Janus.Windows.UI.Dock
         public PanelVisualStyle VisualStyle { get; set; }
         public TabbedMdiSettings TabbedMdiSettings { get; } = new TabbedMdiSettings();
 
-        public Control ContainerControl { get => _container; set { _container = value; SetUpTabs(); } }
+        public Control ContainerControl { get => _container; set { _container = value; SetUpTabs(); if (value != null) value.ControlAdded += OnControlAdded; } }
         public bool TabbedMdi { get => _tabbedMdi; set { _tabbedMdi = value; SetUpTabs(); } }
 
         public event MdiTabEventHandler MdiTabClick;
@@ -163,6 +163,9 @@ namespace Janus.Windows.UI.Dock
         static DockStyle ToDockStyle(PanelDockStyle style) =>
             style == PanelDockStyle.Left ? DockStyle.Left : style == PanelDockStyle.Top ? DockStyle.Top :
             style == PanelDockStyle.Right ? DockStyle.Right : style == PanelDockStyle.Bottom ? DockStyle.Bottom : DockStyle.Fill;
+
+        /// <summary>A filling panel docks in what the docked ones leave, in whatever order the designer adds them.</summary>
+        static void OnControlAdded(object sender, ControlEventArgs e) { if (e.Control is UIPanel panel && panel.Dock == DockStyle.Fill) panel.BringToFront(); }
 
         void SetUpTabs()
         {

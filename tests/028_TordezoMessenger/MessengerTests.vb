@@ -74,6 +74,17 @@ Public Class MessengerTests
     End Sub
 
     <Fact>
+    Public Sub ConversationMessagePanelSitsBelowTheHistory()
+        _fixture.Login("alice")
+        Dim manager As New UserManager
+        manager.RefreshUsers(False)
+        Using conversation As New Conversation(manager.Users("bob"), False)
+            conversation.Show()
+            Assert.Equal(Member(Of Control)(conversation, "HistoryPanel").Bottom, Member(Of Control)(conversation, "MessagePanel").Top)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PresenceComesFromTheUsersTable()
         _fixture.Login("bob")
         SetStatus("carol", DBNull.Value)
