@@ -82,6 +82,10 @@ Public Class Resources
             ' Only the group-by box hint of a GridEX is translated here.
             Case TypeOf ctrl Is Janus.Windows.GridEX.GridEX
                 TranslateDataGrid(CType(ctrl, Janus.Windows.GridEX.GridEX))
+            Case TypeOf ctrl Is ToolStrip
+                TranslateToolStripItems(CType(ctrl, ToolStrip).Items, project)
+            Case TypeOf ctrl Is Janus.Windows.ExplorerBar.ExplorerBar
+                TranslateJanusExplorerBar(CType(ctrl, Janus.Windows.ExplorerBar.ExplorerBar), project)
             Case TypeOf ctrl Is Janus.Windows.EditControls.UIButton
                 ' The tooltip id comes from the same tag under the "ttl" key, separate from the
                 ' caption id.
@@ -140,6 +144,39 @@ Public Class Resources
             If value <> Nothing AndAlso value.Length > 0 Then
                 group.ToolTipText = GetText(value, project)
             End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Menu and tool strip items are not in Controls: their tags, and those of their drop-down
+    ''' items at any depth, are reached here.
+    ''' </summary>
+    Private Shared Sub TranslateToolStripItems(ByVal items As ToolStripItemCollection, ByVal project As String)
+        Dim value As String
+        For Each item As ToolStripItem In items
+            value = ExtractLanguageID(item.Tag)
+            If value <> Nothing AndAlso value.Length > 0 Then
+                item.Text = GetText(value, project)
+            End If
+            If TypeOf item Is ToolStripDropDownItem Then
+                TranslateToolStripItems(CType(item, ToolStripDropDownItem).DropDownItems, project)
+            End If
+        Next
+    End Sub
+
+    Private Shared Sub TranslateJanusExplorerBar(ByVal bar As Janus.Windows.ExplorerBar.ExplorerBar, ByVal project As String)
+        Dim value As String
+        For Each group As Janus.Windows.ExplorerBar.ExplorerBarGroup In bar.Groups
+            value = ExtractLanguageID(group.TagString)
+            If value <> Nothing AndAlso value.Length > 0 Then
+                group.Text = GetText(value, project)
+            End If
+            For Each item As Janus.Windows.ExplorerBar.ExplorerBarItem In group.Items
+                value = ExtractLanguageID(item.TagString)
+                If value <> Nothing AndAlso value.Length > 0 Then
+                    item.Text = GetText(value, project)
+                End If
+            Next
         Next
     End Sub
 
