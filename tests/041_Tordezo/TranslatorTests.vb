@@ -118,6 +118,24 @@ Public Class TranslatorTests
         Assert.Throws(Of Exception)(Function() New LanguageResource())
     End Sub
 
+    ''' <summary>
+    ''' The editor calls no InitializeForm: its base class shows the texts of its tags, the title's,
+    ''' a menu's drop-down item's and the side bar's, on load and again when the language changes.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorShowsTheTextsOfItsTags()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Using main As New TranslatorMain(resource)
+            main.Show()
+            main.Text = ""
+            Instances.Application.Events.RaiseDelegateLanguageChange()
+            Assert.Equal("Tordezo Translator", main.Text)
+            Assert.Equal("Exit the Translator", Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Text)
+            Assert.Equal("Translator tasks", Item(Of Janus.Windows.ExplorerBar.ExplorerBar)(main, "TranslatorExplorerBar").Groups("TaskTranslator").Text)
+        End Using
+    End Sub
+
     ''' <summary>Presses the wizard's Next, or closes the wizard when Next is not shown.</summary>
     Private Shared Sub PressNext(ByVal wizard As Form)
         Dim nextButton As Button = Item(Of Button)(wizard, "cmdNext")
