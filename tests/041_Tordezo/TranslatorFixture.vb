@@ -12,7 +12,7 @@ Public NotInheritable Class TranslatorFixture
     Implements IDisposable
 
     Public Const English As String = "<language schemaVersion=""2"" lcid=""0409"" guid=""{EN}""><project name=""Common"" count=""4""><entry id=""1"" ver=""1"">&amp;File/Open {0}&#13;&#10;now</entry><entry id=""3"" ver=""1"">Save</entry><entry id=""1113"" ver=""1"">{0} % empty</entry><entry id=""1114"" ver=""1"">{0} % revised</entry></project></language>"
-    Public Const French As String = "<language schemaVersion=""2"" lcid=""040C"" guid=""{FR}""><project name=""Common"" count=""1""><entry id=""1"">&amp;Fichier/Ouvrir {0}&#13;&#10;maintenant</entry></project></language>"
+    Public Const French As String = "<language schemaVersion=""2"" lcid=""040C"" guid=""{FR}""><project name=""Common"" count=""2""><entry id=""1"">&amp;Fichier/Ouvrir {0}&#13;&#10;maintenant</entry><entry id=""656"">Traducteur Tordezo</entry></project></language>"
 
     Private ReadOnly _standIns As New StandInServer()
     Private ReadOnly _english As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages", "test-en.xml")

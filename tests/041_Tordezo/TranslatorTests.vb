@@ -136,6 +136,26 @@ Public Class TranslatorTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Under the French add-on's culture, as the configuration names it, the editor shows the
+    ''' add-on's texts of its tags, the default culture's where the add-on has none.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorShowsTheTextsOfTheDisplayCulture()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Instances.Application.Languages.SetDisplayCulture("040C")
+        Try
+            Using main As New TranslatorMain(resource)
+                main.Show()
+                Assert.Equal("Traducteur Tordezo", main.Text)
+                Assert.Equal("Exit the Translator", Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Text)
+            End Using
+        Finally
+            Instances.Application.Languages.SetDisplayCulture("0409")
+        End Try
+    End Sub
+
     ''' <summary>Presses the wizard's Next, or closes the wizard when Next is not shown.</summary>
     Private Shared Sub PressNext(ByVal wizard As Form)
         Dim nextButton As Button = Item(Of Button)(wizard, "cmdNext")

@@ -60,7 +60,7 @@ Namespace Core
                     Dim languages As CLanguages = Application.GetInstance().Languages
                     _resourcesManager = New Global.Tordezo.Resources.Languages.Resources()
                     _resourcesManager.PathUserResources = languages.GetUserResourcesPath()
-                    _resourcesManager.PathSystemResources = languages.LanguagePath
+                    _resourcesManager.PathSystemResources = System.IO.Path.Combine(Application.GetInstance().AppObject.FrameworkPath, "Languages")
                     _resourcesManager.DisplayCulture = languages.DisplayCulture
                     AddHandler _resourcesManager.RequestResourcesAddonId, AddressOf RequestResourcesAddonId
                 End If

@@ -12,6 +12,7 @@ using System.Collections.Generic;
 using System.Globalization;
 using System.IO;
 using System.Linq;
+using System.Resources;
 using System.Xml;
 
 namespace Tordezo.Stubs.Framework
@@ -94,7 +95,23 @@ namespace Tordezo.Stubs.Framework
             return key;
         }
 
-        public string LanguagePath { get { return _path; } }
+        /// <summary>
+        /// The folder of the display culture's file-based texts, &lt;project&gt;.resources: the language
+        /// files' folder for the default culture, else the culture's folder of the user resources
+        /// folder, which SetDisplayCulture fills.
+        /// </summary>
+        public string LanguagePath { get { return _display == _default ? _path : Path.Combine(_userPath, _display.LCIDHex + _display.AddonId); } }
+
+        /// <summary>Writes the display culture's texts (Find's: add-on, culture, then default) of each project into LanguagePath.</summary>
+        void WriteResources()
+        {
+            Directory.CreateDirectory(LanguagePath);
+            var keys = new[] { AddonKey(_display), _display.LCIDHex, _default.Key }.Where(k => k != null && _texts.ContainsKey(k)).SelectMany(k => _texts[k].Keys).Distinct();
+            foreach (IGrouping<string, string> project in keys.GroupBy(k => k.Split('|')[0]))
+                using (var writer = new ResourceWriter(Path.Combine(LanguagePath, project.Key + ".resources")))
+                    foreach (string key in project)
+                        writer.AddResource(key.Split('|')[1], Find(int.Parse(key.Split('|')[1]), project.Key, null, null));
+        }
 
         static List<RalleRix.CCultureClass> _systemCultures;
 
@@ -178,17 +195,20 @@ namespace Tordezo.Stubs.Framework
         }
 
         /// <summary>
-        /// Makes the culture of the key the display culture and tells the handlers, unless one of
-        /// them cancels. An unknown key leaves the display culture as it is.
+        /// Makes the installed culture of the key (LCID, or LCID and add-on id) the display culture
+        /// and tells the handlers, unless one of them cancels. An unknown key leaves the display
+        /// culture as it is.
         /// </summary>
         public void SetDisplayCulture(string Key, bool ReloadConfig = true, bool ResetResourcesProperties = true)
         {
-            CCultureClass culture;
-            if (!_cultures.TryGetValue(Key ?? "", out culture) || culture == _display)
+            var culture = (CCultureClass)GetInstalledLanguages()[Key ?? ""];
+            if (culture == null || culture.LCIDHex + culture.AddonId == _display.LCIDHex + _display.AddonId)
                 return;
             if (!_events.RaiseBeforeLanguageChanged())
                 return;
             _display = culture;
+            if (culture != _default)
+                WriteResources();
             _events.RaiseAfterLanguageChanged();
         }
 
