@@ -118,6 +118,44 @@ Public Class TranslatorTests
         Assert.Throws(Of Exception)(Function() New LanguageResource())
     End Sub
 
+    ''' <summary>
+    ''' The editor calls no InitializeForm: its base class shows the texts of its tags, the title's,
+    ''' a menu's drop-down item's and the side bar's, on load and again when the language changes.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorShowsTheTextsOfItsTags()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Using main As New TranslatorMain(resource)
+            main.Show()
+            main.Text = ""
+            Instances.Application.Events.RaiseDelegateLanguageChange()
+            Assert.Equal("Tordezo Translator", main.Text)
+            Assert.Equal("Exit the Translator", Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Text)
+            Assert.Equal("Translator tasks", Item(Of Janus.Windows.ExplorerBar.ExplorerBar)(main, "TranslatorExplorerBar").Groups("TaskTranslator").Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Under the French add-on's culture, as the configuration names it, the editor shows the
+    ''' add-on's texts of its tags, the default culture's where the add-on has none.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorShowsTheTextsOfTheDisplayCulture()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Instances.Application.Languages.SetDisplayCulture("040C")
+        Try
+            Using main As New TranslatorMain(resource)
+                main.Show()
+                Assert.Equal("Traducteur Tordezo", main.Text)
+                Assert.Equal("Exit the Translator", Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Text)
+            End Using
+        Finally
+            Instances.Application.Languages.SetDisplayCulture("0409")
+        End Try
+    End Sub
+
     ''' <summary>Presses the wizard's Next, or closes the wizard when Next is not shown.</summary>
     Private Shared Sub PressNext(ByVal wizard As Form)
         Dim nextButton As Button = Item(Of Button)(wizard, "cmdNext")
