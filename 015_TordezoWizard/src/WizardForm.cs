@@ -53,6 +53,9 @@ namespace Tordezo.Wizard
                 // OnUnload's out value means "cancel the close", so true keeps the form open.
                 this._wizardHostCallBack.OnUnload(out blnCanContinue);
                 e.Cancel = blnCanContinue;
+                // A result closes the ended dialog, on which Mono gives back the windows that
+                // ShowDialog disabled (Windows does on the hide).
+                this.DialogResult = DialogResult.Cancel;
             }
         }
 

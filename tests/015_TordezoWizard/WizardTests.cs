@@ -53,19 +53,34 @@ namespace TordezoWizard.Tests
             }
         }
 
+        // Xvfb has no window manager to activate the wizard's window, so Mono raises no
+        // Activated, on which the wizard shows its first page: it is raised here.
+        static void Activate()
+        {
+            foreach (Form form in Application.OpenForms)
+                typeof(Form).GetMethod("OnActivated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { EventArgs.Empty });
+        }
+
         [Fact]
         public void BackReturnsToThePreviousPage()
         {
             var log = new List<string>();
-            // Xvfb has no window manager to activate the wizard's window, so Mono raises no
-            // Activated, on which the wizard shows its first page: it is raised here.
-            Later(() =>
-            {
-                foreach (Form form in Application.OpenForms)
-                    typeof(Form).GetMethod("OnActivated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { EventArgs.Empty });
-            });
+            Later(Activate);
             Assert.False(WizardHelper.ShowWizard(null, new FirstPage(log)));
             Assert.Equal(new[] { "first", "last", "first" }, log.ToArray());
+        }
+
+        /// <summary>A window that the wizard's dialog disabled is usable again once the wizard ends.</summary>
+        [Fact]
+        public void TheWizardsEndGivesTheOtherWindowsBack()
+        {
+            using (var editor = new Form())
+            {
+                editor.Show();
+                Later(Activate);
+                WizardHelper.ShowWizard(null, new FirstPage(new List<string>()));
+                Assert.True(editor.Enabled);
+            }
         }
     }
 }
