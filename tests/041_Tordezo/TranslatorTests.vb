@@ -118,6 +118,20 @@ Public Class TranslatorTests
         Assert.Throws(Of Exception)(Function() New LanguageResource())
     End Sub
 
+    ''' <summary>
+    ''' The editor's Source language list names each installed language once: English, whose
+    ''' system resource is the language file's, and the French add-on.
+    ''' </summary>
+    <Fact>
+    Public Sub SourceLanguagesNameEachInstalledLanguageOnce()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Using main As New TranslatorMain(resource)
+            main.Show()
+            Assert.Equal({"English", "Français"}, Item(Of ComboBox)(main, "SourceCultureComboBox").Items.Cast(Of Object)().Select(Function(c) c.ToString()).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>Presses the wizard's Next, or closes the wizard when Next is not shown.</summary>
     Private Shared Sub PressNext(ByVal wizard As Form)
         Dim nextButton As Button = Item(Of Button)(wizard, "cmdNext")

@@ -126,13 +126,21 @@ namespace Tordezo.Stubs.Framework
             return _display.LCIDHex + (NeedFullCultureId ? _display.AddonId : "");
         }
 
-        /// <summary>The cultures the user interface can show: those of the language files, then those of the user cultures file.</summary>
+        /// <summary>
+        /// The cultures the user interface can show: those of the language files, then those of the
+        /// user cultures file, but the product's own (no add-on licence type) that a language file
+        /// already gives, such as the system language resource installed from it.
+        /// </summary>
         public RalleRix.CCultures GetInstalledLanguages(bool CheckUserCultureLicence = false)
         {
             var cultures = new RalleRix.CCulturesClass();
+            var installed = new RalleRix.CCulturesClass();
             foreach (CCultureClass culture in _cultures.Values)
                 cultures.Replace(culture);
-            cultures.LoadFromFile(Path.Combine(_userPath, "usercultures.xml"));
+            installed.LoadFromFile(Path.Combine(_userPath, "usercultures.xml"));
+            foreach (LormeVio.ICulture culture in installed)
+                if (!_cultures.ContainsKey(culture.LCIDHex) || !string.IsNullOrEmpty(culture.AddonLicenseType))
+                    cultures.Replace(culture);
             return cultures;
         }
         public string GetUserResourcesPath() { return _userPath; }
