@@ -106,11 +106,17 @@ namespace Tordezo.Stubs.Framework
         void WriteResources()
         {
             Directory.CreateDirectory(LanguagePath);
-            var keys = new[] { AddonKey(_display), _display.LCIDHex, _default.Key }.Where(k => k != null && _texts.ContainsKey(k)).SelectMany(k => _texts[k].Keys).Distinct();
-            foreach (IGrouping<string, string> project in keys.GroupBy(k => k.Split('|')[0]))
+            var keys = TextsKeys(_display).SelectMany(k => _texts[k].Keys).Distinct().Select(k => k.Split('|'));
+            foreach (IGrouping<string, string[]> project in keys.GroupBy(k => k[0]))
                 using (var writer = new ResourceWriter(Path.Combine(LanguagePath, project.Key + ".resources")))
-                    foreach (string key in project)
-                        writer.AddResource(key.Split('|')[1], Find(int.Parse(key.Split('|')[1]), project.Key, null, null));
+                    foreach (string[] key in project)
+                        writer.AddResource(key[1], Find(int.Parse(key[1]), project.Key, null, null));
+        }
+
+        /// <summary>The keys of the culture's texts in the order they are looked up: its add-on's, its own, the default culture's.</summary>
+        IEnumerable<string> TextsKeys(LormeVio.ICulture culture)
+        {
+            return new[] { AddonKey(culture), culture.LCIDHex, _default.Key }.Where(k => k != null && _texts.ContainsKey(k));
         }
 
         static List<RalleRix.CCultureClass> _systemCultures;
@@ -176,12 +182,9 @@ namespace Tordezo.Stubs.Framework
             string key = projectName + "|" + id;
             string text = null;
             culture = culture ?? _display;
-            foreach (string textsKey in new[] { AddonKey(culture), culture.LCIDHex, _default.Key })
-            {
-                Dictionary<string, string> texts;
-                if (text == null && textsKey != null && _texts.TryGetValue(textsKey, out texts))
-                    texts.TryGetValue(key, out text);
-            }
+            foreach (string textsKey in TextsKeys(culture))
+                if (text == null)
+                    _texts[textsKey].TryGetValue(key, out text);
             if (text != null && variables != null && variables.Length > 0)
                 text = string.Format(text, variables);
             return text;
