@@ -4,6 +4,9 @@ Imports System.Net.Sockets
 Imports System.Threading
 Imports Xunit
 
+' The two test classes share the framework's one application: run them one after the other.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The two actions run as the core's action engine runs them (Execute with their properties), on
 ''' the company's stock, sales and purchase prices: the quantities they assemble and order, and the
