@@ -112,7 +112,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             {
                 // The collection is released on close, while the item objects taken from it are
                 // still held in tags and read later.
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(dataObjOutlooks);
+                if (System.Runtime.InteropServices.Marshal.IsComObject(dataObjOutlooks)) System.Runtime.InteropServices.Marshal.ReleaseComObject(dataObjOutlooks);
                 lvwDataObjOutlooks.EndUpdate();
             }
         }

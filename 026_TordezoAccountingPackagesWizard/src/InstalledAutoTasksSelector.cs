@@ -109,7 +109,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             {
                 // The collection is released even if loading fails. The task objects stored in
                 // item tags were taken from it and are still read on OK.
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(autotasks);
+                if (System.Runtime.InteropServices.Marshal.IsComObject(autotasks)) System.Runtime.InteropServices.Marshal.ReleaseComObject(autotasks);
             }
 
             // EndUpdate is skipped if ReleaseComObject throws.

@@ -25,6 +25,8 @@ namespace GarreZo
         {
             _id = Convert.ToInt32(row["Id"]);
             _name = Convert.ToString(row["Name"]);
+            Guid = Convert.ToString(row["GUID"]);
+            _interval = row["Interval"];
             _recurrenceManager = new Tordezo.Stubs.Framework.CRecurrenceManagerClass(_id, row["Interval"], row["LastRun"], row["NextRun"]);
         }
 

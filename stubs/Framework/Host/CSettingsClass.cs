@@ -1,6 +1,7 @@
 // Framework stand-in: the framework settings (RalleRix.CSettings). A setting is read from the
 // registry (Software\Tordezo\Framework\Settings, by the DalbeDor member's name) where LetSetting
-// stored it, else from the defaults of the framework's Settings.xml, else it is Nothing.
+// stored it, else from the defaults of the framework's Settings.xml, else it is Nothing; a True/False
+// value is a Boolean.
 using System.Collections.Generic;
 using System.IO;
 using System.Xml;
@@ -29,7 +30,8 @@ namespace Tordezo.Stubs.Framework
             string value = CRegistryClass.Read(Microsoft.Win32.Registry.CurrentUser, Section, name);
             if (value == null)
                 _defaults.TryGetValue(name, out value);
-            return value;
+            bool flag;
+            return bool.TryParse(value, out flag) ? (object)flag : value;
         }
 
         public bool LetSetting(RalleRix.DalbeDor Setting, object Value)

@@ -33,12 +33,26 @@ namespace LormeVio
                         MenuItem current = item;
                         menu.Items.Add(item.Caption).Click += delegate { chosen = current; };
                     }
+                ReleaseCapture(Control.FromHandle((System.IntPtr)hWnd));
                 menu.Show(Cursor.Position);
                 while (menu.Visible)
                     Application.DoEvents();
                 Application.DoEvents();
             }
             return chosen;
+        }
+
+        /// <summary>
+        /// Lets go the mouse capture that a control of the window holds from the click that opens
+        /// the menu; under Mono the capture keeps the next click from the menu.
+        /// </summary>
+        static void ReleaseCapture(Control control)
+        {
+            if (control == null)
+                return;
+            control.Capture = false;
+            foreach (Control child in control.Controls)
+                ReleaseCapture(child);
         }
 
         class MenuItem : CMenuItem

@@ -73,14 +73,14 @@ namespace PelvaTix
             Open(null).NonQuery("UPDATE DynaExtensionModules SET IsActive = ?, Priority = ? WHERE ID = ?", Addon.IsActive, Addon.Priority, Addon.Identification.ID);
         }
 
-        /// <summary>Writes the add-on's document to the file.</summary>
+        /// <summary>Writes the add-on's document to the file, compressed as LormeVio.CUtils.UncompressData reads it.</summary>
         public bool ExportAddon(EvmeVio.IAddon Addon, string Filename)
         {
             var document = new Tordezo.Stubs.Framework.XMLDOMDocument();
             document.loadXML("<Addon/>");
             MSXML2.IXMLDOMElement root = document.documentElement;
             ((LormeVio.IXMLSerializable)Addon).XMLSerialize(ref root);
-            System.IO.File.WriteAllText(Filename, document.xml);
+            new LormeVio.CUtilsClass().CreateCompressedFile(Filename, document.xml, false);
             return true;
         }
 

@@ -61,9 +61,13 @@ namespace ValraTro
             return _items.GetEnumerator();
         }
 
+        /// <summary>The sets are read from the company, where they are installed: IsInstalled holds already.</summary>
+        public void CheckAndSetObjectsIsInstalled()
+        {
+        }
+
         #region Declared by the interfaces, not called: they throw
         public void Save() { throw new NotImplementedException(); }
-        public void CheckAndSetObjectsIsInstalled() { throw new NotImplementedException(); }
         #endregion
     }
 
