@@ -43,16 +43,16 @@ namespace LormeVio
         }
 
         /// <summary>
-        /// Lets go the mouse capture that a control of the window holds from the click that opens
-        /// the menu; under Mono the capture keeps the next click from the menu.
+        /// Takes the mouse capture from the control of the window that holds it from the click
+        /// that opens the menu, and lets it go: under Mono the capture keeps the next click from
+        /// the menu.
         /// </summary>
-        static void ReleaseCapture(Control control)
+        static void ReleaseCapture(Control window)
         {
-            if (control == null)
+            if (window == null)
                 return;
-            control.Capture = false;
-            foreach (Control child in control.Controls)
-                ReleaseCapture(child);
+            window.Capture = true;
+            window.Capture = false;
         }
 
         class MenuItem : CMenuItem
