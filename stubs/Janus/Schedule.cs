@@ -1,8 +1,12 @@
 // Plain stand-in for Janus Windows Forms' schedule (Janus.Windows.Schedule), which no registry serves.
-// Written from the Tordezo callers only: a ListView listing the appointments that fall in the days the view
-// shows (day, work week, week or month from Date), one line each with start, end, subject and owner. Adding,
-// changing and removing appointments raise the Schedule events; selecting and double-clicking a line raise
+// Written from the Tordezo callers only: a ListView listing the days the view shows (day, work week, week or
+// month from Date) as time spans, an hour of DayStartHour to DayEndHour each (a day each in the month), with
+// their appointments among them, one line each with start, end, subject and owner. Adding, changing and
+// removing appointments raise the Schedule events; selecting and double-clicking a line raise
 // SelectedAppointmentsChanged and AppointmentDoubleClick, the Delete key removes it when AllowDelete is on.
+// With AddWhileTyping, a character typed on the selected spans starts a new appointment over them and the
+// current owner, its text typed in place: Enter or leaving it adds it (AddingAppointment may cancel), Escape
+// drops it.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -178,7 +182,9 @@ namespace Janus.Windows.Schedule
         public new ScheduleView View { get => _view; set { _view = value; ShowAppointments(); ViewChanged?.Invoke(this, EventArgs.Empty); } }
 
         public List<ScheduleAppointment> SelectedAppointments =>
-            SelectedItems.Cast<ListViewItem>().Select(i => (ScheduleAppointment)i.Tag).ToList();
+            SelectedItems.Cast<ListViewItem>().Select(i => i.Tag).OfType<ScheduleAppointment>().ToList();
+        /// <summary>The selected time spans' lines.</summary>
+        List<ListViewItem> SelectedSpans => SelectedItems.Cast<ListViewItem>().Where(i => i.Tag is DateRange).ToList();
 
         public event EventHandler CurrentOwnerChanged;
         public event EventHandler ViewChanged;
@@ -219,6 +225,11 @@ namespace Janus.Windows.Schedule
             _showing = true;
             BeginUpdate();
             Items.Clear();
+            var items = new List<ListViewItem>();
+            for (var day = first; day < end; day = day.AddDays(1))
+                foreach (var span in _view == ScheduleView.Month ? new[] { new DateRange(day, day.AddDays(1)) }
+                    : Enumerable.Range(DayStartHour, Math.Max(0, DayEndHour - DayStartHour)).Select(h => new DateRange(day.AddHours(h), day.AddHours(h + 1))))
+                    items.Add(new ListViewItem(new[] { span.Start.ToString("g"), span.End.ToString("g"), "", "" }) { Tag = span });
             foreach (ScheduleAppointment a in Appointments)
             {
                 if (a.EndTime < first || a.StartTime >= end) continue;
@@ -226,8 +237,9 @@ namespace Janus.Windows.Schedule
                 var owner = a.Owner == null ? null : Owners[a.Owner];
                 var item = new ListViewItem(new[] { a.StartTime.ToString("g"), a.EndTime.ToString("g"), a.Text, owner?.Text ?? "" }) { Tag = a };
                 if (a.FormatStyle.FontBold == TriState.True) item.Font = new Font(Font, FontStyle.Bold);
-                Items.Add(item);
+                items.Add(item);
             }
+            Items.AddRange(items.OrderBy(i => i.Tag is DateRange ? ((DateRange)i.Tag).Start : ((ScheduleAppointment)i.Tag).StartTime).ThenBy(i => i.Tag is ScheduleAppointment).ToArray());
             EndUpdate();
             _showing = false;
         }
@@ -241,14 +253,47 @@ namespace Janus.Windows.Schedule
         protected override void OnDoubleClick(EventArgs e)
         {
             base.OnDoubleClick(e);
-            if (SelectedItems.Count > 0) AppointmentDoubleClick?.Invoke(this, new AppointmentEventArgs((ScheduleAppointment)SelectedItems[0].Tag));
+            if (SelectedAppointments.Count > 0) AppointmentDoubleClick?.Invoke(this, new AppointmentEventArgs(SelectedAppointments[0]));
         }
 
         protected override void OnKeyDown(KeyEventArgs e)
         {
+            // A key typed on a selected span is the new appointment's text, not a search for a line.
+            e.Handled = AddNewMode == AddNewMode.AddWhileTyping && SelectedSpans.Count > 0;
             base.OnKeyDown(e);
             if (e.KeyCode == Keys.Delete && AllowDelete)
                 foreach (var a in SelectedAppointments) Appointments.Remove(a);
+        }
+
+        TextBox _typing;
+
+        protected override void OnKeyPress(KeyPressEventArgs e)
+        {
+            base.OnKeyPress(e);
+            var spans = SelectedSpans;
+            if (AddNewMode != AddNewMode.AddWhileTyping || spans.Count == 0 || char.IsControl(e.KeyChar) || _typing != null) return;
+            var ranges = spans.Select(i => (DateRange)i.Tag).ToList();
+            _typing = new TextBox { Text = e.KeyChar.ToString(), Bounds = spans[0].SubItems[2].Bounds, Tag = new DateRange(ranges.Min(r => r.Start), ranges.Max(r => r.End)) };
+            _typing.KeyDown += (sender, k) => { if (k.KeyCode == Keys.Enter || k.KeyCode == Keys.Escape) EndTyping(k.KeyCode == Keys.Enter); };
+            _typing.LostFocus += (sender, k) => EndTyping(true);
+            Controls.Add(_typing);
+            _typing.BringToFront();
+            _typing.Focus();
+            _typing.SelectionStart = 1;
+            e.Handled = true;
+        }
+
+        /// <summary>Ends the appointment typed in: adds it over its span and the current owner, or drops it.</summary>
+        void EndTyping(bool add)
+        {
+            var typing = _typing;
+            if (typing == null) return;
+            _typing = null;
+            Controls.Remove(typing);
+            Focus();
+            var span = (DateRange)typing.Tag;
+            if (add && typing.Text != "") Appointments.Add(new ScheduleAppointment(span.Start, span.End) { Text = typing.Text, Owner = _currentOwner?.Value });
+            typing.Dispose();
         }
 
         public void BeginInit() { }
@@ -272,7 +317,7 @@ namespace Janus.Windows.Schedule
             var font = DayFont ?? SystemFonts.DefaultFont;
             float y = e.MarginBounds.Top;
             if (Schedule != null)
-                foreach (ListViewItem item in Schedule.Items)
+                foreach (ListViewItem item in Schedule.Items.Cast<ListViewItem>().Where(i => i.Tag is ScheduleAppointment))
                 {
                     e.Graphics.DrawString(string.Join("  ", item.SubItems.Cast<ListViewItem.ListViewSubItem>().Select(s => s.Text)), font, Brushes.Black, e.MarginBounds.Left, y);
                     y += font.GetHeight(e.Graphics);
