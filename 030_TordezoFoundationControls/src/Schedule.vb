@@ -424,6 +424,8 @@ Public Class Schedule
 #Region " copie & wizz: AddAppointment"
     ' Copi/colle  partir d'ADO de PageData sans controle ACL
     Private Sub AddAppointment(ByVal Appointment As Janus.Windows.Schedule.ScheduleAppointment)
+        ' An appointment the user typed in has no info yet, and is not a temporary owner's.
+        If Appointment.Tag Is Nothing Then Appointment.Tag = New ScheduleAppointmentInfo(False)
         ' Rows are added only for appointments created after loading, and only while bound.
         If Not Me.m_isLoadingAppointments AndAlso Not Me.m_dataSet Is Nothing Then
             Me.m_dataSet.Add()
@@ -505,6 +507,7 @@ Public Class Schedule
         If Not Me.m_isLoadingAppointments Then
             Dim Cancel As Boolean
             RaiseEvent AddingAppointmentTest(Cancel)
+            e.Cancel = Cancel
             ' e.Cancel is passed ByRef, so VB copies the listener's Cancel answer back into the
             ' event args after the call.
             Me.RaiseCustomEvent("AddingAppointmentTest", e.Appointment, True, e.Cancel)

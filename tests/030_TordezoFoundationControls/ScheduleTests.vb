@@ -55,4 +55,55 @@ Public Class ScheduleTests
         Assert.Equal(New Date(2026, 3, 3, 8, 0, 0), _erp.Scalar("SELECT StartDate FROM usrPlanifDetail WHERE Subject = 'Delivery' AND Descr LIKE 'Truck at the dock' AND ExEmplID IS NULL"))
     End Sub
 
+    ''' <summary>
+    ''' Typed on the control's selected time spans, under a current owner: Enter adds the row, unless
+    ''' AddingAppointmentTest cancels it; Escape drops it.
+    ''' </summary>
+    <Fact>
+    Public Sub AnAppointmentIsTypedIn()
+        Dim dataSet As EvmeVio.IDataSet = _erp.Application.BusinessObjectUtils.GetDataObject("usrPlanifDetail").Sections.Header.DataSet
+        dataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault)
+        Dim events As New VelviDex.CControlEvents()
+        AddHandler events.ValueChange, Sub(ByRef control As Object) CType(CType(control, Schedule).DataSource, EvmeVio.IDataSet).Save(0, Nothing)
+        Dim day As Date
+        Using form As New Form()
+            Dim schedule As New Schedule()
+            form.Controls.Add(schedule)
+            form.Show()
+            schedule.Events1 = events
+            schedule.DataSource = dataSet
+            schedule.AddOwner(7, "Smith")
+            schedule.CurrentOwnerID = 7
+            Dim cancel As Boolean = False
+            AddHandler schedule.AddingAppointmentTest, Sub(ByRef c As Boolean) c = cancel
+            Dim control As Janus.Windows.Schedule.Schedule = CType(GetType(Schedule).GetProperty("ScheduleCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(schedule, Nothing), Janus.Windows.Schedule.Schedule)
+            ' Keys reach the focused control as the message loop hands them to it: the line, then the box typed in.
+            Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim press = Sub(target As Control, msg As Integer, key As Integer) wndProc.Invoke(target, New Object() {Message.Create(target.Handle, msg, New IntPtr(key), IntPtr.Zero)})
+            Dim type = Sub(text As String, hour As Integer, last As Keys)
+                           control.SelectedItems.Clear()
+                           For Each item As ListViewItem In control.Items
+                               If TypeOf item.Tag Is Janus.Windows.Schedule.DateRange AndAlso {hour, hour + 1}.Contains(CType(item.Tag, Janus.Windows.Schedule.DateRange).Start.Hour) AndAlso CType(item.Tag, Janus.Windows.Schedule.DateRange).Start.Date = day Then item.Selected = True
+                           Next
+                           Dim target As Control = control
+                           For Each c As Char In text
+                               press(target, &H100, AscW(Char.ToUpper(c)))
+                               press(target, &H102, AscW(c))
+                               target = control.Controls.OfType(Of TextBox)().Single()
+                           Next
+                           press(target, &H100, last)
+                       End Sub
+            day = control.Date
+            type("Client visit", 10, Keys.Enter)
+            cancel = True
+            type("Cancelled visit", 13, Keys.Enter)
+            cancel = False
+            type("Dropped visit", 15, Keys.Escape)
+        End Using
+        Assert.Equal(1, CInt(_erp.Scalar("SELECT COUNT(*) FROM usrPlanifDetail WHERE Subject LIKE '%visit'")))
+        Assert.Equal(7, CInt(_erp.Scalar("SELECT ExEmplID FROM usrPlanifDetail WHERE Subject = 'Client visit'")))
+        Assert.Equal(day.AddHours(10), _erp.Scalar("SELECT StartDate FROM usrPlanifDetail WHERE Subject = 'Client visit'"))
+        Assert.Equal(day.AddHours(12), _erp.Scalar("SELECT EndDate FROM usrPlanifDetail WHERE Subject = 'Client visit'"))
+    End Sub
+
 End Class
