@@ -55,6 +55,8 @@ namespace Tordezo.Accounting.Packages.Wizard
 			Tordezo.Foundation.Utils.InitializeForm(this, Lang.Project);
 			Utils.InitCulturesComboBox(CultureComboBox);
 			LoadTexts();
+			// Attached once the texts are loaded: choosing a culture stores the boxes' texts first.
+			CultureComboBox.SelectedIndexChanged += new System.EventHandler(this.CultureComboBox_SelectedIndexChanged);
 			VersionTextBox.Text = _package.Version;
 			AuthorTextBox.Text = _package.Developer.Author;
 			UrlTextBox.Text = _package.Developer.Website;
@@ -140,7 +142,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 					return;
 				using (InstallPathSelector selector = new InstallPathSelector())
 				{
-					selector.Path = "$app_path";
+					selector.Path = "$data_path";
 					if (selector.ShowDialog(this) != DialogResult.OK)
 						return;
 					foreach (string file in dialog.FileNames)
@@ -266,7 +268,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 			caption.Text = label;
 			TextBox box = new TextBox();
 			box.Location = new System.Drawing.Point(128, y);
-			box.Size = new System.Drawing.Size(440, height);
+			box.Size = new System.Drawing.Size(570, height);
 			box.Multiline = height > 20;
 			Controls.Add(caption);
 			Controls.Add(box);
@@ -278,9 +280,8 @@ namespace Tordezo.Accounting.Packages.Wizard
 			this.SuspendLayout();
 			this.CultureComboBox = new System.Windows.Forms.ComboBox();
 			this.CultureComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
-			this.CultureComboBox.Location = new System.Drawing.Point(418, 12);
+			this.CultureComboBox.Location = new System.Drawing.Point(548, 12);
 			this.CultureComboBox.Size = new System.Drawing.Size(150, 21);
-			this.CultureComboBox.SelectedIndexChanged += new System.EventHandler(this.CultureComboBox_SelectedIndexChanged);
 			this.Controls.Add(this.CultureComboBox);
 			this.NameTextBox = NewTextBox("Name", "lng=137;", 40, 20);
 			this.VersionTextBox = NewTextBox("Version", "Lng=467;", 66, 20);
@@ -305,15 +306,18 @@ namespace Tordezo.Accounting.Packages.Wizard
 			this.AddDataObjOutlooksButton = NewButton("Actions sets", 448, 329, new System.EventHandler(this.AddDataObjOutlooksButton_Click));
 			this.AddDataObjOutlooksButton.Tag = "Lng=1276;";
 			this.RemoveButton = NewButton("Remove", 448, 358, new System.EventHandler(this.RemoveButton_Click));
-			this.RemoveButton.Tag = "Lng=212;";
-			this.SaveButton = NewButton("Save", 322, 436, new System.EventHandler(this.SaveButton_Click));
+			this.RemoveButton.Tag = "Lng=72;";
+			// The side buttons are wide enough for their whole texts ("From the installed Outlook actions sets...").
+			foreach (Button button in new Button[] { this.AddFileButton, this.AddLanguagesButton, this.AddAutoTasksButton, this.AddDataObjOutlooksButton, this.RemoveButton })
+				button.Width = 250;
+			this.SaveButton = NewButton("Save", 452, 436, new System.EventHandler(this.SaveButton_Click));
 			this.SaveButton.Tag = "Lng=1;";
-			this.CancelUIButton = NewButton("Cancel", 448, 436, null);
+			this.CancelUIButton = NewButton("Cancel", 578, 436, null);
 			this.CancelUIButton.Tag = "Lng=2;";
 			this.CancelUIButton.DialogResult = System.Windows.Forms.DialogResult.Cancel;
 			this.Controls.AddRange(new System.Windows.Forms.Control[] { this.AddFileButton, this.AddLanguagesButton, this.AddAutoTasksButton, this.AddDataObjOutlooksButton, this.RemoveButton, this.SaveButton, this.CancelUIButton });
 			this.CancelButton = this.CancelUIButton;
-			this.ClientSize = new System.Drawing.Size(580, 471);
+			this.ClientSize = new System.Drawing.Size(710, 471);
 			this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog;
 			this.MaximizeBox = false;
 			this.MinimizeBox = false;

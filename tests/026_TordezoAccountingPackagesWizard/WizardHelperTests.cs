@@ -90,6 +90,58 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
             Assert.False(File.Exists(Path.Combine(folder, "readme.txt")));
         }
 
+        /// <summary>
+        /// The create and edit window, opened as the helper opens it behind the developer licence.
+        /// Edit shows the package's texts, the side buttons their whole texts and Remove its own.
+        /// </summary>
+        [Fact]
+        public void EditWizardShowsThePackageTexts()
+        {
+            var package = new Package { Name = "<Langs><Lang LCID=\"0409\" Value=\"Sample package\"/></Langs>", Version = "1.0" };
+            using (var wizard = new WizardCreate(package, Path.Combine(_erp.WorkFolder, "sample.pkg")))
+            using (new DialogDriver().On<WizardCreate>(f =>
+            {
+                Assert.Equal("Sample package", DialogDriver.Field<TextBox>(f, "NameTextBox").Text);
+                Assert.Equal("&Remove", DialogDriver.Field<Button>(f, "RemoveButton").Text);
+                foreach (string name in new[] { "AddLanguagesButton", "AddAutoTasksButton", "AddDataObjOutlooksButton" })
+                {
+                    var button = DialogDriver.Field<Button>(f, name);
+                    Assert.True(TextRenderer.MeasureText(button.Text, button.Font).Width < button.Width, button.Text);
+                }
+                f.Close();
+            }))
+                wizard.ShowDialog();
+        }
+
+        /// <summary>Files added "From a file..." go to the folder chosen under the company data folder.</summary>
+        [Fact]
+        public void FilesAreAddedIntoTheChosenFolder()
+        {
+            string file = Path.Combine(_erp.WorkFolder, "notes.txt");
+            File.WriteAllText(file, "Notes");
+            using (var wizard = new WizardCreate())
+            using (new DialogDriver()
+                .On<WizardCreate>(f => Click(f, "AddFileButton_Click"))
+                .On("DialogForm", f =>
+                {
+                    var dialog = DialogDriver.Field<FileDialog>(f, "owner");
+                    DialogDriver.Field<ComboBox>(dialog, "fileNameComboBox").Text = file;
+                    DialogDriver.Field<Button>(dialog, "openSaveButton").PerformClick();
+                })
+                .On<InstallPathSelector>(f =>
+                {
+                    DialogDriver.Field<TextBox>(f, "FolderTextBox").Text = "Addons";
+                    Click(f, "OKUIButton_Click");
+                })
+                .On<WizardCreate>(f =>
+                {
+                    var item = DialogDriver.Field<ListView>(f, "ComponentsListView").Items[0];
+                    Assert.Equal("$data_path\\Addons", ((Component)item.Tag).InstallPath);
+                    f.Close();
+                }))
+                wizard.ShowDialog();
+        }
+
         [Fact]
         public void TemplateRecordsAreInstalledWithNoWayToCancel()
         {
