@@ -113,6 +113,32 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
                 wizard.ShowDialog();
         }
 
+        /// <summary>Texts typed in English, then in French chosen in the culture list, are both kept.</summary>
+        [Fact]
+        public void WizardKeepsTheTextsOfEachCulture()
+        {
+            Package package = null;
+            using (var wizard = new WizardCreate())
+            using (new DialogDriver().On<WizardCreate>(f =>
+            {
+                var cultures = DialogDriver.Field<ComboBox>(f, "CultureComboBox");
+                var name = DialogDriver.Field<TextBox>(f, "NameTextBox");
+                name.Text = "Sample package";
+                foreach (object culture in cultures.Items)
+                    if (DialogDriver.Field<LormeVio.ICulture>(culture, "_culture").Key == "040C")
+                        cultures.SelectedItem = culture;
+                name.Text = "Paquet exemple";
+                cultures.SelectedIndex = 0;
+                Assert.Equal("Sample package", name.Text);
+                package = DialogDriver.Field<Package>(f, "_package");
+                f.Close();
+            }))
+                wizard.ShowDialog();
+            var languages = Foundation.Instances.Application.Languages;
+            Assert.Equal("Sample package", languages.GetLangFromXML(package.Name, languages.Cultures["0409"]));
+            Assert.Equal("Paquet exemple", languages.GetLangFromXML(package.Name, languages.Cultures["040C"]));
+        }
+
         /// <summary>Files added "From a file..." go to the folder chosen under the company data folder.</summary>
         [Fact]
         public void FilesAreAddedIntoTheChosenFolder()

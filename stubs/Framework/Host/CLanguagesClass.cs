@@ -223,10 +223,11 @@ namespace Tordezo.Stubs.Framework
             _events.RaiseAfterLanguageChanged();
         }
 
+        /// <summary>Makes the culture of the key, one of Cultures (installed or system), the culture of multilingual values; an unknown key changes nothing.</summary>
         public void SetXMLCulture(string CultureKey)
         {
-            CCultureClass culture;
-            if (_cultures.TryGetValue(CultureKey ?? "", out culture))
+            var culture = (CCultureClass)Cultures[CultureKey ?? ""];
+            if (culture != null)
                 _xml = culture;
         }
 
