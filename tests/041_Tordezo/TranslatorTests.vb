@@ -179,7 +179,8 @@ Public Class TranslatorTests
     ''' <summary>
     ''' The welcome wizard, behind the start, as a user goes through it with Next: a new
     ''' translation, the company's DLR, the current company, then the company's copyable cultures,
-    ''' French chosen. It leaves the editor on the French DLR, the French add-on's texts as its source.
+    ''' French chosen. It leaves the editor on the French DLR, the French add-on's texts as its source,
+    ''' built on the thread that runs the wizard.
     ''' </summary>
     <Fact>
     Public Sub WelcomeWizardLeadsToTheEditor()
@@ -208,6 +209,8 @@ Public Class TranslatorTests
         Using main As TranslatorMain = DirectCast(forms.Single(), TranslatorMain)
             main.Show()
             Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", Item(Of TextBox)(main, "SourceEditBox").Text)
+            ' Its menus' drop-downs were made on this thread, which runs its message loop.
+            Assert.False(Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Owner.InvokeRequired)
         End Using
     End Sub
 

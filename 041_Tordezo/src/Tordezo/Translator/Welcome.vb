@@ -193,7 +193,7 @@ Public Class Welcome
 
         TaskRunner.ExecuteWithProgressBar( _
             modifyDLRTask, _
-            TaskRunMode.NewThread, _
+            TaskRunMode.CurrentThreadWithDoEvents, _
             StatusUIDisplayMode.Blocking, _
             True, _
             Lang.GetText(656))
