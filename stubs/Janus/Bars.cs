@@ -118,7 +118,7 @@ namespace Janus.Windows.Bars
             {
                 g.Changed = Relayout;
                 g.Items.Changed = Relayout;
-                foreach (TItem i in g.Items) i.Changed = Invalidate;
+                foreach (TItem i in g.Items) i.Changed = Relayout;
             }
             PerformLayout();
             Invalidate();

@@ -338,7 +338,7 @@ Public Class TranslatorTests
     ''' <summary>
     ''' The File jobs: the edited DLR is saved to a file, opened again, exported, imported into the
     ''' company (DynaLanguages) and removed from it; a language add-on is saved to its file and
-    ''' opened again.
+    ''' opened again, also after the DLR, its side bar with no room for the item it hides.
     ''' </summary>
     <Fact>
     Public Sub LanguagesAreSavedOpenedImportedAndRemoved()
@@ -389,6 +389,14 @@ Public Class TranslatorTests
                 Assert.NotSame(addon, opened)
                 Assert.Equal("Français du Québec", opened.Identification.Name)
                 Assert.Equal(addon.Identification.ID, opened.Identification.ID)
+                ' Opened on the DLR, then on the add-on again: the side bar gives the Apply item, which
+                ' an add-on hides, no room.
+                ChooseFile(Path.Combine(folder, "company.dlr"))
+                Click(main, "ToolOpenFileAddon")
+                ChooseFile(Path.Combine(folder, "french.sxl"))
+                Click(main, "ToolOpenFileAddon")
+                Dim tasks As Janus.Windows.ExplorerBar.ExplorerBarGroup = Item(Of Janus.Windows.ExplorerBar.ExplorerBar)(main, "TranslatorExplorerBar").Groups("TaskTranslator")
+                Assert.Equal(tasks.Bounds.Bottom, tasks.Items("CloseApplication").Bounds.Top)
             End Using
         Finally
             Directory.Delete(folder, True)
