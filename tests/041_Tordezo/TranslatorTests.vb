@@ -179,7 +179,8 @@ Public Class TranslatorTests
     ''' <summary>
     ''' The welcome wizard, behind the start, as a user goes through it with Next: a new
     ''' translation, the company's DLR, the current company, then the company's copyable cultures,
-    ''' French chosen. It leaves the editor on the French DLR, the French add-on's texts as its source.
+    ''' French chosen. It leaves the editor on the French DLR, the French add-on's texts as its source,
+    ''' built on the thread that runs the wizard.
     ''' </summary>
     <Fact>
     Public Sub WelcomeWizardLeadsToTheEditor()
@@ -208,6 +209,8 @@ Public Class TranslatorTests
         Using main As TranslatorMain = DirectCast(forms.Single(), TranslatorMain)
             main.Show()
             Assert.Equal("&Fichier/Ouvrir {0}" & vbCrLf & "maintenant", Item(Of TextBox)(main, "SourceEditBox").Text)
+            ' Its menus' drop-downs were made on this thread, which runs its message loop.
+            Assert.False(Tool(Of ToolStripItem)(main, "MenuCloseTranslator").Owner.InvokeRequired)
         End Using
     End Sub
 
@@ -335,7 +338,7 @@ Public Class TranslatorTests
     ''' <summary>
     ''' The File jobs: the edited DLR is saved to a file, opened again, exported, imported into the
     ''' company (DynaLanguages) and removed from it; a language add-on is saved to its file and
-    ''' opened again.
+    ''' opened again, also after the DLR, its side bar with no room for the item it hides.
     ''' </summary>
     <Fact>
     Public Sub LanguagesAreSavedOpenedImportedAndRemoved()
@@ -386,6 +389,14 @@ Public Class TranslatorTests
                 Assert.NotSame(addon, opened)
                 Assert.Equal("Français du Québec", opened.Identification.Name)
                 Assert.Equal(addon.Identification.ID, opened.Identification.ID)
+                ' Opened on the DLR, then on the add-on again: the side bar gives the Apply item, which
+                ' an add-on hides, no room.
+                ChooseFile(Path.Combine(folder, "company.dlr"))
+                Click(main, "ToolOpenFileAddon")
+                ChooseFile(Path.Combine(folder, "french.sxl"))
+                Click(main, "ToolOpenFileAddon")
+                Dim tasks As Janus.Windows.ExplorerBar.ExplorerBarGroup = Item(Of Janus.Windows.ExplorerBar.ExplorerBar)(main, "TranslatorExplorerBar").Groups("TaskTranslator")
+                Assert.Equal(tasks.Bounds.Bottom, tasks.Items("CloseApplication").Bounds.Top)
             End Using
         Finally
             Directory.Delete(folder, True)
