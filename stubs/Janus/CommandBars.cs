@@ -461,12 +461,21 @@ namespace Janus.Windows.UI.CommandBars
                 });
                 bool closed = false;
                 strip.Closed += (s, e) => closed = true;
+                // A control that opens the menu from its mouse handler still holds the mouse capture, which under
+                // Mono would keep the clicks from the menu: it is released first.
+                foreach (Form form in Application.OpenForms) ReleaseCapture(form);
                 if (control != null && !screen) strip.Show(control, position);
                 else strip.Show(position);
                 while (!closed && strip.Visible) { Application.DoEvents(); System.Threading.Thread.Sleep(10); }
                 Application.DoEvents();
                 CommandItems.Fill(strip.Items, new UICommandCollection(), null, false, null);
             }
+        }
+
+        static void ReleaseCapture(Control control)
+        {
+            control.Capture = false;
+            foreach (Control child in control.Controls) ReleaseCapture(child);
         }
 
         public void BeginInit() { }

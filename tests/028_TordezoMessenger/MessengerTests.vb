@@ -267,6 +267,24 @@ Public Class MessengerTests
         Assert.Equal(1, manager.Users("carol").PendingMessages.UserMessages.Count)
     End Sub
 
+    <Fact>
+    Public Sub StatusChosenFromTheMenuThatAClickOpensIsTaken()
+        _fixture.Configure("alice")
+        Dim main As New Main()
+        main.Show()
+        Try
+            ' Under Mono a control that holds the mouse capture takes the clicks meant for the menu.
+            Dim picture As Control = Member(Of Control)(main, "StatusPicture")
+            Dim captured As Boolean = True
+            ChooseFromMenu("away", Sub() captured = picture.Capture)
+            Click(picture)
+            Assert.False(captured)
+            Assert.Equal(CInt(User.UserStatus.Away), CInt(Scalar("SELECT MessengerStatus FROM DynaUsers WHERE UserName = 'alice'")))
+        Finally
+            CloseMain(main)
+        End Try
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If _answers IsNot Nothing Then _answers.Dispose()
     End Sub
@@ -305,6 +323,13 @@ Public Class MessengerTests
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(bar, {New MouseEventArgs(MouseButtons.Left, 1, center.X, center.Y, 0)})
     End Sub
 
+    ''' <summary>A left click on a control, as Mono gives it: the button goes down (the control takes the mouse capture) and up.</summary>
+    Private Shared Sub Click(ByVal control As Control)
+        For Each windowMessage As Integer In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {System.Windows.Forms.Message.Create(control.Handle, windowMessage, IntPtr.Zero, New IntPtr(&H50005))})
+        Next
+    End Sub
+
     ''' <summary>A click on a command, as its toolbar button gives it.</summary>
     Private Shared Sub Click(ByVal command As UICommand)
         GetType(UICommand).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(command, {New CommandEventArgs(command)})
@@ -337,6 +362,23 @@ Public Class MessengerTests
         _answers.Start()
         Return texts
     End Function
+
+    ''' <summary>
+    ''' Once a pop-up menu of the program is open (it listens for clicks elsewhere), runs the check and clicks
+    ''' the menu's item of the command key.
+    ''' </summary>
+    Private Sub ChooseFromMenu(ByVal key As String, ByVal check As Action)
+        _answers = New Timer With {.Interval = 200}
+        AddHandler _answers.Tick, Sub()
+                                      Dim listeners As EventHandler = CType(GetType(ToolStripManager).GetField("AppClicked", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), EventHandler)
+                                      Dim menu As ContextMenuStrip = If(listeners Is Nothing, Nothing, listeners.GetInvocationList().Select(Function(d) d.Target).OfType(Of ContextMenuStrip)().FirstOrDefault())
+                                      If menu Is Nothing Then Return
+                                      _answers.Stop()
+                                      check()
+                                      menu.Items.Cast(Of ToolStripItem)().First(Function(i) TypeOf i.Tag Is UICommand AndAlso CType(i.Tag, UICommand).Key = key).PerformClick()
+                                  End Sub
+        _answers.Start()
+    End Sub
 
     ''' <summary>
     ''' Logs out and lets the window go: after the database closes, its handlers are unhooked so
