@@ -64,6 +64,7 @@ namespace Janus.Windows.UI.CommandBars
         readonly List<UIContextMenu> _list = new List<UIContextMenu>();
         public int Count => _list.Count;
         public UIContextMenu this[int index] => _list[index];
+        public UIContextMenu this[string key] => _list.Find(m => m.Key == key);
         public void AddRange(UIContextMenu[] menus) => _list.AddRange(menus);
         public IEnumerator GetEnumerator() => _list.GetEnumerator();
     }

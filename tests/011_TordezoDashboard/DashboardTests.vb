@@ -560,4 +560,35 @@ Public Class DashboardTests
         DisposeMain(main)
     End Sub
 
+    ''' <summary>
+    ''' Once a pop-up menu of the program is open (it listens for clicks elsewhere), clicks the menu's item of the
+    ''' command key.
+    ''' </summary>
+    Private Shared Function ChooseFromMenu(ByVal key As String) As Timer
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   Dim listeners As EventHandler = CType(GetType(ToolStripManager).GetField("AppClicked", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), EventHandler)
+                                   Dim menu As ContextMenuStrip = If(listeners Is Nothing, Nothing, listeners.GetInvocationList().Select(Function(d) d.Target).OfType(Of ContextMenuStrip)().FirstOrDefault())
+                                   If menu Is Nothing Then Return
+                                   timer.Stop()
+                                   menu.Items.Cast(Of ToolStripItem)().First(Function(i) TypeOf i.Tag Is Janus.Windows.UI.CommandBars.UICommand AndAlso CType(i.Tag, Janus.Windows.UI.CommandBars.UICommand).Key = key).PerformClick()
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    <Fact>
+    Public Sub ChartMenuOfARightClickRunsTheChosenCommand()
+        AddInvoices(Date.Today, "Ann")
+        Dim main As Main = OpenMain("Menu")
+        Dim drawn As dotnetCHARTING.WinForms.Chart = All(Of dotnetCHARTING.WinForms.Chart)(main).Single()
+        Dim timer As Timer = ChooseFromMenu("ChartRefresh")
+
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(drawn, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        timer.Stop()
+
+        Assert.Equal({"Ann=1"}, Values(CType(CType(main.MdiChildren.Single().Tag, Tordezo.Dashboard.Panel).Indicators(0), Chart)))
+        DisposeMain(main)
+    End Sub
+
 End Class
