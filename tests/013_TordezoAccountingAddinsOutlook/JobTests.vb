@@ -123,9 +123,15 @@ Partial Public Class AddInTests
         mail.Subject = "Invoice 7"
         mail.ReceivedTime = New Date(2026, 11, 3, 14, 7, 0)
         mail.Save()
+        ' A second mail from the sender in the same minute gets the same file name.
+        Dim second As Mail = CType(_outlook.Outlook.Inbox.Items.Add(), Mail)
+        second.SenderName = "Carl Beta"
+        second.Subject = "Invoice 8"
+        second.ReceivedTime = New Date(2026, 11, 3, 14, 7, 30)
+        second.Save()
         Try
             _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
-            _outlook.Explorer.Select(mail)
+            _outlook.Explorer.Select(mail, second)
             OutlookFixture.Messages.Clear()
             OutlookFixture.PickRecord("BETA")
             Dim sections As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Add as attachment to"), Popup)
@@ -137,6 +143,8 @@ Partial Public Class AddInTests
             Dim name As String = "Mail from Carl Beta 03-11-2026 14h07.msg"
             Assert.Contains("Subject: Invoice 7", IO.File.ReadAllText(IO.Path.Combine(folder, name)))
             Assert.Contains("Filename=""" & name & """ Description=""Invoice 7""", CStr(_outlook.Execute("SELECT Attachments FROM Cust WHERE CustId = 'BETA'")))
+            ' The second is stored under a name of its own, and listed with its own subject.
+            Assert.Contains("Filename=""Mail from Carl Beta 03-11-2026 14h07 (2).msg"" Description=""Invoice 8""", CStr(_outlook.Execute("SELECT Attachments FROM Cust WHERE CustId = 'BETA'")))
         Finally
             OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
             _outlook.Execute("DELETE FROM DynaParams WHERE ParamName = 'DataPath'")

@@ -50,7 +50,7 @@ namespace RalleRix
             for (int i = 2; File.Exists(System.IO.Path.Combine(folder, name)); i++)
                 name = System.IO.Path.GetFileNameWithoutExtension(Path) + " (" + i + ")" + System.IO.Path.GetExtension(Path);
             File.Copy(Path, System.IO.Path.Combine(folder, name));
-            _list.Add(new CAttachClass(name));
+            _list.Add(new CAttachClass(name) { Source = System.IO.Path.GetFileName(Path) });
             return true;
         }
 
@@ -77,12 +77,12 @@ namespace RalleRix
             }
         }
 
-        /// <summary>The description of the attached file of that name.</summary>
+        /// <summary>The description of the attached file of that name, or of the last one attached from a file of that name.</summary>
         [System.Runtime.CompilerServices.IndexerName("AttachmentDescription")]
         public string this[string Filename]
         {
-            get { return _list.First(a => string.Equals(a.Filename, Filename, StringComparison.OrdinalIgnoreCase)).Description; }
-            set { _list.First(a => string.Equals(a.Filename, Filename, StringComparison.OrdinalIgnoreCase)).Description = value; }
+            get { return _list.Last(a => string.Equals(a.Filename, Filename, StringComparison.OrdinalIgnoreCase) || string.Equals(a.Source, Filename, StringComparison.OrdinalIgnoreCase)).Description; }
+            set { _list.Last(a => string.Equals(a.Filename, Filename, StringComparison.OrdinalIgnoreCase) || string.Equals(a.Source, Filename, StringComparison.OrdinalIgnoreCase)).Description = value; }
         }
 
         #region Declared by the interfaces, not called: they throw
@@ -111,5 +111,7 @@ namespace RalleRix
 
         public string Filename { get; private set; }
         internal string Description { get; set; }
+        /// <summary>The name of the file that it was attached from (none when read from a record's list).</summary>
+        internal string Source { get; set; }
     }
 }
