@@ -49,7 +49,11 @@ namespace Tordezo.Stubs.Outlook
             };
             m_Items.MouseUp += (s, e) =>
             {
-                if (e.Button == MouseButtons.Right) BarsView.Menu(m_Explorer.Bars.NewContextMenu().Items).Show(m_Items, e.Location);
+                if (e.Button != MouseButtons.Right) return;
+                // As in Outlook, the item right-clicked is selected (Mono's list does not) before its menu is made.
+                ListViewItem row = m_Items.GetItemAt(e.X, e.Y);
+                if (row != null && !row.Selected) { m_Items.SelectedItems.Clear(); row.Selected = true; }
+                BarsView.Menu(m_Explorer.Bars.NewContextMenu().Items).Show(m_Items, e.Location);
             };
             m_Items.DoubleClick += (s, e) =>
             {
@@ -91,7 +95,7 @@ namespace Tordezo.Stubs.Outlook
     {
         private readonly Form m_Form;
         private readonly Bars m_Bars;
-        private readonly ToolStripPanel m_Panel = new ToolStripPanel { Dock = DockStyle.Top };
+        private readonly Panel m_Panel = new Panel { Dock = DockStyle.Top, AutoSize = true };
         private readonly Dictionary<Popup, ToolStripDropDownItem> m_Popups = new Dictionary<Popup, ToolStripDropDownItem>();
         private int m_Version = -1;
 
@@ -123,7 +127,7 @@ namespace Tordezo.Stubs.Outlook
             foreach (Bar bar in m_Bars.List)
             {
                 if (!bar.Visible || bar.Name == Bars.ContextMenuName) continue;
-                var strip = new ToolStrip();
+                var strip = new ToolStrip { LayoutStyle = ToolStripLayoutStyle.Flow };
                 foreach (Control control in bar.Items.List)
                 {
                     if (control.BeginGroup && strip.Items.Count > 0) strip.Items.Add(new ToolStripSeparator());
@@ -145,7 +149,8 @@ namespace Tordezo.Stubs.Outlook
                     item.Enabled = control.Enabled;
                     strip.Items.Add(item);
                 }
-                m_Panel.Join(strip);
+                m_Panel.Controls.Add(strip);
+                strip.BringToFront();
             }
         }
 
@@ -155,7 +160,7 @@ namespace Tordezo.Stubs.Outlook
             var menu = new ContextMenuStrip();
             var item = new ToolStripMenuItem();
             Fill(item, controls, new Dictionary<Popup, ToolStripDropDownItem>());
-            while (item.DropDownItems.Count > 0) menu.Items.Add(item.DropDownItems[0]);
+            menu.Items.AddRange(item.DropDownItems);
             return menu;
         }
 
