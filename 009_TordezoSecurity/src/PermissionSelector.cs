@@ -29,7 +29,7 @@ namespace Tordezo.Security
 			ValueComboBox = new ComboBox();
 			ValueComboBox.DropDownStyle = ComboBoxStyle.DropDownList;
 			ValueComboBox.Dock = DockStyle.Fill;
-			ValueComboBox.SelectionChangeCommitted += ValueComboBox_SelectionChangeCommitted;
+			ValueComboBox.SelectedIndexChanged += ValueComboBox_SelectedIndexChanged;
 			InheritedToolTip = new ToolTip();
 			Controls.Add(ValueComboBox);
 			Height = ValueComboBox.Height;
@@ -106,8 +106,14 @@ namespace Tordezo.Security
 			return index == 0 ? PermissionSelection.Allow : PermissionSelection.Deny;
 		}
 
-		private void ValueComboBox_SelectionChangeCommitted(object sender, EventArgs e)
+		/// <summary>
+		/// A choice by mouse or keyboard; the index that FillItems sets for the current value, and
+		/// the empty list while it fills, are not a choice.
+		/// </summary>
+		private void ValueComboBox_SelectedIndexChanged(object sender, EventArgs e)
 		{
+			if (ValueComboBox.SelectedIndex < 0 || ValueComboBox.SelectedIndex == IndexOf(_selection))
+				return;
 			PermissionSelection previous = _selection;
 			_selection = SelectionAt(ValueComboBox.SelectedIndex);
 			if (previous != _selection && ValueChanged != null)
