@@ -681,6 +681,10 @@ namespace Tordezo.Security
 		{
 			UsersAndRolesContextMenu.Items.Clear();
 			e.Cancel = true;
+			// Mono opens the menu before the node's click selects it: the node under the mouse is selected first.
+			var node = UsersAndRolesTreeView.GetNodeAt(UsersAndRolesTreeView.PointToClient(Control.MousePosition));
+			if (node != null)
+				UsersAndRolesTreeView.SelectedNode = node;
 			if (UsersAndRolesTreeView.SelectedNode != null)
 			{
 				var entity = (Entity)UsersAndRolesTreeView.SelectedNode.Tag;
