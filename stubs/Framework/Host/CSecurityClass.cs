@@ -39,7 +39,7 @@ namespace Tordezo.Stubs.Framework
 
         /// <summary>
         /// Logs the user of the login information in on the open database; False, with nobody
-        /// logged in, for an unknown user or a wrong password.
+        /// logged in, for an unknown user, a wrong password or a user denied "Log in".
         /// </summary>
         internal bool Login(RalleRix.CLoginInfo loginInfo)
         {
@@ -58,9 +58,31 @@ namespace Tordezo.Stubs.Framework
                 : new NorriTo.CHashClass().HashText(new NorriTo.CEncryptClass().EncryptData((loginInfo.Password ?? "").ToUpper(), loginInfo.UserName.ToUpper(), false, true));
             if (stored.Length > 0 && !Equal(stored, given))
                 return false;
-            _currentUser = new CUserClass(user["UserGUID"].ToString(), user["UserName"].ToString(), user["DisplayName"] as string, user["Email"] as string,
+            var candidate = new CUserClass(user["UserGUID"].ToString(), user["UserName"].ToString(), user["DisplayName"] as string, user["Email"] as string,
                 (RalleRix.UserTypeEnum)(user["UserType"] is DBNull ? (int)RalleRix.UserTypeEnum.utTordezo : Convert.ToInt32(user["UserType"])));
+            if (!candidate.PowerUser && !MayLogIn(candidate.GUID))
+                return false;
+            _currentUser = candidate;
             return true;
+        }
+
+        /// <summary>
+        /// "Log in" as the Security Center stores it: the user's own system-level value, else his
+        /// roles' (the system default role's when he has none), which hold denials only: allowed
+        /// when one of them does not deny it.
+        /// </summary>
+        bool MayLogIn(string userGuid)
+        {
+            bool? own = Granted(userGuid, PERMISSION_LOGIN_GUID, "");
+            if (own.HasValue)
+                return own.Value;
+            DataTable roles = Connection.Fill("SELECT RoleGUID FROM DynaUsersRoles WHERE UserGUID = ?", -1, userGuid);
+            if (roles.Rows.Count == 0)
+                roles = Connection.Fill("SELECT RoleGUID FROM DynaRoles WHERE RoleType = 2", -1, null);
+            foreach (DataRow role in roles.Rows)
+                if (Convert.ToInt32(Connection.Scalar("SELECT COUNT(*) FROM DynaRolesPermissions WHERE RoleGUID = ? AND PermissionGUID = ? AND ISNULL(SecurableObjectGUID, '') = ''", role["RoleGUID"], PERMISSION_LOGIN_GUID)) == 0)
+                    return true;
+            return roles.Rows.Count == 0;
         }
 
         internal void Logout()
@@ -118,7 +140,7 @@ namespace Tordezo.Stubs.Framework
         public void SetSystemAccess(string PermissionGUID, bool Value, string UserGUID)
         {
             if (Connection.NonQuery("UPDATE DynaUsersPermissions SET PermissionValue = ? WHERE UserGUID = ? AND PermissionGUID = ? AND ISNULL(SecurableObjectGUID, '') = ''", Value, UserGUID, PermissionGUID) == 0)
-                Connection.NonQuery("INSERT INTO DynaUsersPermissions (UserGUID, PermissionGUID, PermissionValue) VALUES (?, ?, ?)", UserGUID, PermissionGUID, Value);
+                Connection.NonQuery("INSERT INTO DynaUsersPermissions (UserGUID, SecurableObjectType, PermissionGUID, PermissionValue) VALUES (?, ?, ?, ?)", UserGUID, (int)EvmeVio.SecurableObjectTypeEnum.sotSystem, PermissionGUID, Value);
         }
 
         /// <summary>
@@ -182,11 +204,11 @@ namespace Tordezo.Stubs.Framework
         static readonly string[,] SystemPermissions =
         {
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A02}", "Log in", "System" },
-            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A01}", "Administrator", "System" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A03}", "Broadcast messages", "Messenger" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A04}", "Create personal dashboard layouts", "Dashboard" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A05}", "Create group dashboard layouts", "Dashboard" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A06}", "Create free dashboard queries", "Dashboard" },
+            { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A01}", "Administrator", "System" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A10}", "View", "Data" },
             { "{6A1C5E2B-0D3F-4B8E-9C1A-5F2E7D4B9A11}", "Edit", "Data" },
         };
@@ -219,10 +241,13 @@ namespace Tordezo.Stubs.Framework
             return list;
         }
 
-        /// <summary>The permissions of the system level (all of them: the stand-in has no module to leave out).</summary>
+        /// <summary>
+        /// The permissions of the system level (all of them: the stand-in has no module to leave
+        /// out), but the administrator's, which the user's Administrator box sets.
+        /// </summary>
         public VBA.Collection GetSystemLevelPermissionsList(bool AvailableOnly)
         {
-            return PermissionList(0, 5);
+            return PermissionList(0, 4);
         }
 
         /// <summary>Sections, members and designer objects are viewed and edited.</summary>
