@@ -19,7 +19,7 @@ namespace Tordezo.Security.Tests
 
         static IDbConnection Connection { get { return Foundation.Instances.Application.Database.Connection; } }
 
-        static object Scalar(string sql)
+        internal static object Scalar(string sql)
         {
             IDbCommand command = Connection.CreateCommand();
             command.CommandText = sql;
