@@ -270,6 +270,25 @@ namespace Tordezo.Resources.Manager
         }
 
         /// <summary>
+        /// Takes Ctrl+V and Shift+Insert in the grid before the grid sees them: Mono's grid opens
+        /// its cell editor on a key before its KeyDown runs, and the editor then takes the whole
+        /// clipboard text, tabs included. It does so on the key's release too, whether the
+        /// modifier is still down or was let go first, so that is kept from it as well.
+        /// </summary>
+        protected override bool ProcessKeyPreview(ref Message m)
+        {
+            Keys key = (Keys)(int)m.WParam;
+            if (dataGridView.Focused && m.Msg == 0x100 && ((key | ModifierKeys) == (Keys.Control | Keys.V) || (key | ModifierKeys) == (Keys.Shift | Keys.Insert)))
+            {
+                PasteClipboardToCurrentRowSelection();
+                return true;
+            }
+            if (dataGridView.Focused && m.Msg == 0x101 && (key == Keys.V || key == Keys.Insert))
+                return true;
+            return base.ProcessKeyPreview(ref m);
+        }
+
+        /// <summary>
         /// The SetLanguagesColumn
         /// </summary>
         /// <param name="LCIDs">The <see cref="int[]"/></param>
@@ -368,6 +387,9 @@ namespace Tordezo.Resources.Manager
             // Pasting needs an anchor cell. It becomes the top-left of the pasted block.
             if (dataGridView.CurrentCell == null)
                 return;
+            // A cell editor left open (Mono opens one on a click into the current cell) would
+            // write its old text back over the pasted one when the cell is left.
+            dataGridView.EndEdit();
             var formats = Clipboard.GetDataObject().GetFormats();
             string s = formats.ToString();
             string text = Clipboard.GetText();
@@ -438,6 +460,7 @@ namespace Tordezo.Resources.Manager
             // Does nothing until the custom copy has been used at least once.
             if (_customClipboard == null || dataGridView.CurrentCell == null)
                 return;
+            dataGridView.EndEdit();
 
             int startRow = dataGridView.CurrentCell.RowIndex;
             int startCol = dataGridView.CurrentCell.ColumnIndex;
@@ -1548,6 +1571,7 @@ namespace Tordezo.Resources.Manager
                 // SelectedCells is never null in practice; an empty selection just skips the loop.
                 if (dataGridView.SelectedCells == null)
                     return;
+                dataGridView.EndEdit();
                 foreach (DataGridViewCell cell in dataGridView.SelectedCells)
                 {
                     if (!cell.ReadOnly)

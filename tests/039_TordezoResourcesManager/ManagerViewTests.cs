@@ -134,6 +134,43 @@ public class ManagerViewTests
         Assert.Equal(new[] { "Save the customer", "Enregistrer le client" }, save.GetPropertyByName("ToolTipText").Translations.Select(t => t.Text));
     }
 
+    // The release of Ctrl+V's V reaches the grid as the user lets go (Ctrl often first): it opens no cell editor.
+    [Fact]
+    public void PasteKeyOpensNoCellEditor()
+    {
+        using (ManagerView view = Open(Write022File()))
+        {
+            var grid = Get<DataGridView>(view, "dataGridView");
+            grid.CurrentCell = Row(view, "cmdSave", "Text").Cells["1036"];
+            grid.Focus();
+            var up = Message.Create(grid.Handle, 0x101, (IntPtr)(int)Keys.V, IntPtr.Zero);
+            typeof(Control).GetMethod("ProcessKeyMessage", Any).Invoke(grid, new object[] { up });
+            Assert.False(grid.IsCurrentCellInEditMode);
+        }
+    }
+
+    // Paste and Delete from the menu on the current cell, whose editor a click opened, hold once the cell is left.
+    [Fact]
+    public void MenuPasteAndDeleteHoldOverAnOpenCellEditor()
+    {
+        using (ManagerView view = Open(Write022File()))
+        {
+            var grid = Get<DataGridView>(view, "dataGridView");
+            grid.CurrentCell = Row(view, "cmdSave", "ToolTip").Cells["1033"];
+            Call(view, "copyToolStripMenuItem_Click", view, EventArgs.Empty);
+            grid.CurrentCell = Row(view, "cmdSave", "Text").Cells["1036"];
+            grid.BeginEdit(true);
+            Call(view, "pasteToolStripMenuItem_Click", view, EventArgs.Empty);
+            grid.CurrentCell = Row(view, "frmCustomer", "Caption").Cells["1036"];
+            grid.BeginEdit(true);
+            Call(view, "clearToolStripMenuItem_Click", view, EventArgs.Empty);
+            grid.CurrentCell = Row(view, "cmdSave", "ToolTip").Cells["1033"];
+
+            Assert.Equal("Save the customer", Row(view, "cmdSave", "Text").Cells["1036"].Value);
+            Assert.Equal("", Row(view, "frmCustomer", "Caption").Cells["1036"].Value);
+        }
+    }
+
     [Fact]
     public void TransferFillsOnlyTheEmptyCellsOfTheCheckedLanguage()
     {
