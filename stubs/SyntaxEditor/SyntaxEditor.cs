@@ -62,7 +62,8 @@ namespace ActiproSoftware.SyntaxEditor
         readonly TextBox _box;
         internal Selection(TextBox box) { _box = box; }
         public int FirstOffset => _box.SelectionStart;
-        public int LastOffset => _box.SelectionStart + _box.SelectionLength;
+        /// <summary>Counted on the selected text: Mono's SelectionLength counts more than the text across line breaks.</summary>
+        public int LastOffset => _box.SelectionStart + _box.SelectedText.Length;
         public Position FirstPosition => SyntaxEditor.PositionOf(_box, FirstOffset);
         public Position EndPosition => SyntaxEditor.PositionOf(_box, LastOffset);
     }
@@ -267,10 +268,11 @@ namespace ActiproSoftware.SyntaxEditor
             _editor.ScrollToCaret();
         }
 
-        /// <summary>Rewrites every line the selection touches.</summary>
+        /// <summary>Rewrites every line the selection touches; a selection that ends at the start of a line does not take that line.</summary>
         void EachLine(Func<string, string> change)
         {
             int first = Selection.FirstPosition.Line, last = Selection.EndPosition.Line;
+            if (last > first && Selection.EndPosition.Character == 0) last--;
             var lines = _editor.Lines;
             for (int i = first; i <= last && i < lines.Length; i++) lines[i] = change(lines[i]);
             int start = SyntaxEditor.LineStart(_editor, first);

@@ -150,6 +150,11 @@ Public Class ScriptEditorTests
             Editor(form).Select(0, 0)
             Click(form, "editCommentSelectionMenuItem")
             Assert.Equal({"'x = 1", "y = 2"}, Editor(form).Lines)
+
+            ' A whole line with its line break (shift+Down) ends at the start of the next line, which it does not take.
+            Editor(form).Select(0, Editor(form).Text.IndexOf(vbLf) + 1)
+            Click(form, "editCommentSelectionMenuItem")
+            Assert.Equal({"''x = 1", "y = 2"}, Editor(form).Lines)
         End Using
     End Sub
 
