@@ -78,6 +78,19 @@ Public Class FindReplaceForm
         MyBase.OnClosed(e)
     End Sub
 
+    ''' <summary>
+    ''' Shows a message over the dialog. Under Mono the message box's modal loop ends by clearing the internal
+    ''' context of the modal editor, the last form that it enables again, and Mono then gives the activation back to
+    ''' the editor each time a form with the same context is activated: this dialog, which has none, could no longer
+    ''' take the keyboard, and what is typed in it would go into the script. The editor's context is put back.
+    ''' </summary>
+    Private Sub ShowMessage(ByVal text As String)
+        Dim context As Reflection.FieldInfo = GetType(Form).GetField("context", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim editorContext As Object = If(context Is Nothing, Nothing, context.GetValue(m_ownerForm))
+        MessageBox.Show(Me, text, m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If context IsNot Nothing Then context.SetValue(m_ownerForm, editorContext)
+    End Sub
+
     Private Sub closeButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles closeButton.Click
         Me.Close()
     End Sub
@@ -101,9 +114,9 @@ Public Class FindReplaceForm
         ' Checked before the empty-result case, so the wrap-around message takes precedence over
         ' "not found".
         If resultSet.PastSearchStartOffset Then
-            MessageBox.Show(Me, GetText(LNG_FIND_REACH_START_POINT), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(GetText(LNG_FIND_REACH_START_POINT))
         ElseIf resultSet.Count = 0 Then
-            MessageBox.Show(Me, GetText(LNG_SEARCH_TEXT_NOT_FOUND), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(GetText(LNG_SEARCH_TEXT_NOT_FOUND))
         End If
     End Sub
 
@@ -130,7 +143,7 @@ Public Class FindReplaceForm
         End If
 
         If resultSet.Count = 0 Then
-            MessageBox.Show(Me, GetText(LNG_SEARCH_TEXT_NOT_FOUND), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(GetText(LNG_SEARCH_TEXT_NOT_FOUND))
         End If
     End Sub
 
@@ -148,7 +161,7 @@ Public Class FindReplaceForm
         End If
 
         If resultSet.Count = 0 Then
-            MessageBox.Show(Me, GetText(LNG_SEARCH_TEXT_NOT_FOUND), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(GetText(LNG_SEARCH_TEXT_NOT_FOUND))
         End If
     End Sub
 
@@ -159,10 +172,10 @@ Public Class FindReplaceForm
         Dim resultSet As FindReplaceResultSet = m_editor.Document.FindReplace.ReplaceAll(m_options)
 
         If resultSet.Count = 0 Then
-            MessageBox.Show(Me, GetText(LNG_SEARCH_TEXT_NOT_FOUND), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(GetText(LNG_SEARCH_TEXT_NOT_FOUND))
         Else
             ' Count comes first, e.g. 3 replacements give "3 " followed by the translated text.
-            MessageBox.Show(Me, resultSet.Count.ToString & " " & GetText(LNG_OCCURENCE_REPLACED), m_ownerForm.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ShowMessage(resultSet.Count.ToString & " " & GetText(LNG_OCCURENCE_REPLACED))
         End If
     End Sub
 

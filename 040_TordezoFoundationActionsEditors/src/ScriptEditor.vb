@@ -881,6 +881,12 @@ ErrHandle:
     ''' </summary>
     Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
         MyBase.OnClosed(e)
+        ' A Find/Replace left open closes with the editor. Mono does not close the forms a modal form
+        ' owns, and one left alive would be finalized at the end of the process, against this disposed form.
+        For Each owned As Form In OwnedForms
+            owned.Close()
+            owned.Dispose()
+        Next
         editor.SuspendLayout()
         Controls.Remove(editor)
         editor.Dispose()

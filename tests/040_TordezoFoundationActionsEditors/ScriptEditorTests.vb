@@ -159,6 +159,17 @@ Public Class ScriptEditorTests
     End Sub
 
     <Fact>
+    Public Sub FindReplaceClosesWithTheEditor()
+        Dim find As FindReplaceForm
+        Using form As ScriptEditor = OpenEditor("x = 1")
+            Click(form, "searchFindMenuItem")
+            find = System.Windows.Forms.Application.OpenForms.OfType(Of FindReplaceForm)().Single()
+            form.Close()
+        End Using
+        Assert.True(find.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub ScriptIsImportedAndExported()
         ' The files stay in the temporary folder, which the file dialogs then remember.
         Dim name As String = Path.Combine(Path.GetTempPath(), "Script-" & Guid.NewGuid().ToString("N"))
