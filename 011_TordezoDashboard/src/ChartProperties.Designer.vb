@@ -367,7 +367,7 @@ Partial Class ChartProperties
         Me.DataSourceLink.BackColor = System.Drawing.Color.Transparent
         Me.DataSourceLink.Location = New System.Drawing.Point(224, 20)
         Me.DataSourceLink.Name = "DataSourceLink"
-        Me.DataSourceLink.Size = New System.Drawing.Size(40, 13)
+        Me.DataSourceLink.Size = New System.Drawing.Size(40, 15)
         Me.DataSourceLink.TabIndex = 24
         Me.DataSourceLink.TabStop = True
         Me.DataSourceLink.Tag = "lng=112"
@@ -534,7 +534,7 @@ Partial Class ChartProperties
         Me.SeriesDownLink.BackColor = System.Drawing.Color.Transparent
         Me.SeriesDownLink.Location = New System.Drawing.Point(64, 196)
         Me.SeriesDownLink.Name = "SeriesDownLink"
-        Me.SeriesDownLink.Size = New System.Drawing.Size(104, 13)
+        Me.SeriesDownLink.Size = New System.Drawing.Size(104, 15)
         Me.SeriesDownLink.TabIndex = 16
         Me.SeriesDownLink.TabStop = True
         Me.SeriesDownLink.Tag = "lng=387"
@@ -545,7 +545,7 @@ Partial Class ChartProperties
         Me.SeriesUpLink.BackColor = System.Drawing.Color.Transparent
         Me.SeriesUpLink.Location = New System.Drawing.Point(64, 180)
         Me.SeriesUpLink.Name = "SeriesUpLink"
-        Me.SeriesUpLink.Size = New System.Drawing.Size(104, 13)
+        Me.SeriesUpLink.Size = New System.Drawing.Size(104, 15)
         Me.SeriesUpLink.TabIndex = 15
         Me.SeriesUpLink.TabStop = True
         Me.SeriesUpLink.Tag = "lng=386"
@@ -564,7 +564,7 @@ Partial Class ChartProperties
         Me.DeleteSeriesLinkLabel.BackColor = System.Drawing.Color.Transparent
         Me.DeleteSeriesLinkLabel.Location = New System.Drawing.Point(4, 196)
         Me.DeleteSeriesLinkLabel.Name = "DeleteSeriesLinkLabel"
-        Me.DeleteSeriesLinkLabel.Size = New System.Drawing.Size(60, 13)
+        Me.DeleteSeriesLinkLabel.Size = New System.Drawing.Size(60, 15)
         Me.DeleteSeriesLinkLabel.TabIndex = 14
         Me.DeleteSeriesLinkLabel.TabStop = True
         Me.DeleteSeriesLinkLabel.Tag = "lng=105"
@@ -575,7 +575,7 @@ Partial Class ChartProperties
         Me.AddSeriesLinkLabel.BackColor = System.Drawing.Color.Transparent
         Me.AddSeriesLinkLabel.Location = New System.Drawing.Point(4, 180)
         Me.AddSeriesLinkLabel.Name = "AddSeriesLinkLabel"
-        Me.AddSeriesLinkLabel.Size = New System.Drawing.Size(60, 13)
+        Me.AddSeriesLinkLabel.Size = New System.Drawing.Size(60, 15)
         Me.AddSeriesLinkLabel.TabIndex = 13
         Me.AddSeriesLinkLabel.TabStop = True
         Me.AddSeriesLinkLabel.Tag = "lng=104"
