@@ -213,7 +213,7 @@ namespace Janus.Windows.UI.CommandBars
         {
             foreach (var item in new ArrayList(items)) Release((ToolStripItem)item);
             items.Clear();
-            foreach (UICommand command in commands) items.Add(Make(command, manager, topLevelOfToolbar, click));
+            foreach (UICommand command in commands) { var item = Make(command, manager, topLevelOfToolbar, click); items.Add(item); Apply(item); }
         }
 
         static void Release(ToolStripItem item)
@@ -255,7 +255,6 @@ namespace Janus.Windows.UI.CommandBars
             item.Tag = command;
             command.Items.Add(item);
             command.Master?.Items.Add(item);
-            Apply(item);
             return item;
         }
 
@@ -267,9 +266,11 @@ namespace Janus.Windows.UI.CommandBars
             item.ToolTipText = command.ToolTipText;
             if (item is ToolStripControlHost host) { host.Control.Enabled = command.IsEnabled; return; }
             item.Text = command.Text;
-            if (command.CommandStyle != CommandStyle.Text && command.CommandStyle != CommandStyle.Default || item is ToolStripMenuItem)
+            // A command of the default style takes its bar's; one that asks for an image alone shows its text while it has none.
+            var style = command.CommandStyle == CommandStyle.Default && item.Owner is UICommandBar bar ? bar.CommandsStyle : command.CommandStyle;
+            if (style != CommandStyle.Text && style != CommandStyle.Default || item is ToolStripMenuItem)
                 item.Image = command.Image;
-            if (command.CommandStyle == CommandStyle.Image || command.CommandStyle == CommandStyle.ImageOnly) item.DisplayStyle = ToolStripItemDisplayStyle.Image;
+            if ((style == CommandStyle.Image || style == CommandStyle.ImageOnly) && item.Image != null) item.DisplayStyle = ToolStripItemDisplayStyle.Image;
             if (item is ToolStripMenuItem menu)
             {
                 menu.Checked = command.Checked == InheritableBoolean.True;
@@ -363,12 +364,12 @@ namespace Janus.Windows.UI.CommandBars
     }
 
     /// <summary>A menu bar or toolbar showing its commands.</summary>
-    public class UICommandBar : ToolStrip, ISupportInitialize
+    public class UICommandBar : ToolStrip, ISupportInitialize, IMessageFilter
     {
         UICommandManager _manager;
         bool _initializing;
 
-        public UICommandBar() { Commands.Changed += (s, e) => { if (!_initializing) Rebuild(); }; GripStyle = ToolStripGripStyle.Hidden; }
+        public UICommandBar() { Commands.Changed += (s, e) => { if (!_initializing) Rebuild(); }; GripStyle = ToolStripGripStyle.Hidden; Application.AddMessageFilter(this); }
         public UICommandBar(UICommandManager commandManager, string key) : this() { Key = key; CommandManager = commandManager; }
 
         public UICommandCollection Commands { get; } = new UICommandCollection();
@@ -406,6 +407,17 @@ namespace Janus.Windows.UI.CommandBars
                     if (source != null) { source.ValueChangedInternal -= OnValueChanged; source.ValueChangedInternal += OnValueChanged; }
             if (Wrappable == InheritableBoolean.True) LayoutStyle = ToolStripLayoutStyle.Flow;
         }
+
+        /// <summary>A key pressed in the bar's window that is the shortcut of a button's command clicks it, as a menu item's shortcut does.</summary>
+        bool IMessageFilter.PreFilterMessage(ref Message m)
+        {
+            if ((m.Msg == 0x100 || m.Msg == 0x104) && Visible && FromHandle(m.HWnd)?.TopLevelControl == TopLevelControl)
+                foreach (ToolStripItem item in Items)
+                    if (item is ToolStripButton && item.Enabled && ((UICommand)item.Tag).Shortcut is var key && key != Shortcut.None && (Keys)key == ((Keys)(int)m.WParam | ModifierKeys)) { item.PerformClick(); return true; }
+            return false;
+        }
+
+        protected override void Dispose(bool disposing) { Application.RemoveMessageFilter(this); base.Dispose(disposing); }
 
         void Clicked(UICommand command)
         {
