@@ -67,10 +67,13 @@ namespace Tordezo.Stubs.Framework
 
         /// <summary>
         /// Opens the database of the connection string, or else of the server and database named;
-        /// the login information says who logs in.
+        /// the login information says who logs in. With none of them named, the company is
+        /// selected as SelectDatabase selects it.
         /// </summary>
         public bool OpenDatabase(string Server, string Database, string DBUserName, string DBPassword, ref SydeTor.NetworkProtocolEnum NetworkProtocol, int TimeOut, string ConnectionString, ref RalleRix.CLoginInfo LoginInfo, RalleRix.SelectCompanyOptionEnum CompanyOption = (RalleRix.SelectCompanyOptionEnum)(-1), SysaFen.DBMSEnum DBMS = (SysaFen.DBMSEnum)(-1))
         {
+            if (string.IsNullOrEmpty(Server) && string.IsNullOrEmpty(Database) && string.IsNullOrEmpty(ConnectionString))
+                return SelectDatabase(TimeOut, false);
             if (string.IsNullOrEmpty(ConnectionString))
             {
                 var builder = new SqlConnectionStringBuilder { DataSource = Server ?? "", InitialCatalog = Database ?? "", UserID = DBUserName ?? "", Password = DBPassword ?? "", ConnectTimeout = TimeOut };
