@@ -234,7 +234,7 @@ namespace Janus.Windows.UI.CommandBars
                 case CommandType.Label: item = new ToolStripLabel(); break;
                 case CommandType.ComboBox: item = new ToolStripControlHost(command.GetUIComboBox()); break;
                 case CommandType.EditBoxCommand:
-                case CommandType.Button: item = new ToolStripControlHost(command.EditBox()); break;
+                case CommandType.Button: item = new ToolStripControlHost(command.EditBox()) { AutoSize = false, Width = command.ControlWidth }; break;
                 case CommandType.ControlContainerCommand: item = new ToolStripControlHost(command.Control ?? new Control()); break;
                 default:
                     var children = command.Commands.Count > 0 ? command.Commands : command.Master?.Commands;

@@ -15,7 +15,7 @@ namespace ValraTro
             new[] { DateListEnum.dlToday, DateListEnum.dlYesterday, DateListEnum.dlThisWeek, DateListEnum.dlThisMonth, DateListEnum.dlLastMonth },
             new[] { DateListEnum.dlThisQuarter, DateListEnum.dlThisYear, DateListEnum.dlLastYear },
             new[] { DateListEnum.dlThisFiscalPeriod, DateListEnum.dlThisFiscalQuarter, DateListEnum.dlThisFiscalYear, DateListEnum.dlLastFiscalYear },
-            new[] { DateListEnum.dlCustom },
+            new[] { DateListEnum.dlUndefined, DateListEnum.dlCustom },
         };
 
         /// <summary>The periods, group by group, a separator between groups when asked; "All" first when asked.</summary>
@@ -59,13 +59,16 @@ namespace ValraTro
         }
     }
 
-    /// <summary>A period of the list, named after its value ("dlThisFiscalYear" is "This fiscal year").</summary>
+    /// <summary>
+    /// A period of the list, named after its value ("dlThisFiscalYear" is "This fiscal year"); the
+    /// undefined period is the range of dates typed by hand, "Custom range".
+    /// </summary>
     public class CDateOptionClass : CDateOption
     {
         internal CDateOptionClass(DateListEnum option)
         {
             DateOption = option;
-            string words = Regex.Replace(option.ToString().Substring(2), "(?<=[a-z0-9])([A-Z])", " $1").ToLowerInvariant();
+            string words = Regex.Replace(option == DateListEnum.dlUndefined ? "CustomRange" : option.ToString().Substring(2), "(?<=[a-z0-9])([A-Z])", " $1").ToLowerInvariant();
             Description = char.ToUpperInvariant(words[0]) + words.Substring(1);
         }
 
