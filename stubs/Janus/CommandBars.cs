@@ -322,8 +322,12 @@ namespace Janus.Windows.UI.CommandBars
             set
             {
                 if (_container != null)
+                {
+                    _container.ControlAdded -= SendBarsToBack;
                     foreach (UICommandBar bar in CommandBars) if (bar.Parent == _container) _container.Controls.Remove(bar);
+                }
                 _container = value;
+                if (_container != null) _container.ControlAdded += SendBarsToBack;
                 if (!_initializing) Place();
             }
         }
@@ -341,7 +345,18 @@ namespace Janus.Windows.UI.CommandBars
         {
             if (_container == null) return;
             foreach (UICommandBar bar in CommandBars)
-                if (bar.Parent == null) { bar.Dock = DockStyle.Top; _container.Controls.Add(bar); bar.BringToFront(); }
+                if (bar.Parent == null) { bar.Dock = DockStyle.Top; _container.Controls.Add(bar); }
+            SendBarsToBack(null, null);
+        }
+
+        /// <summary>
+        /// The bars placed on the container dock first, the first outermost, so that a control filling
+        /// the container, also one added later, fills what they leave.
+        /// </summary>
+        void SendBarsToBack(object sender, ControlEventArgs e)
+        {
+            for (int i = CommandBars.Count - 1; i >= 0; i--)
+                if (CommandBars[i].Parent == _container) CommandBars[i].SendToBack();
         }
 
         void Refresh()
