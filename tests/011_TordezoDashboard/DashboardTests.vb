@@ -529,6 +529,88 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub AddLinkTakesAClickOnItsTextAndAddsASeries()
+        Dim main As Main = OpenMain("Add series")
+        Dim count As Integer
+        Dim timer As Timer = Drive(OnDialog(Of ChartProperties)(Sub(f)
+                                                                     Dim add As LinkLabel = Named(Of LinkLabel)(f, "AddSeriesLinkLabel")
+                                                                     For Each name As String In {"OnMouseDown", "OnMouseUp"}
+                                                                         GetType(LinkLabel).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(add, {New MouseEventArgs(MouseButtons.Left, 1, 3, add.Height \ 2, 0)})
+                                                                     Next
+                                                                     count = Named(Of ListBox)(f, "SeriesList").Items.Count
+                                                                     Named(Of Button)(f, "CloseButton").PerformClick()
+                                                                 End Sub))
+        ClickCommand(main, "ChartProperties")
+        timer.Stop()
+        DisposeMain(main)
+
+        Assert.Equal(2, count)
+    End Sub
+
+    <Fact>
+    Public Sub OpenLayoutBarShowsItsButtonsAndTakesTheirShortcuts()
+        Dim shown As New List(Of String)
+        Dim propertiesTitle As String = Nothing
+        Dim timer As Timer = Drive(OnDialog(Of LayoutManager)(Sub(f)
+                                                                   shown.AddRange(All(Of Janus.Windows.UI.CommandBars.UICommandBar)(f).Single().Items.OfType(Of ToolStripButton).Where(Function(b) b.Image IsNot Nothing AndAlso b.Width > b.Image.Width).Select(Function(b) b.ToolTipText))
+                                                                   ' F2 pressed in the list, as the message loop hands it on.
+                                                                   Windows.Forms.Application.FilterMessage(Message.Create(Named(Of ListView)(f, "LayoutsList").Handle, &H100, New IntPtr(Keys.F2), IntPtr.Zero))
+                                                                   f.Close()
+                                                               End Sub),
+                                   OnDialog(Of LayoutProperties)(Sub(f)
+                                                                     propertiesTitle = f.Text
+                                                                     f.Close()
+                                                                 End Sub))
+        Dim main As Main = OpenMain("Open layout")
+        ClickCommand(main, "LayoutOpen")
+        timer.Stop()
+        DisposeMain(main)
+
+        Assert.Equal({"New", "Properties", "Delete", "Import", "Export"}, shown)
+        Assert.NotNull(propertiesTitle)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsTurnOnOpeningTheLastLayout()
+        Dim main As Main = OpenMain("Last")
+        Assert.Equal("", ChartUtils.DefaultLayoutID)
+        Dim timer As Timer = Drive(OnCoreDialog(Of Button)(Sub(f)
+                                                                  For Each box As CheckBox In All(Of CheckBox)(f).Where(Function(c) c.Name = "dasDashboardAutoOpenLastLayout")
+                                                                      box.Checked = True
+                                                                  Next
+                                                                  Button(f, "OK").PerformClick()
+                                                              End Sub))
+        ClickCommand(main, "ToolsOptions")
+        timer.Stop()
+        Try
+            Assert.Equal(Instances.Application.Registry.GetSetting(DynaRegistry.RegistryRootEnum.eCURRENT_USER, "Dashboard\Options\" & Instances.Application.Database.DatabaseID, "LastLayout", "", False), ChartUtils.DefaultLayoutID)
+            Assert.NotEqual("", ChartUtils.DefaultLayoutID)
+        Finally
+            Instances.Application.Settings.LetSetting(RalleRix.DalbeDor.dasDashboardAutoOpenLastLayout, False)
+            DisposeMain(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenCompanyCommandOpensTheCompanyAgain()
+        Dim main As Main = OpenMain("Open company")
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each shown As Form In Windows.Forms.Application.OpenForms.Cast(Of Form).ToArray()
+                                       If shown.GetType().Name = "MessageBoxForm" Then All(Of Button)(shown).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                       ' The company opened asks for a layout.
+                                       If TypeOf shown Is LayoutManager Then shown.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        ClickCommand(main, "FileOpenDatabase")
+        timer.Stop()
+        DisposeMain(main)
+
+        Assert.NotNull(Instances.Application.Database.Connection)
+    End Sub
+
+    <Fact>
     Public Sub HoverAndClickOnABarDrillDownToItsRows()
         AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Ann")
         Dim main As Main = OpenMain("Drill down", New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "SalesPerson", .SummaryType = SummaryType.Count})
