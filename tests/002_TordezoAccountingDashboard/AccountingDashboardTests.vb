@@ -46,6 +46,39 @@ Public Class AccountingDashboardTests
     End Sub
 
     <Fact>
+    Public Sub TypedDatesFilterTheChartThatFillsWhatTheFilterBarLeaves()
+        Dim database As Tordezo.Core.Database = Instances.Application.Database
+        Dim thisYear As New Date(Date.Today.Year, 1, 1)
+        database.ExecuteNonQuery("DELETE FROM InvoiHdr", Nothing)
+        For Each day As Date In {thisYear, thisYear.AddDays(40), thisYear.AddDays(50)}
+            database.ExecuteNonQuery("INSERT INTO InvoiHdr (InvoiDate, SalesPerson) VALUES (@1, @2)", Nothing, day, "Ann")
+        Next
+        Dim chart As New Chart
+        Dim series As New ChartSeries("Invoices")
+        series.DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "SalesPerson", .SummaryType = SummaryType.Count, .Criteria = "%Filter(InvoiDate)"}
+        chart.SeriesCollection.Add(series)
+        Dim window As New Form
+        chart.Attach(window)
+        chart.Control.Parent.Dock = DockStyle.Fill
+        chart.ApplySettings(True)
+        window.Show()
+        Windows.Forms.Application.DoEvents()
+
+        Dim commands As UICommand() = chart.ToolBar.Commands.Cast(Of UICommand).ToArray()
+        Dim dates As TextBox() = commands.Where(Function(c) c.CommandType = CommandType.Button).Select(Function(c) CType(c.Control, TextBox)).ToArray()
+        dates(0).Text = FilterUtils.FormatFilterDate(thisYear.AddDays(30))
+        dates(1).Text = FilterUtils.FormatFilterDate(thisYear.AddDays(45))
+        Dim period As Janus.Windows.EditControls.UIComboBoxItem = commands.First(Function(c) c.CommandType = CommandType.ComboBox).GetUIComboBox().SelectedItem
+        chart.RefreshData()
+        window.Dispose()
+
+        Assert.Equal("Custom range", period?.Text)
+        Assert.Equal(1.0, chart.SeriesCollection(0).Series.Elements(0).YValue)
+        Assert.Equal(70, dates(0).Width)
+        Assert.True(chart.Control.Top >= chart.ToolBar.Bottom)
+    End Sub
+
+    <Fact>
     Public Sub MainWindowOpensTheStartupLayoutBehindTheLicenceCheck()
         Instances.Application.Database.ExecuteNonQuery("DELETE FROM InvoiHdr", Nothing)
         Instances.Application.Database.ExecuteNonQuery("INSERT INTO InvoiHdr (InvoiDate, SalesPerson) VALUES (@1, @2)", Nothing, Date.Today, "Ann")
