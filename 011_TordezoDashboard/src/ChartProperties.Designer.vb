@@ -280,7 +280,7 @@ Partial Class ChartProperties
         Me.EventsLink.BackColor = System.Drawing.Color.Transparent
         Me.EventsLink.Location = New System.Drawing.Point(204, 333)
         Me.EventsLink.Name = "EventsLink"
-        Me.EventsLink.Size = New System.Drawing.Size(40, 13)
+        Me.EventsLink.Size = New System.Drawing.Size(40, 15)
         Me.EventsLink.TabIndex = 10
         Me.EventsLink.TabStop = True
         Me.EventsLink.Tag = "lng=101"
@@ -310,7 +310,7 @@ Partial Class ChartProperties
         Me.LimitsLink.BackColor = System.Drawing.Color.Transparent
         Me.LimitsLink.Location = New System.Drawing.Point(148, 333)
         Me.LimitsLink.Name = "LimitsLink"
-        Me.LimitsLink.Size = New System.Drawing.Size(56, 13)
+        Me.LimitsLink.Size = New System.Drawing.Size(56, 15)
         Me.LimitsLink.TabIndex = 9
         Me.LimitsLink.TabStop = True
         Me.LimitsLink.Tag = "lng=100"
