@@ -322,6 +322,10 @@ namespace Tordezo.Extensibility.Languages.Publishing
 			elem = (XmlElement)doc.SelectSingleNode("/publish/data/sxm");
 			if (elem != null)
 			{
+				if (string.IsNullOrEmpty(_filename))
+				{
+					return false;
+				}
 				elem.SetAttribute("filename", Path.GetFileName(_filename));
 				elem.InnerText = Convert.ToBase64String(File.ReadAllBytes(_filename));
 			}
