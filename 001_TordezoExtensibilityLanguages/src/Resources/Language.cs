@@ -252,7 +252,8 @@ namespace Tordezo.Extensibility.Languages.Resources
     /// </summary>
     private void DoDesignRead()
     {
-      XmlElement systemElement = LoadSystemLanguage().DocumentElement;
+      XmlDocument systemDocument = LoadSystemLanguage();
+      XmlElement systemElement = systemDocument != null ? systemDocument.DocumentElement : null;
       if (!_param.ProcessStructureOnly)
       {
         if (_culture != null)
@@ -264,6 +265,7 @@ namespace Tordezo.Extensibility.Languages.Resources
           _param.CurrentEntryInfo = new CurrentEntryInfo(_serializedLanguage.GetAttribute("lastEntry"));
       }
 
+      if (systemElement != null)
       foreach (XmlElement systemProjectElement in systemElement.ChildNodes)
       {
         if (string.Compare(systemProjectElement.Name, "project", true) == 0)
