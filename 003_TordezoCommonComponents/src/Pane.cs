@@ -321,6 +321,8 @@ namespace Tordezo.Common.Components
                 // Draw a black frame border
                 DrawBorder(e.Graphics, r);
             }
+
+            base.OnPaint(e);
         }
 
         /// <summary>
@@ -390,11 +392,14 @@ namespace Tordezo.Common.Components
 
             rect = new Rectangle(-1, 5, r.Width + 1, r.Height - 7);
 
-            gb = new LinearGradientBrush(rect, fromColor, toColor, LinearGradientMode.Horizontal);
-            // A focus of 0.5 and a scale of 0.5 make toColor reach only half strength at the
-            // centre of the middle band.
-            gb.SetSigmaBellShape(0.5f, 0.5f);
-            g.FillRectangle(gb, rect);
+            if (rect.Height > 0)
+            {
+                gb = new LinearGradientBrush(rect, fromColor, toColor, LinearGradientMode.Horizontal);
+                // A focus of 0.5 and a scale of 0.5 make toColor reach only half strength at the
+                // centre of the middle band.
+                gb.SetSigmaBellShape(0.5f, 0.5f);
+                g.FillRectangle(gb, rect);
+            }
 
             #endregion
 
