@@ -135,7 +135,7 @@ namespace Tordezo.Common.Components
                 // The icon sits 18 pixels left of the text; the checkbox is shifted another 18
                 // pixels to the left of it.
                 drawPlusMinusRect.X -= 18;
-                e.Graphics.DrawImage(ImageList.Images[((e.State & TreeNodeStates.Selected) == TreeNodeStates.Selected) ? e.Node.SelectedImageKey : e.Node.ImageKey], drawPlusMinusRect.X, drawPlusMinusRect.Y);
+                e.Graphics.DrawImage(ImageList.Images[((e.State & TreeNodeStates.Selected) == TreeNodeStates.Selected && !String.IsNullOrEmpty(e.Node.SelectedImageKey)) ? e.Node.SelectedImageKey : e.Node.ImageKey], drawPlusMinusRect.X, drawPlusMinusRect.Y);
             }
 
 
