@@ -47,7 +47,7 @@ namespace Tordezo.Common.Components
         {
             // The handler is attached before the push, so every form on the stack pops itself when
             // it closes.
-            topForm.FormClosing += new FormClosingEventHandler(topForm_FormClosing);
+            topForm.FormClosed += new FormClosedEventHandler(topForm_FormClosed);
             if (_stackMutex.WaitOne())
             {
                 _topForm.Push(topForm);
@@ -55,7 +55,7 @@ namespace Tordezo.Common.Components
             }
         }
 
-        private static void topForm_FormClosing(object sender, FormClosingEventArgs e)
+        private static void topForm_FormClosed(object sender, FormClosedEventArgs e)
         {
             if (_stackMutex.WaitOne())
             {
