@@ -69,9 +69,8 @@ namespace Tordezo.Common.Components
                 // cannot pass this ticker's share; elapsed time is still added.
                 if (reportMode || _effectiveTickCount < _tickCount)
                 {
-                    // The proportional value is rounded to a whole number of global ticks, e.g.
-                    // 2.6 adds 3.
-                    globalTickCount += Convert.ToInt32(_proportionalTickValue);
+                    // The proportional value is added unrounded, e.g. 2.6 adds 2.6.
+                    globalTickCount += _proportionalTickValue;
                     _effectiveTickCount++;
                 }
                 _effectiveTime_ms += time_ms;
@@ -112,9 +111,9 @@ namespace Tordezo.Common.Components
                     Microsoft.Win32.RegistryKey regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(
                         @"Software\Tordezo\TaskTimmingInfo\" + _subTaskKey);
 
-                    // Integer division comes first, so e.g. 2500 ms over 1000 ticks gives 2 *
-                    // 10000 = 20000, not 25000; fewer ms than ticks stores 0.
-                    int newComputedValue = effectiveTime_ms / effectiveTicks * ConstantTickCount;
+                    // Scaling comes before division, so e.g. 2500 ms over 1000 ticks gives 25000,
+                    // and fewer ms than ticks still stores a nonzero rate.
+                    int newComputedValue = (int)((long)effectiveTime_ms * ConstantTickCount / effectiveTicks);
                     if (_learningMode == TaskTimmingLearningMode.Average3)
                     {
                         // Average3 weights the old value 3 to 1, e.g. old 20000 and new 40000 give
@@ -171,7 +170,7 @@ namespace Tordezo.Common.Components
                     if (defaultTicks == -1 || defaultTime_ms == -1)
                         defaultCTF10000 = 5000;
                     else
-                        defaultCTF10000 = defaultTime_ms / defaultTicks * ConstantTickCount;
+                        defaultCTF10000 = (int)((long)defaultTime_ms * ConstantTickCount / defaultTicks);
 
                     if (regkey != null)
                     {
@@ -179,9 +178,9 @@ namespace Tordezo.Common.Components
                         t.ComputedElapsedTimeFor10000Ticks = Convert.ToInt32(regkey.GetValue("ComputedElapsedTimeFor10000Ticks",
                             defaultCTF10000));
                         // A stored mode overrides the learning mode passed by the caller; without
-                        // a key, Last is used regardless of defaultLearningMode.
+                        // a stored mode, defaultLearningMode is used.
                         t._learningMode = (TaskTimmingLearningMode)Convert.ToInt32(regkey.GetValue("LearningMode",
-                            TaskTimmingLearningMode.Last));
+                            defaultLearningMode));
                        
                         regkey.Close();
                     }
@@ -189,7 +188,7 @@ namespace Tordezo.Common.Components
                     {
                         t._subTaskKey = subTaskKey;
                         t.ComputedElapsedTimeFor10000Ticks = defaultCTF10000;
-                        t._learningMode = TaskTimmingLearningMode.Last;
+                        t._learningMode = defaultLearningMode;
                     }
 
                     return t;
@@ -200,7 +199,7 @@ namespace Tordezo.Common.Components
         }
 
         private bool _reportMode;
-        private long _totalAddedTickValues;
+        private double _totalAddedTickValues;
         private int _totalTaskTime;
         private bool _ready = false;
         private DateTime _beginTime;
@@ -234,7 +233,7 @@ namespace Tordezo.Common.Components
         {
             get
             {
-                return _totalAddedTickValues;
+                return Convert.ToInt64(_totalAddedTickValues);
             }
         }
 
@@ -445,14 +444,14 @@ namespace Tordezo.Common.Components
                 totalTicksFromEstimateTimes += Convert.ToInt32(t._proportionalTickValue);
             }
 
-            int averageTicksPerTicker = 0;
+            double averageTicksPerTicker = 0;
             if (totalTicksFromEstimateTimes == 0)
             {
                 // With no estimates at all each ticker counts as one tick, so the average becomes
                 // 1 and every tick weighs the same.
                 totalTicksFromEstimateTimes = _tickers.Count;
             }
-            averageTicksPerTicker = Convert.ToInt32(totalTicksFromEstimateTimes / _tickers.Count);
+            averageTicksPerTicker = Convert.ToDouble(totalTicksFromEstimateTimes) / _tickers.Count;
             _totalTaskTime = 0;
 
             foreach (TickerInfo ti in _tickers.Values)
@@ -466,7 +465,7 @@ namespace Tordezo.Common.Components
                 
                 // Accumulates onto the existing total without resetting, so FinishPrepare is
                 // expected after Init.
-                _totalAddedTickValues += Convert.ToInt64(t._proportionalTickValue * t._tickCount);
+                _totalAddedTickValues += t._proportionalTickValue * t._tickCount;
                 // Tickers without an estimate add 0 ms, so TotalTaskTime covers only estimated
                 // work.
                 _totalTaskTime += t._estimatedTotalTime_ms;
