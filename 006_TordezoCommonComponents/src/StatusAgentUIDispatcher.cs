@@ -30,9 +30,8 @@ namespace Tordezo.Common.Components
 
         private bool IsControlReady()
         {
-            // This cast requires the instance to be a Control; any other IStatusAgentUI throws
-            // here before dispatching.
-            return !((Control)_instance).IsDisposed && !((Control)_instance).Disposing;
+            // Non-control implementations are always ready; a control must not be disposed.
+            return _control == null || (!_control.IsDisposed && !_control.Disposing);
         }
         
         private void PostIfRequired(SendOrPostCallback del)
