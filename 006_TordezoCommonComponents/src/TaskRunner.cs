@@ -81,6 +81,11 @@ namespace Tordezo.Common.Components
 
         private ITask _currentTask;
 
+        /// <summary>
+        /// Exception thrown by the task, handed back to the caller after the run.
+        /// </summary>
+        private Exception _taskException;
+
 
         /// <summary>
         /// Checked between subtasks only; a subtask already running is stopped only through
@@ -175,8 +180,17 @@ namespace Tordezo.Common.Components
 
             // Both run modes set this event in ExecuteTask's finally block, so the wait ends even
             // when the task throws. In CurrentThreadWithDoEvents mode the task runs from a
-            // WinForms timer on this thread, which cannot tick while WaitOne blocks.
-            _taskEndedEvent.WaitOne();
+            // WinForms timer on this thread, so messages are pumped while waiting.
+            if (runMode == TaskRunMode.CurrentThreadWithDoEvents)
+            {
+                while (!_taskEndedEvent.WaitOne(100, false))
+                    Application.DoEvents();
+            }
+            else
+                _taskEndedEvent.WaitOne();
+
+            if (_taskException != null && runMode != TaskRunMode.CurrentThreadWithDoEvents)
+                throw _taskException;
 
             return task.GetResult();
         }
@@ -319,6 +333,9 @@ namespace Tordezo.Common.Components
             StatusAgent.UseSmoothScrolling = false;
             StatusAgent.DoneSingleProgressBar();
 
+            if (_taskException != null && runMode != TaskRunMode.CurrentThreadWithDoEvents)
+                throw _taskException;
+
             return task.GetResult();
         }
 
@@ -386,7 +403,14 @@ namespace Tordezo.Common.Components
             if (_progForm is Form)
                 _progressFormShownEvent.WaitOne(5000, false); // give time for the progress form to show up
 
-            ExecuteTask((ITask)taskParam);
+            try
+            {
+                ExecuteTask((ITask)taskParam);
+            }
+            catch (Exception)
+            {
+                // already stored in _taskException by ExecuteTask
+            }
         }
 
 
@@ -413,6 +437,11 @@ namespace Tordezo.Common.Components
                         task.Execute(subTask);
                     }
                 }
+            }
+            catch (Exception ex)
+            {
+                _taskException = ex;
+                throw;
             }
             finally
             {
