@@ -36,6 +36,10 @@ namespace Tordezo.Security
         private Roles _permissionsRoles = new Roles();
         private List<Entity> _entities = new List<Entity>();
         private TreeView _currentTreeView;
+        /// <summary>
+        /// Index in _permissionsGUID of the permission whose entities are currently loaded.
+        /// </summary>
+        private int _loadedPermissionIndex = -1;
 
         /// <summary>
         /// When no database connection exists, _connection stays null. The public constructors then
@@ -351,7 +355,11 @@ namespace Tordezo.Security
         {
             // Pending edits belong to the permission that was loaded before the switch. Yes saves,
             // No discards them, and Cancel returns without reloading, so the trees and _entities
-            // stay as they were.
+            // stay as they were and the combo shows the loaded permission again.
+            if (PermissionsComboBox.SelectedIndex == _loadedPermissionIndex)
+            {
+                return;
+            }
             if (_dataChanged)
             {
                 DialogResult dialogResult = MessageBox.Show(Lang.GetText(205, "Foundation"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question);
@@ -361,10 +369,12 @@ namespace Tordezo.Security
                 }
                 else if (dialogResult == DialogResult.Cancel)
                 {
+                    PermissionsComboBox.SelectedIndex = _loadedPermissionIndex;
                     return;
                 }
                 _dataChanged = false;
             }
+            _loadedPermissionIndex = PermissionsComboBox.SelectedIndex;
             // Combo items are added in the same order as _permissionsGUID, so the selected index
             // also indexes that array.
             RebuildPermissionEntities(_permissionsGUID[PermissionsComboBox.SelectedIndex]);
@@ -501,7 +511,7 @@ namespace Tordezo.Security
             string commandText;
             string fields;
             string fieldValues;
-            string permissionGUID = EscapeSqlValue(_permissionsGUID[PermissionsComboBox.SelectedIndex]);
+            string permissionGUID = EscapeSqlValue(_permissionsGUID[_loadedPermissionIndex]);
             string securableObjectGUID = EscapeSqlValue(_securableObjectGUID);
             string controlName = EscapeSqlValue(_controlName);
             string contextData = EscapeSqlValue(_contextData);
