@@ -122,6 +122,9 @@ namespace Tordezo.Security
                 {
                     while (reader.Read())
                     {
+                        // A role with several matching rows is listed only once.
+                        if (FindRole(reader["RoleGUID"].ToString()) != null)
+                            continue;
                         e = new Entity(reader["RoleGUID"].ToString(),
                             (Tordezo.Foundation.Instances.Application.Languages as _CLanguages).GetLangFromXML(reader["RoleName"].ToString(),
                                 (Tordezo.Foundation.Instances.Application.Languages as _CLanguages).DisplayCulture),
