@@ -317,6 +317,8 @@ namespace Tordezo.Security
 				if (Instances.Application.Security.ImportPermissionsFromFile(openFileDialog.FileName))
 				{
 					Instances.Application.ShowMessage(Lang.GetText(1674, "Foundation"), Instances.Application.Title);
+					if (UsersAndRolesTreeView.SelectedNode != null && UsersAndRolesTreeView.SelectedNode.Tag != null)
+						InitializeUsersAndRolesData((Entity)UsersAndRolesTreeView.SelectedNode.Tag);
 					RefreshAllPermissionsPanes();
 				}
 				else
@@ -1092,7 +1094,7 @@ namespace Tordezo.Security
 
 							AddDataObjectToTreeAtLocation(Instances.Application.Languages.GetLangFromXML(menuLocation.Location, Instances.Application.Languages.DisplayCulture), currentModule.DataObjectKey);
 
-							LoadingToolStripProgressBar.Value += 1;
+							LoadingToolStripProgressBar.PerformStep();
 						}
 					}
 				}
@@ -1105,7 +1107,7 @@ namespace Tordezo.Security
 				{
 					_assignedDataObjects.Add(dataObject.ID, 1);
 					AddDataObjectToTreeAtLocation(Lang.GetText(1305), dataObject.ID);
-					LoadingToolStripProgressBar.Value += 1;
+					LoadingToolStripProgressBar.PerformStep();
 				}
 			}
 
@@ -1115,7 +1117,7 @@ namespace Tordezo.Security
 				if (string.IsNullOrEmpty(designerObject.DataObjectID))
 				{
 					AddDesignerObjectToTree(designerObject);
-					LoadingToolStripProgressBar.Value += 1;
+					LoadingToolStripProgressBar.PerformStep();
 				}
 			}
 
