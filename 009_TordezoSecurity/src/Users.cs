@@ -39,13 +39,13 @@ namespace Tordezo.Security
             {
                 Entity e;
                 IDbCommand Command = Connection.CreateCommand();
-                // The PermissionGUID test is in the WHERE clause, not the ON clause, so users with
-                // no row for that permission are filtered out instead of being returned with NULL.
+                // The PermissionGUID test is in the ON clause, not the WHERE clause, so users with
+                // no row for that permission are returned with NULL instead of being filtered out.
                 Command.CommandText = "SELECT DynaUsers.*," +
                                         "PermissionValue " +
                                         "FROM DynaUsers LEFT JOIN DynaUsersPermissions " +
                                         "ON DynaUsers.UserGuid = DynaUsersPermissions.UserGUID " +
-                                        "WHERE PermissionGUID = @PermissionGUID " +
+                                        "AND PermissionGUID = @PermissionGUID " +
                                         "ORDER BY DisplayName";
                 Command.CommandType = CommandType.Text;
                 AddParameter(Command, "@PermissionGUID", (Tordezo.Foundation.Instances.Application.Security as LormeVio._CSecurity).PERMISSION_POWER_USER.ToString());
@@ -58,7 +58,7 @@ namespace Tordezo.Security
                         e.UserType = (UserType)Convert.ToInt32(reader["UserType"]);
                         // A missing column value comes back as DBNull, not null, and
                         // Convert.ToBoolean on DBNull throws.
-                        e.IsPowerUser = reader["PermissionValue"] == null ? false : Convert.ToBoolean(reader["PermissionValue"]);
+                        e.IsPowerUser = System.DBNull.Value.Equals(reader["PermissionValue"]) ? false : Convert.ToBoolean(reader["PermissionValue"]);
                         _users.Add(e);
                     }
                 }
