@@ -428,9 +428,9 @@ namespace Tordezo.Accounting.API
         {
             get
             {
-                // The connection is read without a null check, so this expects an open database
-                // once the framework is initialized.
-                if (Initialized)
+                // The connection is read only once the framework is initialized and a database
+                // is open; otherwise an empty string is returned.
+                if (Initialized && Application.AppObject.Database.Connection != null)
                     return Application.AppObject.Database.Connection.ConnectionString;
                 return string.Empty;
             }
