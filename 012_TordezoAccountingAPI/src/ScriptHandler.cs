@@ -34,6 +34,7 @@ namespace Tordezo.Accounting.API
         public bool Load(string storedData)
         {
             _encryptedData = storedData;
+            _decryptedData = null;
             if (!string.IsNullOrEmpty(_encryptedData))
             {
                 CEncrypt     encrypt      = new CEncryptClass();
@@ -126,10 +127,13 @@ namespace Tordezo.Accounting.API
                                 break;
                             case "Script":
                                 _script = null;
-                                // Only a Script element whose single child is a CDATA section
-                                // counts; any other content leaves the script null.
-                                if (element.ChildNodes.Count == 1 && element.ChildNodes[0] is XmlCDataSection)
-                                    _script = (element.ChildNodes[0] as XmlCDataSection).Data;
+                                // Only a Script element whose children are all CDATA sections
+                                // counts, their data joined; any other content leaves the script null.
+                                string joined = string.Empty;
+                                foreach (XmlNode child in element.ChildNodes)
+                                    joined = (joined == null || !(child is XmlCDataSection)) ? null : joined + ((XmlCDataSection)child).Data;
+                                if (element.ChildNodes.Count >= 1)
+                                    _script = joined;
                                 break;
                             case "Data":
                                 dataHash = element.InnerText;
@@ -201,7 +205,9 @@ namespace Tordezo.Accounting.API
 
             scriptData = document.CreateElement("Script");
             document.DocumentElement.AppendChild(scriptData);
-            scriptData.AppendChild(document.CreateCDataSection(_script));
+            string[] scriptParts = (_script ?? string.Empty).Split(new string[] { "]]>" }, StringSplitOptions.None);
+            for (int i = 0; i < scriptParts.Length; i++)
+                scriptData.AppendChild(document.CreateCDataSection((i > 0 ? ">" : "") + scriptParts[i] + (i < scriptParts.Length - 1 ? "]]" : "")));
 
             foreach (string key in _attributes.Keys)
             {
