@@ -31,6 +31,7 @@ namespace Tordezo.Wizard
 		{
 			// This call is required by the Windows.Forms Designer.
 			InitializeComponent();
+			_syncContext = SynchronizationContext.Current;
 		}
 		
 		public SimpleProgressPage(string text)
