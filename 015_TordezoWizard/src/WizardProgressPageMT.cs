@@ -63,6 +63,11 @@ namespace Tordezo.Wizard
 					}
 				case PageChangeEnum.pcCancel:
 					_cancel = true;
+					if (_workerThread == null)
+					{
+						canChangePage = true;
+						return;
+					}
 					// The worker polls _cancel through its ref argument, and Join waits for it to
 					// stop. The page is then left through the MoveNext the worker posts, and
 					// GetNextPage can read _cancel.
