@@ -265,8 +265,8 @@ namespace Tordezo.Accounting.Packages.Wizard
         }
      
         /// <summary>
-        /// Reads the currency index in groups of 7 fields: the code, then three
-        /// column/account-number pairs, the same layout BuildCurrencyInfoAccountsIndex writes.
+        /// Reads the currency index written by BuildCurrencyInfoAccountsIndex: a code followed by
+        /// up to three column/account-number pairs, any of which may be missing.
         /// </summary>
         private void ConfigureCurrencyAccounts(string indexString)
         {
@@ -277,30 +277,26 @@ namespace Tordezo.Accounting.Packages.Wizard
             CRecordset rsGLA = (CRecordset)Instances.Application.Database.DatabaseObject.Connection.
                 OpenRS("SELECT InGLAcctId, GLAcctId FROM GLAcct", OpenModeEnum.omDefault, OpenOptionsEnum.ooDefault);
 
-            for (int i = 0; i < pList.Length; i += 7)
+            string currencyCode = null;
+            for (int i = 0; i < pList.Length; i++)
             { 
-                rsGLA.Find("GLAcctId='" + pList[i + 2] + "'");
+                // Any entry that is not one of the three WorldCurrency account columns starts a
+                // new currency group.
+                if (!IsCurrencyAccountColumn(pList[i]) || i + 1 >= pList.Length)
+                {
+                    currencyCode = pList[i];
+                    continue;
+                }
+
+                rsGLA.Find("GLAcctId='" + pList[i + 1] + "'");
                 // The column name goes into the SQL text without quotes, so only the three
                 // WorldCurrency account columns are accepted.
-                if (!rsGLA.EOF && IsCurrencyAccountColumn(pList[i + 1]))
+                if (!rsGLA.EOF && currencyCode != null)
                     Instances.Application.Database.DatabaseObject.Connection.
-                        Execute("UPDATE WorldCurrency SET " + pList[i + 1] + "='" + QuoteSql(rsGLA.Fields["InGLAcctId"].Value.ToString()) + "'" +
-                        " WHERE CurrencyCode='" + QuoteSql(pList[i + 0]) + "'",
+                        Execute("UPDATE WorldCurrency SET " + pList[i] + "='" + QuoteSql(rsGLA.Fields["InGLAcctId"].Value.ToString()) + "'" +
+                        " WHERE CurrencyCode='" + QuoteSql(currencyCode) + "'",
                         ref wasted2, ref wasted1, (int)ExecuteOptionEnum.adExecuteNoRecords);
-
-                rsGLA.Find("GLAcctId='" + pList[i + 4] + "'");
-                if (!rsGLA.EOF && IsCurrencyAccountColumn(pList[i + 3]))
-                    Instances.Application.Database.DatabaseObject.Connection.
-                        Execute("UPDATE WorldCurrency SET " + pList[i + 3] + "='" + QuoteSql(rsGLA.Fields["InGLAcctId"].Value.ToString()) + "'" +
-                        " WHERE CurrencyCode='" + QuoteSql(pList[i + 0]) + "'",
-                        ref wasted2, ref wasted1, (int)ExecuteOptionEnum.adExecuteNoRecords);
-
-                rsGLA.Find("GLAcctId='" + pList[i + 6] + "'");
-                if (!rsGLA.EOF && IsCurrencyAccountColumn(pList[i + 5]))
-                    Instances.Application.Database.DatabaseObject.Connection.
-                        Execute("UPDATE WorldCurrency SET " + pList[i + 5] + "='" + QuoteSql(rsGLA.Fields["InGLAcctId"].Value.ToString()) + "'" +
-                        " WHERE CurrencyCode='" + QuoteSql(pList[i + 0]) + "'",
-                        ref wasted2, ref wasted1, (int)ExecuteOptionEnum.adExecuteNoRecords);
+                i++;
             }
             if (Marshal.IsComObject(rsGLA)) Marshal.ReleaseComObject(rsGLA);
         }
