@@ -189,7 +189,7 @@ namespace Tordezo.Accounting.Packages.Wizard
             {
                 if (applyToXMLCulture)
                 {
-                    Tordezo.Foundation.Instances.Application.Languages.SetXMLCulture(Tordezo.Foundation.Instances.Application.Languages.Cultures[initialLCID].Key);
+                    Tordezo.Foundation.Instances.Application.Languages.SetXMLCulture(Tordezo.Foundation.Instances.Application.Languages.Cultures[string.IsNullOrEmpty(initialLCID) ? "0409" : initialLCID].Key);
                 }
                 comboBox.SelectedItem = initialCulture;
             }
