@@ -10,12 +10,11 @@ namespace Tordezo.Common.Components
 
         public HiResolutionElapsedTimer()
         {
-            // Ticks per millisecond, rounded after integer division; e.g. 10,000,000 ticks per
+            // Ticks per millisecond; e.g. 10,000,000 ticks per
             // second gives 10,000.
-            _freqMilisec = decimal.ToDouble(decimal.Round(_freq / 1000L));
-            // Becomes zero when the frequency is under one million, making the microsecond
-            // division infinite or NaN.
-            _freqMicrosec = decimal.ToDouble(decimal.Round(_freq / 1000000L));
+            _freqMilisec = decimal.ToDouble((decimal)_freq / 1000m);
+            // Ticks per microsecond; fractional when the frequency is under one million.
+            _freqMicrosec = decimal.ToDouble((decimal)_freq / 1000000m);
             WAPI.QueryPerformanceCounter(out _lapTime);
         }
 
