@@ -8,7 +8,7 @@ namespace ADODB
     /// Base connection construction interface. DSO and Session are read-only here and are set only
     /// through WrapDSOandSession.
     /// </summary>
-    [InterfaceType(ComInterfaceType.InterfaceIsDual), ComImport, TypeLibType((short) 0x200), Guid("00000516-0000-0010-8000-00AA006D2EA4")]
+    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown), ComImport, TypeLibType((short) 0x200), Guid("00000516-0000-0010-8000-00AA006D2EA4")]
     public interface ADOConnectionConstruction15
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
