@@ -645,9 +645,8 @@ namespace AlmeVan {
         
         /// <summary>
         /// ItemQuantity defaults to 1, since the DecimalConstant has scale 0 and value 1. In this
-        /// interface copy, Source and ExSrcKeyVal are declared [In] only. The class copy declares
-        /// them [In, Out], so whether the server's changes come back can depend on the declaration
-        /// used.
+        /// interface copy, Source and ExSrcKeyVal are declared [In, Out], as in the class copy, so
+        /// the server's changes come back to the caller.
         /// </summary>
         [DispId(1610809417)]
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -656,8 +655,8 @@ namespace AlmeVan {
                         [In()] [Optional()] [MarshalAs(UnmanagedType.Currency)] [DecimalConstant(0, 0, 0U, 0U, 1U)] decimal ItemQuantity, 
                         [In()] [Optional()] [DefaultParameterValue(0)] int ExCurrencyId, 
                         [In()] [Optional()] [DateTimeConstant(599264352000000000)] System.DateTime EndDate, 
-                        [In()] [Optional()] [MarshalAs(UnmanagedType.BStr)] ref string Source, 
-                        [In()] [Optional()] ref int ExSrcKeyVal, 
+                        [In(), Out()] [Optional()] [MarshalAs(UnmanagedType.BStr)] ref string Source, 
+                        [In(), Out()] [Optional()] ref int ExSrcKeyVal, 
                         [In()] [Optional()] [MarshalAs(UnmanagedType.BStr)] string ProjectIds, 
                         [In()] [Optional()] [DefaultParameterValue(false)] bool LastPurcPriceOnly, 
                         [In()] [Optional()] [DefaultParameterValue(true)] bool UseInventoryAtSessionDate, 
@@ -754,7 +753,7 @@ namespace AlmeVan {
     /// </summary>
     [ComImport()]
     [CoClass(typeof(CInventoryHelperClass))]
-    [Guid("cc41aea3-86e3-4911-a1c8-6f58e572fd31")]
+    [Guid("e85be4b2-e2d2-4d0f-bb0f-1a665fedd511")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public interface _CInventoryHelper : CInventoryHelper {
     }
