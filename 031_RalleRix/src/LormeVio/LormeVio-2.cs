@@ -21,7 +21,7 @@ namespace LormeVio
     public enum AgentLanguage
     {
         alEnglish = 1033,
-        alFrench = 3081,
+        alFrench = 1036,
     }
 
     /// <summary>
