@@ -146,8 +146,11 @@ internal sealed class __CEvents_EventProvider
 	{
 		if(m_ConnectionPoint != null)
 		{
+			foreach(__CEvents_SinkHelper helper in m_aEventSinkHelpers)
+				m_ConnectionPoint.Unadvise(helper.m_dwCookie);
 			Marshal.ReleaseComObject(m_ConnectionPoint);
 			m_ConnectionPoint = null;
+			m_aEventSinkHelpers = null;
 		}
 		System.GC.SuppressFinalize(this);
 	}
