@@ -10,7 +10,7 @@ namespace VBRUN
         /// Each value is a raster operation code handed straight to blitting calls, so changing a
         /// digit changes the drawing operation.
         /// </summary>
-        vbDstInvert = 0x5500009,
+        vbDstInvert = 0x550009,
         vbMergeCopy = 0xc000ca,
         vbMergePaint = 0xbb0226,
         vbNotSrcCopy = 0x330008,
