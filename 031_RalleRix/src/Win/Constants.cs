@@ -37,12 +37,12 @@ namespace Win
         KEY_NOTIFY = 0x0010,
         KEY_CREATE_LINK = 0x0020,
         /// <summary>
-        /// KEY_READ and KEY_EXECUTE share one value, so converting 0x00020009 back to a name can
+        /// KEY_READ and KEY_EXECUTE share one value, so converting 0x00020019 back to a name can
         /// yield either member.
         /// </summary>
-        KEY_READ = 0x00020009,
+        KEY_READ = 0x00020019,
         KEY_WRITE = 0x00020006,
-        KEY_EXECUTE = 0x00020009,
+        KEY_EXECUTE = 0x00020019,
         KEY_ALL_ACCESS = 0x000F003F
     }
 
