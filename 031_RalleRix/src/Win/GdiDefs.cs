@@ -25,8 +25,8 @@ namespace Win
 	}
 
 	/// <summary>
-	/// Image-list drawing flags. Several members share a bit: ILD_BLEND50, ILD_SELECTED and
-	/// ILD_FOCUS are all 4, and ILD_BLEND equals ILD_OVERLAYMASK.
+	/// Image-list drawing flags. Several members share a bit: ILD_BLEND50, ILD_SELECTED,
+	/// ILD_FOCUS and ILD_BLEND are all 4.
 	/// </summary>
 	public enum EILD 
 	{
@@ -43,7 +43,7 @@ namespace Win
 		ILD_OVERLAYMASK     = 0x00000F00,
 		ILD_SELECTED        = 0x00000004,
 		ILD_FOCUS           = 0x00000004,
-		ILD_BLEND           = 0x00000F00
+		ILD_BLEND           = 0x00000004
 	}
 
 	/// <summary>
