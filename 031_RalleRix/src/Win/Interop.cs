@@ -351,6 +351,14 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetArguments([In, MarshalAs(UnmanagedType.LPStr)] string pszArgs);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        short GetHotkey();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        void SetHotkey([In] short wHotkey);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        int GetShowCmd();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        void SetShowCmd([In] int iShowCmd);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void GetIconLocation([In, Out, MarshalAs(UnmanagedType.LPStr)] string pszIconPath, [In] int cchIconPath, [In, Out] ref int piIcon);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetIconLocation([In, MarshalAs(UnmanagedType.LPStr)] string pszIconPath, [In] int iIcon);
