@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
+using System.Text;
 using WALLPAPEROPT = olelib.WALLPAPEROPT;
 using CMINVOKECOMMANDINFO = olelib.CMINVOKECOMMANDINFO;
 
@@ -188,7 +189,7 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall)]
         void ApplyChanges([In] ADACFLAGS dwFlags);
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetWallpaper([In, Out, MarshalAs(UnmanagedType.LPWStr)] string pwszWallpaper, [In] int cchWallpaper, [In] int dwReserved);
+        void GetWallpaper([In, Out, MarshalAs(UnmanagedType.LPWStr)] StringBuilder pwszWallpaper, [In] int cchWallpaper, [In] int dwReserved);
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SetWallpaper([In, Out, MarshalAs(UnmanagedType.LPWStr)] string pwszWallpaper, [In] int dwReserved);
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -196,7 +197,7 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SetWallpaperOptions([In] ref WALLPAPEROPT pwpo, [In] int dwReserved);
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetPattern([In, Out, MarshalAs(UnmanagedType.LPWStr)] string pwszPattern, [In] int cchPattern, [In] int dwReserved);
+        void GetPattern([In, Out, MarshalAs(UnmanagedType.LPWStr)] StringBuilder pwszPattern, [In] int cchPattern, [In] int dwReserved);
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SetPattern([In, MarshalAs(UnmanagedType.LPWStr)] string pwszPattern, [In] int dwReserved);
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -457,7 +458,7 @@ namespace Win
 		/// round-trip.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall)]
-		void GetIconLocation(int uFlags, [MarshalAs(UnmanagedType.LPStr)] string szIconFile, int cchMax, ref int piIndex, ref int pwFlags);
+		void GetIconLocation(int uFlags, [MarshalAs(UnmanagedType.LPStr)] StringBuilder szIconFile, int cchMax, ref int piIndex, ref int pwFlags);
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		void Extract([MarshalAs(UnmanagedType.LPStr)] string pszFile, int nIconIndex, ref int phiconLarge, ref int phiconSmall, int nIconSize);
 	}
