@@ -713,11 +713,30 @@ namespace arpro2
 		}
 
 		/// <summary>
-		/// Dispose only suppresses finalization; it does not unadvise helpers or release the
-		/// connection point, so handlers stay connected until each is removed.
+		/// Dispose unadvises every remaining helper, releases the connection point and suppresses
+		/// finalization.
 		/// </summary>
 		public void Dispose()
 		{
+			Monitor.Enter(this);
+			try
+			{
+				if (m_ConnectionPoint != null)
+				{
+					int cnt = m_aEventSinkHelpers.Count;
+					for (int index = 0; index < cnt; index++)
+					{
+						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
+						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+					}
+					Marshal.ReleaseComObject(m_ConnectionPoint); m_ConnectionPoint = null;
+					m_aEventSinkHelpers = null;
+				}
+			}
+			finally
+			{
+				Monitor.Exit(this);
+			}
 			System.GC.SuppressFinalize(this);
 		}
 
