@@ -5,7 +5,7 @@ namespace olelib {
     /// The ANSI find-data layout; each file time is read as a 64-bit Currency value, so the decimal
     /// holds the raw count divided by 10000.
     /// </summary>
-    [StructLayoutAttribute(LayoutKind.Sequential, Pack=8)]
+    [StructLayoutAttribute(LayoutKind.Sequential, Pack=4)]
     public struct WIN32_FIND_DATAA {
         
         public int dwFileAttributes;
