@@ -4,7 +4,7 @@ namespace olelib {
     /// <summary>
     /// The wide-character layout; name buffers are byte arrays twice the length of the ANSI ones.
     /// </summary>
-    [StructLayoutAttribute(LayoutKind.Sequential, Pack=8)]
+    [StructLayoutAttribute(LayoutKind.Sequential, Pack=4)]
     public struct WIN32_FIND_DATAW {
         
         public int dwFileAttributes;
