@@ -20,12 +20,12 @@ namespace olelib
     }
 
     /// <summary>
-    /// Declared dual, so calls go through the vtable in declaration order. Members must not be
+    /// Declared IUnknown-based, so calls go through the vtable in declaration order. Members must not be
     /// reordered or inserted.
     /// </summary>
     [Guid("F8039182-F4EA-11D0-9895-00C04FC2E024")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    [InterfaceType(ComInterfaceType.InterfaceIsDual)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
     [ComImport]
     public interface IActiveDesktop
     {
@@ -37,10 +37,12 @@ namespace olelib
         /// length must be at least that size. Returns an HRESULT.
         /// </summary>
         [DispId(1610809345)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetWallpaper([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszWallpaper, [ComAliasName("UINT")][In] int cchWallpaper, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809346)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int SetWallpaper([ComAliasName("LPCWSTR")] [In] [MarshalAs(UnmanagedType.LPWStr)] string pwszWallpaper, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -49,18 +51,22 @@ namespace olelib
         /// call and reads the filled fields afterwards.
         /// </summary>
         [DispId(1610809347)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetWallpaperOptions([In][Out] ref WALLPAPEROPT pwpo, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809348)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int SetWallpaperOptions([In] ref WALLPAPEROPT pwpo, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809349)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetPattern([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszPattern, [ComAliasName("UINT")] [In] int cchPattern, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809350)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int SetPattern([ComAliasName("LPCWSTR")] [In] [MarshalAs(UnmanagedType.LPWStr)] string pwszPattern, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -69,10 +75,12 @@ namespace olelib
         /// must keep it valid for the whole call.
         /// </summary>
         [DispId(1610809351)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetDesktopItemOptions([ComAliasName("COMPONENTSOPT")] [In] IntPtr pco, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809352)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int SetDesktopItemOptions([ComAliasName("COMPONENTSOPT")] [In] IntPtr pco, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -80,10 +88,12 @@ namespace olelib
         /// A raw COMPONENT pointer; the caller owns the memory.
         /// </summary>
         [DispId(1610809353)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int AddDesktopItem([ComAliasName("COMPONENT")] IntPtr pcomp, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809354)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int AddDesktopItemWithUI([ComAliasName("HWND")] [In] int hwnd, [ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -92,10 +102,12 @@ namespace olelib
         /// fields to apply, not a reserved value.
         /// </summary>
         [DispId(1610809355)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int ModifyDesktopItem([ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] COMP_ELEM dwFlags);
 
         [DispId(1610809356)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int RemoveDesktopItem([ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -104,6 +116,7 @@ namespace olelib
         /// the HRESULT reports success.
         /// </summary>
         [DispId(1610809357)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetDesktopItemCount([ComAliasName("int*")][In][Out] ref int lpiCount, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
@@ -112,6 +125,7 @@ namespace olelib
         /// returned by GetDesktopItemCount.
         /// </summary>
         [DispId(1610809358)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetDesktopItem([ComAliasName("int")] [In] int nComponent, [ComAliasName("COMPONENT")] [In] [Out] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -119,10 +133,12 @@ namespace olelib
         /// dwID is declared ULONG_PTR but marshalled as a 32-bit int.
         /// </summary>
         [DispId(1610809359)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetDesktopItemByID([ComAliasName("ULONG_PTR")] [In] int dwID, [ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809360)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GenerateDesktopItemHtml([ComAliasName("LPCWSTR")][In][MarshalAs(UnmanagedType.LPWStr)] string pwszFileName, [ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
@@ -130,10 +146,12 @@ namespace olelib
         /// Here the last argument is a real flags value (see the ADDURL enum), not a reserved one.
         /// </summary>
         [DispId(1610809361)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int ADDURL([ComAliasName("HWND")] [In] int hwnd, [ComAliasName("LPCWSTR")] [In] [MarshalAs(UnmanagedType.LPWStr)] string pszSource, [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwFlags);
 
         [DispId(1610809362)]
+        [PreserveSig]
         [return: ComAliasName("HRESULT")]
         int GetDesktopItemBySource([ComAliasName("LPCWSTR")] [In] [MarshalAs(UnmanagedType.LPWStr)] string pwszSource, [ComAliasName("COMPONENT")] [In] IntPtr pcomp, [ComAliasName("DWORD")] [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
     }
