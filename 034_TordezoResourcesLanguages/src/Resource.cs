@@ -71,9 +71,9 @@ namespace Tordezo.Resources.Languages
         
         public bool AddEntry(int id, string value)
         {
-            // Entries with null or empty text are refused. The guard lets _currentPos reach
-            // _count, and writing at that position would go past the end of the arrays.
-            if (!(_currentPos > _count || string.IsNullOrEmpty(value)))
+            // Entries with null or empty text are refused. The guard refuses entries once
+            // _currentPos reaches the end of the arrays.
+            if (!(_currentPos >= _index.Length || string.IsNullOrEmpty(value)))
             {
                 _index[_currentPos] = id;
                 _value[_currentPos] = value;
