@@ -279,8 +279,10 @@ namespace Tordezo.Resources.Languages
                 Array.Resize(ref _index, last - idx + 1);
                 Array.Resize(ref _resources, last - idx + 1);
                 // Falls back to the placeholder state when the block removed was the whole index.
-                if (last - idx == 0)
+                if (last - idx + 1 == 0)
                 {
+                    _index = new string[1];
+                    _resources = new Resource[1];
                     _hasVectorInitialized = false;
                 }
                 _addonIdent.Remove(((_ICulture)culture).LCIDHex, ((_ICulture)culture).AddonId);
