@@ -57,7 +57,7 @@ namespace Tordezo.Resources.Manager
 
             // The index is restored by position. The three fixed entries always fill slots 0 to 2,
             // and languages follow in the order TranslatedLanguages returns them.
-            cmbLookIn.SelectedIndex = _lookInIndexHistory;
+            cmbLookIn.SelectedIndex = _lookInIndexHistory < cmbLookIn.Items.Count ? _lookInIndexHistory : 0;
 
             cmbFind.Items.AddRange(_findWhatHistory.ToArray());
             if (cmbFind.Items.Count > 0) cmbFind.SelectedIndex = 0;
