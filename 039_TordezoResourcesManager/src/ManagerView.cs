@@ -235,6 +235,7 @@ namespace Tordezo.Resources.Manager
                 {
                     case DialogResult.Yes:
                         saveToolStripMenuItem_Click(sender, e);
+                        e.Cancel = IsDirty;
                         break;
                     case DialogResult.No:
                         break;
@@ -342,6 +343,7 @@ namespace Tordezo.Resources.Manager
                     continue;
                 if (LCIDToColumn == LCIDfromColumn)
                     continue;
+                IsDirty = true;
                 if (skipWhenToIsNotEmpty)
                 {
                     foreach (DataGridViewRow row in dataGridView.Rows)
@@ -448,7 +450,7 @@ namespace Tordezo.Resources.Manager
                     _customClipboard[cell.RowIndex] = new SortedList<int, string>();
                 // Add throws on a duplicate column key, but SelectedCells holds each cell only
                 // once.
-                _customClipboard[cell.RowIndex].Add(cell.ColumnIndex, (string)cell.Value);
+                _customClipboard[cell.RowIndex].Add(cell.ColumnIndex, cell.Value == null ? null : cell.Value.ToString());
             }
         }
 
