@@ -57,6 +57,7 @@ namespace Tordezo.Resources.Manager
 
             // The remembered index must still fall inside the rebuilt list. If fewer languages are
             // loaded than when the dialog last closed, ComboBox rejects the index.
+            if (_lookInIndexHistory >= this.cmbLookIn.Items.Count) _lookInIndexHistory = 0;
             this.cmbLookIn.SelectedIndex = _lookInIndexHistory;
             // Stack.ToArray yields the newest entry first, so the most recent term lands at index
             // 0 and is preselected below. This matches the Insert(0) in the Feed methods.
