@@ -127,6 +127,9 @@ namespace Tordezo.Security
                 {
                     while (reader.Read())
                     {
+                        // A user with several matching rows is listed only once.
+                        if (FindUser(reader["UserGUID"].ToString()) != null)
+                            continue;
                         e = new Entity(reader["UserGUID"].ToString(), reader["DisplayName"].ToString(), EntityType.User);
                         e.UserType = (UserType)Convert.ToInt32(reader["UserType"]);
                         // A stored true maps to Allow and false to Deny; no row at all maps to
