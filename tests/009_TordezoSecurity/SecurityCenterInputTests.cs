@@ -1,5 +1,6 @@
 // The Security Center as a user works it under Mono, on a company of its own: a permission chosen
-// with the keyboard, a right-click on another user, a user's delete, and the login and the
+// with the keyboard, a right-click on another user, a user's delete, a user with no administrator
+// row, edits kept when the permissions dialog switches permission, and the login and the
 // system-level count that follow from the permissions it writes.
 using System;
 using System.ComponentModel;
@@ -103,6 +104,37 @@ namespace Tordezo.Security.Tests
             WithUser(user, (f, users) => DialogDriver.Call(f, "DeleteToolStripMenuItem_Click", f, EventArgs.Empty),
                 box => box.DialogResult = DialogResult.Yes);
             Assert.Equal(0, Convert.ToInt32(SecurityHelperTests.Scalar("SELECT COUNT(*) FROM DynaUsers WHERE UserGUID = '" + user + "'")));
+        }
+
+        [Fact]
+        public void AUserWithNoAdministratorRowIsListed()
+        {
+            string user = Guid.NewGuid().ToString();
+            SecurityHelperTests.Scalar("INSERT INTO DynaUsers (UserGUID, UserName, DisplayName, UserType) VALUES ('" + user + "', 'fay', 'fay', 1)");
+            var users = new Users();
+            users.Load(Foundation.Instances.Application.Database.Connection);
+            Assert.False(users.FindUser(user).IsPowerUser);
+        }
+
+        [Fact]
+        public void EditsAreSavedUnderThePermissionTheyWereMadeFor()
+        {
+            var global = new EvmeVio.CGlobalClass();
+            string role = Guid.NewGuid().ToString();
+            SecurityHelperTests.Scalar("INSERT INTO DynaRoles (RoleGUID, RoleName, RoleType) VALUES ('" + role + "', 'Checkers', 0)");
+            using (new DialogDriver()
+                .On<PermissionsAssignmentForm>(f =>
+                {
+                    TreeView roles = DialogDriver.Field<TreeView>(f, "RolesAndUsersTreeView");
+                    roles.SelectedNode = roles.Nodes["ROLE_ROOT_NODE"].Nodes[role];
+                    DialogDriver.Call(f, "DenyAddButton_Click", f, EventArgs.Empty);
+                    // Another permission is chosen, and the edits are saved when asked.
+                    DialogDriver.Field<ComboBox>(f, "PermissionsComboBox").SelectedIndex = 1;
+                })
+                .On("MessageBoxForm", box => box.DialogResult = DialogResult.Yes)
+                .On<PermissionsAssignmentForm>(f => f.Close()))
+                new SecurityHelper().DisplayPermissionsForm("Invoices", EvmeVio.SecurableObjectTypeEnum.sotDesignerObject, "", Guid.NewGuid().ToString(), "", "", "", "", "", global.PERMISSION_VIEW + "|" + global.PERMISSION_EDIT);
+            Assert.Equal(global.PERMISSION_VIEW, SecurityHelperTests.Scalar("SELECT PermissionGUID FROM DynaRolesPermissions WHERE RoleGUID = '" + role + "'"));
         }
 
         [Fact]
