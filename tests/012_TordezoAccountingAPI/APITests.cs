@@ -19,6 +19,7 @@ namespace Tordezo.Accounting.API.Tests
             var api = new API();
             api.CloseConnection();
             Assert.False(api.Connected);
+            Assert.Equal(string.Empty, api.ConnectionString);
 
             Assert.True(api.OpenConnectionString(connectionString));
             Assert.True(api.Connected);
@@ -87,7 +88,9 @@ namespace Tordezo.Accounting.API.Tests
             Assert.False(handler.Save(ref stored));
             Assert.Equal("before", stored);
 
-            // Nothing stored, nothing to run.
+            // Nothing stored, nothing to run, also after a stored script was loaded.
+            Assert.False(handler.Load(string.Empty));
+            Assert.True(handler.Load(Stored("ReturnValue = Data")));
             Assert.False(handler.Load(string.Empty));
         }
     }
