@@ -70,6 +70,23 @@ namespace TordezoWizard.Tests
             Assert.Equal(new[] { "first", "last", "first" }, log.ToArray());
         }
 
+        class WorkPage : WizardProgressPageMT
+        {
+            public WorkPage() : base("Work", "", "Ready") { }
+            protected override void Work(ref bool cancel) { }
+            public override void GetNextPage(out IWizardPage page) { page = null; }
+            public override bool HasNextPage() { return false; }
+        }
+
+        /// <summary>Cancel on a work page before its Next started the work lets the wizard end.</summary>
+        [Fact]
+        public void CancelBeforeTheWorkStartsEndsThePage()
+        {
+            bool canChangePage;
+            new WorkPage().BeforePageChange(PageChangeEnum.pcCancel, out canChangePage);
+            Assert.True(canChangePage);
+        }
+
         /// <summary>A window that the wizard's dialog disabled is usable again once the wizard ends.</summary>
         [Fact]
         public void TheWizardsEndGivesTheOtherWindowsBack()
