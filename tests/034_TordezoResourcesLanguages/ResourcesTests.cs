@@ -43,6 +43,34 @@ namespace TordezoResourcesLanguages.Tests
             Assert.Equal("*4*", resources.GetString(4, "Common", "040C", ""));
         }
 
+        static RalleRix.CCultureClass Culture(string lcid, string guid)
+        {
+            return new RalleRix.CCultureClass { LCIDHex = lcid, AddonId = guid };
+        }
+
+        // Unloading a language keeps the others, and a language unloaded is read again on its next use.
+        [Fact]
+        public void UnloadedLanguageLeavesTheOthersAndIsReadAgain()
+        {
+            Directory.CreateDirectory(Path.Combine(_folder, "resource"));
+            File.WriteAllText(Path.Combine(_folder, "resource", "{FR}.xml"), LanguageFile("040C", "{FR}", "Un"));
+            File.WriteAllText(Path.Combine(_folder, "resource", "{EN}.xml"), LanguageFile("0409", "{EN}", "One"));
+            File.WriteAllText(Path.Combine(_folder, "resource", "{ES}.xml"), LanguageFile("0C0A", "{ES}", "Uno"));
+            var resources = new Resources();
+            resources.PathUserResources = _folder;
+            resources.PathSystemResources = _folder;
+
+            Assert.Equal("Un", resources.GetString(1, "Common", "040C", "{FR}"));
+            Assert.Equal("One", resources.GetString(1, "Common", "0409", "{EN}"));
+            resources.UnloadResource(Culture("0409", "{EN}"));
+            Assert.Equal("Uno", resources.GetString(1, "Common", "0C0A", "{ES}"));
+            Assert.Equal("Un", resources.GetString(1, "Common", "040C", "{FR}"));
+
+            resources.UnloadResource(Culture("040C", "{FR}"));
+            resources.UnloadResource(Culture("0C0A", "{ES}"));
+            Assert.Equal("Un", resources.GetString(1, "Common", "040C", "{FR}"));
+        }
+
         public void Dispose()
         {
             Directory.Delete(_folder, true);
