@@ -171,6 +171,48 @@ public class ManagerViewTests
         }
     }
 
+    // A whole row copied from the menu, its number and id cells included, pastes its texts onto another row.
+    [Fact]
+    public void MenuCopyOfAWholeRowPastesItsTextsOnAnother()
+    {
+        using (ManagerView view = Open(Write022File()))
+        {
+            var grid = Get<DataGridView>(view, "dataGridView");
+            grid.ClearSelection();
+            foreach (DataGridViewCell cell in Row(view, "cmdSave", "Text").Cells)
+                cell.Selected = true;
+            Call(view, "copyToolStripMenuItem_Click", view, EventArgs.Empty);
+            grid.CurrentCell = Row(view, "frmCustomer", "Caption").Cells["Position"];
+            Call(view, "pasteToolStripMenuItem_Click", view, EventArgs.Empty);
+
+            Assert.Equal("Save", Row(view, "frmCustomer", "Caption").Cells["1033"].Value);
+            Assert.Equal("Enregistrer", Row(view, "frmCustomer", "Caption").Cells["1036"].Value);
+        }
+    }
+
+    // Find opens again after the language last looked in was taken off the list.
+    [Fact]
+    public void FindOpensAfterTheLanguageLastLookedInIsRemoved()
+    {
+        using (ManagerView view = Open(Write022File()))
+        {
+            view.SetLanguagesColumn(new[] { 1033, 1036, 3082 });
+            using (var finder = new Finder())
+            {
+                finder.Show(view);
+                var lookIn = Get<ComboBox>(finder, "cmbLookIn");
+                lookIn.SelectedIndex = lookIn.Items.Count - 1;
+                finder.Close();
+            }
+            view.SetLanguagesColumn(new[] { 1033, 1036 });
+            using (var finder = new Finder())
+            {
+                finder.Show(view);
+                Assert.Equal(0, Get<ComboBox>(finder, "cmbLookIn").SelectedIndex);
+            }
+        }
+    }
+
     [Fact]
     public void TransferFillsOnlyTheEmptyCellsOfTheCheckedLanguage()
     {
@@ -185,6 +227,7 @@ public class ManagerViewTests
 
             Assert.Equal("Save the customer", Row(view, "cmdSave", "ToolTip").Cells["1036"].Value);
             Assert.Equal("Enregistrer", Row(view, "cmdSave", "Text").Cells["1036"].Value);
+            Assert.True(view.IsDirty);
         }
     }
 
