@@ -51,6 +51,36 @@ namespace Tordezo.Common.Components.Tests
             IStatusAgentUI ITaskRunnerControlUI.StatusAgentUI { get { return this; } }
         }
 
+        /// <summary>Two steps of unequal speed, each with its own estimate.</summary>
+        class TwoSpeedTask : IProgressBarTickerTask
+        {
+            public string Name { get { return "Two speeds"; } }
+            public void GetTickCount(SingleProgressBarTickContext spbtc) { spbtc.AddTicks("fast", 1, 100); spbtc.AddTicks("slow", 3, 780); }
+            public object[] GetSubTasks() { return null; }
+            public void Execute(object subTask)
+            {
+                StatusAgent.TickSingleProgressBar("fast");
+                for (int i = 0; i < 3; i++) StatusAgent.TickSingleProgressBar("slow");
+            }
+            public object GetResult() { return null; }
+        }
+
+        /// <summary>A status UI that is no control, as the Translator's converter page.</summary>
+        class PlainUI : IStatusAgentUI, ITaskRunnerControlUI
+        {
+            public List<string> Texts = new List<string>();
+            public bool Closed;
+            void IStatusAgentUI.SetText(string text) { Texts.Add(text); }
+            void IStatusAgentUI.SetExtraText(string text) { }
+            bool IStatusAgentUI.SetProgressBarCount(ProgressBarCount count) { return count == ProgressBarCount.Single; }
+            void IStatusAgentUI.SetProgressBarValue(int index, double value) { }
+            void IStatusAgentUI.SetRemainingTime(string text) { }
+            void IStatusAgentUI.Show(Form owner, bool waited) { }
+            void IStatusAgentUI.Close() { Closed = true; }
+            void ITaskRunnerControlUI.ShowCancelButton(bool state, TaskRunner taskRunner) { }
+            IStatusAgentUI ITaskRunnerControlUI.StatusAgentUI { get { return this; } }
+        }
+
         [Theory]
         [InlineData(TaskRunMode.Default)]
         [InlineData(TaskRunMode.CurrentThreadWithDoEvents)]
@@ -74,6 +104,16 @@ namespace Tordezo.Common.Components.Tests
                 TaskRunner.ExecuteWithProgressBar((IProgressBarTickerTask)new StepsTask(), TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, true, "Saving");
                 Assert.Empty(Application.OpenForms.OfType<TaskRunnerProgressForm>());
             }
+        }
+
+        [Fact]
+        public void TaskErrorReachesTheCaller()
+        {
+            TaskRunner.SetDefaultTexts_English();
+            var task = new StepsTask();
+            task.OnStep = s => { throw new System.IO.IOException("disk full"); };
+            Assert.Throws<System.IO.IOException>(() => TaskRunner.ExecuteWithProgressBar((IProgressBarTickerTask)task, TaskRunMode.NewThread, StatusUIDisplayMode.ProgressWithStatus, true, "Saving"));
+            Assert.Empty(Application.OpenForms.OfType<TaskRunnerProgressForm>());
         }
 
         [Fact]
@@ -104,6 +144,28 @@ namespace Tordezo.Common.Components.Tests
             Assert.Contains(ui.Texts, t => t.StartsWith("step "));
             Assert.Equal("Finished", ui.Texts.Last());
             Assert.Equal(1.0, ui.Values[0], 3);
+        }
+
+        [Fact]
+        public void StepsOfUnequalSpeedFillTheBarExactly()
+        {
+            TaskRunner.SetDefaultTexts_English();
+            var ui = new RecordingUI();
+            TaskRunner.ExecuteWithProgressBar(new TwoSpeedTask(), TaskRunMode.Default, StatusUIDisplayMode.NonBlocking, false, ui);
+            SpinWait.SpinUntil(() => { Application.DoEvents(); return ui.IsDisposed; }, 2000);
+            Assert.Equal(1.0, ui.Values[0], 3);
+        }
+
+        /// <summary>As the Translator's converter: its page, no control, is the status UI.</summary>
+        [Fact]
+        public void StatusUIThatIsNoControlIsCalledDirectly()
+        {
+            TaskRunner.SetDefaultTexts("Starting", "Finished", "Stopping");
+            var ui = new PlainUI();
+            object result = TaskRunner.ExecuteWithProgressBar((IProgressBarTickerTask)new StepsTask(), TaskRunMode.NewThread, StatusUIDisplayMode.Normal, true, ui);
+            Assert.Equal(3, result);
+            Assert.Contains("step 3", ui.Texts);
+            Assert.True(ui.Closed);
         }
 
         [Theory]
