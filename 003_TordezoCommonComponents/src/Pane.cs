@@ -408,9 +408,12 @@ namespace Tordezo.Common.Components
             // The bottom band starts 7 px above the bottom edge.
             rect = new Rectangle(0, r.Height - 7, r.Width - 1, r.Height - 1);
 
-            gb = new LinearGradientBrush(rect, fromColor, Color.White, LinearGradientMode.Horizontal);
-            gb.SetSigmaBellShape(0.5f, 1.0f);
-            g.FillRectangle(gb, rect);
+            if (rect.Height > 0)
+            {
+                gb = new LinearGradientBrush(rect, fromColor, Color.White, LinearGradientMode.Horizontal);
+                gb.SetSigmaBellShape(0.5f, 1.0f);
+                g.FillRectangle(gb, rect);
+            }
 
             #endregion
 
