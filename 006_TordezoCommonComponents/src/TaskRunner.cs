@@ -302,8 +302,9 @@ namespace Tordezo.Common.Components
             if (!blocking)
             {
                 // DoEvents is pumped only when this thread owns the form; otherwise the loop would
-                // pump the wrong thread's queue.
-                bool canDoEvents = (_progForm is Form) && ( ! ((Form)_progForm).InvokeRequired );
+                // pump the wrong thread's queue. In CurrentThreadWithDoEvents the task's timer is on
+                // this thread's queue, so it is always pumped.
+                bool canDoEvents = runMode == TaskRunMode.CurrentThreadWithDoEvents || ((_progForm is Form) && ( ! ((Form)_progForm).InvokeRequired ));
 
                 if (canDoEvents)
                 {
