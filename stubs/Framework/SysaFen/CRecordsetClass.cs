@@ -64,6 +64,21 @@ namespace SysaFen
             return value is System.DBNull ? null : value;
         }
 
+        /// <summary>
+        /// Goes to the first row whose column equals the value of a criterion "Column=value" or
+        /// "Column='value'", else past the last row (EOF).
+        /// </summary>
+        public void Find(string Query)
+        {
+            int equals = Query.IndexOf('=');
+            string column = Query.Substring(0, equals).Trim(), value = Query.Substring(equals + 1).Trim();
+            if (value.Length > 1 && value[0] == '\'' && value[value.Length - 1] == '\'')
+                value = value.Substring(1, value.Length - 2).Replace("''", "'");
+            for (_position = 0; !EOF; _position++)
+                if (System.Convert.ToString(_table.Rows[_position][column]) == value)
+                    return;
+        }
+
         /// <summary>Reads the rows of the query again.</summary>
         public void Resync(bool ResyncAll, EvmeVio.DataSetResyncEnum ResyncValues)
         {
@@ -81,7 +96,6 @@ namespace SysaFen
         void global::SysaFen._CRecordset.CancelBatch() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.AddNew() { throw new global::System.NotImplementedException(); }
         global::System.Boolean global::SysaFen._CRecordset.OpenRSFromStream(global::ADODB.Stream Stream) { throw new global::System.NotImplementedException(); }
-        void global::SysaFen._CRecordset.Find(global::System.String Query) { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.Delete() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.DeleteBatch() { throw new global::System.NotImplementedException(); }
         void global::SysaFen._CRecordset.Requery() { throw new global::System.NotImplementedException(); }
