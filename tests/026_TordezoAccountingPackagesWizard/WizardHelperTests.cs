@@ -23,10 +23,12 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
         /// A package of one component, signed as the publishing service signs it: its own hash
         /// data in its Data element.
         /// </summary>
-        string BuildPackage(Component component)
+        string BuildPackage(Component component, string currencyAccounts = null)
         {
             var package = new Package { Name = "<Langs><Lang LCID=\"0409\" Value=\"Sample package\"/></Langs>", Version = "1.0" };
             package.Components.Add(component);
+            if (currencyAccounts != null)
+                package.Attributes["worldcurrencyaccountsindex"] = currencyAccounts;
             string hashData = (string)typeof(Package).GetMethod("GetPackageEncryptedHashData", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(package, null);
             var document = new XmlDocument();
             document.LoadXml(package.Serialize());
@@ -192,6 +194,35 @@ namespace Tordezo.Accounting.Packages.Wizard.Tests
             var command = Foundation.Instances.Application.Database.Connection.CreateCommand();
             command.CommandText = "SELECT COUNT(*) FROM Term WHERE TermId = 'N45' AND Due = 45";
             Assert.Equal(1, Convert.ToInt32(command.ExecuteScalar()));
+        }
+
+        /// <summary>
+        /// A package's currency accounts travel by account number, each currency with only the
+        /// accounts its company had; installing its records sets them on the company's currencies.
+        /// </summary>
+        [Fact]
+        public void CurrencyAccountsAreSetFromTheirNumbers()
+        {
+            var command = Foundation.Instances.Application.Database.Connection.CreateCommand();
+            command.CommandText = "INSERT INTO GLAcct (GLAcctId, Descr) VALUES ('1100', 'Receivables'); INSERT INTO GLAcct (GLAcctId, Descr) VALUES ('2100', 'Payables');" +
+                " INSERT INTO WorldCurrency (CurrencyCode) VALUES ('USD'); INSERT INTO WorldCurrency (CurrencyCode) VALUES ('CAD')";
+            command.ExecuteNonQuery();
+            string file = Path.Combine(_erp.WorkFolder, "term60.xml");
+            File.WriteAllText(file, "<Record ExportFileFormatVersion=\"1.001\" DataObjectID=\"Term\"><TermId>N60</TermId><Due>60</Due></Record>");
+            var record = new Component();
+            Assert.True(record.Load(Component.ComponentType.TemplateRecord, file));
+            string path = BuildPackage(record, "USD;ExCustAcctId;1100;CAD;ExSuppAcctId;2100");
+
+            using (new DialogDriver().On<WizardInstall>(f => Click(f, "InstallUIButton_Click")).On<PackageInstall>(f => Click(f, "OKUIButton_Click")))
+                Assert.True(new WizardHelper().DisplayInstallWizard(null, path));
+            command.CommandText = "SELECT c.CurrencyCode + ' ' + a.GLAcctId FROM WorldCurrency c JOIN GLAcct a ON a.InGLAcctId IN (c.ExCustAcctId, c.ExSuppAcctId) ORDER BY c.CurrencyCode";
+            using (var reader = command.ExecuteReader())
+            {
+                Assert.True(reader.Read());
+                Assert.Equal("CAD 2100", reader.GetString(0));
+                Assert.True(reader.Read());
+                Assert.Equal("USD 1100", reader.GetString(0));
+            }
         }
     }
 }
