@@ -8,7 +8,7 @@ namespace ADODB
     /// Extends the 1.5 construction interface. It repeats the inherited members so the vtable
     /// layout matches the type library.
     /// </summary>
-    [TypeLibType((short) 0x200), Guid("00000551-0000-0010-8000-00AA006D2EA4"), ComImport, InterfaceType(ComInterfaceType.InterfaceIsDual)]
+    [TypeLibType((short) 0x200), Guid("00000551-0000-0010-8000-00AA006D2EA4"), ComImport, InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
     public interface ADOConnectionConstruction : ADOConnectionConstruction15
     {
         /// <summary>
