@@ -5,6 +5,7 @@ namespace Win
     using System;
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
+    using System.Text;
 
     /// <summary>
     /// ComImport interface bound by IID; members are called through the vtable in declaration
@@ -75,20 +76,19 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetReferent([MarshalAs(UnmanagedType.LPStr)] string pcszReferent, int hwnd);
         /// <summary>
-        /// A string passed by value is marshalled as a copy; text the native side writes into that
-        /// buffer does not come back into the managed string, so the cch length argument only sizes
-        /// the native copy.
+        /// The native side writes into the StringBuilder, which comes back to the caller; its
+        /// capacity must be at least the cch length argument.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetReferent([MarshalAs(UnmanagedType.LPStr)] string pszReferent, int cchReferent);
+        void GetReferent([MarshalAs(UnmanagedType.LPStr)] StringBuilder pszReferent, int cchReferent);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetFolder([MarshalAs(UnmanagedType.LPStr)] string pcszFolder);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetFolder([MarshalAs(UnmanagedType.LPStr)] string pszFolder, int cchFolder);
+        void GetFolder([MarshalAs(UnmanagedType.LPStr)] StringBuilder pszFolder, int cchFolder);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetName([MarshalAs(UnmanagedType.LPStr)] string pszName, int cchName);
+        void GetName([MarshalAs(UnmanagedType.LPStr)] StringBuilder pszName, int cchName);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetExtension([MarshalAs(UnmanagedType.LPStr)] string pszExtension, int cchExtension);
+        void GetExtension([MarshalAs(UnmanagedType.LPStr)] StringBuilder pszExtension, int cchExtension);
     }
 
     /// <summary>
@@ -326,11 +326,11 @@ namespace Win
     public interface IVBShellLink
     {
         /// <summary>
-        /// pszFile is a managed string passed by value; In, Out on a string does not copy native
-        /// writes back, so the path written here is not returned to the caller.
+        /// pszFile is a StringBuilder, so the path written here comes back to the caller; its
+        /// capacity must be at least cchMaxPath.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetPath([In, Out, MarshalAs(UnmanagedType.LPStr)] string pszFile, [In] int cchMaxPath, [In, Out] IntPtr pfd, [In] ESLGP fFlags);
+        void GetPath([In, Out, MarshalAs(UnmanagedType.LPStr)] StringBuilder pszFile, [In] int cchMaxPath, [In, Out] IntPtr pfd, [In] ESLGP fFlags);
         /// <summary>
         /// Returns a pidl as an int owned by the caller, which must free it.
         /// </summary>
@@ -339,15 +339,15 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetIDList([In] int pidl);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetDescription([In, Out, MarshalAs(UnmanagedType.LPStr)] string pszName, [In] int cchMaxName);
+        void GetDescription([In, Out, MarshalAs(UnmanagedType.LPStr)] StringBuilder pszName, [In] int cchMaxName);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetDescription([In, MarshalAs(UnmanagedType.LPStr)] string pszName);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetWorkingDirectory([In, Out, MarshalAs(UnmanagedType.LPStr)] string pszDir, [In] int cchMaxPath);
+        void GetWorkingDirectory([In, Out, MarshalAs(UnmanagedType.LPStr)] StringBuilder pszDir, [In] int cchMaxPath);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetWorkingDirectory([In, MarshalAs(UnmanagedType.LPStr)] string pszDir);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetArguments([MarshalAs(UnmanagedType.LPStr)] string pszArgs, int cchMaxPath);
+        void GetArguments([MarshalAs(UnmanagedType.LPStr)] StringBuilder pszArgs, int cchMaxPath);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetArguments([In, MarshalAs(UnmanagedType.LPStr)] string pszArgs);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -359,7 +359,7 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetShowCmd([In] int iShowCmd);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        void GetIconLocation([In, Out, MarshalAs(UnmanagedType.LPStr)] string pszIconPath, [In] int cchIconPath, [In, Out] ref int piIcon);
+        void GetIconLocation([In, Out, MarshalAs(UnmanagedType.LPStr)] StringBuilder pszIconPath, [In] int cchIconPath, [In, Out] ref int piIcon);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetIconLocation([In, MarshalAs(UnmanagedType.LPStr)] string pszIconPath, [In] int iIcon);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
