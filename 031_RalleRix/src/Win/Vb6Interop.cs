@@ -237,7 +237,7 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall)]
         void InvokeCommand(ref CMINVOKECOMMANDINFO lpici);
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetCommandString(int idCmd, int uType, ref int pwReserved, [MarshalAs(UnmanagedType.LPStr)] string pszName, int cchMax);
+        void GetCommandString(int idCmd, int uType, ref int pwReserved, [MarshalAs(UnmanagedType.LPStr)] StringBuilder pszName, int cchMax);
     }
 
     /// <summary>
@@ -254,7 +254,7 @@ namespace Win
         [MethodImpl(MethodImplOptions.InternalCall)]
         void InvokeCommand(ref CMINVOKECOMMANDINFO lpici);
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetCommandString(int idCmd, int uType, ref int pwReserved, [MarshalAs(UnmanagedType.LPStr)] string pszName, int cchMax);
+        void GetCommandString(int idCmd, int uType, ref int pwReserved, [MarshalAs(UnmanagedType.LPStr)] StringBuilder pszName, int cchMax);
         /// <summary>
         /// HandleMenuMsg must stay fourth, after the three repeated methods, to land in the right
         /// slot.
