@@ -1,6 +1,7 @@
 using System;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
+using System.Text;
 
 namespace olelib
 {
@@ -39,7 +40,7 @@ namespace olelib
         [DispId(1610809345)]
         [PreserveSig]
         [return: ComAliasName("HRESULT")]
-        int GetWallpaper([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszWallpaper, [ComAliasName("UINT")][In] int cchWallpaper, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
+        int GetWallpaper([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] StringBuilder pwszWallpaper, [ComAliasName("UINT")][In] int cchWallpaper, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809346)]
         [PreserveSig]
@@ -63,7 +64,7 @@ namespace olelib
         [DispId(1610809349)]
         [PreserveSig]
         [return: ComAliasName("HRESULT")]
-        int GetPattern([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszPattern, [ComAliasName("UINT")] [In] int cchPattern, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
+        int GetPattern([ComAliasName("LPWSTR")] [MarshalAs(UnmanagedType.LPWStr)] [In] [Out] StringBuilder pwszPattern, [ComAliasName("UINT")] [In] int cchPattern, [ComAliasName("DWORD")][In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [DispId(1610809350)]
         [PreserveSig]
@@ -208,7 +209,7 @@ namespace olelib
         public virtual extern void ApplyChanges([In] ADAPPLY dwFlags);
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        public virtual extern int GetWallpaper([MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszWallpaper, [In] int cchWallpaper, [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
+        public virtual extern int GetWallpaper([MarshalAs(UnmanagedType.LPWStr)] [In] [Out] StringBuilder pwszWallpaper, [In] int cchWallpaper, [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int SetWallpaper([In] [MarshalAs(UnmanagedType.LPWStr)] string pwszWallpaper, [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
@@ -220,7 +221,7 @@ namespace olelib
         public virtual extern int SetWallpaperOptions([In] ref WALLPAPEROPT pwpo, [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        public virtual extern int GetPattern([MarshalAs(UnmanagedType.LPWStr)] [In] [Out] string pwszPattern, [In] int cchPattern, [In][Optional][DefaultParameterValue(0)] int dwReserved);
+        public virtual extern int GetPattern([MarshalAs(UnmanagedType.LPWStr)] [In] [Out] StringBuilder pwszPattern, [In] int cchPattern, [In][Optional][DefaultParameterValue(0)] int dwReserved);
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int SetPattern([In] [MarshalAs(UnmanagedType.LPWStr)] string pwszPattern, [In] [Optional] [DefaultParameterValue(0)] int dwReserved);
