@@ -533,6 +533,7 @@ namespace ADODB
 		}
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			// Runs the finalizer through reflection so that Dispose and finalization share one
 			// cleanup path, then suppresses the later finalizer call so it does not run twice.
 			GetType().GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
