@@ -182,6 +182,7 @@ namespace DynaGridLib
 
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			// Runs the partial class's Finalize teardown through reflection, then stops the
 			// finalizer so it does not run again.
 			typeof(object).GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
