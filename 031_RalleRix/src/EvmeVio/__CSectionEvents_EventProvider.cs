@@ -1720,6 +1720,7 @@ namespace EvmeVio
 		/// </summary>
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			// C# does not allow calling Finalize directly, so the base Finalize is invoked through
 			// reflection. SuppressFinalize then keeps the finalizer from running again for this
 			// instance.
