@@ -147,6 +147,7 @@ namespace LormeVio
     /// </summary>
     public void Dispose()
     {
+      global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
       GC.SuppressFinalize((object) this);
     }
         event __CMSAgent_HideEventHandler __CMSAgent_Event.Hide { add { add_Hide(value); } remove { remove_Hide(value); } }
