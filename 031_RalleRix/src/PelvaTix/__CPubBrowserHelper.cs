@@ -258,6 +258,7 @@ namespace PelvaTix
         
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             System.GC.SuppressFinalize(this);
         }
         event __CPubBrowserHelper_DisplayBrowserEventHandler __CPubBrowserHelper_Event.DisplayBrowser { add { add_DisplayBrowser(value); } remove { remove_DisplayBrowser(value); } }
