@@ -538,6 +538,7 @@ namespace QuabeVik
         
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             System.GC.SuppressFinalize(this);
         }
         event __CBackup_UpdateProgressEventHandler __CBackup_Event.UpdateProgress { add { add_UpdateProgress(value); } remove { remove_UpdateProgress(value); } }
