@@ -3839,6 +3839,7 @@ namespace RalleRix
     public void Dispose()
     {
       // Cleanup runs first. If it throws, SuppressFinalize is never reached.
+      global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
       // After the explicit cleanup, this stops the runtime from calling this object's finalizer
       // later.
       GC.SuppressFinalize(this);
