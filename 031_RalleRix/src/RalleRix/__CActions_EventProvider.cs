@@ -133,6 +133,7 @@ namespace RalleRix
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             // Delegates cleanup to the Finalize defined in another part of this partial class,
             // then suppresses the runtime finalizer.
             System.GC.SuppressFinalize(this);
