@@ -142,6 +142,7 @@ namespace RalleRix
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             // Runs this class's Finalize cleanup from another part of this partial class, then
             // stops the GC from running it again.
             System.GC.SuppressFinalize(this);
