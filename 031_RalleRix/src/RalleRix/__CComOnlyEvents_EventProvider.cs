@@ -149,6 +149,7 @@ namespace RalleRix
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             // This calls the class's own Finalize, which is defined in another part of this
             // partial class, and then suppresses the runtime finalizer.
             System.GC.SuppressFinalize(this);
