@@ -142,6 +142,7 @@ namespace RalleRix
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             // Calls the Finalize defined in another part of this partial class, then suppresses
             // the finalizer since cleanup is already done.
             System.GC.SuppressFinalize(this);
