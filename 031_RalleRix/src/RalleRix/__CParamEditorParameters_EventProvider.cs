@@ -1283,6 +1283,7 @@ namespace RalleRix {
 		public void Dispose() {
 			// Teardown runs here on the calling thread. If it throws, the next line is skipped and
 			// finalisation stays registered for this object.
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			// Stops the runtime from invoking the finalizer again later for this object, since
 			// teardown has already run.
 			System.GC.SuppressFinalize(this);
