@@ -711,6 +711,7 @@ namespace RalleRix
 
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			// Calls the Finalize method of the partial class through reflection, so that one
 			// teardown path serves both disposal and finalization; suppressing finalization
 			// afterwards keeps that teardown from running a second time.
