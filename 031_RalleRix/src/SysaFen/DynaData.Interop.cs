@@ -118,6 +118,7 @@ namespace SysaFen
         /// </summary>
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
 
