@@ -138,6 +138,7 @@ namespace ValraTro
 
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			GC.SuppressFinalize(this);
 		}
         event __CDefActivator_ActivateEventHandler __CDefActivator_Event.Activate { add { add_Activate(value); } remove { remove_Activate(value); } }
@@ -256,6 +257,7 @@ namespace ValraTro
 
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			GC.SuppressFinalize(this);
 		}
         event __ISegmentAddWiz_ShowStructureEventHandler __ISegmentAddWiz_Event.ShowStructure { add { add_ShowStructure(value); } remove { remove_ShowStructure(value); } }
@@ -863,6 +865,7 @@ namespace ValraTro
 
 		public void Dispose()
 		{
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			GC.SuppressFinalize(this);
 		}
         event __CPhoenixAppEvents_EmployeePayCodesChangedEventHandler __CPhoenixAppEvents_Event.EmployeePayCodesChanged { add { add_EmployeePayCodesChanged(value); } remove { remove_EmployeePayCodesChanged(value); } }
