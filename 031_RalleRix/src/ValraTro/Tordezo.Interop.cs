@@ -160,6 +160,7 @@ namespace ValraTro
         /// </summary>
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
         event __CSecsEvntDispatch_FormatValueEventHandler __CSecsEvntDispatch_Event.FormatValue { add { add_FormatValue(value); } remove { remove_FormatValue(value); } }
@@ -823,6 +824,7 @@ namespace ValraTro
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
         event __CDefSegHandler_RequestAccountIdsEventHandler __CDefSegHandler_Event.RequestAccountIds { add { add_RequestAccountIds(value); } remove { remove_RequestAccountIds(value); } }
@@ -983,6 +985,7 @@ namespace LormeVio
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
         event __CVirtualText_ChangeEventHandler __CVirtualText_Event.Change { add { add_Change(value); } remove { remove_Change(value); } }
@@ -1215,6 +1218,7 @@ namespace LormeVio
         }
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
         event __CSplitter_SplitEventHandler __CSplitter_Event.Split { add { add_Split(value); } remove { remove_Split(value); } }
