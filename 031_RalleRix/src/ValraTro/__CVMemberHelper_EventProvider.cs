@@ -96,6 +96,7 @@ namespace ValraTro
 
     public void Dispose()
     {
+      global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
       System.GC.SuppressFinalize((object) this);
     }
         event __CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler __CVMemberHelper_Event.RetrieveLcidForDescriptionXml { add { add_RetrieveLcidForDescriptionXml(value); } remove { remove_RetrieveLcidForDescriptionXml(value); } }
