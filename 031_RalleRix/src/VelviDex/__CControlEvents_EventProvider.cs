@@ -299,6 +299,7 @@ namespace VelviDex
         /// </summary>
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             GC.SuppressFinalize(this);
         }
 
