@@ -1728,6 +1728,7 @@ namespace arpro2
         [SuppressMessage("Microsoft.Usage", "CA2215:DisposeMethodsShouldCallBaseClassDispose", Justification = "Known issue when implementing IDisposable, refer to FxCop rule remarks")]
         public void Dispose()
         {
+            global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
             // Calls Finalize to do the teardown, then GC.SuppressFinalize so the runtime does not
             // queue this object for finalization afterwards.
             GC.SuppressFinalize(this);
