@@ -408,23 +408,21 @@ namespace Tordezo.Common.Components
 
             //Determine smallest proportional tick value.
             double smallestProportionalTickValue = -1;
-            TickerInfo t;
             foreach (TickerInfo ti in _tickers.Values)
             {
-                t= ti;
-                if (t._estimatedTotalTime_ms > 0 && t._tickCount > 0)
+                if (ti._estimatedTotalTime_ms > 0 && ti._tickCount > 0)
                 {
-                    t._proportionalTickValue = Convert.ToDouble(t._estimatedTotalTime_ms) / Convert.ToDouble(t._tickCount);
-                    if (t._proportionalTickValue < smallestProportionalTickValue ||
+                    ti._proportionalTickValue = Convert.ToDouble(ti._estimatedTotalTime_ms) / Convert.ToDouble(ti._tickCount);
+                    if (ti._proportionalTickValue < smallestProportionalTickValue ||
                         smallestProportionalTickValue == -1)
                     {
-                        smallestProportionalTickValue = t._proportionalTickValue;
+                        smallestProportionalTickValue = ti._proportionalTickValue;
                     }
                 }
                 else
                 {
                     // Tickers without an estimate get 0 here and the average share later.
-                    t._proportionalTickValue = 0;
+                    ti._proportionalTickValue = 0;
                 }
             }
 
@@ -434,14 +432,13 @@ namespace Tordezo.Common.Components
             int totalTicksFromEstimateTimes = 0;
             // If no ticker has an estimate the smallest value stays -1, the scale is -1, and all
             // proportional values remain 0 until the average step below.
-            scale = Convert.ToDouble( 1 / Convert.ToDouble( smallestProportionalTickValue ) );
+            scale = 1 / smallestProportionalTickValue;
             foreach (TickerInfo ti in _tickers.Values)
             {
-                t = ti;
-                t.Reset();
-                t._proportionalTickValue *= scale;
-                // Summed as rounded values, e.g. per-tick ratios 1, 2.5 and 4 add 1 + 3 + 4 = 8.
-                totalTicksFromEstimateTimes += Convert.ToInt32(t._proportionalTickValue);
+                ti.Reset();
+                ti._proportionalTickValue *= scale;
+                // Summed as rounded values, e.g. per-tick ratios 1, 2.6 and 4 add 1 + 3 + 4 = 8.
+                totalTicksFromEstimateTimes += Convert.ToInt32(ti._proportionalTickValue);
             }
 
             double averageTicksPerTicker = 0;
@@ -456,19 +453,18 @@ namespace Tordezo.Common.Components
 
             foreach (TickerInfo ti in _tickers.Values)
             {
-                t = ti;
                 //Handle tickers with no estimated time.
-                if (t._proportionalTickValue == 0)
+                if (ti._proportionalTickValue == 0)
                 {
-                    t._proportionalTickValue = averageTicksPerTicker;
+                    ti._proportionalTickValue = averageTicksPerTicker;
                 }
                 
                 // Accumulates onto the existing total without resetting, so FinishPrepare is
                 // expected after Init.
-                _totalAddedTickValues += t._proportionalTickValue * t._tickCount;
+                _totalAddedTickValues += ti._proportionalTickValue * ti._tickCount;
                 // Tickers without an estimate add 0 ms, so TotalTaskTime covers only estimated
                 // work.
-                _totalTaskTime += t._estimatedTotalTime_ms;
+                _totalTaskTime += ti._estimatedTotalTime_ms;
             }
         }
 
@@ -501,7 +497,7 @@ namespace Tordezo.Common.Components
         {
             // Returns the fraction the bar will reach after one more tick of this ticker, so
             // callers can animate toward it.
-            return (_currentTickValue + tickerInfo._proportionalTickValue) / Convert.ToDouble(_totalAddedTickValues);
+            return (_currentTickValue + tickerInfo._proportionalTickValue) / _totalAddedTickValues;
         }
 
         /// <summary>
@@ -550,7 +546,7 @@ namespace Tordezo.Common.Components
                 _nextTickValue = GetNextTickValue(ti);
                 // Progress is a fraction of the total; with no tickers the total is 0 and the
                 // division gives NaN or infinity.
-                return _currentTickValue / Convert.ToDouble(_totalAddedTickValues);
+                return _currentTickValue / _totalAddedTickValues;
             }
             else
             {
@@ -564,7 +560,7 @@ namespace Tordezo.Common.Components
             {
                 TickerInfo ti = _tickers[ticker];
                 // Integer division of ms by ticks, so 1500 ms over 1000 ticks yields 1.
-                return Convert.ToInt32(ti._estimatedTotalTime_ms / ti._tickCount);
+                return ti._estimatedTotalTime_ms / ti._tickCount;
             }
             else
             {
