@@ -1,5 +1,4 @@
 using System.Windows.Forms;
-using Tordezo.Common.Components.Timers;
 using System.Threading;
 
 namespace Tordezo.Common.Components
