@@ -101,7 +101,7 @@ namespace Tordezo.Security
         }
         private void PermissionsAssignmentForm_Load(object sender, EventArgs e)
         {
-            PermissionsContextLabel.Text = Lang.GetText(172, "Foundation") + " " + _displayName;
+            PermissionsContextLabel.Text = Lang.GetText(Lang.SecurityFor, "Foundation") + " " + _displayName;
             Tordezo.Foundation.Utils.InitializeForm(this, "Foundation");
 
             PermissionsComboBox.Items.Clear();
@@ -362,7 +362,7 @@ namespace Tordezo.Security
             }
             if (_dataChanged)
             {
-                DialogResult dialogResult = MessageBox.Show(Lang.GetText(205, "Foundation"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question);
+                DialogResult dialogResult = MessageBox.Show(Lang.GetText(Lang.SaveYouChanges, "Foundation"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question);
                 if (dialogResult == DialogResult.Yes)
                 {
                     SetPermissions();
@@ -408,7 +408,7 @@ namespace Tordezo.Security
             e.Cancel = false;
             if (_dataChanged)
             {
-                DialogResult dialogResult = MessageBox.Show(Lang.GetText(205, "Foundation"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question);
+                DialogResult dialogResult = MessageBox.Show(Lang.GetText(Lang.SaveYouChanges, "Foundation"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question);
                 if (dialogResult == DialogResult.Yes)
                 {
                     SetPermissions();

@@ -252,7 +252,7 @@ namespace Tordezo.Security
 			e.Graphics.FillRectangle(
 				new LinearGradientBrush(TitlePanel.ClientRectangle, Color.FromArgb(255, 97, 145, 219), Color.FromArgb(255, 216, 228, 246), LinearGradientMode.Vertical),
 				TitlePanel.ClientRectangle);
-			e.Graphics.DrawString(Lang.GetText(1304), TitlePanel.Font, new SolidBrush(Color.White), new Point(120, 18));
+			e.Graphics.DrawString(Lang.GetText(Lang.TordezoSecurityCenter), TitlePanel.Font, new SolidBrush(Color.White), new Point(120, 18));
 			e.Graphics.DrawImage(Properties.Resources.Keys, new Rectangle(60, 20, 48, 48));
 			e.Graphics.DrawImage(Properties.Resources.Users, new Rectangle(16, 16, 48, 48));
 		}
@@ -309,21 +309,21 @@ namespace Tordezo.Security
 		private void ImportPermissionsToolStripMenuItem_Click(object sender, EventArgs e)
 		{
 			var openFileDialog = new OpenFileDialog();
-			openFileDialog.Filter = Lang.GetText(1306) + " (*.xml)|*.xml";
-			openFileDialog.Title = Lang.GetText(1307);
+			openFileDialog.Filter = Lang.GetText(Lang.XMLFiles) + " (*.xml)|*.xml";
+			openFileDialog.Title = Lang.GetText(Lang.ImportFromFile);
 			if (openFileDialog.ShowDialog() == DialogResult.OK)
 			{
 				SaveChanges();
 				if (Instances.Application.Security.ImportPermissionsFromFile(openFileDialog.FileName))
 				{
-					Instances.Application.ShowMessage(Lang.GetText(1674, "Foundation"), Instances.Application.Title);
+					Instances.Application.ShowMessage(Lang.GetText(Lang.ImportSucceed, "Foundation"), Instances.Application.Title);
 					if (UsersAndRolesTreeView.SelectedNode != null && UsersAndRolesTreeView.SelectedNode.Tag != null)
 						InitializeUsersAndRolesData((Entity)UsersAndRolesTreeView.SelectedNode.Tag);
 					RefreshAllPermissionsPanes();
 				}
 				else
 				{
-					Instances.Application.ShowMessage(Lang.GetText(1675, "Foundation") + " '" + openFileDialog.FileName + "'", Instances.Application.Title);
+					Instances.Application.ShowMessage(Lang.GetText(Lang.ImportFailed, "Foundation") + " '" + openFileDialog.FileName + "'", Instances.Application.Title);
 				}
 			}
 		}
@@ -471,7 +471,7 @@ namespace Tordezo.Security
 			var entity = (Entity)UsersAndRolesTreeView.SelectedNode.Tag;
 			if (entity.Type == EntityType.Role)
 			{
-				if (Instances.Application.ShowMessage(Lang.GetText(1314) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "'?", Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes)
+				if (Instances.Application.ShowMessage(Lang.GetText(Lang.QuestionDeleteRole) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "'?", Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes)
 				{
 					// Pending edits are written before the delete, because the tree is then
 					// reloaded from the database.
@@ -512,7 +512,7 @@ namespace Tordezo.Security
 						allowDeletePowerUser = true;
 					else
 					{
-						Instances.Application.ShowMessage(Lang.GetText(1327), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1);
+						Instances.Application.ShowMessage(Lang.GetText(Lang.CannotDeleteLastAdmin), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1);
 						allowDeletePowerUser = false;
 					}
 						
@@ -520,7 +520,7 @@ namespace Tordezo.Security
 				else
 					allowDeletePowerUser = true;
 
-				var prompt = allowDeletePowerUser && Instances.Application.ShowMessage(Lang.GetText(1315) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "'?", Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes;
+				var prompt = allowDeletePowerUser && Instances.Application.ShowMessage(Lang.GetText(Lang.QuestionDeleteUser) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "'?", Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes;
 
 				if (prompt)
 				{
@@ -903,20 +903,20 @@ namespace Tordezo.Security
 		private void Translate()
 		{
 			Utils.InitializeForm(this, "Foundation");
-			NewToolStripMenuItem.Text = Lang.GetText(174, "Foundation");
-			NewUsertoolStripMenuItem.Text = Lang.GetText(676, "Foundation");
-			NewRoletoolStripMenuItem.Text = Lang.GetText(1670, "Foundation");
-			ExportPermissionsToolStripMenuItem.Text = Lang.GetText(1672, "Foundation");
-			ImportPermissionsToolStripMenuItem.Text = Lang.GetText(1673, "Foundation");
-			PermissionListViewColumn.Text = Lang.GetText(1316);
-			ValueListViewColumn.Text = Lang.GetText(1296);
-			CategorizedToolStripButton.Text = Lang.GetText(1317);
-			AlphabeticalToolStripButton.Text = Lang.GetText(1318);
-			OverridesReportToolStripMenuItem.Text = Lang.GetText(1319);
-			PermissionsReportToolStripMenuItem.Text = Lang.GetText(1320);
-			LoadingToolStripStatusLabel.Text = Lang.GetText(1326);
-			ExpandAllToolStripMenuItem.Text = Lang.GetText(1328);
-			CollapseAllToolStripMenuItem.Text = Lang.GetText(1329);
+			NewToolStripMenuItem.Text = Lang.GetText(Lang.Add, "Foundation");
+			NewUsertoolStripMenuItem.Text = Lang.GetText(Lang.User, "Foundation");
+			NewRoletoolStripMenuItem.Text = Lang.GetText(Lang.Role, "Foundation");
+			ExportPermissionsToolStripMenuItem.Text = Lang.GetText(Lang.ExportPermissions, "Foundation");
+			ImportPermissionsToolStripMenuItem.Text = Lang.GetText(Lang.ImportPermissions, "Foundation");
+			PermissionListViewColumn.Text = Lang.GetText(Lang.Permission);
+			ValueListViewColumn.Text = Lang.GetText(Lang.Value);
+			CategorizedToolStripButton.Text = Lang.GetText(Lang.Categorized);
+			AlphabeticalToolStripButton.Text = Lang.GetText(Lang.Alphabetical);
+			OverridesReportToolStripMenuItem.Text = Lang.GetText(Lang.Overrides);
+			PermissionsReportToolStripMenuItem.Text = Lang.GetText(Lang.Permissions);
+			LoadingToolStripStatusLabel.Text = Lang.GetText(Lang.LoadingSecurityObjects);
+			ExpandAllToolStripMenuItem.Text = Lang.GetText(Lang.ExpandAll);
+			CollapseAllToolStripMenuItem.Text = Lang.GetText(Lang.CollapseAll);
 			UpdateSecurableObjectContextualControlsState();
 		}
 
@@ -928,7 +928,7 @@ namespace Tordezo.Security
 			}
 			else
 			{
-				PermissionsDescLabel.Text = Lang.GetText(1322) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "' " + Lang.GetText(1323) + " '" + SecurableObjectsTreeView.SelectedNode.Text + "'";
+				PermissionsDescLabel.Text = Lang.GetText(Lang.PermissionsForEntity) + " '" + UsersAndRolesTreeView.SelectedNode.Text + "' " + Lang.GetText(Lang.OnObject) + " '" + SecurableObjectsTreeView.SelectedNode.Text + "'";
 			}
 		}
 
@@ -1070,7 +1070,7 @@ namespace Tordezo.Security
 		{
 			SecurableObjectsTreeView.Nodes.Clear();
 			_assignedDataObjects.Clear();
-			AddSecurableObjectToTree(null, new SecurableObject(SecurableObjectTypeEnum.sotSystem, string.Empty, string.Empty, string.Empty, string.Empty, Lang.GetText(290, "Foundation"), Lang.GetText(290, "Foundation"), false), false);
+			AddSecurableObjectToTree(null, new SecurableObject(SecurableObjectTypeEnum.sotSystem, string.Empty, string.Empty, string.Empty, string.Empty, Lang.GetText(Lang.SystemLevelSecurity, "Foundation"), Lang.GetText(Lang.SystemLevelSecurity, "Foundation"), false), false);
 			// Builds the tree in three passes. First, data objects placed by visible modules at
 			// each available menu location. Next, data objects no module used, under the location
 			// from text 1305. Last, designer objects with no data object. _assignedDataObjects
@@ -1106,7 +1106,7 @@ namespace Tordezo.Security
 				if (!_assignedDataObjects.ContainsKey(dataObject.ID))
 				{
 					_assignedDataObjects.Add(dataObject.ID, 1);
-					AddDataObjectToTreeAtLocation(Lang.GetText(1305), dataObject.ID);
+					AddDataObjectToTreeAtLocation(Lang.GetText(Lang.OtherDataObjects), dataObject.ID);
 					LoadingToolStripProgressBar.PerformStep();
 				}
 			}
@@ -1130,7 +1130,7 @@ namespace Tordezo.Security
 			// web pages sit directly at their menu location. Other designer objects go one level
 			// deeper, under the name from text 334.
 			if (designerObject.MenuLocations.Count == 0)
-				AddDesignerObjectToTreeAtLocation(Lang.GetText(356, "Foundation"), designerObject);
+				AddDesignerObjectToTreeAtLocation(Lang.GetText(Lang.Others, "Foundation"), designerObject);
 			else if (designerObject.ObjectType == DynaObjectType.dotReport
 				|| designerObject.ObjectType == DynaObjectType.dotWebPage)
 			{
@@ -1150,7 +1150,7 @@ namespace Tordezo.Security
 					if (menuLocation.IsAvailable()
 						&& !string.IsNullOrEmpty(menuLocation.Location))
 					{
-						AddDesignerObjectToTreeAtLocation(Instances.Application.Languages.GetLangFromXML(menuLocation.Location, Instances.Application.Languages.DisplayCulture) + '\\' + Lang.GetText(334, "Foundation"), designerObject);
+						AddDesignerObjectToTreeAtLocation(Instances.Application.Languages.GetLangFromXML(menuLocation.Location, Instances.Application.Languages.DisplayCulture) + '\\' + Lang.GetText(Lang.Screens, "Foundation"), designerObject);
 					}
 				}
 			}
@@ -1881,7 +1881,7 @@ namespace Tordezo.Security
 				if (entity.Type == EntityType.User || (entity.Type == EntityType.Role && entity.RoleType != RoleType.SystemDefault))
 				{
 					menuItem = new ToolStripMenuItem();
-					menuItem.Text = Lang.GetText(486);
+					menuItem.Text = Lang.GetText(Lang.Edit);
 					menuItem.Click += EditToolStripMenuItem_Click;
 					if (sender.GetType().Name.CompareTo("ToolStripDropDownButton") == 0)
 						((ToolStripDropDownButton)sender).DropDownItems.Insert(index++, menuItem);
@@ -1889,7 +1889,7 @@ namespace Tordezo.Security
 						((ContextMenuStrip)sender).Items.Add(menuItem);
 
 					menuItem = new ToolStripMenuItem();
-					menuItem.Text = Lang.GetText(105);
+					menuItem.Text = Lang.GetText(Lang.Delete);
 					menuItem.Click += DeleteToolStripMenuItem_Click;
 					if (sender.GetType().Name.CompareTo("ToolStripDropDownButton") == 0)
 						((ToolStripDropDownButton)sender).DropDownItems.Insert(index++, menuItem);
@@ -1897,7 +1897,7 @@ namespace Tordezo.Security
 						((ContextMenuStrip)sender).Items.Add(menuItem);
 				}
 				menuItem = new ToolStripMenuItem();
-				menuItem.Text = Lang.GetText(1671, "Foundation");
+				menuItem.Text = Lang.GetText(Lang.Clone, "Foundation");
 				menuItem.Click += CloneToolStripMenuItem_Click;
 				if (sender.GetType().Name.CompareTo("ToolStripDropDownButton") == 0)
 					((ToolStripDropDownButton)sender).DropDownItems.Insert(index++, menuItem);
@@ -1907,7 +1907,7 @@ namespace Tordezo.Security
 				if (entity.Type == EntityType.User && !entity.IsPowerUser)
 				{
 					menuItem = new ToolStripMenuItem();
-					menuItem.Text = Lang.GetText(1308);
+					menuItem.Text = Lang.GetText(Lang.ResetOverridePermissions);
 					menuItem.Click += ResetUserOverridePermissions;
 					if (sender.GetType().Name.CompareTo("ToolStripDropDownButton") == 0)
 					{
@@ -1926,13 +1926,13 @@ namespace Tordezo.Security
 				{
 					if (entity.Type == EntityType.Role)
 					{
-						grant.Text = Lang.GetText(1311);
-						revoke.Text = Lang.GetText(1312);
+						grant.Text = Lang.GetText(Lang.AddToUser);
+						revoke.Text = Lang.GetText(Lang.RemoveFromUser);
 					}
 					else
 					{
-						grant.Text = Lang.GetText(1309);
-						revoke.Text = Lang.GetText(1310);
+						grant.Text = Lang.GetText(Lang.AddToRole);
+						revoke.Text = Lang.GetText(Lang.RemoveFromRole);
 					}
 
 					FillEntitiesToRemove(currentNode);
@@ -1984,7 +1984,7 @@ namespace Tordezo.Security
 		private void BuildSecurableObjectsContextMenu(object sender, Entity entity)
 		{
 			var menuItem = new ToolStripMenuItem();
-			menuItem.Text = Lang.GetText(1308);
+			menuItem.Text = Lang.GetText(Lang.ResetOverridePermissions);
 			menuItem.Click += ResetSecurableObjectOverridePermissions;
 			((ContextMenuStrip)sender).Items.Add(menuItem);
 		}
@@ -2213,7 +2213,7 @@ namespace Tordezo.Security
 			var node = UsersAndRolesTreeView.SelectedNode;
 			if (node != null && node.Tag != null)
 			{
-				if (Instances.Application.ShowMessage(Lang.GetText(1313).Replace("{User}", node.Text), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes)
+				if (Instances.Application.ShowMessage(Lang.GetText(Lang.QuestionResetAllPermissionsForUser).Replace("{User}", node.Text), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes)
 				{
 					SaveChanges();
 					ResetOverridePermissions(((Entity)node.Tag).Guid, null);
@@ -2229,9 +2229,9 @@ namespace Tordezo.Security
 			var securableObjectNode = SecurableObjectsTreeView.SelectedNode;
 			if (entityNode != null && securableObjectNode != null)
 			{
-				var text = Lang.GetText(1324);
+				var text = Lang.GetText(Lang.QuestionResetAllPermissionsForObject);
 				text = text.Replace("{SelectedNode}", securableObjectNode.Name);
-				text = text.Replace("{WithChildren}", securableObjectNode.Nodes.Count > 0 ? Lang.GetText(1325) : String.Empty);
+				text = text.Replace("{WithChildren}", securableObjectNode.Nodes.Count > 0 ? Lang.GetText(Lang.WithChildren) : String.Empty);
 				text = text.Replace("{User}", entityNode.Text);
 				if (Instances.Application.ShowMessage(text, Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) == DialogResult.Yes)
 				{
@@ -2427,9 +2427,9 @@ namespace Tordezo.Security
 		{
 			LoadingToolStripStatusLabel.Text =
 				_users.UsersList.Count + " " +
-				(_users.UsersList.Count == 1 ? Lang.GetText(676, "Foundation").ToLower() : Lang.GetText(286, "Foundation").ToLower()) + " - " +
+				(_users.UsersList.Count == 1 ? Lang.GetText(Lang.User, "Foundation").ToLower() : Lang.GetText(Lang.Users, "Foundation").ToLower()) + " - " +
 				_roles.RolesList.Count + " " +
-				(_roles.RolesList.Count == 1 ? Lang.GetText(1670, "Foundation").ToLower() : Lang.GetText(1666, "Foundation").ToLower());
+				(_roles.RolesList.Count == 1 ? Lang.GetText(Lang.Role, "Foundation").ToLower() : Lang.GetText(Lang.Roles, "Foundation").ToLower());
 		}
 
 		protected override void Dispose(bool disposing)

@@ -276,7 +276,7 @@ namespace Tordezo.Security
 			// Names made only of spaces count as empty.
 			if (string.Compare(UserNameTextBox.Text.Trim(), string.Empty) == 0)
 			{
-                        MessageBox.Show(Lang.GetText(225, "Foundation"),
+                        MessageBox.Show(Lang.GetText(Lang.MustEnterUsername, "Foundation"),
 							Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 				UserNameTextBox.Focus();
 				return false;
@@ -284,7 +284,7 @@ namespace Tordezo.Security
 
 			if (string.Compare(DisplayNameTextBox.Text.Trim(), string.Empty) == 0)
 			{
-                        MessageBox.Show(Lang.GetText(226, "Foundation"),
+                        MessageBox.Show(Lang.GetText(Lang.MustEnterFullName, "Foundation"),
 							Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 				DisplayNameTextBox.Focus();
 				return false;
@@ -293,7 +293,7 @@ namespace Tordezo.Security
             // Make sure the username does not already exist.
             if (Common.UserExists(this._recordGuid, this.UserNameTextBox.Text, this._connection))
             {
-                MessageBox.Show(Lang.GetText(230, "Foundation"),
+                MessageBox.Show(Lang.GetText(Lang.UserAlreadyExists, "Foundation"),
                     Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 UserNameTextBox.Focus();
                 return false;
@@ -307,7 +307,7 @@ namespace Tordezo.Security
 
                 if (!regex.IsMatch(UserNameTextBox.Text))
                 {
-                    MessageBox.Show(Lang.GetText(229, "Foundation"),
+                    MessageBox.Show(Lang.GetText(Lang.InvalidUsername, "Foundation"),
                         Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk); UserNameTextBox.Focus();
                     return false;
                 }
@@ -320,14 +320,14 @@ namespace Tordezo.Security
                     // text is not trimmed here.
                     if (string.Compare(PasswordTextBox.Text, string.Empty) == 0)
                     {
-                        MessageBox.Show(Lang.GetText(227, "Foundation"),
+                        MessageBox.Show(Lang.GetText(Lang.MustEnterPassword, "Foundation"),
                             Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                         PasswordTextBox.Focus();
                         return false;
                     }
                     if (string.Compare(PasswordTextBox.Text, ConfirmPasswordTextBox.Text) != 0)
                     {
-                        MessageBox.Show(Lang.GetText(162, "Foundation"),
+                        MessageBox.Show(Lang.GetText(Lang.NewAndConfirmationPasswordAreDifferent, "Foundation"),
                             Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                         PasswordTextBox.Focus();
                         return false;
@@ -452,7 +452,7 @@ namespace Tordezo.Security
 			// save succeeds, and Cancel keeps the dialog open.
 			if (this._dataChanged)
 			{
-                switch (MessageBox.Show(Lang.GetText(205, "Foundation"),
+                switch (MessageBox.Show(Lang.GetText(Lang.SaveYouChanges, "Foundation"),
 						Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question))
 				{
 					case DialogResult.Yes:
