@@ -42,7 +42,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Subscribes an ItemSend handler. Adding the same delegate twice opens two connections,
         /// and the handler runs twice per event until it is removed twice.
         /// </summary>
-        public void add_ItemSend(ApplicationEvents_11_ItemSendEventHandler param0) {
+        public void add_ItemSend(ApplicationEvents_11_ItemSendEventHandler handler) {
             // Every add_ and remove_ method takes this same lock, so the list, the cookies and the
             // connection point change together.
             Monitor.Enter(this);
@@ -50,25 +50,25 @@ namespace Microsoft.Office.Interop.Outlook {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
                 // Advise runs before the helper is listed. If it throws, nothing was added, so
                 // there is no entry left to remove.
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
                 // The cookie is the only key Unadvise accepts, so it is stored on the helper that
                 // owns the connection.
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ItemSendDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ItemSendDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes one ItemSend subscription whose delegate equals param0. Unknown or null handlers
+        /// Removes one ItemSend subscription whose delegate equals handler. Unknown or null handlers
         /// are ignored, and so is a call before any add.
         /// </summary>
-        public void remove_ItemSend(ApplicationEvents_11_ItemSendEventHandler param0) {
+        public void remove_ItemSend(ApplicationEvents_11_ItemSendEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
@@ -77,7 +77,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         // Each helper sets only one delegate field, so helpers for other events
                         // fail the null check and are skipped.
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ItemSendDelegate != null) && helper.m_ItemSendDelegate.Equals(param0)) {
+                        if ((helper.m_ItemSendDelegate != null) && helper.m_ItemSendDelegate.Equals(handler)) {
                             // After RemoveAt, the later entries shift down and count no longer
                             // matches the list. That is why the loop stops at the first match.
                             m_aEventSinkHelpers.RemoveAt(i);
@@ -104,34 +104,34 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Subscribes a NewMail handler on a fresh cookie and connects lazily on first use, the
         /// same way add_ItemSend does.
         /// </summary>
-        public void add_NewMail(ApplicationEvents_11_NewMailEventHandler param0) {
+        public void add_NewMail(ApplicationEvents_11_NewMailEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_NewMailDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_NewMailDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Detaches the first helper whose NewMail delegate equals param0. When that was the last
+        /// Detaches the first helper whose NewMail delegate equals handler. When that was the last
         /// subscription of any event, the connection point is released.
         /// </summary>
-        public void remove_NewMail(ApplicationEvents_11_NewMailEventHandler param0) {
+        public void remove_NewMail(ApplicationEvents_11_NewMailEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_NewMailDelegate != null) && helper.m_NewMailDelegate.Equals(param0)) {
+                        if ((helper.m_NewMailDelegate != null) && helper.m_NewMailDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -151,18 +151,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Subscribes a Reminder handler. Each call adds one connection, even for a delegate that
         /// is already subscribed.
         /// </summary>
-        public void add_Reminder(ApplicationEvents_11_ReminderEventHandler param0) {
+        public void add_Reminder(ApplicationEvents_11_ReminderEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ReminderDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ReminderDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -171,14 +171,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one matching Reminder subscription. The list and the connection point are
         /// dropped only when it was the last entry.
         /// </summary>
-        public void remove_Reminder(ApplicationEvents_11_ReminderEventHandler param0) {
+        public void remove_Reminder(ApplicationEvents_11_ReminderEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ReminderDelegate != null) && helper.m_ReminderDelegate.Equals(param0)) {
+                        if ((helper.m_ReminderDelegate != null) && helper.m_ReminderDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -197,34 +197,34 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an OptionsPagesAdd handler on its own cookie.
         /// </summary>
-        public void add_OptionsPagesAdd(ApplicationEvents_11_OptionsPagesAddEventHandler param0) {
+        public void add_OptionsPagesAdd(ApplicationEvents_11_OptionsPagesAddEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_OptionsPagesAddDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_OptionsPagesAddDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes the first OptionsPagesAdd helper equal to param0. It does nothing when the list
+        /// Removes the first OptionsPagesAdd helper equal to handler. It does nothing when the list
         /// is null or nothing matches.
         /// </summary>
-        public void remove_OptionsPagesAdd(ApplicationEvents_11_OptionsPagesAddEventHandler param0) {
+        public void remove_OptionsPagesAdd(ApplicationEvents_11_OptionsPagesAddEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_OptionsPagesAddDelegate != null) && helper.m_OptionsPagesAddDelegate.Equals(param0)) {
+                        if ((helper.m_OptionsPagesAddDelegate != null) && helper.m_OptionsPagesAddDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -243,18 +243,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a Startup handler, creating the connection point first if there is none.
         /// </summary>
-        public void add_Startup(ApplicationEvents_11_StartupEventHandler param0) {
+        public void add_Startup(ApplicationEvents_11_StartupEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_StartupDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_StartupDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -262,14 +262,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one Startup subscription. A delegate added twice needs two calls.
         /// </summary>
-        public void remove_Startup(ApplicationEvents_11_StartupEventHandler param0) {
+        public void remove_Startup(ApplicationEvents_11_StartupEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_StartupDelegate != null) && helper.m_StartupDelegate.Equals(param0)) {
+                        if ((helper.m_StartupDelegate != null) && helper.m_StartupDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -288,18 +288,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a Quit handler on its own cookie.
         /// </summary>
-        public void add_Quit(ApplicationEvents_11_QuitEventHandler param0) {
+        public void add_Quit(ApplicationEvents_11_QuitEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_QuitDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_QuitDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -308,14 +308,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one matching Quit subscription. The last removal of any kind releases the
         /// connection point.
         /// </summary>
-        public void remove_Quit(ApplicationEvents_11_QuitEventHandler param0) {
+        public void remove_Quit(ApplicationEvents_11_QuitEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_QuitDelegate != null) && helper.m_QuitDelegate.Equals(param0)) {
+                        if ((helper.m_QuitDelegate != null) && helper.m_QuitDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -334,34 +334,34 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an AdvancedSearchComplete handler on its own cookie.
         /// </summary>
-        public void add_AdvancedSearchComplete(ApplicationEvents_11_AdvancedSearchCompleteEventHandler param0) {
+        public void add_AdvancedSearchComplete(ApplicationEvents_11_AdvancedSearchCompleteEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_AdvancedSearchCompleteDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_AdvancedSearchCompleteDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes the first AdvancedSearchComplete helper equal to param0. Other matches stay
+        /// Removes the first AdvancedSearchComplete helper equal to handler. Other matches stay
         /// subscribed.
         /// </summary>
-        public void remove_AdvancedSearchComplete(ApplicationEvents_11_AdvancedSearchCompleteEventHandler param0) {
+        public void remove_AdvancedSearchComplete(ApplicationEvents_11_AdvancedSearchCompleteEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_AdvancedSearchCompleteDelegate != null) && helper.m_AdvancedSearchCompleteDelegate.Equals(param0)) {
+                        if ((helper.m_AdvancedSearchCompleteDelegate != null) && helper.m_AdvancedSearchCompleteDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -380,18 +380,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an AdvancedSearchStopped handler on its own cookie.
         /// </summary>
-        public void add_AdvancedSearchStopped(ApplicationEvents_11_AdvancedSearchStoppedEventHandler param0) {
+        public void add_AdvancedSearchStopped(ApplicationEvents_11_AdvancedSearchStoppedEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_AdvancedSearchStoppedDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_AdvancedSearchStoppedDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -399,14 +399,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one AdvancedSearchStopped subscription matched by delegate equality.
         /// </summary>
-        public void remove_AdvancedSearchStopped(ApplicationEvents_11_AdvancedSearchStoppedEventHandler param0) {
+        public void remove_AdvancedSearchStopped(ApplicationEvents_11_AdvancedSearchStoppedEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_AdvancedSearchStoppedDelegate != null) && helper.m_AdvancedSearchStoppedDelegate.Equals(param0)) {
+                        if ((helper.m_AdvancedSearchStoppedDelegate != null) && helper.m_AdvancedSearchStoppedDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -425,18 +425,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a MAPILogonComplete handler on its own cookie.
         /// </summary>
-        public void add_MAPILogonComplete(ApplicationEvents_11_MAPILogonCompleteEventHandler param0) {
+        public void add_MAPILogonComplete(ApplicationEvents_11_MAPILogonCompleteEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_MAPILogonCompleteDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_MAPILogonCompleteDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -445,14 +445,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one MAPILogonComplete subscription. It does nothing before any add or after the
         /// last removal.
         /// </summary>
-        public void remove_MAPILogonComplete(ApplicationEvents_11_MAPILogonCompleteEventHandler param0) {
+        public void remove_MAPILogonComplete(ApplicationEvents_11_MAPILogonCompleteEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_MAPILogonCompleteDelegate != null) && helper.m_MAPILogonCompleteDelegate.Equals(param0)) {
+                        if ((helper.m_MAPILogonCompleteDelegate != null) && helper.m_MAPILogonCompleteDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -472,18 +472,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Subscribes a NewMailEx handler. This is independent of any NewMail handler, because each
         /// uses its own helper and cookie.
         /// </summary>
-        public void add_NewMailEx(ApplicationEvents_11_NewMailExEventHandler param0) {
+        public void add_NewMailEx(ApplicationEvents_11_NewMailExEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_NewMailExDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_NewMailExDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -492,14 +492,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one NewMailEx subscription. NewMail helpers are never matched here, because only
         /// m_NewMailExDelegate is compared.
         /// </summary>
-        public void remove_NewMailEx(ApplicationEvents_11_NewMailExEventHandler param0) {
+        public void remove_NewMailEx(ApplicationEvents_11_NewMailExEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_NewMailExDelegate != null) && helper.m_NewMailExDelegate.Equals(param0)) {
+                        if ((helper.m_NewMailExDelegate != null) && helper.m_NewMailExDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -518,33 +518,33 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an AttachmentContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_AttachmentContextMenuDisplay(ApplicationEvents_11_AttachmentContextMenuDisplayEventHandler param0) {
+        public void add_AttachmentContextMenuDisplay(ApplicationEvents_11_AttachmentContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_AttachmentContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_AttachmentContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes the first AttachmentContextMenuDisplay helper equal to param0.
+        /// Removes the first AttachmentContextMenuDisplay helper equal to handler.
         /// </summary>
-        public void remove_AttachmentContextMenuDisplay(ApplicationEvents_11_AttachmentContextMenuDisplayEventHandler param0) {
+        public void remove_AttachmentContextMenuDisplay(ApplicationEvents_11_AttachmentContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_AttachmentContextMenuDisplayDelegate != null) && helper.m_AttachmentContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_AttachmentContextMenuDisplayDelegate != null) && helper.m_AttachmentContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -563,18 +563,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a FolderContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_FolderContextMenuDisplay(ApplicationEvents_11_FolderContextMenuDisplayEventHandler param0) {
+        public void add_FolderContextMenuDisplay(ApplicationEvents_11_FolderContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_FolderContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_FolderContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -582,14 +582,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one FolderContextMenuDisplay subscription matched by delegate equality.
         /// </summary>
-        public void remove_FolderContextMenuDisplay(ApplicationEvents_11_FolderContextMenuDisplayEventHandler param0) {
+        public void remove_FolderContextMenuDisplay(ApplicationEvents_11_FolderContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_FolderContextMenuDisplayDelegate != null) && helper.m_FolderContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_FolderContextMenuDisplayDelegate != null) && helper.m_FolderContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -608,18 +608,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a StoreContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_StoreContextMenuDisplay(ApplicationEvents_11_StoreContextMenuDisplayEventHandler param0) {
+        public void add_StoreContextMenuDisplay(ApplicationEvents_11_StoreContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_StoreContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_StoreContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -627,14 +627,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one StoreContextMenuDisplay subscription. Unknown delegates are ignored.
         /// </summary>
-        public void remove_StoreContextMenuDisplay(ApplicationEvents_11_StoreContextMenuDisplayEventHandler param0) {
+        public void remove_StoreContextMenuDisplay(ApplicationEvents_11_StoreContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_StoreContextMenuDisplayDelegate != null) && helper.m_StoreContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_StoreContextMenuDisplayDelegate != null) && helper.m_StoreContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -653,33 +653,33 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a ShortcutContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_ShortcutContextMenuDisplay(ApplicationEvents_11_ShortcutContextMenuDisplayEventHandler param0) {
+        public void add_ShortcutContextMenuDisplay(ApplicationEvents_11_ShortcutContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ShortcutContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ShortcutContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes the first ShortcutContextMenuDisplay helper equal to param0.
+        /// Removes the first ShortcutContextMenuDisplay helper equal to handler.
         /// </summary>
-        public void remove_ShortcutContextMenuDisplay(ApplicationEvents_11_ShortcutContextMenuDisplayEventHandler param0) {
+        public void remove_ShortcutContextMenuDisplay(ApplicationEvents_11_ShortcutContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ShortcutContextMenuDisplayDelegate != null) && helper.m_ShortcutContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_ShortcutContextMenuDisplayDelegate != null) && helper.m_ShortcutContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -698,18 +698,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a ViewContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_ViewContextMenuDisplay(ApplicationEvents_11_ViewContextMenuDisplayEventHandler param0) {
+        public void add_ViewContextMenuDisplay(ApplicationEvents_11_ViewContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ViewContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ViewContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -718,14 +718,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one ViewContextMenuDisplay subscription. The last entry of any kind releases the
         /// connection point.
         /// </summary>
-        public void remove_ViewContextMenuDisplay(ApplicationEvents_11_ViewContextMenuDisplayEventHandler param0) {
+        public void remove_ViewContextMenuDisplay(ApplicationEvents_11_ViewContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ViewContextMenuDisplayDelegate != null) && helper.m_ViewContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_ViewContextMenuDisplayDelegate != null) && helper.m_ViewContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -744,18 +744,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an ItemContextMenuDisplay handler on its own cookie.
         /// </summary>
-        public void add_ItemContextMenuDisplay(ApplicationEvents_11_ItemContextMenuDisplayEventHandler param0) {
+        public void add_ItemContextMenuDisplay(ApplicationEvents_11_ItemContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ItemContextMenuDisplayDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ItemContextMenuDisplayDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -763,14 +763,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one ItemContextMenuDisplay subscription matched by delegate equality.
         /// </summary>
-        public void remove_ItemContextMenuDisplay(ApplicationEvents_11_ItemContextMenuDisplayEventHandler param0) {
+        public void remove_ItemContextMenuDisplay(ApplicationEvents_11_ItemContextMenuDisplayEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ItemContextMenuDisplayDelegate != null) && helper.m_ItemContextMenuDisplayDelegate.Equals(param0)) {
+                        if ((helper.m_ItemContextMenuDisplayDelegate != null) && helper.m_ItemContextMenuDisplayDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -789,33 +789,33 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a ContextMenuClose handler on its own cookie.
         /// </summary>
-        public void add_ContextMenuClose(ApplicationEvents_11_ContextMenuCloseEventHandler param0) {
+        public void add_ContextMenuClose(ApplicationEvents_11_ContextMenuCloseEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ContextMenuCloseDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ContextMenuCloseDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
         }
         /// <summary>
-        /// Removes the first ContextMenuClose helper equal to param0.
+        /// Removes the first ContextMenuClose helper equal to handler.
         /// </summary>
-        public void remove_ContextMenuClose(ApplicationEvents_11_ContextMenuCloseEventHandler param0) {
+        public void remove_ContextMenuClose(ApplicationEvents_11_ContextMenuCloseEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ContextMenuCloseDelegate != null) && helper.m_ContextMenuCloseDelegate.Equals(param0)) {
+                        if ((helper.m_ContextMenuCloseDelegate != null) && helper.m_ContextMenuCloseDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -834,18 +834,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes an ItemLoad handler on its own cookie.
         /// </summary>
-        public void add_ItemLoad(ApplicationEvents_11_ItemLoadEventHandler param0) {
+        public void add_ItemLoad(ApplicationEvents_11_ItemLoadEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_ItemLoadDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_ItemLoadDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -853,14 +853,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Removes one ItemLoad subscription. A delegate added twice needs two calls.
         /// </summary>
-        public void remove_ItemLoad(ApplicationEvents_11_ItemLoadEventHandler param0) {
+        public void remove_ItemLoad(ApplicationEvents_11_ItemLoadEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_ItemLoadDelegate != null) && helper.m_ItemLoadDelegate.Equals(param0)) {
+                        if ((helper.m_ItemLoadDelegate != null) && helper.m_ItemLoadDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -879,18 +879,18 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Subscribes a BeforeFolderSharingDialog handler on its own cookie.
         /// </summary>
-        public void add_BeforeFolderSharingDialog(ApplicationEvents_11_BeforeFolderSharingDialogEventHandler param0) {
+        public void add_BeforeFolderSharingDialog(ApplicationEvents_11_BeforeFolderSharingDialogEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_ConnectionPoint == null) {
                     Init();
                 }
-                ApplicationEvents_11_SinkHelper obj2 = new ApplicationEvents_11_SinkHelper();
+                ApplicationEvents_11_SinkHelper sinkHelper = new ApplicationEvents_11_SinkHelper();
                 int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj2, out pdwCookie);
-                obj2.m_dwCookie = pdwCookie;
-                obj2.m_BeforeFolderSharingDialogDelegate = param0;
-                m_aEventSinkHelpers.Add(obj2);
+                m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+                sinkHelper.m_dwCookie = pdwCookie;
+                sinkHelper.m_BeforeFolderSharingDialogDelegate = handler;
+                m_aEventSinkHelpers.Add(sinkHelper);
             } finally {
                 Monitor.Exit(this);
             }
@@ -899,14 +899,14 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removes one BeforeFolderSharingDialog subscription. It does nothing when the list is
         /// null or nothing matches.
         /// </summary>
-        public void remove_BeforeFolderSharingDialog(ApplicationEvents_11_BeforeFolderSharingDialogEventHandler param0) {
+        public void remove_BeforeFolderSharingDialog(ApplicationEvents_11_BeforeFolderSharingDialogEventHandler handler) {
             Monitor.Enter(this);
             try {
                 if (m_aEventSinkHelpers != null) {
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++) {
                         ApplicationEvents_11_SinkHelper helper = (ApplicationEvents_11_SinkHelper) m_aEventSinkHelpers[i];
-                        if ((helper.m_BeforeFolderSharingDialogDelegate != null) && helper.m_BeforeFolderSharingDialogDelegate.Equals(param0)) {
+                        if ((helper.m_BeforeFolderSharingDialogDelegate != null) && helper.m_BeforeFolderSharingDialogDelegate.Equals(handler)) {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if (count <= 1) {
@@ -923,11 +923,11 @@ namespace Microsoft.Office.Interop.Outlook {
             }
         }
         /// <summary>
-        /// param0 must implement IConnectionPointContainer, or the cast throws
+        /// container must implement IConnectionPointContainer, or the cast throws
         /// InvalidCastException. No connection is made until the first add.
         /// </summary>
-        public ApplicationEvents_11_EventProvider(object param0) {
-            m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+        public ApplicationEvents_11_EventProvider(object container) {
+            m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
         /// <summary>
         /// Calls Finalize for teardown, then GC.SuppressFinalize so the runtime does not run a

@@ -93,7 +93,7 @@ namespace Microsoft.Office.Interop.Outlook
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_BeforeFolderMove(MAPIFolderEvents_12_BeforeFolderMoveEventHandler param0)
+		public void add_BeforeFolderMove(MAPIFolderEvents_12_BeforeFolderMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -106,7 +106,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_BeforeFolderMoveDelegate = param0;
+				sinkObject.m_BeforeFolderMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -115,7 +115,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeFolderMove(MAPIFolderEvents_12_BeforeFolderMoveEventHandler param0)
+		public void remove_BeforeFolderMove(MAPIFolderEvents_12_BeforeFolderMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -128,7 +128,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						MAPIFolderEvents_12_SinkHelper eventSinkHelper = (MAPIFolderEvents_12_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_BeforeFolderMoveDelegate != null && eventSinkHelper.m_BeforeFolderMoveDelegate.Equals(param0))
+						if (eventSinkHelper.m_BeforeFolderMoveDelegate != null && eventSinkHelper.m_BeforeFolderMoveDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -149,7 +149,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_BeforeItemMove(MAPIFolderEvents_12_BeforeItemMoveEventHandler param0)
+		public void add_BeforeItemMove(MAPIFolderEvents_12_BeforeItemMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -162,7 +162,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_BeforeItemMoveDelegate = param0;
+				sinkObject.m_BeforeItemMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -171,7 +171,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeItemMove(MAPIFolderEvents_12_BeforeItemMoveEventHandler param0)
+		public void remove_BeforeItemMove(MAPIFolderEvents_12_BeforeItemMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -182,7 +182,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						MAPIFolderEvents_12_SinkHelper eventSinkHelper = (MAPIFolderEvents_12_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_BeforeItemMoveDelegate != null && eventSinkHelper.m_BeforeItemMoveDelegate.Equals(param0))
+						if (eventSinkHelper.m_BeforeItemMoveDelegate != null && eventSinkHelper.m_BeforeItemMoveDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -203,9 +203,9 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public MAPIFolderEvents_12_EventProvider(object param0)
+		public MAPIFolderEvents_12_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (IConnectionPointContainer)container;
 		}
 
 		public void Dispose()
