@@ -36,8 +36,8 @@ namespace Microsoft.Office.Interop.Outlook
             // the outgoing interface that the sink helper implements, or the lookup or the later
             // Advise call fails.
             Guid tmpGuid = new Guid(new Byte[]{
-                                                      (byte)0x68, (byte)0x73, (byte)0x06, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x00, 
-                                                      (byte)0xC0, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x00, (byte)0x46});
+                                                      0x68, 0x73, 0x06, 0x00, 0x00, 0x00, 0x00, 0x00, 
+                                                      0xC0, 0x00, 0x00, 0x00, 0x00, 0x00, 0x00, 0x46});
             // If the container has no such connection point, the COM error comes out of here as an
             // exception. The fields then stay as they were, and the calling add method registers
             // nothing.
