@@ -10,11 +10,10 @@ namespace Tordezo.Common.Components
 
         public HiResolutionElapsedTimer()
         {
-            // Ticks per millisecond; e.g. 10,000,000 ticks per
-            // second gives 10,000.
-            _freqMilisec = decimal.ToDouble((decimal)_freq / 1000m);
+            // Ticks per millisecond; e.g. 10,000,000 ticks per second gives 10,000.
+            _freqMilisec = decimal.ToDouble(_freq / 1000m);
             // Ticks per microsecond; fractional when the frequency is under one million.
-            _freqMicrosec = decimal.ToDouble((decimal)_freq / 1000000m);
+            _freqMicrosec = decimal.ToDouble(_freq / 1000000m);
             WAPI.QueryPerformanceCounter(out _lapTime);
         }
 
