@@ -39,7 +39,7 @@ namespace LormeVio
     internal __CMSAgent_SinkHelper()
     {
       this.m_dwCookie = 0;
-      this.m_HideDelegate = (__CMSAgent_HideEventHandler) null;
+      this.m_HideDelegate = null;
     }
   }
 }
@@ -54,14 +54,14 @@ namespace LormeVio
 
     private void Init()
     {
-      IConnectionPoint iconnectionPoint = (IConnectionPoint) null;
+      IConnectionPoint iconnectionPoint = null;
       // Interface id of the event interface whose connection point this provider subscribes to. It
       // is built from raw bytes, not parsed from a string.
-      Guid IID_IDynEditCMSAgentEventDisp = new Guid(new byte[16]{ (byte) 37, (byte) 102, (byte) 13, (byte) 148, (byte) 221, (byte) 188, (byte) 34, (byte) 66, (byte) 132, (byte) 146, (byte) 104, (byte) 34, (byte) 165, (byte) 254, (byte) 197, (byte) 86 });
+      Guid IID_IDynEditCMSAgentEventDisp = new Guid(new byte[16]{ 37, 102, 13, 148, 221, 188, 34, 66, 132, 146, 104, 34, 165, 254, 197, 86 });
       // If the container has no matching connection point, iconnectionPoint stays null, and the
       // Advise call in add_Hide then fails.
       this.m_ConnectionPointContainer.FindConnectionPoint(ref IID_IDynEditCMSAgentEventDisp, out iconnectionPoint);
-      this.m_ConnectionPoint = (IConnectionPoint) iconnectionPoint;
+      this.m_ConnectionPoint = iconnectionPoint;
       this.m_aEventSinkHelpers = new ArrayList();
     }
 
@@ -69,7 +69,7 @@ namespace LormeVio
     {
       // Subscribe and unsubscribe lock the provider itself, so the helper list and connection
       // point change under one lock. Other code that locks this instance shares that lock.
-      Monitor.Enter((object) this);
+      Monitor.Enter(this);
       try
       {
         // The connection point is looked up lazily on the first subscription and again after the
@@ -80,22 +80,22 @@ namespace LormeVio
         int pdwCookie = 0;
         // Advise runs before the cookie and delegate are stored and before the helper is listed.
         // If it throws, the helper is never listed, so remove_Hide has no stray entry to unadvise.
-        this.m_ConnectionPoint.Advise((object) cmsAgentSinkHelper, out pdwCookie);
+        this.m_ConnectionPoint.Advise(cmsAgentSinkHelper, out pdwCookie);
         // The cookie is what Unadvise needs later. Losing it would leave the source calling into
         // this helper after the handler is removed.
         cmsAgentSinkHelper.m_dwCookie = pdwCookie;
         cmsAgentSinkHelper.m_HideDelegate = param0;
-        this.m_aEventSinkHelpers.Add((object) cmsAgentSinkHelper);
+        this.m_aEventSinkHelpers.Add(cmsAgentSinkHelper);
       }
       finally
       {
-        Monitor.Exit((object) this);
+        Monitor.Exit(this);
       }
     }
 
     public void remove_Hide(__CMSAgent_HideEventHandler param0)
     {
-      Monitor.Enter((object) this);
+      Monitor.Enter(this);
       try
       {
         // A null list means nothing has been subscribed since creation or since the last handler
@@ -109,7 +109,7 @@ namespace LormeVio
         // Stops at the first helper whose delegate equals param0, so a handler added twice needs
         // one remove per add, and each remove unadvises only one cookie. A handler that was never
         // added leaves the list and connection untouched.
-        while (!(this.m_aEventSinkHelpers[index] is __CMSAgent_SinkHelper cmsAgentSinkHelper) || cmsAgentSinkHelper.m_HideDelegate == null || !cmsAgentSinkHelper.m_HideDelegate.Equals((object) param0))
+        while (!(this.m_aEventSinkHelpers[index] is __CMSAgent_SinkHelper cmsAgentSinkHelper) || cmsAgentSinkHelper.m_HideDelegate == null || !cmsAgentSinkHelper.m_HideDelegate.Equals(param0))
         {
           ++index;
           if (index >= count)
@@ -123,15 +123,15 @@ namespace LormeVio
         // point released and both fields cleared.
         if (count > 1)
           return;
-        int num = (int) Marshal.ReleaseComObject((object) this.m_ConnectionPoint);
+        Marshal.ReleaseComObject(this.m_ConnectionPoint);
         // Clearing the field makes the next add_Hide call Init again, which finds a fresh
         // connection point and starts a new, empty helper list.
-        this.m_ConnectionPoint = (IConnectionPoint) null;
-        this.m_aEventSinkHelpers = (ArrayList) null;
+        this.m_ConnectionPoint = null;
+        this.m_aEventSinkHelpers = null;
       }
       finally
       {
-        Monitor.Exit((object) this);
+        Monitor.Exit(this);
       }
     }
 
@@ -148,7 +148,7 @@ namespace LormeVio
     public void Dispose()
     {
       global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
-      GC.SuppressFinalize((object) this);
+      GC.SuppressFinalize(this);
     }
         event __CMSAgent_HideEventHandler __CMSAgent_Event.Hide { add { add_Hide(value); } remove { remove_Hide(value); } }
   }
