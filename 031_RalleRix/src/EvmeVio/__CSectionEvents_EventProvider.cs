@@ -1725,7 +1725,7 @@ namespace EvmeVio
 			// reflection. SuppressFinalize then keeps the finalizer from running again for this
 			// instance.
 			typeof(object).GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
-			GC.SuppressFinalize((object) this);
+			GC.SuppressFinalize(this);
 		}
         event __CSectionEvents_BeforeAddEventHandler __CSectionEvents_Event.BeforeAdd { add { add_BeforeAdd(value); } remove { remove_BeforeAdd(value); } }
         event __CSectionEvents_AfterAddEventHandler __CSectionEvents_Event.AfterAdd { add { add_AfterAdd(value); } remove { remove_AfterAdd(value); } }

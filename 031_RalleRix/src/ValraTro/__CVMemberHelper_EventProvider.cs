@@ -11,26 +11,26 @@ namespace ValraTro
       System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
       System.Guid IID_IDynaXMLParseErrorEvents_GUID = new System.Guid(new byte[16]
       {
-        (byte) 104,
-        (byte) 125,
-        (byte) 154,
-        (byte) 91,
-        (byte) 88,
-        (byte) 176,
-        (byte) 156,
-        (byte) 70,
-        (byte) 173,
-        (byte) 51,
-        (byte) 231,
-        (byte) 86,
-        (byte) 248,
-        (byte) 234,
-        (byte) 3,
-        (byte) 38
+        104,
+        125,
+        154,
+        91,
+        88,
+        176,
+        156,
+        70,
+        173,
+        51,
+        231,
+        86,
+        248,
+        234,
+        3,
+        38
       });
       // Asks the component for the connection point of the event interface identified by this IID.
       this.m_ConnectionPointContainer.FindConnectionPoint(ref IID_IDynaXMLParseErrorEvents_GUID, out connectionPoint);
-      this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) connectionPoint;
+      this.m_ConnectionPoint = connectionPoint;
       this.m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
 
@@ -47,10 +47,10 @@ namespace ValraTro
         int Cookie;
         // Each handler gets its own sink and its own Advise, so a handler added twice is advised
         // twice and needs two removes.
-        this.m_ConnectionPoint.Advise((object) memberHelperSinkHelper, out Cookie);
+        this.m_ConnectionPoint.Advise(memberHelperSinkHelper, out Cookie);
         memberHelperSinkHelper.m_dwCookie = Cookie;
         memberHelperSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate = param0;
-        this.m_aEventSinkHelpers.Add((object) memberHelperSinkHelper);
+        this.m_aEventSinkHelpers.Add(memberHelperSinkHelper);
       }
     }
 
@@ -68,7 +68,7 @@ namespace ValraTro
           __CVMemberHelper_SinkHelper aEventSinkHelper = (__CVMemberHelper_SinkHelper) this.m_aEventSinkHelpers[index];
           // Only the first sink whose delegate equals the handler is unadvised, and the loop stops
           // after it.
-          if (aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate != null && aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate.Equals((object) param0))
+          if (aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate != null && aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate.Equals(param0))
           {
             this.m_aEventSinkHelpers.RemoveAt(index);
             this.m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
@@ -78,7 +78,7 @@ namespace ValraTro
             {
               // Releasing the connection point and nulling both fields lets the next add call Init
               // again and advise on a fresh connection point.
-              System.Runtime.InteropServices.Marshal.ReleaseComObject((object) this.m_ConnectionPoint);
+              System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
               this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) null;
               this.m_aEventSinkHelpers = (System.Collections.ArrayList) null;
               break;
@@ -97,7 +97,7 @@ namespace ValraTro
     public void Dispose()
     {
       global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
-      System.GC.SuppressFinalize((object) this);
+      System.GC.SuppressFinalize(this);
     }
         event __CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler __CVMemberHelper_Event.RetrieveLcidForDescriptionXml { add { add_RetrieveLcidForDescriptionXml(value); } remove { remove_RetrieveLcidForDescriptionXml(value); } }
   }
