@@ -27,15 +27,14 @@ namespace StdFormat
             IConnectionPoint point = null;
             // FindConnectionPoint fails here if the source does not support the events.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out point);
-            this.m_ConnectionPoint = (IConnectionPoint) point;
+            this.m_ConnectionPoint = point;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
         public void add_Changed(IStdDataFormatEvents_ChangedEventHandler param0)
         {
-            object obj2;
             // Locks on this instance, so add, remove and Init never interleave.
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 // The first add, or the first add after the last remove, rebuilds the connection
@@ -55,14 +54,13 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
         public void add_Format(IStdDataFormatEvents_FormatEventHandler param0)
         {
-            object obj2;
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 if (this.m_ConnectionPoint == null)
@@ -80,14 +78,13 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
         public void add_UnFormat(IStdDataFormatEvents_UnFormatEventHandler param0)
         {
-            object obj2;
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 if (this.m_ConnectionPoint == null)
@@ -103,7 +100,7 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
@@ -120,16 +117,15 @@ namespace StdFormat
 
         public void remove_Changed(IStdDataFormatEvents_ChangedEventHandler param0)
         {
-            object obj2;
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 // A null list means nothing is advised, so removing an unknown handler does
                 // nothing.
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int num = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; i < num; i++)
+                    int count = this.m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < count; i++)
                     {
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // Only the first matching sink is removed. A delegate that was added twice
@@ -138,10 +134,10 @@ namespace StdFormat
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                            // num is the count before RemoveAt, so a value of 1 means the list is
+                            // count is taken before RemoveAt, so a value of 1 means the list is
                             // now empty. The connection point is then released and both fields
                             // cleared, so the next add calls Init again.
-                            if (num <= 1)
+                            if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
@@ -154,20 +150,19 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
         public void remove_Format(IStdDataFormatEvents_FormatEventHandler param0)
         {
-            object obj2;
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int num = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; i < num; i++)
+                    int count = this.m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < count; i++)
                     {
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // Matches by delegate equality, so an equal delegate built separately also
@@ -176,7 +171,7 @@ namespace StdFormat
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                            if (num <= 1)
+                            if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
@@ -189,20 +184,19 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
         public void remove_UnFormat(IStdDataFormatEvents_UnFormatEventHandler param0)
         {
-            object obj2;
-            Monitor.Enter(obj2 = this);
+            Monitor.Enter(this);
             try
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int num = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; i < num; i++)
+                    int count = this.m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < count; i++)
                     {
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // The break is required because the index is stale after RemoveAt.
@@ -210,7 +204,7 @@ namespace StdFormat
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                            if (num <= 1)
+                            if (count <= 1)
                             {
                                 Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
@@ -223,7 +217,7 @@ namespace StdFormat
             }
             finally
             {
-                Monitor.Exit(obj2);
+                Monitor.Exit(this);
             }
         }
 
