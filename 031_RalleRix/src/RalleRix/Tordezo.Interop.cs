@@ -86,9 +86,9 @@ namespace RalleRix
         {
           // This is the count before removal. The loop never continues past a RemoveAt, so the
           // stale count is never used as an index bound.
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             // Only this event's add sets this field, hence the null check. A null handler
@@ -102,10 +102,10 @@ namespace RalleRix
               // Uses the cookie stored when this sink was advised.
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              // num is the count before removal, so num <= 1 means the list has just become empty.
-              // Example: one sink, num = 1, the list is now 0, and the connection is dropped. With
-              // three sinks across any events, num = 3 and the connection stays.
-              if (num <= 1)
+              // sinkCount is the count before removal, so sinkCount <= 1 means the list has just become empty.
+              // Example: one sink, sinkCount = 1, the list is now 0, and the connection is dropped. With
+              // three sinks across any events, sinkCount = 3 and the connection stays.
+              if (sinkCount <= 1)
               {
                 // Releases the runtime-callable wrapper's reference now rather than at garbage
                 // collection.
@@ -116,7 +116,7 @@ namespace RalleRix
                 m_aEventSinkHelpers = null ;
               }
               
-              // Without this, the loop would go on to read index num-1 of a shortened list, or
+              // Without this, the loop would go on to read index sinkCount-1 of a shortened list, or
               // read the list after it was set to null.
               break;
             }
@@ -156,9 +156,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestDesignerObjectHandlerDelegate != null && tmpSinkHelper.m_RequestDesignerObjectHandlerDelegate.Equals(handler) )
@@ -166,7 +166,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -203,7 +203,7 @@ namespace RalleRix
 
     /// <summary>
     /// Removing the last RequestDesignerObjectCustomPermissions handler keeps the connection open
-    /// while any other event still has a sink, because num counts the whole list.
+    /// while any other event still has a sink, because sinkCount counts the whole list.
     /// </summary>
     public void remove_RequestDesignerObjectCustomPermissions(__CAppEvents_RequestDesignerObjectCustomPermissionsEventHandler handler )
     {
@@ -211,9 +211,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestDesignerObjectCustomPermissionsDelegate != null && tmpSinkHelper.m_RequestDesignerObjectCustomPermissionsDelegate.Equals(handler) )
@@ -221,7 +221,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -265,9 +265,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_NewAlternateFormsInstalledDelegate != null && tmpSinkHelper.m_NewAlternateFormsInstalledDelegate.Equals(handler) )
@@ -275,7 +275,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -319,9 +319,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestSyncDataGroupingHelperDelegate != null && tmpSinkHelper.m_RequestSyncDataGroupingHelperDelegate.Equals(handler) )
@@ -329,7 +329,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -364,7 +364,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: two BeforeCheckingDbLogicalPath sinks and one other sink give num = 3. Removing one
+    /// Example: two BeforeCheckingDbLogicalPath sinks and one other sink give sinkCount = 3. Removing one
     /// of them leaves two sinks and keeps the connection.
     /// </summary>
     public void remove_BeforeCheckingDbLogicalPath(__CAppEvents_BeforeCheckingDbLogicalPathEventHandler handler )
@@ -373,9 +373,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeCheckingDbLogicalPathDelegate != null && tmpSinkHelper.m_BeforeCheckingDbLogicalPathDelegate.Equals(handler) )
@@ -383,7 +383,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -428,9 +428,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DashboardGenerationCompletedDelegate != null && tmpSinkHelper.m_DashboardGenerationCompletedDelegate.Equals(handler) )
@@ -438,7 +438,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -481,9 +481,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestDemoDatabaseDelegate != null && tmpSinkHelper.m_RequestDemoDatabaseDelegate.Equals(handler) )
@@ -491,7 +491,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -535,9 +535,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AutoTasksChangedDelegate != null && tmpSinkHelper.m_AutoTasksChangedDelegate.Equals(handler) )
@@ -545,7 +545,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -590,9 +590,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AutoTasksStatusDelegate != null && tmpSinkHelper.m_AutoTasksStatusDelegate.Equals(handler) )
@@ -600,7 +600,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -644,9 +644,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestGlobalActionDelegate != null && tmpSinkHelper.m_RequestGlobalActionDelegate.Equals(handler) )
@@ -654,7 +654,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -698,9 +698,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_WriteCommunicationDocumentDelegate != null && tmpSinkHelper.m_WriteCommunicationDocumentDelegate.Equals(handler) )
@@ -708,7 +708,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -752,9 +752,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ReadCommunicationDocumentDelegate != null && tmpSinkHelper.m_ReadCommunicationDocumentDelegate.Equals(handler) )
@@ -762,7 +762,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -806,9 +806,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowUserMaintenanceDelegate != null && tmpSinkHelper.m_AllowUserMaintenanceDelegate.Equals(handler) )
@@ -816,7 +816,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -851,7 +851,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Closing the connection here depends on num &lt;= 1, which counts sinks of all events, not
+    /// Closing the connection here depends on sinkCount &lt;= 1, which counts sinks of all events, not
     /// just this one.
     /// </summary>
     public void remove_AllowAutoTasksManager(__CAppEvents_AllowAutoTasksManagerEventHandler handler )
@@ -860,9 +860,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowAutoTasksManagerDelegate != null && tmpSinkHelper.m_AllowAutoTasksManagerDelegate.Equals(handler) )
@@ -870,7 +870,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -914,9 +914,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DisplayCustomFieldsWizardDelegate != null && tmpSinkHelper.m_DisplayCustomFieldsWizardDelegate.Equals(handler) )
@@ -924,7 +924,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -968,9 +968,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DisplayCustomReportsWizardDelegate != null && tmpSinkHelper.m_DisplayCustomReportsWizardDelegate.Equals(handler) )
@@ -978,7 +978,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1021,9 +1021,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_LogCommitAuditInfoDelegate != null && tmpSinkHelper.m_LogCommitAuditInfoDelegate.Equals(handler) )
@@ -1031,7 +1031,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1074,9 +1074,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestActiveFormHwndDelegate != null && tmpSinkHelper.m_RequestActiveFormHwndDelegate.Equals(handler) )
@@ -1084,7 +1084,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1119,7 +1119,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: with a single ShowHelpTopic sink and nothing else listed, num = 1, so the
+    /// Example: with a single ShowHelpTopic sink and nothing else listed, sinkCount = 1, so the
     /// connection point is released after Unadvise.
     /// </summary>
     public void remove_ShowHelpTopic(__CAppEvents_ShowHelpTopicEventHandler handler )
@@ -1128,9 +1128,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ShowHelpTopicDelegate != null && tmpSinkHelper.m_ShowHelpTopicDelegate.Equals(handler) )
@@ -1138,7 +1138,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1181,9 +1181,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ShowUsersMaintenanceHelpDelegate != null && tmpSinkHelper.m_ShowUsersMaintenanceHelpDelegate.Equals(handler) )
@@ -1191,7 +1191,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1235,9 +1235,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_CanOpenDatabaseDelegate != null && tmpSinkHelper.m_CanOpenDatabaseDelegate.Equals(handler) )
@@ -1245,7 +1245,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1288,9 +1288,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_CanDeletePhysicalFieldDelegate != null && tmpSinkHelper.m_CanDeletePhysicalFieldDelegate.Equals(handler) )
@@ -1298,7 +1298,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1342,9 +1342,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AddControlLicensesDelegate != null && tmpSinkHelper.m_AddControlLicensesDelegate.Equals(handler) )
@@ -1352,7 +1352,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1396,9 +1396,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowExtensionModuleBuiltInDemoDelegate != null && tmpSinkHelper.m_AllowExtensionModuleBuiltInDemoDelegate.Equals(handler) )
@@ -1406,7 +1406,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1451,9 +1451,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowExtensionModuleManagerDelegate != null && tmpSinkHelper.m_AllowExtensionModuleManagerDelegate.Equals(handler) )
@@ -1461,7 +1461,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1506,9 +1506,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeLanguageChangedDelegate != null && tmpSinkHelper.m_BeforeLanguageChangedDelegate.Equals(handler) )
@@ -1516,7 +1516,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1559,9 +1559,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_LanguageChangingDelegate != null && tmpSinkHelper.m_LanguageChangingDelegate.Equals(handler) )
@@ -1569,7 +1569,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1604,7 +1604,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: with one AfterLanguageChanged sink and two sinks of other events, num = 3, so the
+    /// Example: with one AfterLanguageChanged sink and two sinks of other events, sinkCount = 3, so the
     /// connection stays after this removal.
     /// </summary>
     public void remove_AfterLanguageChanged(__CAppEvents_AfterLanguageChangedEventHandler handler )
@@ -1613,9 +1613,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AfterLanguageChangedDelegate != null && tmpSinkHelper.m_AfterLanguageChangedDelegate.Equals(handler) )
@@ -1623,7 +1623,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1667,9 +1667,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DelegateLanguageChangeDelegate != null && tmpSinkHelper.m_DelegateLanguageChangeDelegate.Equals(handler) )
@@ -1677,7 +1677,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1720,9 +1720,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ResyncResourceManagerDelegate != null && tmpSinkHelper.m_ResyncResourceManagerDelegate.Equals(handler) )
@@ -1730,7 +1730,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1774,9 +1774,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ValidateApplicationRegistrationDelegate != null && tmpSinkHelper.m_ValidateApplicationRegistrationDelegate.Equals(handler) )
@@ -1784,7 +1784,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1827,9 +1827,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RunTranslatorDelegate != null && tmpSinkHelper.m_RunTranslatorDelegate.Equals(handler) )
@@ -1837,7 +1837,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1880,9 +1880,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_LaunchAddFieldWizardDelegate != null && tmpSinkHelper.m_LaunchAddFieldWizardDelegate.Equals(handler) )
@@ -1890,7 +1890,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1934,9 +1934,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestBusinessHelperDelegate != null && tmpSinkHelper.m_RequestBusinessHelperDelegate.Equals(handler) )
@@ -1944,7 +1944,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -1987,9 +1987,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_SendEmailActionDelegate != null && tmpSinkHelper.m_SendEmailActionDelegate.Equals(handler) )
@@ -1997,7 +1997,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2040,9 +2040,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DisplayNoInternetConnectionDelegate != null && tmpSinkHelper.m_DisplayNoInternetConnectionDelegate.Equals(handler) )
@@ -2050,7 +2050,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2094,9 +2094,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DisplayNoInternetConnectionPayGroupDelegate != null && tmpSinkHelper.m_DisplayNoInternetConnectionPayGroupDelegate.Equals(handler) )
@@ -2104,7 +2104,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2140,7 +2140,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: num = 1 means this was the only sink, so the connection point is released.
+    /// Example: sinkCount = 1 means this was the only sink, so the connection point is released.
     /// </summary>
     public void remove_DisplayInfo(__CAppEvents_DisplayInfoEventHandler handler )
     {
@@ -2148,9 +2148,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DisplayInfoDelegate != null && tmpSinkHelper.m_DisplayInfoDelegate.Equals(handler) )
@@ -2158,7 +2158,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2201,9 +2201,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ConfigurationFileLoadedDelegate != null && tmpSinkHelper.m_ConfigurationFileLoadedDelegate.Equals(handler) )
@@ -2211,7 +2211,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2254,9 +2254,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeLicensesLoadDelegate != null && tmpSinkHelper.m_BeforeLicensesLoadDelegate.Equals(handler) )
@@ -2264,7 +2264,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2307,9 +2307,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_LicensesLoadedDelegate != null && tmpSinkHelper.m_LicensesLoadedDelegate.Equals(handler) )
@@ -2317,7 +2317,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2360,9 +2360,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_TerminateDelegate != null && tmpSinkHelper.m_TerminateDelegate.Equals(handler) )
@@ -2370,7 +2370,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2414,9 +2414,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ShowFormDelegate != null && tmpSinkHelper.m_ShowFormDelegate.Equals(handler) )
@@ -2424,7 +2424,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2467,9 +2467,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ShowFormDetailDelegate != null && tmpSinkHelper.m_ShowFormDetailDelegate.Equals(handler) )
@@ -2477,7 +2477,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2512,7 +2512,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: two ShowForm sinks and this PrintReport sink give num = 3. Removing this one keeps
+    /// Example: two ShowForm sinks and this PrintReport sink give sinkCount = 3. Removing this one keeps
     /// the connection for the ShowForm sinks.
     /// </summary>
     public void remove_PrintReport(__CAppEvents_PrintReportEventHandler handler )
@@ -2521,9 +2521,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_PrintReportDelegate != null && tmpSinkHelper.m_PrintReportDelegate.Equals(handler) )
@@ -2531,7 +2531,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2574,9 +2574,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeShowReportDelegate != null && tmpSinkHelper.m_BeforeShowReportDelegate.Equals(handler) )
@@ -2584,7 +2584,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2628,9 +2628,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeShowFormDelegate != null && tmpSinkHelper.m_BeforeShowFormDelegate.Equals(handler) )
@@ -2638,7 +2638,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2681,9 +2681,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DataObjectLoadedDelegate != null && tmpSinkHelper.m_DataObjectLoadedDelegate.Equals(handler) )
@@ -2691,7 +2691,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2727,7 +2727,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// If num was 1, the list is now empty, so the connection point is released and both fields are
+    /// If sinkCount was 1, the list is now empty, so the connection point is released and both fields are
     /// cleared.
     /// </summary>
     public void remove_DataObjectChanged(__CAppEvents_DataObjectChangedEventHandler handler )
@@ -2736,9 +2736,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DataObjectChangedDelegate != null && tmpSinkHelper.m_DataObjectChangedDelegate.Equals(handler) )
@@ -2746,7 +2746,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2789,9 +2789,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RefreshSectionCacheDelegate != null && tmpSinkHelper.m_RefreshSectionCacheDelegate.Equals(handler) )
@@ -2799,7 +2799,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2842,9 +2842,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestMainFormDelegate != null && tmpSinkHelper.m_RequestMainFormDelegate.Equals(handler) )
@@ -2852,7 +2852,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2895,9 +2895,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_DesignerObjectLoadedDelegate != null && tmpSinkHelper.m_DesignerObjectLoadedDelegate.Equals(handler) )
@@ -2905,7 +2905,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -2949,9 +2949,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ParameterSavedDelegate != null && tmpSinkHelper.m_ParameterSavedDelegate.Equals(handler) )
@@ -2959,7 +2959,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3002,9 +3002,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AddWizardLicensesDelegate != null && tmpSinkHelper.m_AddWizardLicensesDelegate.Equals(handler) )
@@ -3012,7 +3012,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3056,9 +3056,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowAutomaticBackupDelegate != null && tmpSinkHelper.m_AllowAutomaticBackupDelegate.Equals(handler) )
@@ -3066,7 +3066,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3109,9 +3109,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ConvertDatabaseDelegate != null && tmpSinkHelper.m_ConvertDatabaseDelegate.Equals(handler) )
@@ -3119,7 +3119,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3154,7 +3154,7 @@ namespace RalleRix
     }
 
     /// <summary>
-    /// Example: num = 2 keeps the connection, and num = 1 releases it after this Unadvise.
+    /// Example: sinkCount = 2 keeps the connection, and sinkCount = 1 releases it after this Unadvise.
     /// </summary>
     public void remove_UnreadMessagesCountChanged(__CAppEvents_UnreadMessagesCountChangedEventHandler handler )
     {
@@ -3162,9 +3162,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_UnreadMessagesCountChangedDelegate != null && tmpSinkHelper.m_UnreadMessagesCountChangedDelegate.Equals(handler) )
@@ -3172,7 +3172,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3215,9 +3215,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestCustomPermissionsDelegate != null && tmpSinkHelper.m_RequestCustomPermissionsDelegate.Equals(handler) )
@@ -3225,7 +3225,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3268,9 +3268,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestCustomPermissionCategoryDelegate != null && tmpSinkHelper.m_RequestCustomPermissionCategoryDelegate.Equals(handler) )
@@ -3278,7 +3278,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3321,9 +3321,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestCustomDefaultPermDelegate != null && tmpSinkHelper.m_RequestCustomDefaultPermDelegate.Equals(handler) )
@@ -3331,7 +3331,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3375,9 +3375,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestSystemCustomPermissionsDelegate != null && tmpSinkHelper.m_RequestSystemCustomPermissionsDelegate.Equals(handler) )
@@ -3385,7 +3385,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3430,9 +3430,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowExtensionModuleDelegate != null && tmpSinkHelper.m_AllowExtensionModuleDelegate.Equals(handler) )
@@ -3440,7 +3440,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3483,9 +3483,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ShowParamEditorHelpTopicDelegate != null && tmpSinkHelper.m_ShowParamEditorHelpTopicDelegate.Equals(handler) )
@@ -3493,7 +3493,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3536,9 +3536,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_RequestHelpFileNameDelegate != null && tmpSinkHelper.m_RequestHelpFileNameDelegate.Equals(handler) )
@@ -3546,7 +3546,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3589,9 +3589,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowFormsOpenModeParametersDelegate != null && tmpSinkHelper.m_AllowFormsOpenModeParametersDelegate.Equals(handler) )
@@ -3599,7 +3599,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3642,9 +3642,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_AllowSQLServerConnectionsDelegate != null && tmpSinkHelper.m_AllowSQLServerConnectionsDelegate.Equals(handler) )
@@ -3652,7 +3652,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3695,9 +3695,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_IsSettingValueAvailableDelegate != null && tmpSinkHelper.m_IsSettingValueAvailableDelegate.Equals(handler) )
@@ -3705,7 +3705,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3748,9 +3748,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_BeforeModulesLoadDelegate != null && tmpSinkHelper.m_BeforeModulesLoadDelegate.Equals(handler) )
@@ -3758,7 +3758,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
@@ -3802,9 +3802,9 @@ namespace RalleRix
       {
         if (m_aEventSinkHelpers != null )
         {
-          int num = m_aEventSinkHelpers.Count ;
+          int sinkCount = m_aEventSinkHelpers.Count ;
           
-          for(int i  = 0 ; i < num ; i++)
+          for(int i  = 0 ; i < sinkCount ; i++)
           {
             __CAppEvents_SinkHelper tmpSinkHelper = (__CAppEvents_SinkHelper)m_aEventSinkHelpers[i];
             if (tmpSinkHelper.m_ModulesLoadedDelegate != null && tmpSinkHelper.m_ModulesLoadedDelegate.Equals(handler) )
@@ -3812,7 +3812,7 @@ namespace RalleRix
               m_aEventSinkHelpers.RemoveAt(i);
               m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
               
-              if (num <= 1)
+              if (sinkCount <= 1)
               {
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
