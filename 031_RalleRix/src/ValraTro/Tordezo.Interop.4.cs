@@ -18,38 +18,38 @@ public interface __CDefSegHandler
     /// Accounts is passed by reference, so the handler may fill the collection it receives or
     /// replace it with another instance that the caller then reads back.
     /// </summary>
-    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 1)]
+    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(1)]
     void RequestAccountIds([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In, Out, MarshalAs(UnmanagedType.Interface)] ref VBA.Collection Accounts);
     /// <summary>
     /// Message is in/out, so whatever text the handler leaves in it goes back to the caller once
     /// the call returns.
     /// </summary>
-    [DispId((int) 7), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+    [DispId(7), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
     void RequestValidationProgressStatus([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string Message);
     /// <summary>
     /// SegmentId is in/out; the value left in it when the handler returns is the one the caller
     /// sees.
     /// </summary>
-    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 3)]
+    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(3)]
     void RequestSegmentValue([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In, Out] ref int SegmentId);
     /// <summary>
     /// The handler reports the count by writing to DetailCount; if it does not write, the caller
     /// keeps the value it passed in.
     /// </summary>
-    [DispId((int) 4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+    [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
     void RequestDetailCount([In, Out] ref int DetailCount);
     /// <summary>
     /// SectionType says which section's member value is asked for, and MemberValue carries the
     /// handler's answer back as a BSTR.
     /// </summary>
-    [DispId((int) 2), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+    [DispId(2), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
     void RequestSectionMemberValue([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In] ValraTro.SegmentDefSectionTypeEnum SectionType, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string MemberValue);
     /// <summary>
     /// SegmentId is input only, so changing it inside the handler does not reach the caller.
     /// </summary>
-    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 6)]
+    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(6)]
     void SetUnboundDefaultSegment([In, MarshalAs(UnmanagedType.Interface)] ValraTro.CSegmentContainer Container, [In] int SegmentId);
-    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 5)]
+    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(5)]
     void SegmentValidationFailed([In, MarshalAs(UnmanagedType.BStr)] string SectionName);
 }
 
@@ -76,42 +76,42 @@ public interface __CDefSegHandler
     [ComImport, Guid("409D39AC-2352-4B24-852D-3FB8903FCE55"), TypeLibType((short) 0x1050), InterfaceType((short) 2)]
     public interface __CPhoenixAppEvents
     {
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 9)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(9)]
         void EmployeePayCodesChanged([In] int EmplId);
         /// <summary>
         /// The caller learns availability only through the in/out flag, so a handler that never
         /// sets it leaves the caller's starting value in place.
         /// </summary>
-        [DispId((int) 1), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(1), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void IsPhoenixAvailable([In, Out] ref bool IsAvailable);
         /// <summary>
         /// The new form instance is returned through the ref argument; the caller receives whatever
         /// interface reference the handler stores there.
         /// </summary>
-        [DispId((int) 6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void RequestNewLabelsWizardInstance([In, Out, MarshalAs(UnmanagedType.Interface)] ref SyraLia.ILabelsWizardForm LabelsWizardForm);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 5)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(5)]
         void RequestNewPrintViewerInstance([In, Out, MarshalAs(UnmanagedType.Interface)] ref SyraLia.IPrintViewerForm PrintViewerForm);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 4)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(4)]
         void SessionDateChanged();
         /// <summary>
         /// FileOpened returns the chosen file to the caller, and StartPath is input only.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 7)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(7)]
         void ShowSelectAPicture([In, Out, MarshalAs(UnmanagedType.BStr)] ref string FileOpened, [In, MarshalAs(UnmanagedType.BStr)] string StartPath);
-        [DispId((int) 3), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(3), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void ShowSessionDateSelector();
         /// <summary>
         /// Properties and IsPhoenixReport are in/out, so the handler can replace the property set
         /// and tell the caller whether it handled the report; the other arguments are input only.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 8)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(8)]
         void ShowReport([In, MarshalAs(UnmanagedType.BStr)] string ReportID, [In] DateTime StartPeriod, [In] DateTime EndPeriod, [In] SyraLia.DateListEnum DateOption, [In, Out, MarshalAs(UnmanagedType.Interface)] ref LormeVio.CProperties Properties, [In] bool UpdateUsageData, [In, Out] ref bool IsPhoenixReport, [In] bool ShownFromDrillDown);
         /// <summary>
         /// Selection is in/out, so the handler may read the starting selection and return a new
         /// one.
         /// </summary>
-        [DispId((int) 2), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(2), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void ShowTemplateEditor([In, MarshalAs(UnmanagedType.BStr)] string Extension, [In, MarshalAs(UnmanagedType.BStr)] string Path, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string Selection);
     }
 
@@ -137,7 +137,7 @@ public interface __CDefSegHandler
         /// If the handler sets Handled, the caller takes FormattedValue from it; if Handled is left
         /// alone, the caller keeps its own result.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 1)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(1)]
         void FormatValue([In, MarshalAs(UnmanagedType.Interface)] EvmeVio.ISection Section, [In, MarshalAs(UnmanagedType.Interface)] EvmeVio.IMember Member, [In, Out] ref bool Handled, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string FormattedValue);
     }
 
@@ -147,7 +147,7 @@ public interface __CDefSegHandler
 [ComImport, TypeLibType((short) 0x1050), Guid("376F6707-25ED-45E0-B12D-D95374C0AC07"), InterfaceType((short) 2)]
 public interface __ISegmentAddWiz
 {
-    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId((int) 1)]
+    [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(1)]
     void ShowStructure();
 }
 
