@@ -63,14 +63,14 @@ namespace EvmeVio
 				int cookie = 0;
 				// Advise comes before the helper is recorded. If Advise throws, nothing is added
 				// to the list and the state is unchanged.
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				// The cookie is the only key Unadvise accepts, so it must be stored on the helper
 				// that owns it.
 				eventSinkHelper.m_dwCookie = cookie;
 				// Only this one delegate field is set. Remove methods for other events skip this
 				// helper because their field here stays null.
 				eventSinkHelper.m_BeforeAddDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -94,7 +94,7 @@ namespace EvmeVio
 					// the same method on the same object matches. The null test skips helpers that
 					// belong to other events. Only the first match is removed; a handler that
 					// matches nothing leaves everything unchanged.
-					if (eventSinkHelper.m_BeforeAddDelegate != null && eventSinkHelper.m_BeforeAddDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeAddDelegate != null && eventSinkHelper.m_BeforeAddDelegate.Equals(param0))
 					{
 						// RemoveAt shifts the later items down, which is why the loop stops with
 						// break right after a match instead of going on with stale indexes.
@@ -110,9 +110,9 @@ namespace EvmeVio
 						{
 							// Drops the runtime wrapper's reference to the connection point. Both
 							// fields are then nulled so the next add calls Init again.
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						// Without break the loop would keep reading indexes that shifted after
 						// RemoveAt, and would also remove a second copy of the handler.
@@ -134,10 +134,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterAddDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -157,15 +157,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterAddDelegate != null && eventSinkHelper.m_AfterAddDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterAddDelegate != null && eventSinkHelper.m_AfterAddDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -185,10 +185,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeDeleteDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -208,15 +208,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeDeleteDelegate != null && eventSinkHelper.m_BeforeDeleteDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeDeleteDelegate != null && eventSinkHelper.m_BeforeDeleteDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -236,10 +236,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeginDeleteDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -259,15 +259,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeginDeleteDelegate != null && eventSinkHelper.m_BeginDeleteDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeginDeleteDelegate != null && eventSinkHelper.m_BeginDeleteDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -287,10 +287,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterDeleteDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -310,15 +310,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterDeleteDelegate != null && eventSinkHelper.m_AfterDeleteDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterDeleteDelegate != null && eventSinkHelper.m_AfterDeleteDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -338,10 +338,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeSaveDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -361,15 +361,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeSaveDelegate != null && eventSinkHelper.m_BeforeSaveDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeSaveDelegate != null && eventSinkHelper.m_BeforeSaveDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -389,10 +389,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeSaveNewDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -412,15 +412,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeSaveNewDelegate != null && eventSinkHelper.m_BeforeSaveNewDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeSaveNewDelegate != null && eventSinkHelper.m_BeforeSaveNewDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -440,10 +440,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeginSaveDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -463,15 +463,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeginSaveDelegate != null && eventSinkHelper.m_BeginSaveDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeginSaveDelegate != null && eventSinkHelper.m_BeginSaveDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -491,10 +491,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_EndSaveDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -514,15 +514,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_EndSaveDelegate != null && eventSinkHelper.m_EndSaveDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_EndSaveDelegate != null && eventSinkHelper.m_EndSaveDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -542,10 +542,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterSaveNewDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -565,15 +565,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterSaveNewDelegate != null && eventSinkHelper.m_AfterSaveNewDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterSaveNewDelegate != null && eventSinkHelper.m_AfterSaveNewDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -593,10 +593,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterSaveDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -616,15 +616,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterSaveDelegate != null && eventSinkHelper.m_AfterSaveDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterSaveDelegate != null && eventSinkHelper.m_AfterSaveDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -644,10 +644,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeCancelDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -667,15 +667,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeCancelDelegate != null && eventSinkHelper.m_BeforeCancelDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeCancelDelegate != null && eventSinkHelper.m_BeforeCancelDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -695,10 +695,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterCancelDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -718,15 +718,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterCancelDelegate != null && eventSinkHelper.m_AfterCancelDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterCancelDelegate != null && eventSinkHelper.m_AfterCancelDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -746,10 +746,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_ValidateDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -769,15 +769,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ValidateDelegate != null && eventSinkHelper.m_ValidateDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_ValidateDelegate != null && eventSinkHelper.m_ValidateDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -797,10 +797,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeOpenDataSetDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -820,15 +820,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeOpenDataSetDelegate != null && eventSinkHelper.m_BeforeOpenDataSetDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeOpenDataSetDelegate != null && eventSinkHelper.m_BeforeOpenDataSetDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -848,10 +848,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterOpenDataSetDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -871,15 +871,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterOpenDataSetDelegate != null && eventSinkHelper.m_AfterOpenDataSetDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterOpenDataSetDelegate != null && eventSinkHelper.m_AfterOpenDataSetDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -899,10 +899,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_InitialFetchCompleteDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -922,15 +922,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_InitialFetchCompleteDelegate != null && eventSinkHelper.m_InitialFetchCompleteDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_InitialFetchCompleteDelegate != null && eventSinkHelper.m_InitialFetchCompleteDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -950,10 +950,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_FetchProgressDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -973,15 +973,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FetchProgressDelegate != null && eventSinkHelper.m_FetchProgressDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_FetchProgressDelegate != null && eventSinkHelper.m_FetchProgressDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1001,10 +1001,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_FetchCompleteDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1024,15 +1024,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FetchCompleteDelegate != null && eventSinkHelper.m_FetchCompleteDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_FetchCompleteDelegate != null && eventSinkHelper.m_FetchCompleteDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1052,10 +1052,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterResyncOnConflictDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1075,15 +1075,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterResyncOnConflictDelegate != null && eventSinkHelper.m_AfterResyncOnConflictDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterResyncOnConflictDelegate != null && eventSinkHelper.m_AfterResyncOnConflictDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1103,10 +1103,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterRollbackDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1126,15 +1126,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterRollbackDelegate != null && eventSinkHelper.m_AfterRollbackDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterRollbackDelegate != null && eventSinkHelper.m_AfterRollbackDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1154,10 +1154,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_RecordLoadedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1177,15 +1177,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RecordLoadedDelegate != null && eventSinkHelper.m_RecordLoadedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_RecordLoadedDelegate != null && eventSinkHelper.m_RecordLoadedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1205,10 +1205,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_BeforeValueChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1228,15 +1228,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeValueChangedDelegate != null && eventSinkHelper.m_BeforeValueChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_BeforeValueChangedDelegate != null && eventSinkHelper.m_BeforeValueChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1256,10 +1256,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_ValueChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1279,15 +1279,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ValueChangedDelegate != null && eventSinkHelper.m_ValueChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_ValueChangedDelegate != null && eventSinkHelper.m_ValueChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1307,10 +1307,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_AfterValueChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1330,15 +1330,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterValueChangedDelegate != null && eventSinkHelper.m_AfterValueChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_AfterValueChangedDelegate != null && eventSinkHelper.m_AfterValueChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1358,10 +1358,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_RefreshValueDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1381,15 +1381,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RefreshValueDelegate != null && eventSinkHelper.m_RefreshValueDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_RefreshValueDelegate != null && eventSinkHelper.m_RefreshValueDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1409,10 +1409,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_DataSourceChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1432,15 +1432,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_DataSourceChangedDelegate != null && eventSinkHelper.m_DataSourceChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_DataSourceChangedDelegate != null && eventSinkHelper.m_DataSourceChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1460,10 +1460,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_DefaultValueChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1483,15 +1483,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_DefaultValueChangedDelegate != null && eventSinkHelper.m_DefaultValueChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_DefaultValueChangedDelegate != null && eventSinkHelper.m_DefaultValueChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1511,10 +1511,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_VisibilityChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1534,15 +1534,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_VisibilityChangedDelegate != null && eventSinkHelper.m_VisibilityChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_VisibilityChangedDelegate != null && eventSinkHelper.m_VisibilityChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1562,10 +1562,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_ReadOnlyChangedDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1585,15 +1585,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ReadOnlyChangedDelegate != null && eventSinkHelper.m_ReadOnlyChangedDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_ReadOnlyChangedDelegate != null && eventSinkHelper.m_ReadOnlyChangedDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1613,10 +1613,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_RequestVirtualValueDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1636,15 +1636,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RequestVirtualValueDelegate != null && eventSinkHelper.m_RequestVirtualValueDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_RequestVirtualValueDelegate != null && eventSinkHelper.m_RequestVirtualValueDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
@@ -1664,10 +1664,10 @@ namespace EvmeVio
 
 				__CSectionEvents_SinkHelper eventSinkHelper = new __CSectionEvents_SinkHelper();
 				int cookie = 0;
-				m_ConnectionPoint.Advise((object) eventSinkHelper, out cookie);
+				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
 				eventSinkHelper.m_FormatValueDelegate = param0;
-				m_aEventSinkHelpers.Add((object) eventSinkHelper);
+				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
@@ -1687,15 +1687,15 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FormatValueDelegate != null && eventSinkHelper.m_FormatValueDelegate.Equals((object) param0))
+					if (eventSinkHelper.m_FormatValueDelegate != null && eventSinkHelper.m_FormatValueDelegate.Equals(param0))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object) m_ConnectionPoint);
-							m_ConnectionPoint = (IConnectionPoint) null;
-							m_aEventSinkHelpers = (ArrayList) null;
+							Marshal.ReleaseComObject(m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
 						}
 						break;
 					}
