@@ -40,7 +40,7 @@ namespace ADODB
 			// If the container does not expose this interface, the resulting null is only noticed
 			// when Advise is called.
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmp);
-			m_ConnectionPoint = (IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			// A fresh list is created here rather than cleared, because the last remove sets the
 			// field to null.
 			m_aEventSinkHelpers = new ArrayList();

@@ -41,7 +41,7 @@ namespace EvmeVio
 			// that case the list is never created, m_ConnectionPoint stays null, and the next add
 			// retries Init.
 			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-			m_ConnectionPoint = (IConnectionPoint)pCP;
+			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

@@ -30,7 +30,7 @@ namespace LormeVio
 			Guid tmpGUID = new Guid(new byte[] {88, 156, 217, 29, 170, 154, 79, 64, 162, 61, 190, 211, 211, 183, 126, 31 });
 	
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out tempConnectionPoint);
-			this.m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 		

@@ -32,7 +32,7 @@ namespace LormeVio
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out tempConnectionPoint);
 			// Assigned only after FindConnectionPoint returns. If that call throws, the field
 			// stays null and the next add retries Init.
-			this.m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 		

@@ -30,7 +30,7 @@ namespace LormeVio
 			Guid tmpGUID = new Guid(new byte[] {95, 242, 55, 84, 130, 139, 143, 67, 157, 190, 25, 142, 231, 222, 30, 121 });
 	
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out tempConnectionPoint);
-			this.m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 		

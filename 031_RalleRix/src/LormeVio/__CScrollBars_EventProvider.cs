@@ -30,7 +30,7 @@ namespace LormeVio
 			Guid tmpGUID = new Guid(new byte[] {40, 81, 77, 25, 176, 122, 155, 64, 182, 195, 66, 207, 75, 121, 143, 217 });
 	
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGUID, out tempConnectionPoint);
-			this.m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+			this.m_ConnectionPoint = tempConnectionPoint;
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 		

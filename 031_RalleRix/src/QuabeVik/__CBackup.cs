@@ -142,7 +142,7 @@ namespace QuabeVik
                     237};
             Guid tmpRef = new Guid(aBytes);
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpRef, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint) pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         

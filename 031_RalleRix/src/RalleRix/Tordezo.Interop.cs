@@ -39,7 +39,7 @@ namespace RalleRix
       // An unsupported IID comes back as a failing HRESULT, which interop raises as an exception.
       // Both fields then stay null, so the next add tries the lookup again.
       m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-      m_ConnectionPoint = (IConnectionPoint)tmpConnectionPoint;
+      m_ConnectionPoint = tmpConnectionPoint;
       // The list is created only after the lookup succeeds, so a failed lookup leaves it null as
       // well.
       m_aEventSinkHelpers = new System.Collections.ArrayList();

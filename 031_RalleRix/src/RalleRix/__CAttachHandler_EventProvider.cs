@@ -48,7 +48,7 @@ namespace RalleRix
             System.Runtime.InteropServices.ComTypes.IConnectionPoint icpTemp = null;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref structGuid, out icpTemp);
 
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)icpTemp;
+            this.m_ConnectionPoint = icpTemp;
 
             // Create the cookies structure.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -61,7 +61,7 @@ namespace RalleRix
 			// If the container does not support this interface, the call fails and the exception
 			// leaves the add accessor, with the connection point still null.
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			// A new list is created every time Init runs, so helpers from an earlier connection
 			// point are never mixed with the new one.
 			m_aEventSinkHelpers = new ArrayList();

@@ -58,7 +58,7 @@ namespace ValraTro
 			// The container is asked by interface id; the cast that follows assumes an
 			// IConnectionPoint came back.
 			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = (IConnectionPoint) tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
@@ -189,7 +189,7 @@ namespace ValraTro
 			IConnectionPoint tmp;
       Guid g = new Guid(new byte [] { 0x07, 0x67, 0x6f, 0x37, 0xed, 0x25, 0xe0, 0x45, 0xb1, 0x2d, 0xd9, 0x53, 0x74, 0xc0, 0xac, 0x07 });
 			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = (IConnectionPoint) tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
@@ -398,7 +398,7 @@ namespace ValraTro
 			IConnectionPoint tmp;
       Guid g = new Guid(new byte [] { 0xac, 0x39, 0x9d, 0x40, 0x52, 0x23, 0x24, 0x4b, 0x85, 0x2d, 0x3f, 0xb8, 0x90, 0x3f, 0xce, 0x55 });
 			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = (IConnectionPoint) tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

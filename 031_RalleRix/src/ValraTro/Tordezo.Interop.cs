@@ -44,7 +44,7 @@ namespace ValraTro
             // expose this interface, FindConnectionPoint throws, and the add that triggered it
             // fails before anything is stored.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         public void add_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler param0)
@@ -321,7 +321,7 @@ namespace ValraTro
 				0x30
 			});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -907,7 +907,7 @@ namespace LormeVio
 				195
 			});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         public void add_Change(__CVirtualText_ChangeEventHandler param0)
@@ -1065,7 +1065,7 @@ namespace LormeVio
 				174
 			});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         #region __CSplitter_Event Split

@@ -79,8 +79,8 @@ namespace ValraTro
               // Releasing the connection point and nulling both fields lets the next add call Init
               // again and advise on a fresh connection point.
               System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-              this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) null;
-              this.m_aEventSinkHelpers = (System.Collections.ArrayList) null;
+              this.m_ConnectionPoint = null;
+              this.m_aEventSinkHelpers = null;
               break;
             }
             break;

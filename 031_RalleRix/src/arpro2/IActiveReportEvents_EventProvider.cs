@@ -53,7 +53,7 @@ namespace arpro2
             // nothing.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref TGuid, out tmp);
 
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPoint = tmp;
 
             // A fresh list on every Init. It is set back to null only when the last helper of any
             // kind is removed.

@@ -24,7 +24,7 @@ namespace arpro2
 			// interface whose GUID is built above; the GUID must match the source interface the
 			// component exposes, or no events arrive.
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tempConnectionPoint);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tempConnectionPoint;
+			m_ConnectionPoint = tempConnectionPoint;
 			// A fresh list is created on every Init, so a list cleared to null by the last removal
 			// is rebuilt here before the next add uses it.
 			m_aEventSinkHelpers = new ArrayList();
