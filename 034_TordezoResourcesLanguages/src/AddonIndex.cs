@@ -29,7 +29,7 @@ namespace Tordezo.Resources.Languages
         /// </summary>
         internal bool IsLoaded(ICulture culture)
         {
-            return IsLoaded(((_ICulture)culture).LCIDHex, ((_ICulture)culture).AddonId);
+            return IsLoaded(culture.LCIDHex, culture.AddonId);
         }
 
         internal bool IsLoaded(string lcid, string addonId)
@@ -75,7 +75,7 @@ namespace Tordezo.Resources.Languages
 
         internal void Add(ICulture culture)
         {
-            Add(((_ICulture)culture).LCIDHex, ((_ICulture)culture).AddonId);
+            Add(culture.LCIDHex, culture.AddonId);
         }
 
         /// <summary>

@@ -27,15 +27,15 @@ namespace Tordezo.Resources.Languages
         /// </summary>
         public Culture(LormeVio.ICulture baseCulture)
         {
-            _id = ((_ICulture)baseCulture).ID;
-            _englishName = ((_ICulture)baseCulture).EnglishName;
-            _displayName = ((_ICulture)baseCulture).DisplayName;
-            _name = ((_ICulture)baseCulture).Name;
-            _lcid = ((_ICulture)baseCulture).Lcid;
-            _lcidHex = ((_ICulture)baseCulture).LCIDHex;
-            _parentCulture = ((_ICulture)baseCulture).ParentCulture;
-            _fallbackCulture = ((_ICulture)baseCulture).FallbackCulture;
-            _addonId = ((_ICulture)baseCulture).AddonId;
+            _id = baseCulture.ID;
+            _englishName = baseCulture.EnglishName;
+            _displayName = baseCulture.DisplayName;
+            _name = baseCulture.Name;
+            _lcid = baseCulture.Lcid;
+            _lcidHex = baseCulture.LCIDHex;
+            _parentCulture = baseCulture.ParentCulture;
+            _fallbackCulture = baseCulture.FallbackCulture;
+            _addonId = baseCulture.AddonId;
         }
         #endregion 
 

@@ -123,8 +123,8 @@ namespace Tordezo.Resources.Languages
                 _displayCulture = value;
                 if (_displayCulture != null)
                 {
-                    _displayLcidHex = ((_ICulture)_displayCulture).LCIDHex;
-                    _displayAddonId = ((_ICulture)_displayCulture).AddonId;
+                    _displayLcidHex = _displayCulture.LCIDHex;
+                    _displayAddonId = _displayCulture.AddonId;
                 }
                 else
                 {
@@ -150,8 +150,8 @@ namespace Tordezo.Resources.Languages
                 _defaultCulture = value;
                 if (_defaultCulture != null)
                 {
-                    _defaultLcidHex = ((_ICulture)_defaultCulture).LCIDHex;
-                    _defaultAddonId = ((_ICulture)_defaultCulture).AddonId;
+                    _defaultLcidHex = _defaultCulture.LCIDHex;
+                    _defaultAddonId = _defaultCulture.AddonId;
                 }
                 else
                 {
@@ -254,7 +254,7 @@ namespace Tordezo.Resources.Languages
             idx = 0;
             first = -1;
             last = _index.Length - 1;
-            string strAddonID = ((_ICulture)culture).AddonId;
+            string strAddonID = culture.AddonId;
 
             for (i = 0; i <= last; ++i)
             {
@@ -285,7 +285,7 @@ namespace Tordezo.Resources.Languages
                     _resources = new Resource[1];
                     _hasVectorInitialized = false;
                 }
-                _addonIdent.Remove(((_ICulture)culture).LCIDHex, ((_ICulture)culture).AddonId);
+                _addonIdent.Remove(culture.LCIDHex, culture.AddonId);
                 return false;
             }
             return false;
@@ -335,7 +335,7 @@ namespace Tordezo.Resources.Languages
             }
             else
             {
-                return GetString(id, projectName, ((_ICulture)culture).LCIDHex, ((_ICulture)culture).AddonId);
+                return GetString(id, projectName, culture.LCIDHex, culture.AddonId);
             }
         }
 
