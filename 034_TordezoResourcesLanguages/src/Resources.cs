@@ -472,11 +472,11 @@ namespace Tordezo.Resources.Languages
         /// <summary>
         /// The system LCID and addon id are read from defaultlanguage.xml on first use.
         /// </summary>
-        private string GetSystemResource_strSystemLcid;
+        private string _systemLcid;
         
-        private string GetSystemResource_strSystemGuid;
+        private string _systemGuid;
         
-        private bool GetSystemResource_blnSystemResourceLoaded;
+        private bool _systemResourceTried;
 
         private Resource GetSystemResource(string projectName)
         {
@@ -490,21 +490,21 @@ namespace Tordezo.Resources.Languages
             int idx;
             // The file is tried only once, whether or not it exists or loads. After a failed
             // attempt, the system fallback stays off until the object is recreated.
-            if (string.IsNullOrEmpty(GetSystemResource_strSystemLcid) && !GetSystemResource_blnSystemResourceLoaded)
+            if (string.IsNullOrEmpty(_systemLcid) && !_systemResourceTried)
             {
                 filename = Path.Combine(_pathSystemResources, "defaultlanguage.xml");
                 if (File.Exists(filename))
                 {
-                    if (LoadNewResource(ref GetSystemResource_strSystemLcid, ref GetSystemResource_strSystemGuid, filename, true))
+                    if (LoadNewResource(ref _systemLcid, ref _systemGuid, filename, true))
                     {
-                        _addonIdent.Add(GetSystemResource_strSystemLcid, GetSystemResource_strSystemGuid);
+                        _addonIdent.Add(_systemLcid, _systemGuid);
                     }
                 }
-                GetSystemResource_blnSystemResourceLoaded = true;
+                _systemResourceTried = true;
             }
-            if (!string.IsNullOrEmpty(GetSystemResource_strSystemLcid))
+            if (!string.IsNullOrEmpty(_systemLcid))
             {
-                key = GetResourceKey(GetSystemResource_strSystemGuid, GetSystemResource_strSystemLcid, projectName);
+                key = GetResourceKey(_systemGuid, _systemLcid, projectName);
                 idx = ArraySearch.BinarySearch(key, ref _index);
                 if (idx != -1)
                 {
@@ -704,20 +704,20 @@ namespace Tordezo.Resources.Languages
         /// <param name="contents">resource stream, if resources cached other than on a file</param>
         private void GetResources(string lcid, ref string addonId, ref string filename, ref string contents)
         {
-            bool doReetestWithoutVersion;
+            bool fileNotFoundRaised;
             //
             // Prevent recursive call 
             //
-            if (GetResources_isInCallStack)
+            if (_isInGetResources)
             {
                 // Handlers may call back into Resources, and a nested call here returns with the
                 // values left unchanged.
                 return;
             }
-            GetResources_isInCallStack = true;
+            _isInGetResources = true;
             try
             {
-				doReetestWithoutVersion = false;
+				fileNotFoundRaised = false;
 				filename = string.Empty;
 				contents = string.Empty;
                 //
@@ -740,14 +740,14 @@ namespace Tordezo.Resources.Languages
                     // and is different than default system culture. To be able to trace
                     // if it hasn't been found in the module, then the default culture was
                     // expected, we must always test for module culture before falling back
-                    // to a default culture id, this is done below. The flag doReetestWithoutVersion
+                    // to a default culture id, this is done below. The flag fileNotFoundRaised
                     // is to make this assertion.    
                     //
                     if (string.IsNullOrEmpty(addonId))
 					{
 						// Records that ResourcesFileNotFound has already been raised on this pass,
 						// so it is not raised a second time below.
-						doReetestWithoutVersion = true;
+						fileNotFoundRaised = true;
 						if (ResourcesFileNotFound != null)
 						{
 							ResourcesFileNotFound(lcid);
@@ -797,7 +797,7 @@ namespace Tordezo.Resources.Languages
 							// the GUID of the master culture is missing
 							// ------
 							//
-							if (!doReetestWithoutVersion)
+							if (!fileNotFoundRaised)
 							{
 								if (ResourcesFileNotFound != null)
 								{
@@ -820,13 +820,13 @@ namespace Tordezo.Resources.Languages
             }
             finally
             {
-                GetResources_isInCallStack = false;
+                _isInGetResources = false;
             }
         }
         /// <summary>
         /// Flag to test for recursion in GetResources function.  
         /// </summary>
-        private bool GetResources_isInCallStack = false;
+        private bool _isInGetResources = false;
         private enum FindWorkingLcidEnum
         {
             fwlLcidNotFound = 0,
