@@ -393,26 +393,24 @@ namespace Tordezo.Resources.Manager
             // write its old text back over the pasted one when the cell is left.
             dataGridView.EndEdit();
             var formats = Clipboard.GetDataObject().GetFormats();
-            string s = formats.ToString();
             string text = Clipboard.GetText();
             formats = Clipboard.GetDataObject().GetFormats();
-            s = formats.ToString();
 
             // Rows are split on CRLF only. A trailing CRLF yields an empty last entry, which stops
             // the loop below.
-            var str = text.Split(new[] { "\r\n" }, StringSplitOptions.None);
+            var lines = text.Split(new[] { "\r\n" }, StringSplitOptions.None);
             int startRow = dataGridView.CurrentCell.RowIndex;
             int startCol = dataGridView.CurrentCell.ColumnIndex;
 
-            foreach (var str1 in str)
+            foreach (var line in lines)
             {
                 // Rows past the end of the grid are dropped, and the first empty line ends the
                 // paste.
-                if (startRow >= dataGridView.RowCount || str1.Length <= 0)
+                if (startRow >= dataGridView.RowCount || line.Length <= 0)
                     break;
-                var s1 = str1.Split(new[] { '\t' });
+                var fields = line.Split(new[] { '\t' });
 
-                for (int i = 0; i < s1.GetLength(0); i++)
+                for (int i = 0; i < fields.GetLength(0); i++)
                 {
                     // Columns beyond the grid's right edge are dropped for that row.
                     if (startCol + i >= dataGridView.ColumnCount)
@@ -425,7 +423,7 @@ namespace Tordezo.Resources.Manager
                         // The clipboard text is converted to the cell's own value type, so
                         // non-text columns throw on text they cannot parse.
                         dataGridView[startCol + i, startRow].Value =
-                            (Convert.ChangeType(s1[i], dataGridView[startCol + i, startRow].ValueType));
+                            (Convert.ChangeType(fields[i], dataGridView[startCol + i, startRow].ValueType));
                         IsDirty = true;
                     }
                 }
