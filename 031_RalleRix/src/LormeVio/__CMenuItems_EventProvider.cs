@@ -168,26 +168,7 @@ namespace LormeVio
 		#region IDisposable Support
 		public void Dispose()
 		{
-			Monitor.Enter(this);
-			try
-			{
-				if (this.m_ConnectionPoint != null)
-				{
-					int tempctEventSinkHelpers = this.m_aEventSinkHelpers.Count;
-					for (int eventSinkCount = 0; eventSinkCount < tempctEventSinkHelpers; eventSinkCount ++)
-					{
-						__CMenuItems_SinkHelper tempEventSinkHelper = (__CMenuItems_SinkHelper)this.m_aEventSinkHelpers[eventSinkCount];
-						this.m_ConnectionPoint.Unadvise(tempEventSinkHelper.m_dwCookie);
-					}
-					Marshal.ReleaseComObject(this.m_ConnectionPoint);
-					this.m_ConnectionPoint = null;
-					this.m_aEventSinkHelpers = null;
-				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			GC.SuppressFinalize(this);
 		}
 		#endregion

@@ -291,27 +291,7 @@ namespace LormeVio
 		#region IDisposable Support
 		public void Dispose()
 		{
-			Monitor.Enter(this);
-			try
-			{
-				if (this.m_ConnectionPoint != null)
-				{
-					if (this.m_aEventSinkHelpers != null)
-					{
-						foreach (__CProcessHelper_SinkHelper tempEventSinkHelper in this.m_aEventSinkHelpers)
-						{
-							this.m_ConnectionPoint.Unadvise(tempEventSinkHelper.m_dwCookie);
-						}
-						this.m_aEventSinkHelpers = null;
-					}
-					Marshal.ReleaseComObject(this.m_ConnectionPoint);
-					this.m_ConnectionPoint = null;
-				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			GC.SuppressFinalize(this);
 		}
 		#endregion

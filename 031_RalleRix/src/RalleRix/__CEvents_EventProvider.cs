@@ -144,14 +144,7 @@ internal sealed class __CEvents_EventProvider
 	}
 	public void Dispose()
 	{
-		if(m_ConnectionPoint != null)
-		{
-			foreach(__CEvents_SinkHelper helper in m_aEventSinkHelpers)
-				m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-			Marshal.ReleaseComObject(m_ConnectionPoint);
-			m_ConnectionPoint = null;
-			m_aEventSinkHelpers = null;
-		}
+		global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 		System.GC.SuppressFinalize(this);
 	}
         event __CEvents_RaisingEventEventHandler __CEvents_Event.RaisingEvent { add { add_RaisingEvent(value); } remove { remove_RaisingEvent(value); } }

@@ -718,25 +718,7 @@ namespace arpro2
 		/// </summary>
 		public void Dispose()
 		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_ConnectionPoint != null)
-				{
-					int cnt = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cnt; index++)
-					{
-						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-					}
-					Marshal.ReleaseComObject(m_ConnectionPoint); m_ConnectionPoint = null;
-					m_aEventSinkHelpers = null;
-				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
+			global::RalleRix.EventProviderSinks.Release(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers);
 			System.GC.SuppressFinalize(this);
 		}
 
