@@ -96,6 +96,7 @@ Public Class Login
             ' GetResponse throws on an HTTP error status such as 401, which is what marks the
             ' login as rejected.
             response = request.GetResponse()
+            response.Close()
 
             result = True
 
