@@ -477,8 +477,9 @@ Private components As System.ComponentModel.IContainer
             End Using
 
             'log the event
-            Dim MyEventLog As New EventLog("Tordezo", ".", "Tordezo Automation Manager Service")
-            MyEventLog.WriteEntry("Service installation completed on " & System.DateTime.Now.ToString & " for " & ContextServiceName)
+            Using MyEventLog As New EventLog("Tordezo", ".", "Tordezo Automation Manager Service")
+                MyEventLog.WriteEntry("Service installation completed on " & System.DateTime.Now.ToString & " for " & ContextServiceName)
+            End Using
         Catch E As Exception
             ' Errors are only shown to the user; they do not fail the installation.
             MsgBox(E.ToString)
@@ -504,7 +505,7 @@ Private components As System.ComponentModel.IContainer
     Protected Overrides Sub OnAfterRollback(ByVal savedState As System.Collections.IDictionary)
         MyBase.OnAfterRollback(savedState)
         'delete the registered event source if it has been already done
-        If EventLog.SourceExists("Tordezo Automation Manager Service") Then EventLog.DeleteEventSource("Tordezo Automation Manager Service")
+        If GetInstalledServiceCount() = 0 AndAlso EventLog.SourceExists("Tordezo Automation Manager Service") Then EventLog.DeleteEventSource("Tordezo Automation Manager Service")
     End Sub
 
     ''' <summary>
