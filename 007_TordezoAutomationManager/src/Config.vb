@@ -193,13 +193,13 @@ Public Class Config
         Catch ex As Exception
             RaiseError(ex, Lang.ErrorWhileLoadingConfigFile)
         End Try
-        ' Only the document's first child is read; all settings are attributes on it.
+        ' Only the document's root element is read; all settings are attributes on it.
         If lDocument.ChildNodes.Count = 0 Then RaiseError(Lang.InvalidConfigFileFormat)
 
         '// Our XML design only requires one node describing the entire configuration file. Each
         '// of the parameters is defined as an attribute, since each of them has a 1-1 relationship
         '// with the object itself, rather than any kind of 1-n relationship.
-        Dim lNode As XmlElement = CType(lDocument.FirstChild, XmlElement)
+        Dim lNode As XmlElement = lDocument.DocumentElement
 
         '// Enumerate configuration parameters and store them locally.
         '// Check for Service's Logon Account.
