@@ -63,6 +63,9 @@ Public Class GraphicUtils
             ' pixels into the border rows and columns.
             gx.DrawImage(img, -1, -1, width + 2, height + 2)
             ResizePicture = Global.Microsoft.VisualBasic.Compatibility.VB6.Support.ImageToIPicture(bmp)
+            gx.Dispose()
+            bmp.Dispose()
+            img.Dispose()
         End If
     End Function
 End Class
