@@ -46,6 +46,8 @@ Public Class Utils
 
     End Sub
 
+    Private Shared _soundHandle As GCHandle
+
     Public Shared Sub PlaySound(ByVal stream As System.IO.Stream)
 
         ' The upper bound is Length, so the array holds Length + 1 bytes and the last byte stays
@@ -53,11 +55,16 @@ Public Class Utils
         ' position.
         Dim soundbytes(CInt(stream.Length)) As Byte
         stream.Read(soundbytes, 0, CInt(stream.Length))
-        Dim ptr As GCHandle = GCHandle.Alloc(soundbytes)
+        Dim ptr As GCHandle = GCHandle.Alloc(soundbytes, GCHandleType.Pinned)
         Dim position As IntPtr = Marshal.UnsafeAddrOfPinnedArrayElement(soundbytes, 0)
         ' With the memory flag, the pointer must address a complete WAV image, headers included.
+        ' The previous buffer is kept until its sound is stopped, because playback is asynchronous.
+        If _soundHandle.IsAllocated Then
+            SndPlaySound(IntPtr.Zero, 0)
+            _soundHandle.Free()
+        End If
         SndPlaySound(position, CInt(PlaySoundConstants.SoundAsync Or PlaySoundConstants.SoundMemory))
-        ptr.Free()
+        _soundHandle = ptr
 
     End Sub
 
@@ -161,24 +168,25 @@ Public Class Utils
 
             'the traditional way, manual (without the help of external components)
 
-            Dim mail As New SmtpClient(serverName, port)
+            Using mail As New SmtpClient(serverName, port)
 
-            ' An empty UserName authenticates as the account the process runs under, and Password
-            ' is then not used.
-            If String.IsNullOrEmpty(UserName) Then
-                'Use the current user to authenticate against the smtp server. Mail server must trust web server. 
-                mail.UseDefaultCredentials = True
-            Else
-                'Use explicit credentials (network credentials) to smtp server.  
-                mail.Credentials = New NetworkCredential(UserName, Password)
-            End If
+                ' An empty UserName authenticates as the account the process runs under, and Password
+                ' is then not used.
+                If String.IsNullOrEmpty(UserName) Then
+                    'Use the current user to authenticate against the smtp server. Mail server must trust web server. 
+                    mail.UseDefaultCredentials = True
+                Else
+                    'Use explicit credentials (network credentials) to smtp server.  
+                    mail.Credentials = New NetworkCredential(UserName, Password)
+                End If
 
-            ' SmtpClient upgrades the connection with STARTTLS after connecting. Ports that expect
-            ' TLS from the first byte will not work.
-            mail.EnableSsl = UseSSL
+                ' SmtpClient upgrades the connection with STARTTLS after connecting. Ports that expect
+                ' TLS from the first byte will not work.
+                mail.EnableSsl = UseSSL
 
-            'send the message 
-            mail.Send(message)
+                'send the message 
+                mail.Send(message)
+            End Using
             ' Disposing releases the file streams opened for the attachments, so those files are
             ' no longer held open after sending.
             message.Attachments.Dispose()
