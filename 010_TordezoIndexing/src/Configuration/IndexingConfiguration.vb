@@ -43,7 +43,11 @@ Namespace Configuration
             Dim reader As StreamReader
 
             reader = New StreamReader(path)
-            Return DirectCast(xs.Deserialize(reader), IndexingConfiguration)
+            Try
+                Return DirectCast(xs.Deserialize(reader), IndexingConfiguration)
+            Finally
+                reader.Dispose()
+            End Try
         End Function
 
         Public Sub Save()
