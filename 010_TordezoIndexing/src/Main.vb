@@ -66,13 +66,17 @@ Module Main
             ' The key includes the machine name, so each computer keeps its own last-run time.
             Dim lastUpdateParamName As String = "IndexingLastUpdate." & My.Computer.Name
             Dim conf As Configuration.IndexingConfiguration = Configuration.IndexingConfiguration.Load()
+            Dim skippedObject As Boolean = False
 
             For Each dobj As Configuration.DataObject In conf.DataObjects
 
                 Dim criterias As String
                 Dim dObject As RalleRix.CDataObject = Application.BusinessObjectsUtils.GetDataObject(dobj.DataObjectKey)
 
-                If Application.Security.CheckAccess(dObject.Sections.Header.Permissions, globals.PERMISSION_VIEW) = False Then Continue For
+                If Application.Security.CheckAccess(dObject.Sections.Header.Permissions, globals.PERMISSION_VIEW) = False Then
+                    skippedObject = True
+                    Continue For
+                End If
 
                 ' look for already indexed objects
                 Dim strTitle As String = dobj.TitleMember
@@ -114,8 +118,11 @@ Module Main
                 dObject.Sections.Header.DataSet.CloseObject()
             Next
             ' Saved only after every data object has been processed. If any exception escapes,
-            ' the old time is kept and the next run covers the same period again.
-            Application.Database.SetParam(lastUpdateParamName, now.ToString(Globalization.CultureInfo.InvariantCulture))
+            ' the old time is kept and the next run covers the same period again. The same
+            ' applies when a data object was skipped for lack of view permission.
+            If Not skippedObject Then
+                Application.Database.SetParam(lastUpdateParamName, now.ToString(Globalization.CultureInfo.InvariantCulture))
+            End If
 
         Catch ex As InvalidOperationException When TypeOf ex.InnerException Is Xml.XmlException
             MessageBox.Show("Failed to load indexing configuration in database. Make sure that indexing has been enabled for this database.", "Tordezo Indexing", MessageBoxButtons.OK, MessageBoxIcon.Error)
