@@ -222,14 +222,15 @@ Public Class Application
     End Function
 
     Private Function waitForFileChange() As Global.System.IO.WaitForChangedResult
-        Dim fileWatcher As New FileSystemWatcher()
-        fileWatcher.Path = _strPathToWatch
-        ' Events stay off because WaitForChanged blocks on its own and needs no handlers.
-        fileWatcher.EnableRaisingEvents = False
-        fileWatcher.IncludeSubdirectories = False
-        ' 300000 ms is five minutes. Any change to any file in the folder ends the wait.
-        Dim changeResult As Global.System.IO.WaitForChangedResult = fileWatcher.WaitForChanged(IO.WatcherChangeTypes.All, 300000) '300 secs
-        Return changeResult
+        Using fileWatcher As New FileSystemWatcher()
+            fileWatcher.Path = _strPathToWatch
+            ' Events stay off because WaitForChanged blocks on its own and needs no handlers.
+            fileWatcher.EnableRaisingEvents = False
+            fileWatcher.IncludeSubdirectories = False
+            ' 300000 ms is five minutes. Any change to any file in the folder ends the wait.
+            Dim changeResult As Global.System.IO.WaitForChangedResult = fileWatcher.WaitForChanged(IO.WatcherChangeTypes.All, 300000) '300 secs
+            Return changeResult
+        End Using
     End Function
 
     Private Sub communicationFileWatcherThreadProc()
@@ -348,6 +349,7 @@ Public Class Application
                                     blnRefreshOK = True
                                 Else
                                     blnRefreshOK = False
+                                    prevLayoutID = ""
                                 End If
                             Else
                                 blnRefreshOK = True
@@ -362,7 +364,7 @@ Public Class Application
                                 ' Only charts that pass the tag filter and refresh
                                 ' successfully get a number. The ID attribute, not the file
                                 ' number, ties a file to its chart.
-                                Dim intChartNbr As Integer
+                                Dim intChartNbr As Integer = 0
                                 For Each Panel As Panel In layout.Panels
                                     For Each vIndicator As IIndicator In Panel.Indicators
                                         If _cancelCurrentCommand Then
