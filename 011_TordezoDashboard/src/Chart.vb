@@ -468,9 +468,9 @@ Partial Public Class Chart
     End Sub
 
     <CLSCompliant(False)> Overloads Function RefreshData(ByVal database As Tordezo.Core.Database) As Boolean Implements IIndicator.RefreshData
-        ' Because app is Nothing here, the full overload replaces the database passed in with
-        ' Instances.Application.Database.
-        RefreshData = RefreshData(Nothing, database)
+        ' The application object is supplied here, so the full overload keeps the database passed
+        ' in.
+        RefreshData = RefreshData(Instances.Application.AppObject, database)
     End Function
 
     <CLSCompliant(False)> Overloads Function RefreshData(ByVal app As CApplication) As Boolean Implements IIndicator.RefreshData
@@ -1491,9 +1491,9 @@ Partial Public Class Chart
                         Case SummaryType.Sum, SummaryType.Average
                             value = value + fieldValue
                         Case SummaryType.Maximum
-                            If fieldValue > value Then value = fieldValue
+                            If count = 1 OrElse fieldValue > value Then value = fieldValue
                         Case SummaryType.Minimum
-                            If fieldValue < value Then value = fieldValue
+                            If count = 1 OrElse fieldValue < value Then value = fieldValue
                     End Select
                     section.MoveNext()
                 End While
@@ -1556,8 +1556,8 @@ Partial Public Class Chart
                 While i < elements.Count
                     element = elements.Item(i)
                     If element.Name <> "" Then
-                        secondYear = FilterUtils.GetYearFromDatePart(DateSplitFunction.YearQuarter)
-                        secondQuarter = FilterUtils.GetQuarterFromDatePart(DateSplitFunction.YearQuarter)
+                        secondYear = FilterUtils.GetYearFromDatePart(element.Name)
+                        secondQuarter = FilterUtils.GetQuarterFromDatePart(element.Name)
                         If mainYear > 0 Then
                             For missingQuarter = mainQuarter + 1 To CInt(IIf(secondYear > mainYear, 4, secondQuarter - 1))
                                 elements.Insert(i, New Element(CStr(mainYear) & DateSeparator & CStr(missingQuarter), 0))
@@ -1591,8 +1591,8 @@ Partial Public Class Chart
                 While i < elements.Count
                     element = elements.Item(i)
                     If element.Name <> "" Then
-                        secondMonthYear = FilterUtils.GetYearFromDatePart(DateSplitFunction.YearQuarter)
-                        secondMonth = FilterUtils.GetMonthFromDatePart(DateSplitFunction.YearQuarter)
+                        secondMonthYear = FilterUtils.GetYearFromDatePart(element.Name)
+                        secondMonth = FilterUtils.GetMonthFromDatePart(element.Name)
                         If mainMonthYear > 0 Then
                             For missingMonth = mainMonth + 1 To CInt(IIf(secondMonthYear > mainMonthYear, 12, secondMonth - 1))
                                 elements.Insert(i, New Element(CStr(mainMonthYear) & DateSeparator & Format(missingMonth, "00"), 0))
@@ -1748,8 +1748,8 @@ Partial Public Class Chart
         If _controlContainer Is Nothing Then
             _controlContainer = New Control
             _controlContainer.TabStop = False
-            _controlContainer.Controls.Add(_chart)
         End If
+        If _chart.Parent Is Nothing Then _controlContainer.Controls.Add(_chart)
 
         If Not _toolbar Is Nothing Then
             AttachToolbar()
@@ -1944,11 +1944,14 @@ Partial Public Class Chart
 
         If fileName <> "" Then
             Try
-                ' Null-argument and GDI+ save errors are swallowed, so a failed export shows no
-                ' message.
-                _chart.GetChartBitmap().Save(fileName)
+                ' Null-argument and GDI+ save errors are reported to the user in a message.
+                Using bitmap As System.Drawing.Image = _chart.GetChartBitmap()
+                    bitmap.Save(fileName)
+                End Using
             Catch argumentNullException As ArgumentNullException
+                MessageBox.Show(argumentNullException.Message, Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch e As Runtime.InteropServices.ExternalException
+                MessageBox.Show(e.Message, Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End If
     End Sub
@@ -2579,6 +2582,7 @@ Partial Public Class Chart
         End If
         Cursor.Current = Cursors.Default
         modalHost.ShowDialog()
+        modalHost.Dispose()
     End Sub
 
     ''' <summary>
@@ -2647,6 +2651,7 @@ Partial Public Class Chart
         ' only when returning to the top level.
         _drilldownLevel = _drilldownLevel - 1
         RaiseEvent ChartDrilldownLevelChanged(Me)
+        DrilldownBack = True
     End Function
 
     ''' <summary>
@@ -2844,6 +2849,7 @@ Partial Public Class Chart
                         textBox = CType(command.Control, TextBox)
                         textBox.TabStop = True
 
+                        RemoveHandler textBox.KeyPress, AddressOf OnCommandKeyPress
                         AddHandler textBox.KeyPress, AddressOf OnCommandKeyPress
                     Case Janus.Windows.UI.CommandBars.CommandType.ControlContainerCommand
                         command.Control.TabStop = True
