@@ -78,17 +78,20 @@ Public Class ChartLimit
 	Public Function Deserialize(ByVal element As XmlElement) As Boolean
 		Dim ci As CultureInfo = Thread.CurrentThread.CurrentCulture
 		Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
-		For Each attribute As XmlAttribute In element.Attributes
-			Select Case attribute.Name
-				Case "Start"
-					_start = CDbl(attribute.Value)
-				Case "End"
-					_end = CDbl(attribute.Value)
-				Case "Level"
-					_level = CType(CInt(attribute.Value), LimitLevel)
-			End Select
-		Next
-		Thread.CurrentThread.CurrentCulture = ci
+		Try
+			For Each attribute As XmlAttribute In element.Attributes
+				Select Case attribute.Name
+					Case "Start"
+						_start = CDbl(attribute.Value)
+					Case "End"
+						_end = CDbl(attribute.Value)
+					Case "Level"
+						_level = CType(CInt(attribute.Value), LimitLevel)
+				End Select
+			Next
+		Finally
+			Thread.CurrentThread.CurrentCulture = ci
+		End Try
 		Return True
 	End Function
 
