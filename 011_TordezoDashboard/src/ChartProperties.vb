@@ -352,7 +352,8 @@ Public Class ChartProperties
     End Sub
 
     Private Function GetSelectedChartType() As ChartType
-        ' There must be a selected item, or SelectedItems(0) throws.
+        ' With no selected item, the type currently applied to the chart is returned.
+        If ChartTypeList.SelectedItems.Count = 0 Then Return _chart.ChartType
         Return CType(ChartTypeList.SelectedItems(0).Tag, ChartType)
     End Function
 
