@@ -87,6 +87,8 @@ Public Class DataSource
 
         ShowDialog()
 
+        Dispose()
+
         If _saved Then
             dataObjectID = _dataObjectID
             criteria = _criteria
@@ -397,7 +399,7 @@ Public Class DataSource
     End Function
 
     Private Function GetSelectedDateSplitFunction() As DateSplitFunction
-        If DateSplitComboBox.Enabled Then
+        If DateSplitComboBox.Enabled AndAlso DateSplitComboBox.SelectedItem IsNot Nothing Then
             GetSelectedDateSplitFunction = CType(CType(DateSplitComboBox.SelectedItem, ToStringWrapper).WrappedObject, DateSplitFunction)
         End If
     End Function
