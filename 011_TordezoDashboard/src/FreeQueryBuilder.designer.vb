@@ -176,7 +176,7 @@ Partial Public Class FreeQueryBuilder
         Me.OptionsPage.Name = "OptionsPage"
         Me.OptionsPage.Size = New System.Drawing.Size(584, 224)
         Me.OptionsPage.TabIndex = 2
-        Me.OptionsPage.Tag = "56"
+        Me.OptionsPage.Tag = "Lng=56"
         Me.OptionsPage.Text = "Options"
         Me.OptionsPage.UseVisualStyleBackColor = True
         '
