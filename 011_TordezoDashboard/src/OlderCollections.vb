@@ -260,6 +260,7 @@ Public Class Panels
             Dim tab As UIMdiChildTab
             For i As Integer = 0 To InnerList.Count - 1
                 tab = GetTab(i)
+                If tab Is Nothing Then Exit For
                 For Each pnl As Panel In InnerList
                     If tab.Form Is pnl.Container Then
                         element.AppendChild(pnl.Serialize(element.OwnerDocument.CreateElement("Panel")))
