@@ -232,7 +232,7 @@ Public Class Layout
         Dim dt As New DataTable
         dt.Locale = CultureInfo.InvariantCulture
         dt = Instances.Application.Database.GetDataTable("SELECT Data FROM DynaDashboardLayouts WHERE ID='" & Replace(_id, "'", "''") & "'")
-        If Not dt Is Nothing Then
+        If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
             Dim document As New XmlDocument
             document.XmlResolver = Nothing
             ' PARSE AND DESERIALIZE ERRORS GO TO THE APPLICATION'S EXCEPTION HANDLER, NOT TO THE
@@ -304,8 +304,8 @@ Public Class Layout
                 End If
             End If
 
-            ' THE IN-MEMORY UPDATE FIELDS CHANGE EVEN WHEN SETUPDATEDFIELDS IS FALSE. THE CREATED
-            ' FIELDS TAKE THE SAME VALUES ONLY FOR A NEW ROW.
+            ' WHEN SETUPDATEDFIELDS IS FALSE, AN EXISTING ROW'S STORED UPDATE FIELDS ARE KEPT IN
+            ' MEMORY. THE CREATED FIELDS TAKE THE SAME VALUES ONLY FOR A NEW ROW.
             _updatedDate = Now
             _updatedBy = Instances.Application.Security.CurrentUser.UserName
             If newRecord Then
@@ -320,6 +320,9 @@ Public Class Layout
             If setUpdatedFields Then
                 dr("UpdatedBy") = _updatedBy
                 dr("UpdatedDate") = _updatedDate
+            ElseIf Not newRecord Then
+                _updatedBy = dr("UpdatedBy")
+                _updatedDate = dr("UpdatedDate")
             End If
             dr("Owner") = _owner
             ' A GROUP LAYOUT COPIES PERMISSIONS ONCE, THEN CLEARS THE SOURCE ID SO LATER SAVES DO
