@@ -168,7 +168,8 @@ Public Class LayoutManager
         If LayoutsList.SelectedItems.Count = 1 Then
             Cursor.Current = Cursors.WaitCursor
             ' The dialog closes only when the layout's data loads. Otherwise it stays open.
-            _layout = CType(LayoutsList.SelectedItems(0).Tag, Layout) : If _layout.LoadData() Then Close()
+            Dim layout As Layout = CType(LayoutsList.SelectedItems(0).Tag, Layout)
+            If layout.LoadData() Then _layout = layout : Close()
             Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -182,7 +183,7 @@ Public Class LayoutManager
 
             If properties.Display(Me, layout, False) Then
                 layout.Save(False, False, True, False)
-                LayoutsList.SelectedItems(0).Text = layout.Title
+                UpdateListItem(layout)
                 SetItemIcon(LayoutsList.SelectedItems(0), layout)
 
                 Return True
@@ -216,7 +217,7 @@ Public Class LayoutManager
         If LayoutsList.SelectedItems.Count = 1 Then
             layout = CType(LayoutsList.SelectedItems(0).Tag, Layout)
             ' Button2 makes No the default, so pressing Enter does not delete.
-            If MessageBox.Show(String.Format(Instances.Resources.GetText(240, "Common"), layout.Title), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.DefaultDesktopOnly) = DialogResult.Yes Then
+            If MessageBox.Show(Me, String.Format(Instances.Resources.GetText(240, "Common"), layout.Title), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 If layout.Delete() Then
                     ' The item stays in the list if Delete reports failure.
                     LayoutsList.Items.Remove(LayoutsList.SelectedItems(0))
@@ -277,7 +278,12 @@ Public Class LayoutManager
                 doc.XmlResolver = Nothing
 
                 imported = New Layout
-                doc.Load(dialog.FileName)
+                Try
+                    doc.Load(dialog.FileName)
+                Catch ex As Xml.XmlException
+                    MessageBox.Show(Me, ex.Message, Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return Nothing
+                End Try
                 If imported.Import(doc) Then
                     matching = GetLayoutFromDatabase(imported.ID)
                     If Not matching Is Nothing Then
