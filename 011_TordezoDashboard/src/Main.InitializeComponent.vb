@@ -31,6 +31,7 @@ Partial Public Class Main
         Dim UICommandCategory5 As Janus.Windows.UI.CommandBars.UICommandCategory = New Janus.Windows.UI.CommandBars.UICommandCategory()
         Dim UIStatusBarPanel1 As Janus.Windows.UI.StatusBar.UIStatusBarPanel = New Janus.Windows.UI.StatusBar.UIStatusBarPanel()
         Dim UIStatusBarPanel2 As Janus.Windows.UI.StatusBar.UIStatusBarPanel = New Janus.Windows.UI.StatusBar.UIStatusBarPanel()
+        Dim ChartCopyPNGToClipboard2 As Janus.Windows.UI.CommandBars.UICommand = New Janus.Windows.UI.CommandBars.UICommand("ChartCopyPNGToClipboard")
         Me.StatusBar = New Janus.Windows.UI.StatusBar.UIStatusBar()
         Me.CommandManager = New Janus.Windows.UI.CommandBars.UICommandManager(Me.components)
         Me.BottomRebar1 = New Janus.Windows.UI.CommandBars.UIRebar()
@@ -908,7 +909,9 @@ Partial Public Class Main
         'ChartContextMenu
         '
         Me.ChartContextMenu.CommandManager = Me.CommandManager
-        Me.ChartContextMenu.Commands.AddRange(New Janus.Windows.UI.CommandBars.UICommand() {Me.ChartLevelUp1, Me.Separator1, Me.ChartRemove3, Me.Separator18, Me.ChartRefresh3, Me.Separator19, Me.ChartCut2, Me.ChartCopy2, Me.Separator21, Me.ChartExport3, Me.ChartCopyPNGToClipboard1, Me.Separator20, Me.ChartProperties3})
+        ChartCopyPNGToClipboard2.Key = "ChartCopyPNGToClipboard"
+        ChartCopyPNGToClipboard2.Name = "ChartCopyPNGToClipboard2"
+        Me.ChartContextMenu.Commands.AddRange(New Janus.Windows.UI.CommandBars.UICommand() {Me.ChartLevelUp1, Me.Separator1, Me.ChartRemove3, Me.Separator18, Me.ChartRefresh3, Me.Separator19, Me.ChartCut2, Me.ChartCopy2, Me.Separator21, Me.ChartExport3, ChartCopyPNGToClipboard2, Me.Separator20, Me.ChartProperties3})
         Me.ChartContextMenu.Key = "ChartContextMenu"
         '
         'ChartLevelUp1
