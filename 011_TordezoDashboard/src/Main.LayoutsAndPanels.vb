@@ -700,9 +700,9 @@ Partial Public Class Main
         If GetActiveTextBox() Is Nothing Then
             ' The buffer holds one indicator and is emptied on paste, so each cut or copy can be
             ' pasted only once.
-            _copyIndicator = Nothing
             Dim panel As Panel = GetActivePanel()
             If panel Is Nothing Then Exit Sub
+            _copyIndicator = Nothing
             panel.Indicators.Add(indicator)
             Select Case indicator.Type
                 Case IndicatorType.Chart
