@@ -70,8 +70,11 @@ Partial Public Class Main
 
         ' Release references to COM objects
         If Not app Is Nothing Then
-            ' app is set only on the worker-thread path, so the release happens only there.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(app)
+            ' app is set only on the worker-thread path, so the release happens only there. In
+            ' shared mode app is the main application's object and is not released.
+            If Application.UseSeparateAppObject Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(app)
+            End If
             System.Runtime.InteropServices.Marshal.ReleaseComObject(appObject)
         End If
 
@@ -153,30 +156,29 @@ Partial Public Class Main
         Dim db As Tordezo.Core.Database = Nothing
         Dim newConnectionCreated As Boolean
 
-        If Not InitializeApplicationObjects(appObject, app, db, newConnectionCreated) Then
-        End If
-
-        ' First refresh the data of all the indicators
-        For Each appPanel As Panel In layout.Panels
-            For Each appIndicator As IIndicator In appPanel.Indicators
-                Try
-                    ' A failing indicator is reported and the loop continues with the next one.
-                    appIndicator.RefreshData(app, db)
-                Catch ex As Exception
-                    Foundation.Instances.Application.ThrowException(ex)
-                End Try
-                ' Increment refresh progress
-                If Not _progressPanel Is Nothing Then
-                    ' The progress bar is updated once per indicator; on a worker this goes
-                    ' through Invoke and blocks until it has run.
-                    If InvokeRequired Then
-                        Invoke(New IncrementProgressDelegate(AddressOf IncrementProgress))
-                    Else
-                        IncrementProgress()
+        If InitializeApplicationObjects(appObject, app, db, newConnectionCreated) Then
+            ' First refresh the data of all the indicators
+            For Each appPanel As Panel In layout.Panels
+                For Each appIndicator As IIndicator In appPanel.Indicators
+                    Try
+                        ' A failing indicator is reported and the loop continues with the next one.
+                        appIndicator.RefreshData(app, db)
+                    Catch ex As Exception
+                        Foundation.Instances.Application.ThrowException(ex)
+                    End Try
+                    ' Increment refresh progress
+                    If Not _progressPanel Is Nothing Then
+                        ' The progress bar is updated once per indicator; on a worker this goes
+                        ' through Invoke and blocks until it has run.
+                        If InvokeRequired Then
+                            Invoke(New IncrementProgressDelegate(AddressOf IncrementProgress))
+                        Else
+                            IncrementProgress()
+                        End If
                     End If
-                End If
+                Next
             Next
-        Next
+        End If
 
         If newConnectionCreated Then
             ' destroy the database
@@ -185,7 +187,10 @@ Partial Public Class Main
 
         ' Release references to COM objects
         If Not app Is Nothing Then
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(app)
+            ' In shared mode app is the main application's object and is not released.
+            If Application.UseSeparateAppObject Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(app)
+            End If
             System.Runtime.InteropServices.Marshal.ReleaseComObject(appObject)
         End If
 
@@ -255,7 +260,7 @@ Partial Public Class Main
                                     ' with the main database's connection string.
                                     If .Database.OpenDatabase("", "", , , , , Foundation.Instances.Application.Database.DatabaseObject.Connection.ConnectionString, loginInfo, -1, -1) Then
                                         database = Tordezo.Core.Database.GetInstance(appObject.Application.Database)
-                                        If Foundation.Instances.Application.Database Is Nothing Then
+                                        If database Is Nothing Then
                                             ' An error occurred - try using main application object
                                             database = Foundation.Instances.Application.Database
                                         Else
@@ -532,6 +537,7 @@ Partial Public Class Main
             panel.Indicators.Add(appChart)
             ' Attach chart
             If AttachChart(appChart, panel) Then
+                CreateChart = True
                 appChart.Control.Focus()
                 ' Apply properties
                 If appChart.ApplySettings(True) Then
