@@ -195,11 +195,13 @@ Public Class AddIn
 
             ' Handlers are disposed before the Outlook references they were built on are
             ' released.
-            For Each o In m_Toolbars
-                o.Dispose()
-            Next
+            If Not m_Toolbars Is Nothing Then
+                For Each o In m_Toolbars
+                    o.Dispose()
+                Next
 
-            m_Toolbars.Clear()
+                m_Toolbars.Clear()
+            End If
 
             DisposeObject(m_MainExplorer)
             DisposeObject(m_Inspectors)
@@ -395,10 +397,11 @@ Public Class AddIn
             WriteToTrace("No toolbar handlers matching the closing object was found in the toolbars collection.", "")
         End If
 
-        ' With no handlers left, the add-in tears itself down. m_SkipTerminate is set around
+        ' With no handlers left after an explorer closes, or with no explorer open, the add-in
+        ' tears itself down. m_SkipTerminate is set around
         ' RaiseTerminate so that m_AppEvents_Terminate does not call Disconnect(True) for a
         ' terminate raised here.
-        If m_Toolbars.Count = 0 Then
+        If m_Toolbars.Count = 0 AndAlso (TypeOf sender Is ExplorerToolbarHandler OrElse m_Application.Explorers.Count = 0) Then
             UnInitHandler()
             m_SkipTerminate = True
             Tordezo.Foundation.Instances.Application.Events.RaiseTerminate()
