@@ -281,6 +281,7 @@ Friend Module AddInCommon
                 Dim itmKey As RegistryKey = GetDynaKey(tmpKey, findKeyName, writePermission)
 
                 If itmKey IsNot Nothing Then
+                    If itmKey IsNot tmpKey Then tmpKey.Close()
                     Return (itmKey)
                 Else
                     tmpKey.Close()
