@@ -47,8 +47,9 @@ Partial Friend Class CompanyToolBarHandler
         Try
             ' Exclusions are saved only when the user presses OK in this dialog; Cancel leaves
             ' them unchanged.
-            Dim frmAttachement As Attachement = New Attachement
-            frmAttachement.ShowDialog()
+            Using frmAttachement As Attachement = New Attachement
+                frmAttachement.ShowDialog()
+            End Using
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
         End Try
@@ -73,8 +74,9 @@ Partial Friend Class CompanyToolBarHandler
     Private Sub m_AboutButton_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean)
         Try
             ' A new About is built on each click, so it shows the connection state at that moment.
-            Dim frmTemp As About = New About
-            frmTemp.ShowDialog()
+            Using frmTemp As About = New About
+                frmTemp.ShowDialog()
+            End Using
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
         End Try
