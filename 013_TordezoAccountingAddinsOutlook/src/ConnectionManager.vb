@@ -8,8 +8,8 @@ Friend Class ConnectionManager
     Public Event ConnectionClosed As EventHandler
 
     ''' <summary>
-    ''' Set by Disconnect and read by Connect, which warns while it is True; Connect itself does
-    ''' not clear it.
+    ''' Set by Disconnect and read by Connect, which warns once while it is True and then
+    ''' clears it.
     ''' </summary>
     Private m_DisconnectedBySystem As Boolean
 
@@ -53,6 +53,7 @@ Friend Class ConnectionManager
             'Display the disconnected message if the system closed the connection.
             If m_DisconnectedBySystem = True Then
                 MsgBox(Tordezo.Accounting.Foundation.Application.AppObject.GetText(6936, Nothing), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
+                m_DisconnectedBySystem = False
             End If
 
             ' The progress dialog must exist before a database opens, because the
