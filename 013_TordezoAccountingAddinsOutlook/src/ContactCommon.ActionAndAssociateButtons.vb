@@ -66,9 +66,9 @@ Partial Friend NotInheritable Class ContactCommon
                 End If
             End If
         Else
-            ' Only Nothing is checked here, so an empty nickname is used as it is and the customer
-            ' ID is not consulted.
-            If Not contact.NickName Is Nothing Then
+            ' An empty nickname is treated like a missing one, so the customer ID is consulted
+            ' instead.
+            If Not contact.NickName Is Nothing AndAlso contact.NickName <> String.Empty Then
                 code = contact.NickName
             ElseIf Not contact.CustomerID Is Nothing Then
                 code = contact.CustomerID
