@@ -210,11 +210,11 @@ Partial Friend NotInheritable Class ContactCommon
                 'find in supplier contact parameter
                 Return contactUserProperties.Find(SuppContactParameter)
             Else
-                Return CType(CObj(""), Microsoft.Office.Interop.Outlook.UserProperty)
+                Return Nothing
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
-            Return CType(CObj(""), Microsoft.Office.Interop.Outlook.UserProperty)
+            Return Nothing
         End Try
     End Function
 
