@@ -95,6 +95,8 @@ Partial Friend NotInheritable Class ContactCommon
                               ' Without access to the detail section, the function returns False
                               ' before saving.
                               If Not ContactCommon.CheckSectionAccess(True, dataSetTemp.Section.Details(detailName)) Then
+                                 dataBObject.Sections.Header.DataSet.CloseObject()
+                                 dataSetTemp.Section.Details(detailName).DataSet.CloseObject()
                                  Exit Function
                               End If
                               'Save Contact
@@ -128,6 +130,8 @@ Partial Friend NotInheritable Class ContactCommon
                      End If
                   End If
 
+                  'Close record
+                  dataSetTemp.Section.Details(detailName).DataSet.CloseObject()
                End If
             End If
          End If
@@ -185,6 +189,7 @@ Partial Friend NotInheritable Class ContactCommon
                   ' Without access to the header section, the function returns False before
                   ' saving.
                   If Not ContactCommon.CheckSectionAccess(False, bobject.Sections.Header) Then
+                     bobject.Sections.Header.DataSet.CloseObject()
                      Exit Function
                   End If
                   'Save Contact
@@ -293,12 +298,17 @@ Partial Friend NotInheritable Class ContactCommon
                                              GetTextFromType(type, False, False), _
                                              selectedItem.FileAs, _
                                              GetTextFromType(type, True, True))
-            msgboxValue = MsgBox(searchString, _
-                                   MsgBoxStyle.Question + MsgBoxStyle.YesNo, _
-                                   AddInCommon.GetMessageTitle())
+            If silentMode Then
+               msgboxValue = 6
+            Else
+               msgboxValue = MsgBox(searchString, _
+                                      MsgBoxStyle.Question + MsgBoxStyle.YesNo, _
+                                      AddInCommon.GetMessageTitle())
+            End If
             ' Only on Yes is a second record with the same name created.
             If msgboxValue = 6 Then
                If Not ContactCommon.CheckSectionAccess(True, bobject.Sections.Header) Then
+                  bobject.Sections.Header.DataSet.CloseObject()
                   Exit Function
                End If
                'Save contact
