@@ -323,10 +323,11 @@ Partial Friend NotInheritable Class ContactCommon
                     Return True
                 End If
             End If
-            AddInCommon.DisposeObject(customFldCustomerIdLabel)
         Catch ex As Exception
             ' After the message the function ends without a Return, so the caller gets False.
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+        Finally
+            AddInCommon.DisposeObject(customFldCustomerIdLabel)
         End Try
     End Function
 
