@@ -171,6 +171,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
         Catch ex As Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
+            Return True
         End Try
     End Function
 
@@ -201,6 +202,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
         Catch ex As Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
+            Return True
         End Try
     End Function
 
