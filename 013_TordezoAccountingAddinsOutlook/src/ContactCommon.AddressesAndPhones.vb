@@ -281,8 +281,8 @@ Partial Friend NotInheritable Class ContactCommon
 
     ''' <summary>
     ''' Returns the text before the first lowercase "x" with trailing spaces removed; for
-    ''' example, "555 1234 x12" gives "555 1234". The Substring length also cuts off the one
-    ''' character just before the "x". Nothing gives "".
+    ''' example, "555 1234 x12" gives "555 1234". The Substring length keeps every
+    ''' character before the "x". Nothing gives "".
     ''' </summary>
     Private Shared Function RemovePhoneExtension(ByVal phoneNumber As String) As String
         Try
@@ -290,7 +290,7 @@ Partial Friend NotInheritable Class ContactCommon
                 Return ""
             Else
                 If phoneNumber.IndexOf("x") > 0 Then
-                    Return phoneNumber.Substring(0, phoneNumber.IndexOf("x") - 1).TrimEnd
+                    Return phoneNumber.Substring(0, phoneNumber.IndexOf("x")).TrimEnd
                 Else
                     Return phoneNumber
                 End If
