@@ -163,8 +163,11 @@ Partial Friend NotInheritable Class ContactCommon
             Dim rs As SysaFen.CRecordset
             rs = Tordezo.Foundation.Instances.Application.Database.DatabaseObject.Connection.OpenRS(sql)
 
-            ' When no row matches, the function ends without a Return, so the caller gets 0.
-            If Not rs.EOF Then Return rs.Fields.Item(DetailRelationFieldName).Value
+            ' When no row matches, the caller gets 0.
+            Dim result As Long
+            If Not rs.EOF Then result = rs.Fields.Item(DetailRelationFieldName).Value
+            rs.CloseRecordset()
+            Return result
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, GetMessageTitle)
@@ -310,13 +313,17 @@ Partial Friend NotInheritable Class ContactCommon
 
                         Dim rs As SysaFen.CRecordset
                         rs = Tordezo.Foundation.Instances.Application.Database.DatabaseObject.Connection.OpenRS(sql)
-                        If CInt(rs.Fields.Item("Count1").Value) > 0 Then
-                            ' The single row holds MIN of the IDs. Finding an ID different from
-                            ' the current record's keeps the record being saved from counting as
-                            ' its own duplicate.
-                            rs.Find("ID <> " & CStr(dataSet.Section.Members.Item(SectionIdName).Value.CurrentValue))
-                            If Not rs.EOF Then Return True
-                        End If
+                        Try
+                            If CInt(rs.Fields.Item("Count1").Value) > 0 Then
+                                ' The single row holds MIN of the IDs. Finding an ID different from
+                                ' the current record's keeps the record being saved from counting as
+                                ' its own duplicate.
+                                rs.Find("ID <> " & CStr(dataSet.Section.Members.Item(SectionIdName).Value.CurrentValue))
+                                If Not rs.EOF Then Return True
+                            End If
+                        Finally
+                            rs.CloseRecordset()
+                        End Try
                     End If
                 End If
             Next
