@@ -245,6 +245,7 @@ Partial Friend NotInheritable Class ContactCommon
                         dataSet.CloseObject()
                     Else
                         singleImportResult = ContactSave.ContactSaveResult.SaveError
+                        selectionImportResults = New Integer() {singleImportResult}
                     End If
 
                     Select Case VerifyImportResults(selectionImportResults)
@@ -325,7 +326,8 @@ Partial Friend NotInheritable Class ContactCommon
                         Else
                             ' Each selected contact is exported on its own, and one success is
                             ' enough for the confirmation below.
-                            For Each checkingContact In AddIn.OutlookApplication.ActiveExplorer.Selection
+                            For Each selectionItem As Object In AddIn.OutlookApplication.ActiveExplorer.Selection
+                                checkingContact = TryCast(selectionItem, Microsoft.Office.Interop.Outlook.ContactItem)
                                 If ExportAndRefresh(checkingContact, AddInCommon.ParameterValueFromButtonTag(ctrl.Tag, False), CType(AddInCommon.ParameterValueFromButtonTag(ctrl.Parameter, True), ContactType)) Then
                                     itemsExported = True
                                 End If
