@@ -81,6 +81,8 @@ Public Class ContactSave
                   If MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7234), contact.FileAs), vbYesNo + vbQuestion, GetMessageTitle()) = MsgBoxResult.Yes Then
                      If SaveContactFromTordezo(dataSet, contactType, folder, contact) Then
                         ImportContact = ContactSaveResult.UpdateSuccess
+                     Else
+                        ImportContact = ContactSaveResult.SaveError
                      End If
                   Else
                      ImportContact = ContactSaveResult.UserCancelUpdate
@@ -93,11 +95,16 @@ Public Class ContactSave
                   ImportContact = ContactSaveResult.SaveError
                End If
             Catch x As Exception
+               ImportContact = ContactSaveResult.SaveError
                MsgBox(x.ToString, MsgBoxStyle.Critical, GetMessageTitle())
             End Try
          End If
 
-         ' These releases run only when no exception escaped above. The application object is
+      Catch x As Exception
+         ImportContact = ContactSaveResult.SaveError
+         MsgBox(x.ToString, MsgBoxStyle.Critical, GetMessageTitle())
+      Finally
+         ' These releases run whether or not an exception escaped above. The application object is
          ' released only if this method created it.
          DisposeObject(contact)
          DisposeObject(folder)
@@ -109,9 +116,6 @@ Public Class ContactSave
          ' COM references, so the created Outlook instance is not kept alive by this call.
          GC.Collect()
          GC.WaitForPendingFinalizers()
-      Catch x As Exception
-         ImportContact = ContactSaveResult.SaveError
-         MsgBox(x.ToString, MsgBoxStyle.Critical, GetMessageTitle())
       End Try
    End Function
 
@@ -153,9 +157,10 @@ Public Class ContactSave
             End If
          End If
 
-         DisposeObject(items)
       Catch x As Exception
          MsgBox(x.ToString, MsgBoxStyle.Critical, GetMessageTitle())
+      Finally
+         DisposeObject(items)
       End Try
    End Function
 
