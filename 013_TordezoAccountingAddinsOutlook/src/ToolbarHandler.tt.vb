@@ -173,7 +173,8 @@ Partial Friend MustInherit Class ToolbarHandler
   Private Sub DeleteButtons(ByVal newCommandbar As CommandBar)
     Dim ctrl As CommandBarControl
     Try
-      For Each ctrl In newCommandbar.Controls
+      For i As Integer = newCommandbar.Controls.Count To 1 Step -1
+        ctrl = newCommandbar.Controls(i)
         ctrl.Delete()
       Next
     Catch e As Exception

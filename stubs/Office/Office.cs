@@ -24,6 +24,7 @@ namespace Microsoft.Office.Core
     public interface CommandBarControls : IEnumerable
     {
         int Count { get; }
+        CommandBarControl this[object Index] { get; }
         CommandBarControl Add([Optional] object Type, [Optional] object Id, [Optional] object Parameter, [Optional] object Before, [Optional] object Temporary);
     }
 

@@ -95,6 +95,9 @@ namespace Tordezo.Stubs.Outlook
 
         public int Count { get { return List.Count; } }
 
+        // Office's Item: the control at a position counted from 1.
+        public CommandBarControl this[object Index] { get { return List[System.Convert.ToInt32(Index) - 1]; } }
+
         public CommandBarControl Add(object Type, object Id, object Parameter, object Before, object Temporary)
         {
             Control control;
