@@ -24,6 +24,8 @@ Module Main
                 oRegSvc.RegisterAssembly(Reflection.Assembly.LoadFrom(System.Environment.GetCommandLineArgs.GetValue(1).ToString), _
                                   Runtime.InteropServices.AssemblyRegistrationFlags.SetCodeBase)
             Catch ex
+                System.Console.Error.WriteLine(ex.Message)
+                System.Environment.ExitCode = 1
             End Try
         End If
     End Sub
