@@ -44,12 +44,13 @@ Namespace Foundation
             Dim idxEnd As Integer
             Dim myTag As String
             If Not tag Is Nothing AndAlso TypeOf tag Is String AndAlso tag <> "" Then
-                myTag = tag
-                indx = InStr(myTag, name & "=", CompareMethod.Text)
+                myTag = ";" & tag
+                indx = InStr(myTag, ";" & name & "=", CompareMethod.Text)
                 If indx > 0 Then
-                    ' InStr is 1-based, so adding name.Length lands on the 0-based index just past
-                    ' "=". For "b" in "a=1;b=22", indx is 5 and idxBeg is 6.
-                    idxBeg = indx + name.Length
+                    ' InStr is 1-based and finds the leading ";", so adding name.Length + 1 lands on
+                    ' the 0-based index just past "=" in myTag. For "b" in "a=1;b=22", myTag is
+                    ' ";a=1;b=22", indx is 5 and idxBeg is 7.
+                    idxBeg = indx + name.Length + 1
                     idxEnd = myTag.IndexOf(";", idxBeg)
                     If idxEnd > -1 Then
                         Return myTag.Substring(idxBeg, idxEnd - idxBeg)
@@ -84,7 +85,9 @@ Namespace Foundation
             ' XML that MSXML cannot load leaves the serializer untouched.
             If doc.loadXML(element.OuterXml) Then
                 serializer.XMLDeserialize(doc.documentElement)
+                Return True
             End If
+            Return False
         End Function
         <CLSCompliant(False)> Public Function ParseDynamicString(ByVal Value As String, Optional ByVal StringFormat As RalleRix.StringFormatEnum = 0, Optional ByVal Section As EvmeVio.ISection = Nothing, Optional ByRef InvalidParse As Boolean = False, Optional ByVal Properties As LormeVio.CProperties = Nothing, Optional ByVal Silent As Boolean = False) As String
             ' Appending "" turns a Nothing result into an empty string.
@@ -101,11 +104,11 @@ Namespace Foundation
              Optional ByVal IgnoreErrors As Boolean = False, _
              Optional ByVal Attachments As String = "") As Boolean
 
-            Me._utils.SendEmail(MailFrom, MailTo, Subject, Message, MailCC, MailBCC, HTMLMessage, IgnoreErrors, Attachments)
+            Return Me._utils.SendEmail(MailFrom, MailTo, Subject, Message, MailCC, MailBCC, HTMLMessage, IgnoreErrors, Attachments)
         End Function
 
         <CLSCompliant(False)> Public Function ShowObjectInSystemManager(ByVal ObjectID As String, Optional ByVal OpenMode As EvmeVio.FormOpenModeEnum = 0, Optional ByVal Criteria As String = Nothing, Optional ByVal Properties As LormeVio.CProperties = Nothing) As Boolean
-            Me._utils.ShowObjectInSystemManager(ObjectID, OpenMode, Criteria, Properties)
+            Return Me._utils.ShowObjectInSystemManager(ObjectID, OpenMode, Criteria, Properties)
         End Function
 
         <CLSCompliant(False)> Public Function CreateXMLDocument() As MSXML2.IXMLDOMDocument2
