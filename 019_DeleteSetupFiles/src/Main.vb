@@ -10,7 +10,7 @@ Module Main
                 If Directory.Exists(CommandLine) Then
                     ' The parent is resolved before the delete so it can still be checked
                     ' afterwards.
-                    Dim ParentDirectory As DirectoryInfo = Directory.GetParent(CommandLine)
+                    Dim ParentDirectory As DirectoryInfo = Directory.GetParent(CommandLine.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar))
                     Directory.Delete(CommandLine, True)
                     If ParentDirectory.GetFiles.Length = 0 And ParentDirectory.GetDirectories.Length = 0 Then
                         ParentDirectory.Delete()
