@@ -177,26 +177,37 @@ Public Class SQLSMO
             .Action = RestoreActionType.Database
             .Partial = False
             .Devices.Add(bdi)
-            ' If verification or reading the file list throws, the restore below still runs,
-            ' without relocation and without ReplaceDatabase.
+            ' If verification or reading the file list throws, nothing is restored and the
+            ' exception message is returned in msgError.
             Try
                 ' When verification fails, SqlVerify puts its message in msgError and nothing is
                 ' restored.
                 If restoreDB.SqlVerify(_server, msgError) Then
-                    ' The first row and column of the file list is taken as the data file's
-                    ' logical name. The log file is only moved if its logical name is that name
-                    ' plus "_Log".
-                    logFile = restoreDB.ReadFileList(_server).Rows(0).Item(0)
+                    ' The logical names of the data and log files are read from the file list
+                    ' by their file type.
+                    Dim fileList As DataTable = restoreDB.ReadFileList(_server)
+                    logFile = fileList.Rows(0).Item(0)
+                    Dim logName As String = logFile & "_Log"
+                    Dim dataFound As Boolean = False
+                    For Each row As DataRow In fileList.Rows
+                        If CStr(row("Type")) = "D" AndAlso Not dataFound Then
+                            logFile = CStr(row("LogicalName"))
+                            dataFound = True
+                        ElseIf CStr(row("Type")) = "L" Then
+                            logName = CStr(row("LogicalName"))
+                        End If
+                    Next
                     ' Both files go to the master database folder and are named after the target
                     ' database, e.g. database "Sales" gives Sales.mdf and Sales_log.ldf there.
                     .RelocateFiles.Add(New RelocateFile(logFile, _server.Information.MasterDBPath & "\" & database & ".mdf"))
-                    .RelocateFiles.Add(New RelocateFile(logFile & "_Log", _server.Information.MasterDBPath & "\" & database & "_log.ldf"))
+                    .RelocateFiles.Add(New RelocateFile(logName, _server.Information.MasterDBPath & "\" & database & "_log.ldf"))
                     .ReplaceDatabase = True
                 Else
                     Return False
                 End If
             Catch ex As Exception
-
+                msgError = ex.Message
+                Return False
             End Try
         End With
         AddHandler restoreDB.PercentComplete, AddressOf HandleBackupPercentComplete
