@@ -44,7 +44,8 @@ Public NotInheritable Class APIUtils
                 ' The API rejects the structure unless cbSize holds its size, 8 bytes.
                 liInfo.cbSize = Marshal.SizeOf(liInfo)
                 If GetLastInputInfo(liInfo) Then
-                    Return Environment.TickCount - CInt(liInfo.dwTime)
+                    Dim tick As Long = Environment.TickCount And &HFFFFFFFFL
+                    Return CInt((tick - liInfo.dwTime) And &HFFFFFFFFL)
                 Else
                     Return 0
                 End If
