@@ -130,6 +130,7 @@ Public Class AwayMessages
     ''' </summary>
     Public Sub Load()
         _messages.Clear()
+        _defaultMessage = Nothing
 
         Dim sql As String = "SELECT AwayMessages FROM DynaUsers WHERE UserGuid = @1"
         Dim result As DataTable = Application.Database.GetDataTable(sql, Nothing, Nothing, Application.Security.CurrentUser.GUID)
@@ -153,8 +154,12 @@ Public Class AwayMessages
         cmd.CommandType = CommandType.Text
         cmd.Parameters.Add(db.GetNewParameterObject("@1", xml))
         cmd.Parameters.Add(db.GetNewParameterObject("@2", userGUID))
-        If Application.Database.ExecuteNonQuery(cmd, affectedRows) Then
-        End If
+        Try
+            If Application.Database.ExecuteNonQuery(cmd, affectedRows) Then
+            End If
+        Finally
+            cmd.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
