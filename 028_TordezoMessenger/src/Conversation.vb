@@ -484,7 +484,7 @@ Partial Public Class Conversation
             Select Case e.KeyChar.ToString()
                 ' SendKeys treats these characters as special, so they are wrapped in braces
                 ' to be sent literally.
-                Case "+", "^", "%", "~", "(", ")"
+                Case "+", "^", "%", "~", "(", ")", "{", "}", "[", "]"
                     System.Windows.Forms.SendKeys.Send("{" & e.KeyChar & "}")
                 Case Else
                     SendKeys.Send(e.KeyChar)
