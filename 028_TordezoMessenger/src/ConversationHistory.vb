@@ -120,6 +120,8 @@ Public Class ConversationHistory
                 Dim CurrMsgType As App.MessageType
                 Dim PrevSentDate As Date
 
+                ' The two fonts are shared by all rows and stay undisposed: the text keeps using them.
+                Dim boldFont As New System.Drawing.Font(Font, FontStyle.Bold), regularFont As New System.Drawing.Font(Font, FontStyle.Regular)
                 For Each row In value.Rows
                     With History
                         ' This is an ordinal, case-sensitive match. Rows sent by the signed-in
@@ -140,18 +142,18 @@ Public Class ConversationHistory
                         If Not (CurrMsgType = PrevMsgType) Or (CDate(row("SentDate")) - PrevSentDate).TotalSeconds >= 120 Then
                             ' Font and colour must be set before SelectedText, because they style
                             ' the text inserted at the caret.
-                            .SelectionFont = New System.Drawing.Font(Font, FontStyle.Bold)
+                            .SelectionFont = boldFont
                             If CurrMsgType = App.MessageType.FromUser Then
                                 .SelectionColor = Color.Green
                             Else
                                 .SelectionColor = Color.Orange
                             End If
                             .SelectedText = PeivusToName & " - " & CStr(row("SentDate"))
-                            .SelectionFont = New System.Drawing.Font(Font, FontStyle.Regular)
+                            .SelectionFont = regularFont
                             .SelectionColor = Color.Black
                             .SelectedText = Environment.NewLine
                         End If
-                        .SelectionFont = New System.Drawing.Font(Font, FontStyle.Regular)
+                        .SelectionFont = regularFont
                         .SelectionColor = Color.Black
                         .SelectedText = CStr(row("Message"))
                         .SelectedText = Environment.NewLine
