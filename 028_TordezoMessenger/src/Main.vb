@@ -1069,6 +1069,8 @@ Public Class Main
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.ToString, Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                newImage.Dispose()
+                sourceImage.Dispose()
                 Exit Sub
             End Try
             'We release the images
@@ -1077,6 +1079,7 @@ Public Class Main
 
             ' The stream is left open because an Image created by Image.FromStream needs its
             ' stream for as long as the image lives.
+            newStream.Position = 0
             Me.UserPicture.Image = Image.FromStream(newStream)
             ' The new avatar is pushed to online contacts only after it has been stored. Offline
             ' contacts get nothing here.
@@ -1196,6 +1199,7 @@ Public Class Main
     ''' messages: text 39 with the number when there are several, text 40 when there is one.
     ''' </summary>
     Private Sub UpdateNotifyIcon(ByVal unreadMessages As Integer)
+        Dim previousIcon As Icon = Me.NotifyIcon.Icon
         Me.NotifyIcon.Text = Me.Text
 
         If unreadMessages > 0 Then
@@ -1207,6 +1211,10 @@ Public Class Main
             End If
         Else
             Me.NotifyIcon.Icon = GetNotifyIcon()
+        End If
+
+        If previousIcon IsNot Nothing AndAlso previousIcon IsNot Me.Icon Then
+            previousIcon.Dispose()
         End If
     End Sub
 
