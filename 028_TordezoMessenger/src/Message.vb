@@ -62,6 +62,7 @@ Public Class Message
         End Get
         Set(ByVal Value As Guid)
             _sessionID = Value
+            _messageKind = GetMessageKind()
         End Set
     End Property
 
