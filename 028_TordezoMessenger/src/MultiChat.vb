@@ -420,6 +420,7 @@ Public Class MultiChat
                     item.Image = e.User.StatusPicture
                 Else
                     _onlineItems.Remove(item)
+                    SendButton.Enabled = _onlineItems.Count > 0 AndAlso MessageEditBox.Text.Length > 0
 
                     If Me._isHost Then
                         UpdateListPosition()
@@ -717,8 +718,9 @@ Public Class MultiChat
     End Sub
 
     Private Sub HistoryRichTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HistoryRichTextBox.KeyDown
+        Me._cancelConversationKeyPress = e.Control
+
         If e.Control = True Then
-            Me._cancelConversationKeyPress = True
 
             If e.KeyCode = Keys.A Then
                 Me.HistoryRichTextBox.SelectAll()
