@@ -3,6 +3,7 @@ Public Class MyUsers
     Private _users As UsersCollection
     Private _hiddenUsers As Hashtable
     Private _ignoreItemCheck As Boolean
+    Private _updatingCheckState As Boolean
     Private _result As Boolean
     Public Sub New(ByVal users As UsersCollection, ByVal hiddenUsers As Hashtable)
         MyBase.new()
@@ -56,6 +57,7 @@ Public Class MyUsers
     Private Sub UpdateCheckState()
         ' Visible count decides the state: 5 items with 2 hidden gives 3, so Indeterminate. With
         ' no items the first case wins.
+        Me._updatingCheckState = True
         Select Case Me.SelectedUsers.Items.Count - Me._hiddenUsers.Count
             Case Is = 0
                 Me.SelectAllCheckbox.CheckState = CheckState.Unchecked
@@ -64,6 +66,7 @@ Public Class MyUsers
             Case Else
                 Me.SelectAllCheckbox.CheckState = CheckState.Indeterminate
         End Select
+        Me._updatingCheckState = False
     End Sub
     Private Sub MyUsers_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Tordezo.Foundation.Instances.Application.Utils.SaveWindowSettings(Me, "Messenger.MyUsers")
@@ -98,6 +101,7 @@ Public Class MyUsers
         Me.Close()
     End Sub
     Private Sub SelectAllCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectAllCheckbox.CheckedChanged
+        If Me._updatingCheckState Then Return
         If Me.SelectAllCheckbox.Checked Then
             Dim i As Integer
 
