@@ -634,9 +634,10 @@ Public Class Icons
     Private Shared Function GetIconFromResource(ByVal name As String, ByVal width As Integer, ByVal height As Integer) As Icon
         ' Icon picks the entry in the .ico file that best matches the requested size. Every
         ' property here asks for 32 by 32.
-        Return New Icon( _
-            _executingAssembly.GetManifestResourceStream( _
-            "Tordezo.Foundation.Graphics." + name), width, height)
+        Using stream As System.IO.Stream = _executingAssembly.GetManifestResourceStream( _
+            "Tordezo.Foundation.Graphics." + name)
+            Return New Icon(stream, width, height)
+        End Using
     End Function
 
     ''' <summary>
