@@ -842,7 +842,7 @@ Public Class Schedule
         If Me.m_handleMultiOwner Then
             If Appointment.Owner Is Nothing OrElse CType(Appointment.Tag, ScheduleAppointmentInfo).IsTempOwner Then
                 ' The owner passed is -1 when no owner is current.
-                RaiseEvent CanShowAppointment(Appointment.Index, Me.GetCurrentOwnerValue, ShowAppointment, Processed)
+                RaiseEvent CanShowAppointment(CType(Appointment.Tag, ScheduleAppointmentInfo).ID, Me.GetCurrentOwnerValue, ShowAppointment, Processed)
                 Me.RaiseCanShowAppointmentEvent(Appointment, Me.GetCurrentOwnerValue, ShowAppointment, Processed)
                 If Processed AndAlso ShowAppointment Then
                     CType(Appointment.Tag, ScheduleAppointmentInfo).IsTempOwner = True
@@ -916,6 +916,8 @@ Public Class Schedule
                     tPrintPreviewDlg.ShowDialog()
                 Catch Exp As Exception
                     MessageBox.Show(Exp.Message, "Tordezo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    tPrintPreviewDlg.Dispose()
                 End Try
 
             Case 11 ' Print
@@ -961,6 +963,10 @@ Public Class Schedule
     ''' </summary>
     Private Sub ThreadExceptionHandler(ByVal sender As [Object], ByVal e As ThreadExceptionEventArgs)
         MessageBox.Show(e.Exception.ToString(), "Exception", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+    End Sub
+
+    Private Sub Schedule_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Application.ThreadException, AddressOf Me.ThreadExceptionHandler
     End Sub
 
     Private Sub SetCurrentUICulture()
