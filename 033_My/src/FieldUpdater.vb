@@ -145,14 +145,13 @@ Public Class FieldUpdater
     Public Function FieldExists(ByVal Connection As OleDbConnection) As Boolean
 
         Try
-            Dim cmd As OleDbCommand = Connection.CreateCommand()
-            ' WHERE 1=0 returns no rows; any error means the table or field cannot be used.
-            cmd.CommandText = "SELECT [" + _fieldName + "] FROM [" + _tableName + "] WHERE 1=0"
-            ' unlimited command timeout
-            cmd.CommandTimeout = 0
-            cmd.ExecuteNonQuery()
-            cmd.Dispose()
-            cmd = Nothing
+            Using cmd As OleDbCommand = Connection.CreateCommand()
+                ' WHERE 1=0 returns no rows; any error means the table or field cannot be used.
+                cmd.CommandText = "SELECT [" + _fieldName + "] FROM [" + _tableName + "] WHERE 1=0"
+                ' unlimited command timeout
+                cmd.CommandTimeout = 0
+                cmd.ExecuteNonQuery()
+            End Using
             Return True
         Catch exc As Exception
             Return False
