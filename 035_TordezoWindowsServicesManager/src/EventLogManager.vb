@@ -169,7 +169,7 @@ Imports System.Diagnostics
     If m_LogEntries.Count = 0 Then
       m_Index = 0
     ElseIf m_Index < m_LogEntries.Count Then
-      m_Index += 1
+      m_Index = Math.Max(m_Index, 0) + 1
     Else
       ' At or past the end, the cursor stays on the last entry.
       m_Index = m_LogEntries.Count
