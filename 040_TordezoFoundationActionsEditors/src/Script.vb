@@ -80,6 +80,8 @@ Public Class Script
             result = True
         End If
 
+        frm.Dispose()
+
         ShowEditor = result
 
     End Function
