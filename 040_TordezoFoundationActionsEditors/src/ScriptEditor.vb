@@ -765,7 +765,7 @@ ErrHandle:
                         Else : sResult &= " As " & s
                         End If
                     Case Else
-                        sResult &= " As " & VarTypeToString(v.VarType)
+                        sResult &= " As " & VarTypeToString(v.VarType And Not (TLI.TliVarType.VT_ARRAY Or TLI.TliVarType.VT_VECTOR Or TLI.TliVarType.VT_BYREF))
                 End Select
 
             End If
@@ -774,7 +774,7 @@ ErrHandle:
 
             'Flags
             If (prm.Flags And TLI.ParamFlags.PARAMFLAG_FHASDEFAULT) = TLI.ParamFlags.PARAMFLAG_FHASDEFAULT Then
-                If prm.DefaultValue Is Nothing Then sResult &= prm.DefaultValue
+                If Not prm.DefaultValue Is Nothing Then sResult &= " = " & prm.DefaultValue
             End If
 
             'Separator
@@ -833,7 +833,9 @@ ErrHandle:
         With editor
             ' The language file is read from the application base directory on every load. A
             ' missing file throws here, before any text is loaded.
-            .LoadLanguageDomainFromBinary(New FileStream(AppDomain.CurrentDomain.BaseDirectory & "ActiproSoftware.VBScript.language", FileMode.Open, FileAccess.Read))
+            Using fs As New FileStream(AppDomain.CurrentDomain.BaseDirectory & "ActiproSoftware.VBScript.language", FileMode.Open, FileAccess.Read)
+                .LoadLanguageDomainFromBinary(fs)
+            End Using
             .CharsInTab = m_charInTabs
             .Document.Text = m_code
         End With
