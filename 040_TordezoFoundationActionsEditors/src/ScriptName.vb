@@ -63,7 +63,12 @@ Public Class ScriptName
         ' Whitespace-only input counts as empty, but the stored name keeps its untrimmed text.
         If Trim(txtName.Text) = vbNullString Then
 
-            MessageBox.Show(m_clsResources.GetString(LNG_YOU_MUST_ENTER_A_NAME, "ScriptEditor", Nothing), _
+            Dim strMessage As String = "You must enter a name."
+            If Not m_clsResources Is Nothing Then
+                strMessage = m_clsResources.GetString(LNG_YOU_MUST_ENTER_A_NAME, "ScriptEditor", Nothing)
+            End If
+
+            MessageBox.Show(strMessage, _
                             m_title, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Information)
