@@ -79,7 +79,7 @@ Namespace Tordezo.Translator.Dialog
             Dim DLRfilter As String = Core.Resources.GetInstance().ResourcesManager.GetString(965, "foundation")
 			
 			' open save dialog, asking to replace existing file.
-			Dim dlg As New SaveFileDialog
+			Using dlg As New SaveFileDialog
 			dlg.Filter = DLRfilter + "|*.dlr"
 			dlg.FileName = DLRFilenameTextBox.Text
 			' The overwrite question is asked when leaving the save step, not here.
@@ -92,6 +92,7 @@ Namespace Tordezo.Translator.Dialog
 			If dlg.ShowDialog() = DialogResult.OK Then
 				DLRFilenameTextBox.Text = dlg.FileName
 			End If
+			End Using
         End Sub
 		
 		Private Function PerformActionForThisStep() As Boolean
@@ -102,7 +103,7 @@ Namespace Tordezo.Translator.Dialog
 				End If
 				' The existence check uses the name with its extension set to .dlr, not the raw
 				' text.
-				If Not File.Exists(AddonHelper.SetRightExtension(DLRFilenameTextBox.Text, ".dlr")) Then
+				If DonotSaveDLRRadionButton.Checked OrElse Not File.Exists(AddonHelper.SetRightExtension(DLRFilenameTextBox.Text, ".dlr")) Then
 					Return True
 				End If
 				' ask user if we can overwrite existing file
