@@ -322,7 +322,7 @@ Public Class EntryList
             entry = CurrentItem
             If entry IsNot Nothing AndAlso Not String.IsNullOrEmpty(entry.Text) AndAlso entry.Text.IndexOf(pattern, stringComp) > -1 Then
                 entry.Text = StringHelper.Replace(entry.Text, pattern, text, stringComp)
-                RaiseEvent EntryTextChanged(Nothing)
+                RaiseEvent EntryTextChanged(entry)
                 ' When Index is the last position, the forward range is empty and the search wraps
                 ' straight to 0.
                 FindNextText(SearchInputSource.SearchInTranslationSection, pattern, Index + 1, Count - 1, stringComp, False)
