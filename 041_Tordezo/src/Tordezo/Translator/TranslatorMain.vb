@@ -1190,7 +1190,7 @@ Namespace Tordezo.Translator
                  Me.TranslationEditBox.Height -= Me.WarningPane.Height - 1
              End If
          Else
-             If (Me.TranslationEditBox.Top + Me.TranslationEditBox.Height) <= Me.WarningPane.Top Then
+             If (Me.TranslationEditBox.Top + Me.TranslationEditBox.Height) < (Me.WarningPane.Top + Me.WarningPane.Height) Then
 
                  'Ajoute la grandeur du tooltip à la hauteur
                  Me.TranslationEditBox.Height += Me.WarningPane.Height - 1
@@ -1282,6 +1282,7 @@ Namespace Tordezo.Translator
              If okToSave Then
 
                  AddonHelper.CommitResourceToDatabase(Me._resource)
+                 Me._companyDirty = False
              End If
          End If
 
@@ -1292,7 +1293,7 @@ Namespace Tordezo.Translator
          Dim cancel As Boolean
          Me.SaveIfDirty(cancel)
 
-         Return Not cancel
+         Return Not cancel AndAlso Not Me._fileDirty
      End Function
 
      Private Sub HandleAddonProperty(ByVal sender As Object, ByVal e As EventArgs) Handles MenuAddonProperty.Click
