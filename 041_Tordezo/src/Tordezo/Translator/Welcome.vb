@@ -42,9 +42,9 @@ Public Class Welcome
     ''' Each call builds a new wizard form and returns what _Display reports.
     ''' </summary>
     Public Shared Function Display() As Boolean
-        With New Welcome
-            Return ._Display
-        End With
+        Using wizardForm As New Welcome
+            Return wizardForm._Display
+        End Using
 
     End Function
 
@@ -398,7 +398,7 @@ Public Class Welcome
                         Application.Title, _
                         MessageBoxButtons.OK, _
                         MessageBoxIcon.Error)
-                    Return True
+                    Return False
 
                 Else
                     canChangePage = True
