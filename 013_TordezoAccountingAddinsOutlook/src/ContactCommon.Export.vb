@@ -495,6 +495,8 @@ Partial Friend NotInheritable Class ContactCommon
       Catch ex As Exception
          ' Any failure is shown to the user and the function returns False, its default.
          MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+      Finally
+         If Not dataSet Is Nothing Then dataSet.CloseObject()
       End Try
 
    End Function

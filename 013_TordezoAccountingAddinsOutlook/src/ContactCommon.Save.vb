@@ -36,6 +36,7 @@ Partial Friend NotInheritable Class ContactCommon
                     Dim dataSet2 As EvmeVio.IDataSet = CType(dataSet.Section.Details.Item(searchStringSection), EvmeVio.IDataSet)
                     While Not dataSet2.EOF
                         If CType(CType(dataSet2.Section.Members.Item("ID"), EvmeVio.IMember).Value, EvmeVio._IValue).CurrentValue = valueIdField.Value Then
+                            dataSet.CloseObject()
                             Return True
                         End If
                         dataSet2.MoveNext()
@@ -43,6 +44,7 @@ Partial Friend NotInheritable Class ContactCommon
                     dataSet.MoveNext()
                 End While
             End If
+            If Not dataSet Is Nothing Then dataSet.CloseObject()
         End If
         Return False
     End Function
