@@ -138,6 +138,7 @@ Partial Friend NotInheritable Class ContactCommon
             End Select
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+            Return True
         End Try
     End Function
 
@@ -237,6 +238,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+            Return True
         End Try
     End Function
 
@@ -330,6 +332,7 @@ Partial Friend NotInheritable Class ContactCommon
             End If
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
+            Return True
         End Try
     End Function
 

@@ -46,6 +46,7 @@ Partial Friend NotInheritable Class ContactCommon
             Return False
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, GetMessageTitle)
+            Return True
         End Try
     End Function
 
