@@ -459,10 +459,10 @@ Partial Public Class Conversation
     End Sub
 
     Private Sub ConversationText_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ConversationText.KeyDown
+        ' Any Ctrl chord sets the flag, so its character is swallowed instead of being
+        ' forwarded to the message box. Any other key clears it.
+        _cancelConversationKeyPress = e.Control
         If e.Control Then
-            ' Any Ctrl chord sets the flag, so its character is swallowed instead of being
-            ' forwarded to the message box.
-            _cancelConversationKeyPress = True
             If e.KeyCode = Keys.A Then
                 ConversationText.SelectAll()
                 e.Handled = True
