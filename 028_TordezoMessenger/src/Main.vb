@@ -86,6 +86,7 @@ Public Class Main
             Case "PurgeHistory"
                 Dim refrm As New HistoryPurge
                 refrm.ShowDialog()
+                refrm.Dispose()
             Case "MultiChat"
                 _conversationManager.InitiateMultiChatSession()
             Case "SendEmail"
@@ -125,6 +126,7 @@ Public Class Main
                     Me._hiddenUsers = myUsersForm.HiddenUsers
                     RefreshUserList(True)
                 End If
+                myUsersForm.Dispose()
             Case "Help1"
                 Application.Utils.UtilsObject.ShowHelp(3014)
             ' Any other command tagged with a User opens a conversation with that user.
@@ -556,6 +558,7 @@ Public Class Main
         If awayMessagesEditor.ShowDialog() = DialogResult.OK Then
             RetrieveAwayMessages()
         End If
+        awayMessagesEditor.Dispose()
     End Sub
 
     Private Sub AwayMessagesCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AwayMessagesCheckbox.CheckedChanged
