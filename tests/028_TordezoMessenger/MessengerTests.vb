@@ -122,6 +122,22 @@ Public Class MessengerTests
     End Sub
 
     <Fact>
+    Public Sub UncheckingTheLastShownUserClearsSelectAll()
+        _fixture.Login("alice")
+        Dim manager As New UserManager
+        manager.RefreshUsers(False)
+        Using myUsers As New MyUsers(manager.Users, New Hashtable)
+            myUsers.Show()
+            Dim list As CheckedListBox = Member(Of CheckedListBox)(myUsers, "SelectedUsers")
+            list.SetItemChecked(list.Items.IndexOf(manager.Users("carol")), False)
+            list.SetItemChecked(list.Items.IndexOf(manager.Users("bob")), False)
+            Assert.Equal(CheckState.Unchecked, Member(Of Janus.Windows.EditControls.UICheckBox)(myUsers, "SelectAllCheckbox").CheckState)
+            Assert.Equal(0, list.CheckedItems.Count)
+            Assert.Equal(2, myUsers.HiddenUsers.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MultiChatSessionMessagesReachTheSessionWindowInTheBackground()
         Dim session As Guid = Guid.NewGuid()
         _fixture.Login("alice")
