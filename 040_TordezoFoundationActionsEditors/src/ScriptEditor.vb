@@ -220,6 +220,7 @@ Public Class ScriptEditor
                 m_isDirty = True
                 RenameAction = True
             End If
+            action.Dispose()
         Else
             RenameAction = True
         End If
@@ -992,6 +993,7 @@ ErrHandle:
                 Dim dlg As New PageSetupDialog
                 dlg.Document = editor.PrintSettings.PrintDocument
                 dlg.ShowDialog(Me)
+                dlg.Dispose()
 
             Case AppAction.FilePrint
                 editor.Print(True)
