@@ -309,6 +309,7 @@ Namespace Tordezo.Translator
 
              Dim frmAddonProperty As New AddonProperty()
              frmAddonProperty.Display(DirectCast(Me._resource, Addon), AddonProperty.ValidationType.AllProperties)
+             frmAddonProperty.Dispose()
              UpdateAddonStatus()
          End If
      End Sub
@@ -397,6 +398,7 @@ Namespace Tordezo.Translator
              ' The callback lets the publish form ask to save again and read the current file
              ' name.
              form.Display(DirectCast(Me._resource, Addon), AddressOf HandleAskToSaveDirtyState)
+             form.Dispose()
          End If
      End Sub
 
