@@ -115,4 +115,9 @@ Public Class FrameworkTests
         Assert.False(Instances.Application.Licensing.IsFullyLicensed(Instances.Application.ProductGUID))
         Assert.False(Instances.Application.LicensingHelper.ActivateProduct("AAAA-BBBB-CCCC-DDDD"))
     End Sub
+
+    <Fact>
+    Public Sub ATagValueIsFoundByItsWholeName()
+        Assert.Equal("East", Tordezo.Foundation.Utils.ExtractTagValue("subregion=West;region=East", "region"))
+    End Sub
 End Class
