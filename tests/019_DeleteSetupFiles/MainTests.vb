@@ -33,4 +33,13 @@ Public Class MainTests
         Assert.False(Directory.Exists(target))
         Assert.True(File.Exists(Path.Combine(parent, "keep.txt")))
     End Sub
+
+    <Fact>
+    Public Sub AFolderGivenWithATrailingSeparatorAlsoTakesItsEmptyParent()
+        Dim parent As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim target As String = Path.Combine(parent, "setup")
+        Directory.CreateDirectory(target)
+        Run(target & Path.DirectorySeparatorChar)
+        Assert.False(Directory.Exists(parent))
+    End Sub
 End Class
