@@ -197,7 +197,7 @@ Public Class ScriptEditorTests
             Dim member As TLI.MemberInfo = CType(Invoke(editor, "GetMemberInfoFromObject", New Customer(), "rename"), TLI.MemberInfo)
             Assert.Equal("Rename", member.Name)
             Assert.Equal(TLI.InvokeKinds.INVOKE_FUNC, member.InvokeKind)
-            Assert.Equal("Rename(ByVal NewName As String, [ByVal Count As Long]) As Boolean", CStr(Invoke(editor, "GetMemberDeclare", member)))
+            Assert.Equal("Rename(ByVal NewName As String, [ByVal Count As Long] = 1) As Boolean", CStr(Invoke(editor, "GetMemberDeclare", member)))
             Assert.Null(Invoke(editor, "GetMemberInfoFromObject", New Customer(), "Missing"))
         End Using
     End Sub
