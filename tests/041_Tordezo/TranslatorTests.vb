@@ -215,6 +215,26 @@ Public Class TranslatorTests
     End Sub
 
     ''' <summary>
+    ''' Closing with unsaved changes, No to the company's, Yes to the file's and no file chosen: the
+    ''' save fails and the editor stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEditorStaysOpenWhenItsSaveOnClosingFails()
+        Dim resource As New LanguageResource(Instances.Application.Languages.Cultures("040C"))
+        resource.Language.Deserialize()
+        Using main As New TranslatorMain(resource)
+            main.Show()
+            Item(Of TextBox)(main, "TranslationEditBox").Text = "&Fichier/Ouvrir {0}" & vbCrLf & "vite"
+            Item(Of Button)(main, "AcceptTranslationButton").PerformClick()
+            Answer("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
+            AnswerYes()
+            Answer("DialogForm", Sub(f) f.Close())
+            main.Close()
+            Assert.True(main.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The translation keeps the source's counts of &amp;, / and {n} and its line breaks, and stays
     ''' within 130 % of the longest text of the installed cultures; each fault shows its warning.
     ''' </summary>
