@@ -114,6 +114,21 @@ Public Class AutoManagerTests
             setManager.KillTimer()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AConfigurationWithAnXmlDeclarationLoads()
+        Dim serviceID As String = _fixture.ServiceID & "X"
+        Dim file As String = IO.Path.Combine(Tordezo.Foundation.Instances.Application.GetDataPath(False), "AutoManConfig." & serviceID & ".xml")
+        IO.File.WriteAllText(file, "<?xml version=""1.0"" encoding=""utf-8""?>" & vbCrLf &
+                             "<AutoManConfig ServiceAccount=""2"" ConnectionString=""Provider=SQLOLEDB;Data Source=db"" UserType=""-1"" />")
+        Try
+            Assert.True(Config.Load(serviceID))
+            Assert.Equal(ServiceAccount.LocalSystem, Config.ServiceAccount)
+            Assert.Equal("Provider=SQLOLEDB;Data Source=db", Config.Connection)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
     ''' <summary>
     ''' The installer class as Windows' installutil runs it for one instance: /servicename=… (which
     ''' Mono's InstallContext lower-cases), then Install and OnAfterInstall (which Mono's Install skips).
