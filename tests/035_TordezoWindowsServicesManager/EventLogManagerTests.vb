@@ -51,4 +51,14 @@ Public Class EventLogManagerTests
         Assert.Equal(3, manager.EntryIndex)
         Assert.Equal("failed", manager.LogEntry.Message)
     End Sub
+
+    <Fact>
+    Public Sub MoveNextAfterTheFirstRefreshGoesToTheFirstEntry()
+        Write("App", "first", EventLogEntryType.Information)
+        Dim manager As New EventLogManager() With {.Source = "App"}
+        manager.Refresh()
+        manager.MoveNext()
+        Assert.Equal(1, manager.EntryIndex)
+        Assert.NotNull(manager.LogEntry)
+    End Sub
 End Class
