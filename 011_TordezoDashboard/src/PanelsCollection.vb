@@ -81,10 +81,11 @@ Public Class PanelsCollection
         Else
 
             ' Walks one tab position per panel and writes the panel whose container is that
-            ' tab's form. Each position is expected to have a tab. A panel whose form is not
+            ' tab's form, up to the last tab. A panel whose form is not
             ' among the first Count tabs is not written.
             For i As Integer = 0 To InnerList.Count - 1
                 Dim tab As Janus.Windows.UI.Dock.UIMdiChildTab = GetTab(i)
+                If tab Is Nothing Then Exit For
                 For Each panel As Panel In InnerList
                     If tab.Form Is panel.Container Then
                         element.AppendChild(panel.Serialize(element.OwnerDocument.CreateElement("Panel")))
