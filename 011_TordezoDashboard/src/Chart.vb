@@ -373,42 +373,45 @@ Partial Public Class Chart
         currentCultureInfo = Thread.CurrentThread.CurrentCulture
         Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 
-        For Each attribute In element.Attributes
-            Select Case attribute.Name
-                Case "ID"
-                    _id = attribute.Value
-                Case "Title"
-                    _title = attribute.Value
-                Case "ChartType"
-                    _chartType = attribute.Value
-                Case "DisplayAs3D"
-                    _displayAs3D = attribute.Value
-                Case "ShadingEffect"
-                    _shadingEffect = attribute.Value
-                Case "ShowLegend"
-                    _showLegend = attribute.Value
-                Case "ShowLegendValue"
-                    _showLegendValue = attribute.Value
-                Case "RefreshInterval"
-                    _refreshInterval = attribute.Value
-                Case "LastQueryResultTimeStamp"
-                    _lastQueryResultTimeStamp = attribute.Value
-                Case "Version"
-                    version = attribute.Value
-                Case "Tag"
-                    _tag = attribute.Value
-                Case "FillMissingElements"
-                    _fillMissingElements = attribute.Value
-                Case "RefreshTotalTime"
-                    _refreshTotalTime = attribute.Value
-                Case "AutoY"
-                    _autoY = attribute.Value
-            End Select
-        Next
+        Try
+            For Each attribute In element.Attributes
+                Select Case attribute.Name
+                    Case "ID"
+                        _id = attribute.Value
+                    Case "Title"
+                        _title = attribute.Value
+                    Case "ChartType"
+                        _chartType = attribute.Value
+                    Case "DisplayAs3D"
+                        _displayAs3D = attribute.Value
+                    Case "ShadingEffect"
+                        _shadingEffect = attribute.Value
+                    Case "ShowLegend"
+                        _showLegend = attribute.Value
+                    Case "ShowLegendValue"
+                        _showLegendValue = attribute.Value
+                    Case "RefreshInterval"
+                        _refreshInterval = attribute.Value
+                    Case "LastQueryResultTimeStamp"
+                        _lastQueryResultTimeStamp = attribute.Value
+                    Case "Version"
+                        version = attribute.Value
+                    Case "Tag"
+                        _tag = attribute.Value
+                    Case "FillMissingElements"
+                        _fillMissingElements = attribute.Value
+                    Case "RefreshTotalTime"
+                        _refreshTotalTime = attribute.Value
+                    Case "AutoY"
+                        _autoY = attribute.Value
+                End Select
+            Next
 
-        ' The culture is restored before the child nodes are read, so series, limits and events
-        ' deserialize under the user's culture.
-        Thread.CurrentThread.CurrentCulture = currentCultureInfo
+        Finally
+            ' The culture is restored before the child nodes are read, so series, limits and events
+            ' deserialize under the user's culture.
+            Thread.CurrentThread.CurrentCulture = currentCultureInfo
+        End Try
 
         ' The control must exist before series are added to it.
         If _chart Is Nothing Then CreateChart()

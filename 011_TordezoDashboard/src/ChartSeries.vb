@@ -415,22 +415,25 @@ Public Class ChartSeries
     ' Existing elements are cleared first. A SeriesData element with no Element children leaves
     ' the series empty, and an Element missing an attribute keeps that property's default.
     Me._series.Elements.Clear()
-    For Each childElement In element.ChildNodes
-      Select Case childElement.Name
-        Case "Element"
-          newElement = New Element
-          For Each attribute In childElement.Attributes
-            Select Case attribute.Name
-              Case "YValue"
-                newElement.YValue = CType(attribute.Value, Double)
-              Case "Name"
-                newElement.Name = CStr(attribute.Value)
-            End Select
-          Next
-          Me._series.Elements.Add(newElement)
-      End Select
-    Next
-    System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
+    Try
+      For Each childElement In element.ChildNodes
+        Select Case childElement.Name
+          Case "Element"
+            newElement = New Element
+            For Each attribute In childElement.Attributes
+              Select Case attribute.Name
+                Case "YValue"
+                  newElement.YValue = CType(attribute.Value, Double)
+                Case "Name"
+                  newElement.Name = CStr(attribute.Value)
+              End Select
+            Next
+            Me._series.Elements.Add(newElement)
+        End Select
+      Next
+    Finally
+      System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
+    End Try
   End Sub
 
 #End Region
