@@ -22,6 +22,7 @@ Partial Public Class IndicatorTypeSelector
   ''' </summary>
   Public Function Display(ByRef indicatorType As IndicatorType) As Boolean
     Me.ShowDialog()
+    Me.Dispose()
     indicatorType = _indicatorType
     Return _ok
   End Function
