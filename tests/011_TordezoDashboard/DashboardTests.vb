@@ -193,6 +193,16 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub FillMissingPeriodAddsTheQuartersWithoutInvoices()
+        AddInvoices(New Date(2024, 2, 1), "Ann", New Date(2024, 8, 1), "Bob")
+        Dim info As New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "InvoiDate", .SummaryType = SummaryType.Count, .DateSplitFunction = DateSplitFunction.YearQuarter, .FillMissingPeriod = True}
+        Dim chart As Chart = NewChart("Invoices", info)
+
+        Assert.True(chart.RefreshData())
+        Assert.Equal({"2024/1=1", "2024/2=0", "2024/3=1"}, Values(chart))
+    End Sub
+
+    <Fact>
     Public Sub LicenceCheckRefusesAndOpensNoMainWindow()
         Dim shown As New List(Of String)
         Dim timer As Timer = AnswerMessageBoxes(shown)
