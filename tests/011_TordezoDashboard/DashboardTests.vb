@@ -524,6 +524,24 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub CutIndicatorPastedWithNoPanelWaitsForTheNextPanel()
+        Dim main As Main = OpenMain("Cut")
+
+        Try
+            ClickCommand(main, "ChartCut")
+            ClickCommand(main, "LayoutRemovePanel")
+            ClickCommand(main, "ChartPaste")
+            ClickCommand(main, "LayoutNewPanel")
+            ClickCommand(main, "ChartPaste")
+
+            Dim pasted As Tordezo.Dashboard.Panel = CType(main.MdiChildren.Single().Tag, Tordezo.Dashboard.Panel)
+            Assert.Equal("Existing", CType(pasted.Indicators.Cast(Of IIndicator).Single(), Chart).Title)
+        Finally
+            DisposeMain(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PropertiesCommandShowsTheDataObjectChartsSource()
         Dim main As Main = OpenMain("Properties", New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "InvoiHdr.SalesPerson", .SummaryType = SummaryType.Count})
         Dim shown As String = Nothing
