@@ -257,6 +257,49 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub HeadlessExportRefusesAnotherUsersLayoutEachTimeAndNumbersEachCommandFromOne()
+        AddInvoices(Date.Today, "Ann")
+        Dim layouts As New List(Of Layout)
+        For Each owner As String In {"", "Someone else"}
+            Dim layout As New Layout With {.Name = "Export", .Owner = owner}
+            Dim panel As New Panel With {.Name = "Invoices"}
+            panel.Indicators.Add(NewChart("By sales person", New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))
+            layout.Panels.Add(panel)
+            layout.Save()
+            layouts.Add(layout)
+        Next
+        Dim startup As String = Path.Combine(DashboardFixture.WorkFolder, "Startup.xml")
+        Dim output = Function(n As Integer) Path.Combine(DashboardFixture.WorkFolder, "Out" & n) & Path.DirectorySeparatorChar
+        Dim command = Sub(n As Integer, layout As Layout) File.WriteAllText(startup, "<Command Action=""" & CInt(RalleRix.DashboardActionEnum.daeAutoGenerateLayout) & """ LayoutID=""" & layout.ID & """ DestinationFolder=""" & output(n) & """/>")
+        Dim waitForIndex = Sub(n As Integer)
+                               For i As Integer = 1 To 300
+                                   If File.Exists(output(n) & "Info.xml") Then Exit For
+                                   Threading.Thread.Sleep(100)
+                               Next
+                           End Sub
+        command(1, layouts(0))
+        Dim run As New Threading.Thread(AddressOf Tordezo.Dashboard.Application.Instance.Run) With {.IsBackground = True}
+        run.SetApartmentState(Threading.ApartmentState.STA)
+        run.Start()
+        ' Each command is written once the one before it has been read.
+        waitForIndex(1)
+        command(2, layouts(1))
+        Threading.Thread.Sleep(2000)
+        command(3, layouts(1))
+        Threading.Thread.Sleep(2000)
+        command(4, layouts(0))
+        waitForIndex(4)
+        File.WriteAllText(startup, "<Command Action=""" & CInt(RalleRix.DashboardActionEnum.daeStop) & """/>")
+        Assert.True(run.Join(30000))
+        Instances.Application.Database.OpenLastDatabase()
+
+        Assert.False(Directory.Exists(output(3)))
+        Dim info As New Xml.XmlDocument
+        info.Load(output(4) & "Info.xml")
+        Assert.Equal(output(4) & "1.png", CType(info.DocumentElement.FirstChild, Xml.XmlElement).GetAttribute("FileName"))
+    End Sub
+
+    <Fact>
     Public Sub DataSourceDialogTakesTheMemberAndTheCriteriaFromTheCoreDialogs()
         Dim dataObjectID As String = "", detail As String = "", summary As SummaryType = SummaryType.Count, memberX As String = "", memberY As String = ""
         Dim criteria As String = "", formID As String = "", dateSplit As DateSplitFunction = DateSplitFunction.None, fillMissing As Boolean = False
