@@ -254,15 +254,15 @@ Public Class Layout
     ''' </summary>
     Public Function Save(Optional ByVal saveData As Boolean = True, Optional ByVal silent As Boolean = False, Optional ByVal setUpdatedFields As Boolean = True, Optional ByVal autoOverwrite As Boolean = False) As Boolean
 
-        Dim decap As IDataAdapter = Nothing
+        Dim adapter As IDataAdapter = Nothing
         Dim dt As DataTable = Nothing
         If _id = "" Then
             ' SAVE AS
-            dt = Instances.Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts WHERE 1=0", decap, Nothing)
+            dt = Instances.Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts WHERE 1=0", adapter, Nothing)
             _id = Guid.NewGuid.ToString("B").ToUpper(CultureInfo.InvariantCulture)
         Else
             ' SAVE
-            dt = Instances.Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts WHERE ID='" & Replace(_id, "'", "''") & "'", decap, Nothing)
+            dt = Instances.Application.Database.GetDataTable("SELECT * FROM DynaDashboardLayouts WHERE ID='" & Replace(_id, "'", "''") & "'", adapter, Nothing)
         End If
         If Not dt Is Nothing Then
 
@@ -282,7 +282,7 @@ Public Class Layout
                     If Fix(CDate(dr("UpdatedDate")).Subtract(_updatedDate).TotalSeconds) <> 0 Then
                         If silent Then
                             dt.Dispose()
-                            Instances.Application.Database.DisposeDataAdapter(decap)
+                            Instances.Application.Database.DisposeDataAdapter(adapter)
                             Return True
                         Else
                             Dim msg = String.Format(Instances.Resources.GetText(Lang.LayoutUpdatedByXSince, Lang.Project), Instances.Application.Security.GetDisplayNameFromUserName(dr("UpdatedBy")))
@@ -292,11 +292,11 @@ Public Class Layout
                                 Case DialogResult.Yes
                                 Case DialogResult.No
                                     dt.Dispose()
-                                    Instances.Application.Database.DisposeDataAdapter(decap)
+                                    Instances.Application.Database.DisposeDataAdapter(adapter)
                                     Return True
                                 Case DialogResult.Cancel
                                     dt.Dispose()
-                                    Instances.Application.Database.DisposeDataAdapter(decap)
+                                    Instances.Application.Database.DisposeDataAdapter(adapter)
                                     Return False
                             End Select
                         End If
@@ -342,13 +342,13 @@ Public Class Layout
                 dr("Data") = document.OuterXml
             End If
             ' EVERY EXIT AFTER THE TABLE IS READ DISPOSES BOTH THE TABLE AND THE ADAPTER.
-            If Instances.Application.Database.UpdateDataTable(dt, decap, Not newRecord, newRecord, False) Then
+            If Instances.Application.Database.UpdateDataTable(dt, adapter, Not newRecord, newRecord, False) Then
                 dt.Dispose()
-                Instances.Application.Database.DisposeDataAdapter(decap)
+                Instances.Application.Database.DisposeDataAdapter(adapter)
                 Return True
             Else
                 dt.Dispose()
-                Instances.Application.Database.DisposeDataAdapter(decap)
+                Instances.Application.Database.DisposeDataAdapter(adapter)
                 Return False
             End If
 
