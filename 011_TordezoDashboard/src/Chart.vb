@@ -359,7 +359,7 @@ Partial Public Class Chart
     Overloads Function Deserialize(ByVal element As XmlElement, ByVal deserializeData As Boolean) As Boolean Implements IIndicator.Deserialize
         Dim version As Integer
         Dim attribute As XmlAttribute
-        Dim low As XmlElement
+        Dim childElement As XmlElement
         Dim currentCultureInfo As System.Globalization.CultureInfo
         ' A document without a Version attribute counts as version 1, so UpdateChartVersion resets
         ' it.
@@ -415,11 +415,11 @@ Partial Public Class Chart
 
         ' The control must exist before series are added to it.
         If _chart Is Nothing Then CreateChart()
-        For Each low In element.ChildNodes
-            Select Case low.Name
+        For Each childElement In element.ChildNodes
+            Select Case childElement.Name
                 Case "SeriesCollection"
                     'CALL DESERIALIZE AND PASS THROUGH PARAMETER 'DESERIALIZEDATA'
-                    _seriesCollection.Deserialize(low, deserializeData)
+                    _seriesCollection.Deserialize(childElement, deserializeData)
                     Dim dataSeries As ChartSeries
                     For Each dataSeries In _seriesCollection
                         ' Series without elements are kept in _seriesCollection but are not drawn.
@@ -431,11 +431,11 @@ Partial Public Class Chart
                     UpdateYAxis(_chart.SeriesCollection, _chart)
 
                 Case "Limits"
-                    _limits.Deserialize(low)
+                    _limits.Deserialize(childElement)
                 Case "Events"
                     _events = New CEventsClass
 
-                    Tordezo.Foundation.Instances.Application.Utils.LoadSerializerFromNode(low, _events)
+                    Tordezo.Foundation.Instances.Application.Utils.LoadSerializerFromNode(childElement, _events)
 
             End Select
         Next
