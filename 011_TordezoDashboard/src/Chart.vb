@@ -2797,16 +2797,16 @@ Partial Public Class Chart
     End Function
 
     Private Sub CreateToolbar()
-        Dim ob As Boolean
+        Dim toolbarCreated As Boolean
 
         ' Preview charts never get a filter toolbar.
         If _previewMode Then Exit Sub
 
         ' This flag suppresses the value-changed handler while the commands are created.
         _loadingFilters = True
-        ob = FilterUtils.CreateFilterToolbar(_commandManager, _toolbar)
+        toolbarCreated = FilterUtils.CreateFilterToolbar(_commandManager, _toolbar)
 
-        If ob Then
+        If toolbarCreated Then
             Dim series As ChartSeries
             Dim seriesTitle As String
             For Each series In _seriesCollection
