@@ -2941,15 +2941,15 @@ Partial Public Class Chart
     End Sub
 
     Private Sub _chart_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _chart.DoubleClick
-        Dim e1 As CEvent
+        Dim valueChangedEvent As CEvent
         ' Ctrl+double-click runs the OnValueChanged actions by hand, after asking for
         ' confirmation.
         If Instances.Application.Utils.UtilsObject.KeyControlIsDown Then
             If Not _events Is Nothing And Utils.IsActionsAvailable() Then
 
-                e1 = GetEvent(ChartEvent.OnValueChanged)
-                If e1 IsNot Nothing Then
-                    If MessageBox.Show(Instances.Resources.GetText(568, "Common") & e1.Actions.Count & Instances.Resources.GetText(569, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                valueChangedEvent = GetEvent(ChartEvent.OnValueChanged)
+                If valueChangedEvent IsNot Nothing Then
+                    If MessageBox.Show(Instances.Resources.GetText(568, "Common") & valueChangedEvent.Actions.Count & Instances.Resources.GetText(569, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         RaiseChartEvent(ChartEvent.OnValueChanged)
                     End If
                 End If
