@@ -108,9 +108,9 @@ Public Class PanelsCollection
         If Not _panelManager Is Nothing Then
             Dim count As Integer = 0
             For Each tabGroup As Janus.Windows.UI.Dock.UIMdiTabGroup In _panelManager.MdiTabGroups
-                For Each chanelTab As Janus.Windows.UI.Dock.UIMdiChildTab In tabGroup.MdiTabs
+                For Each mdiTab As Janus.Windows.UI.Dock.UIMdiChildTab In tabGroup.MdiTabs
                     If count = pos Then
-                        Return chanelTab
+                        Return mdiTab
                     End If
                     count += 1
                 Next
