@@ -661,7 +661,7 @@ Partial Public Class Main
                 Case IndicatorType.DataGrid
                     Dim dg As DataGrid = CType(indicator, DataGrid)
                     DeleteIndicator()
-                    Me.RemoveDataGridHandler(CType(dg, DataGrid))
+                    Me.RemoveDataGridHandler(dg)
                     _copyIndicator = dg
                     SetChartMenuState()
             End Select
