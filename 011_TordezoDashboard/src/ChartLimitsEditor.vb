@@ -89,15 +89,15 @@ Public Partial Class ChartLimitsEditor
 				.Add(ChartUtils.GetFlag(LimitLevel.Level5))
 			End With
 			.ValueList.Add(New Janus.Windows.GridEX.GridEXValueListItem(LimitLevel.Level1, _
-			   Instances.Resources.GetText(544, "Common"), 0))
+			   Instances.Resources.GetText(Lang.Level1, "Common"), 0))
 			.ValueList.Add(New Janus.Windows.GridEX.GridEXValueListItem(LimitLevel.Level2, _
-			   Instances.Resources.GetText(543, "Common"), 1))
+			   Instances.Resources.GetText(Lang.Level2, "Common"), 1))
 			.ValueList.Add(New Janus.Windows.GridEX.GridEXValueListItem(LimitLevel.Level3, _
-			   Instances.Resources.GetText(542, "Common"), 2))
+			   Instances.Resources.GetText(Lang.Level3, "Common"), 2))
 			.ValueList.Add(New Janus.Windows.GridEX.GridEXValueListItem(LimitLevel.Level4, _
-			   Instances.Resources.GetText(541, "Common"), 3))
+			   Instances.Resources.GetText(Lang.Level4, "Common"), 3))
 			.ValueList.Add(New Janus.Windows.GridEX.GridEXValueListItem(LimitLevel.Level5, _
-			   Instances.Resources.GetText(540, "Common"), 4))
+			   Instances.Resources.GetText(Lang.Level5, "Common"), 4))
 			' New rows get a level, since the level column rejects null.
 			.DefaultValue = LimitLevel.Level1
 		End With
@@ -106,11 +106,11 @@ Public Partial Class ChartLimitsEditor
 Private Shared Function GetDataTable(ByVal limits As ChartLimitsCollection) As DataTable
 	Dim dataTable As New DataTable
 	dataTable.Locale = System.Globalization.CultureInfo.InvariantCulture
-	dataTable.Columns.Add(Instances.Resources.GetText(89, "Common"), GetType(Double)) ' column at index = 0
-	dataTable.Columns.Add(Instances.Resources.GetText(90, "Common"), GetType(Double)) ' column at index = 1
+	dataTable.Columns.Add(Instances.Resources.GetText(Lang.LimitStart, "Common"), GetType(Double)) ' column at index = 0
+	dataTable.Columns.Add(Instances.Resources.GetText(Lang.LimitEnd, "Common"), GetType(Double)) ' column at index = 1
 	' Only the level column forbids null; missing start and end values are caught in
 	' ValidateData.
-	With dataTable.Columns.Add(Instances.Resources.GetText(91, "Common"), GetType(Double)) ' column at index = 2
+	With dataTable.Columns.Add(Instances.Resources.GetText(Lang.Limit, "Common"), GetType(Double)) ' column at index = 2
 		.AllowDBNull = False
 	End With
 	For Each limit As ChartLimit In limits
@@ -126,7 +126,7 @@ Private Shared Function GetDataTable(ByVal limits As ChartLimitsCollection) As D
 	Private Function ValidateData() As Boolean
 		For Each limitRow As DataRow In _dataTable.Rows
 			If IsDBNull(limitRow(ColStart)) Or IsDBNull(limitRow(ColEnd)) Then
-				MessageBox.Show(Instances.Resources.GetText(143, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+				MessageBox.Show(Instances.Resources.GetText(Lang.LimitsMustBeSpecifiedForEachRow, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 				Return False
 			End If
 		Next
