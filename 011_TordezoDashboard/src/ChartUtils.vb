@@ -188,10 +188,10 @@ Public NotInheritable Class ChartUtils
   ''' </summary>
   Public Shared Function GetChartEventDescription(ByVal chartEvent As ChartEvent) As String
     Select Case chartEvent
-      Case ChartEvent.OnFalling : Return Instances.Resources.GetText(148, "Common")
-      Case ChartEvent.OnLimitChanged : Return Instances.Resources.GetText(149, "Common")
-      Case ChartEvent.OnRising : Return Instances.Resources.GetText(150, "Common")
-      Case ChartEvent.OnValueChanged : Return Instances.Resources.GetText(151, "Common")
+      Case ChartEvent.OnFalling : Return Instances.Resources.GetText(Lang.OnFalling, "Common")
+      Case ChartEvent.OnLimitChanged : Return Instances.Resources.GetText(Lang.OnLimitChanged, "Common")
+      Case ChartEvent.OnRising : Return Instances.Resources.GetText(Lang.OnRising, "Common")
+      Case ChartEvent.OnValueChanged : Return Instances.Resources.GetText(Lang.OnValueChanged, "Common")
       Case Else : Return Nothing
     End Select
   End Function
