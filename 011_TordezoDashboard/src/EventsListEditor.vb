@@ -122,8 +122,8 @@ Public Class EventsListEditor
 
         Instances.Application.Utils.InitializeForm(Me, "Common")
         Instances.Application.Utils.RestoreWindowSettings(Me, "Dashboard\Events List")
-        Me.EventsList.Columns(ColEvent).Text = Instances.Resources.GetText(124, "Common")
-        Me.EventsList.Columns(1).Text = Instances.Resources.GetText(101, "Common")
+        Me.EventsList.Columns(ColEvent).Text = Instances.Resources.GetText(Lang.[Event], "Common")
+        Me.EventsList.Columns(ColActions).Text = Instances.Resources.GetText(Lang.Actions, "Common")
         Call Me.LoadEventsList()
     End Sub
 
