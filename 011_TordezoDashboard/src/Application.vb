@@ -76,7 +76,7 @@ Public Class Application
             ' factory is created only after both succeed.
             If (Foundation.Instances.Application.InitFramework) Then
                 If Not (Foundation.Instances.Application.LoadConfig(strWD)) Then
-                    Dim strError As String = Foundation.Instances.Resources.GetText(575, "Common")
+                    Dim strError As String = Foundation.Instances.Resources.GetText(Lang.NotLoadConfigurationFile, "Common")
                     ' A text starting with "*" is taken as a missing resource, and the
                     ' built-in bilingual message is used instead.
                     If strError.Substring(0, 1) = "*" Then
