@@ -657,14 +657,14 @@ Partial Public Class Chart
                 Else
                     ' Only one column (gauges) or two columns (key, value) are accepted. Any other
                     ' shape shows a message and yields no series.
-                    MessageBox.Show(String.Format(Instances.Resources.GetText(140, "Common"), chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.InvalidFieldCount, "Common"), chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             Catch exp As DataException
                 MessageBox.Show(exp.Message, Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch exp As InvalidCastException
                 If dataObjectHasValidCells Then
-                    MessageBox.Show(String.Format(Instances.Resources.GetText(141, "Common"), chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.SecondFieldMustBeNumeric, "Common"), chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     MessageBox.Show(exp.Message, Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
@@ -745,7 +745,7 @@ Partial Public Class Chart
                     If Not ChartUtils.IsGaugeChartStyle(_chartType) AndAlso dataObjectInfo.MemberX <> "" Then
                         memberX = app.BusinessObjectUtils.GetMember(section, dataObjectInfo.MemberX)
                         If memberX Is Nothing Then
-                            MessageBox.Show(String.Format(Instances.Resources.GetText(142, "Common"), dataObjectInfo.MemberX, chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.FieldDoesNotExists, "Common"), dataObjectInfo.MemberX, chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             GetSeriesData = Nothing
                             Exit Function
                         End If
@@ -755,7 +755,7 @@ Partial Public Class Chart
                     If dataObjectInfo.SummaryType <> SummaryType.Count Then
                         memberY = app.BusinessObjectUtils.GetMember(section, dataObjectInfo.MemberY)
                         If memberY Is Nothing Then
-                            MessageBox.Show(String.Format(Instances.Resources.GetText(142, "Common"), dataObjectInfo.MemberY, chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.FieldDoesNotExists, "Common"), dataObjectInfo.MemberY, chartSeries.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             GetSeriesData = Nothing
                             Exit Function
                         End If
@@ -2064,7 +2064,7 @@ Partial Public Class Chart
             End If
         End If
 
-        _chart.NoDataLabel.Text = parsedTitle & " (" & Instances.Resources.GetText(408, "Common") & ")"
+        _chart.NoDataLabel.Text = parsedTitle & " (" & Instances.Resources.GetText(Lang.NoData, "Common") & ")"
 
         SetTitleColor()
 
@@ -2254,7 +2254,7 @@ Partial Public Class Chart
                 ElseIf _seriesCollection.Count = 1 Then
                     .ToolTip = "%Name (<%Value," & mask & ">)"
                 Else
-                    .ToolTip = Instances.Resources.GetText(103, "Common") & " %SeriesName: %Name (<%Value," & mask & ">)"
+                    .ToolTip = Instances.Resources.GetText(Lang.Series, "Common") & " %SeriesName: %Name (<%Value," & mask & ">)"
                 End If
 
 
@@ -2949,7 +2949,7 @@ Partial Public Class Chart
 
                 valueChangedEvent = GetEvent(ChartEvent.OnValueChanged)
                 If valueChangedEvent IsNot Nothing Then
-                    If MessageBox.Show(Instances.Resources.GetText(568, "Common") & valueChangedEvent.Actions.Count & Instances.Resources.GetText(569, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show(Instances.Resources.GetText(Lang.ChartDoubleClick1, "Common") & valueChangedEvent.Actions.Count & Instances.Resources.GetText(Lang.ChartDoubleClick2, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         RaiseChartEvent(ChartEvent.OnValueChanged)
                     End If
                 End If
