@@ -70,7 +70,7 @@ Public Class ChartProperties
         ' A chart with no series gets one default series. This lets FillSeriesList select index 0
         ' and keeps _chartSeries set for the per-series handlers.
         If _chart.SeriesCollection.Count = 0 Then
-            Dim empty As New ChartSeries(Instances.Resources.GetText(152, "Common"))
+            Dim empty As New ChartSeries(Instances.Resources.GetText(Lang.NewSeries, "Common"))
             _chart.InitSeries(empty)
             _chart.SeriesCollection.Add(empty)
         End If
@@ -93,7 +93,7 @@ Public Class ChartProperties
     Private Sub CreateToolTip()
         Dim DisplayAs3DToolTip As ToolTip = New ToolTip
         DisplayAs3DToolTip.ShowAlways = True
-        DisplayAs3DToolTip.SetToolTip(Me.TendencyCheckBox, Instances.Resources.GetText(144, "Common"))
+        DisplayAs3DToolTip.SetToolTip(Me.TendencyCheckBox, Instances.Resources.GetText(Lang.TendencyInfo, "Common"))
     End Sub
 
     Private Sub FillDataSourceMode()
@@ -101,10 +101,10 @@ Public Class ChartProperties
         ' The combo box sorts by text, so SelectDataBindingMode looks items up by their wrapped
         ' mode and not by position.
         Me.DataBindingComboBox.Sorted = True
-        AddDataSourceMode(Instances.Resources.GetText(153, "Common"), DataBindingMode.DataObjectMode)
+        AddDataSourceMode(Instances.Resources.GetText(Lang.DataObject, "Common"), DataBindingMode.DataObjectMode)
         ' Free-query mode is listed up front only in the ProEnt edition.
         If Instances.Application.LicensingHelper.DashboardEdition = RalleRix.DashboardEditionEnum.ddePro Then
-            AddDataSourceMode(Instances.Resources.GetText(154, "Common"), DataBindingMode.FreeQueryMode)
+            AddDataSourceMode(Instances.Resources.GetText(Lang.FreeQuery, "Common"), DataBindingMode.FreeQueryMode)
         End If
     End Sub
 
@@ -112,13 +112,13 @@ Public Class ChartProperties
         ChartTypeList.Items.Clear()
         ' The third argument is an index into ChartTypeImageList. The list is sorted afterwards,
         ' so the order of these calls does not matter.
-        AddChartTypeItem(Instances.Resources.GetText(155, "Common"), ChartType.Pie, 2)
-        AddChartTypeItem(Instances.Resources.GetText(156, "Common"), ChartType.Donut, 3)
-        AddChartTypeItem(Instances.Resources.GetText(157, "Common"), ChartType.HistogramVertical, 0)
-        AddChartTypeItem(Instances.Resources.GetText(158, "Common"), ChartType.HistogramHorizontal, 1)
-        AddChartTypeItem(Instances.Resources.GetText(159, "Common"), ChartType.Gauge, 6)
-        AddChartTypeItem(Instances.Resources.GetText(161, "Common"), ChartType.GaugeVertical, 4)
-        AddChartTypeItem(Instances.Resources.GetText(160, "Common"), ChartType.GaugeHorizontal, 5)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.Pie, "Common"), ChartType.Pie, 2)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.Donut, "Common"), ChartType.Donut, 3)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.HistogramVertical, "Common"), ChartType.HistogramVertical, 0)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.HistogramHorizontal, "Common"), ChartType.HistogramHorizontal, 1)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.Gauge, "Common"), ChartType.Gauge, 6)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.GaugeVertical, "Common"), ChartType.GaugeVertical, 4)
+        AddChartTypeItem(Instances.Resources.GetText(Lang.GaugeHorizontal, "Common"), ChartType.GaugeHorizontal, 5)
 
         ' A width of -2 makes WinForms size the column to fit its content.
         ChartTypeList.Columns(0).Width = -2
@@ -132,16 +132,16 @@ Public Class ChartProperties
         ' empty and disabled. Line, marker and spline are offered only for the vertical variants.
         Select Case forChartType
             Case ChartType.HistogramVertical, ChartType.HistogramHorizontal, ChartType.GaugeVertical, ChartType.GaugeHorizontal
-                AddSeriesTypeItem(Instances.Resources.GetText(162, "Common"), SeriesType.Column, 0)
-                AddSeriesTypeItem(Instances.Resources.GetText(163, "Common"), SeriesType.Cylinder, 7)
+                AddSeriesTypeItem(Instances.Resources.GetText(Lang.Column, "Common"), SeriesType.Column, 0)
+                AddSeriesTypeItem(Instances.Resources.GetText(Lang.Cylinder, "Common"), SeriesType.Cylinder, 7)
                 Select Case forChartType
                     Case ChartType.HistogramVertical, ChartType.GaugeVertical
                         'Line
-                        AddSeriesTypeItem(Instances.Resources.GetText(164, "Common"), SeriesType.Line, 8)
+                        AddSeriesTypeItem(Instances.Resources.GetText(Lang.Line, "Common"), SeriesType.Line, 8)
                         'Marker
-                        AddSeriesTypeItem(Instances.Resources.GetText(165, "Common"), SeriesType.Marker, 9)
+                        AddSeriesTypeItem(Instances.Resources.GetText(Lang.Marker, "Common"), SeriesType.Marker, 9)
                         'Spline Line
-                        AddSeriesTypeItem(Instances.Resources.GetText(166, "Common"), SeriesType.Spline, 10)
+                        AddSeriesTypeItem(Instances.Resources.GetText(Lang.Spline, "Common"), SeriesType.Spline, 10)
                 End Select
 
         End Select
@@ -312,7 +312,7 @@ Public Class ChartProperties
         ' an existing free-query series still shows. The recursive call then finds the item and
         ' stops.
         If mode = DataBindingMode.FreeQueryMode Then       ' To handle free query demo mode
-            AddDataSourceMode(Instances.Resources.GetText(154, "Common"), DataBindingMode.FreeQueryMode)
+            AddDataSourceMode(Instances.Resources.GetText(Lang.FreeQuery, "Common"), DataBindingMode.FreeQueryMode)
             SelectDataBindingMode(DataBindingMode.FreeQueryMode)
         End If
     End Sub
@@ -389,7 +389,7 @@ Public Class ChartProperties
         If _chart.Title = "" Then
             If IsTabMode() Then _tabControl.TabPages(TAB_CHART_TYPE).Selected = True
             TitleTextBox.Focus()
-            MessageBox.Show(Instances.Resources.GetText(145, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(Instances.Resources.GetText(Lang.TitleRequiredForTheChart, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         Else
             For Each series As ChartSeries In _chart.SeriesCollection
@@ -400,17 +400,17 @@ Public Class ChartProperties
                         If IsTabMode() Then Me._tabSeriesControl.TabPages(TAB_SERIES_INFO).Selected = True
                         SeriesTitleTextBox.Focus()
                     End If
-                    MessageBox.Show(Instances.Resources.GetText(146, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(Instances.Resources.GetText(Lang.TitleRequiredForAllSeries, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
                 ElseIf Not ValidateDataSource(series.DataSource) Then
                     If SelectSeries(series) Then
                         If IsTabMode() Then Me._tabSeriesControl.TabPages(TAB_SERIES_DATA_SOURCE).Selected = True
-                        MessageBox.Show(String.Format(Instances.Resources.GetText(147, "Common"), series.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.InvalidDataSourceForSeriesX, "Common"), series.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Selecting the series made it _chartSeries, so the data source editor
                         ' opens for the series that failed.
                         ShowDataBinding()
                     Else
-                        MessageBox.Show(String.Format(Instances.Resources.GetText(147, "Common"), series.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.InvalidDataSourceForSeriesX, "Common"), series.ParsedTitle), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                     Return False
                 End If
@@ -523,7 +523,7 @@ Public Class ChartProperties
 #Region "Series Management"
 
     Private Sub AddSeries()
-        _chartSeries = New ChartSeries(Instances.Resources.GetText(152, "Common"))
+        _chartSeries = New ChartSeries(Instances.Resources.GetText(Lang.NewSeries, "Common"))
         ' The colour comes from the current count. Counts 0 to 4 get fixed colours, and later
         ' series get a random one.
         _chartSeries.Color = GetNewSeriesColor(_chart.SeriesCollection.Count)
@@ -678,10 +678,10 @@ Public Class ChartProperties
         Me.Controls.Add(_tabControl)
         With Me._tabControl.TabPages
             ' The page order must match TAB_CHART_TYPE through TAB_PREVIEW.
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(401, "Common")))
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(103, "Common")))
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(402, "Common")))
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(403, "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.[Style], "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.Series, "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.Advanced, "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.Preview, "Common")))
         End With
 
 
@@ -691,7 +691,7 @@ Public Class ChartProperties
         ' The header pane is 46 px high and docked to the top, so y = 54 places content just below
         ' it.
         ChartTypePanel.Location = New Drawing.Point(8, 54)
-        _tabControl.TabPages(0).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(370, "Common")))
+        _tabControl.TabPages(0).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(Lang.TabStyleHelp, "Common")))
 
         '--- Series ---
         Me.SeriesGroupBox.Visible = False
@@ -707,8 +707,8 @@ Public Class ChartProperties
         SeriesUpLink.Top = SeriesUpLink.Top + 56
         SeriesDownLink.Top = SeriesDownLink.Top + 56
         ShowMarkerCheckBox.Width += 150
-        ShowMarkerCheckBox.Text = Instances.Resources.GetText(479, "Common")
-        _tabControl.TabPages(TAB_SERIES).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(371, "Common")))
+        ShowMarkerCheckBox.Text = Instances.Resources.GetText(Lang.ShowMarkersDescLong, "Common")
+        _tabControl.TabPages(TAB_SERIES).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(Lang.TabSeriesHelp, "Common")))
 
         'Sub-tab for SERIES
         _tabSeriesControl = New Janus.Windows.UI.Tab.UITab()
@@ -722,8 +722,8 @@ Public Class ChartProperties
         _tabControl.TabPages(TAB_SERIES).Controls.Add(_tabSeriesControl)
         With Me._tabSeriesControl.TabPages
             ' The page order must match TAB_SERIES_INFO and TAB_SERIES_DATA_SOURCE.
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(401, "Common")))
-            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(110, "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.[Style], "Common")))
+            .Add(New Janus.Windows.UI.Tab.UITabPage(Instances.Resources.GetText(Lang.DataSource, "Common")))
         End With
 
         SeriesInfoPanel.Parent = Me._tabSeriesControl.TabPages(TAB_SERIES_INFO)
@@ -748,7 +748,7 @@ Public Class ChartProperties
         AutoRefreshIntervalUpDown.Location = New System.Drawing.Point(8, AutoRefreshInerval.Top + AutoRefreshInerval.Height + 4)
         LimitsLink.Location = New System.Drawing.Point(8, AutoRefreshIntervalUpDown.Top + AutoRefreshIntervalUpDown.Height + 8)
         EventsLink.Location = New System.Drawing.Point(8, LimitsLink.Top + LimitsLink.Height + 8)
-        _tabControl.TabPages(TAB_ADVANDED).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(372, "Common")))
+        _tabControl.TabPages(TAB_ADVANDED).Controls.Add(CreateHeaderPane(Instances.Resources.GetText(Lang.TabAdvancedHelp, "Common")))
 
 
         ' The pro link appears if either limits or actions are unavailable.
