@@ -1218,7 +1218,7 @@ Public Class DataGrid
                            Dim l_activeCommand As Janus.Windows.UI.CommandBars.UICommand
                            Dim l_commandKey As String
 
-                           l_mainContextMenu.AddCommand(Foundation.Instances.Resources.GetText(167, "Common"), "ColumnsSelector")
+                           l_mainContextMenu.AddCommand(Foundation.Instances.Resources.GetText(Lang.ColumnsSelector, "Common"), "ColumnsSelector")
                            l_activeCommand = l_mainContextMenu.Show()
 
                            If Not l_activeCommand Is Nothing Then
@@ -1235,9 +1235,9 @@ Public Class DataGrid
                            Dim l_activeCommand As Janus.Windows.UI.CommandBars.UICommand
                            Dim l_commandKey As String
 
-                           l_mainContextMenu.AddCommand(System.String.Format(Foundation.Instances.Resources.GetText(168, "Common"), Foundation.Instances.Application.SystemManagerTitle), _
+                           l_mainContextMenu.AddCommand(System.String.Format(Foundation.Instances.Resources.GetText(Lang.ShowInX, "Common"), Foundation.Instances.Application.SystemManagerTitle), _
                             "DrillDownSelected")
-                           l_mainContextMenu.AddCommand(System.String.Format(Foundation.Instances.Resources.GetText(169, "Common"), Foundation.Instances.Application.SystemManagerTitle), _
+                           l_mainContextMenu.AddCommand(System.String.Format(Foundation.Instances.Resources.GetText(Lang.ShowGroupInX, "Common"), Foundation.Instances.Application.SystemManagerTitle), _
                             "DrillDownAll")
                            l_activeCommand = l_mainContextMenu.Show()
 
