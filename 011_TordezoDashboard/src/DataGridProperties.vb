@@ -35,7 +35,7 @@ Public Class DataGridProperties
         ' Items are sorted by description, so a mode is found by its wrapped value, never by its
         ' insertion index.
         DataBindingComboBox.Sorted = True
-        AddDataSourceMode(Instances.Resources.GetText(153, "Common"), DataBindingMode.DataObjectMode)
+        AddDataSourceMode(Instances.Resources.GetText(Lang.DataObject, "Common"), DataBindingMode.DataObjectMode)
     End Sub
 
     Private Sub AddDataSourceMode(ByVal desc As String, ByVal mode As DataBindingMode)
@@ -134,7 +134,7 @@ Public Class DataGridProperties
         End If
 
         If Not ValidateDataSource(_dataGrid.DataSource) Then
-            MessageBox.Show(Instances.Resources.GetText(572, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            MessageBox.Show(Instances.Resources.GetText(Lang.DataSourceRequired, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         End If
 
