@@ -121,11 +121,11 @@ Public Class DataSource
         ' Items are ordered by their translated text, not by enum value.
         AggregateFunctionCombo.Sorted = True
 
-        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(170, "Common"), SummaryType.Average)
-        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(171, "Common"), SummaryType.Count)
-        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(172, "Common"), SummaryType.Maximum)
-        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(173, "Common"), SummaryType.Minimum)
-        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(174, "Common"), SummaryType.Sum)
+        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(Lang.Average, "Common"), SummaryType.Average)
+        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(Lang.Count, "Common"), SummaryType.Count)
+        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(Lang.Max, "Common"), SummaryType.Maximum)
+        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(Lang.Min, "Common"), SummaryType.Minimum)
+        AddSummaryTypeTypeItem(Tordezo.Foundation.Instances.Resources.GetText(Lang.Sum, "Common"), SummaryType.Sum)
     End Sub
 
     Private Sub AddSummaryTypeTypeItem(ByVal desc As String, ByVal summaryType As SummaryType)
@@ -141,21 +141,21 @@ Public Class DataSource
         DateSplitComboBox.Items.Clear()
         ' Unsorted keeps the listed order, with None first.
         DateSplitComboBox.Sorted = False
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(175, "Common"), DateSplitFunction.None)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(176, "Common"), DateSplitFunction.Year)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(177, "Common"), DateSplitFunction.YearQuarter)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(178, "Common"), DateSplitFunction.YearMonth)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(179, "Common"), DateSplitFunction.YearWeek)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(180, "Common"), DateSplitFunction.YearMonthDay)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(181, "Common"), DateSplitFunction.Quarter)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(182, "Common"), DateSplitFunction.Month)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(183, "Common"), DateSplitFunction.MonthDay)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(184, "Common"), DateSplitFunction.Week)
-        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(185, "Common"), DateSplitFunction.Day)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.NoSplit, "Common"), DateSplitFunction.None)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Year, "Common"), DateSplitFunction.Year)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.YearQuarter, "Common"), DateSplitFunction.YearQuarter)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.YearMonth, "Common"), DateSplitFunction.YearMonth)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.YearWeek, "Common"), DateSplitFunction.YearWeek)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.YearMonthDay, "Common"), DateSplitFunction.YearMonthDay)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Quarter, "Common"), DateSplitFunction.Quarter)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Month, "Common"), DateSplitFunction.Month)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.MonthDay, "Common"), DateSplitFunction.MonthDay)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Week, "Common"), DateSplitFunction.Week)
+        AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Day, "Common"), DateSplitFunction.Day)
         ' Time and Hour are offered only for date-time members, not plain dates.
         If allowTimeFunctions Then
-            AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(186, "Common"), DateSplitFunction.Time)
-            AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(187, "Common"), DateSplitFunction.Hour)
+            AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Time, "Common"), DateSplitFunction.Time)
+            AddDateSplitFunctions(Tordezo.Foundation.Instances.Resources.GetText(Lang.Hour, "Common"), DateSplitFunction.Hour)
         End If
     End Sub
 
@@ -176,7 +176,7 @@ Public Class DataSource
         XFieldLink.Enabled = _indicatorType = IndicatorType.Chart
         ' For gauge styles the X field is relabelled and not required by SetOKButtonEnableState.
         If ChartUtils.IsGaugeChartStyle(_chartType) Then
-            XFieldLink.Text = Tordezo.Foundation.Instances.Resources.GetText(188, "Common")
+            XFieldLink.Text = Tordezo.Foundation.Instances.Resources.GetText(Lang.DefaultBreakDownField, "Common")
         End If
         SetYFieldLinkEnabled()
     End Sub
@@ -293,7 +293,7 @@ Public Class DataSource
         If selectedMember <> "" Then
             ' The enum warning is informational only; the chosen member is still applied.
             If Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetMember(dataObject.Sections.Header, selectedMember).MemberType = MemberTypeEnum.DynaEnum Then
-                MessageBox.Show(Tordezo.Foundation.Instances.Resources.GetText(189, "Common"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(Tordezo.Foundation.Instances.Resources.GetText(Lang.DisplayFieldSlowWarning, "Common"), Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End If
 
@@ -478,7 +478,7 @@ Public Class DataSource
             DetailCombo.Sorted = True
             If dataObject IsNot Nothing Then
                 'Add a blank item at the top
-                itemIndex = DetailCombo.Items.Add(Tordezo.Foundation.Instances.Resources.GetText(190, "Common"))
+                itemIndex = DetailCombo.Items.Add(Tordezo.Foundation.Instances.Resources.GetText(Lang.None, "Common"))
                 ' Selecting the blank item fires DetailCombo_SelectedIndexChanged. Outside
                 ' loading, that handler checks X and Y again and refreshes the OK button after
                 ' they were cleared above.
@@ -502,7 +502,7 @@ Public Class DataSource
         FormIDComboBox.Sorted = True
 
         'Add a blank item at the top
-        itemIndex = FormIDComboBox.Items.Add(Tordezo.Foundation.Instances.Resources.GetText(190, "Common"))
+        itemIndex = FormIDComboBox.Items.Add(Tordezo.Foundation.Instances.Resources.GetText(Lang.None, "Common"))
         FormIDComboBox.SelectedIndex = itemIndex
 
         'Then add the forms 
@@ -555,7 +555,7 @@ Public Class DataSource
     Private Sub CriteriasHelpLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles CriteriasHelpLinkLabel.LinkClicked
         Dim helpText As String
 
-        helpText = Tordezo.Foundation.Instances.Resources.GetText(554, "Common") & Tordezo.Foundation.Instances.Application.SystemManagerTitle & Tordezo.Foundation.Instances.Resources.GetText(567, "Common") & Tordezo.Foundation.Instances.Resources.GetText(555, "Common") & Tordezo.Foundation.Instances.Resources.GetText(556, "Common") & System.Environment.NewLine & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(557, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(558, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(559, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(560, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(561, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(562, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(563, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(564, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(565, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(566, "Common")
+        helpText = Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink1, "Common") & Tordezo.Foundation.Instances.Application.SystemManagerTitle & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink14, "Common") & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink2, "Common") & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink3, "Common") & System.Environment.NewLine & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink4, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink5, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink6, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink7, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink8, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink9, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink10, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink11, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink12, "Common") & System.Environment.NewLine & Tordezo.Foundation.Instances.Resources.GetText(Lang.CriteriasHelpLink13, "Common")
         MessageBox.Show(helpText, Tordezo.Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
