@@ -62,7 +62,7 @@ Public Class FilterUtils
             ' Control commands for last filter were created in first filter
             If currentFilter.Option <> FilterOption.LastFilter Then
                If currentFilter.Member Is Nothing Then
-                  MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(193, "Common"), currentFilter.MemberName),
+                  MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.InvalidMemberForFilterFunction, "Common"), currentFilter.MemberName),
                     Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                   Return False
                End If
@@ -100,7 +100,7 @@ Public Class FilterUtils
                         ' here, so no data is filled for them.
                         Case FilterOption.BetweenDate, FilterOption.BetweenDateTime
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
-                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(192, "Common")) ' To
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(Lang.[To], "Common")) ' To
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
 
                         ' DateFilter layout is the combo at position 1, then From at position 2
@@ -111,9 +111,9 @@ Public Class FilterUtils
                            ' Overrides the width of 70 set in AddFilterCommand so the preset names
                            ' fit.
                            command1.ControlWidth = 200
-                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(191, "Common")) ' From
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(Lang.From, "Common")) ' From
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
-                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(192, "Common")) ' To
+                           AddLabelCommand(toolbar, currentFilter, Foundation.Instances.Resources.GetText(Lang.[To], "Common")) ' To
                            AddFilterCommand(toolbar, currentFilter, CommandType.Button, True, title)
 
                         Case Else
@@ -193,8 +193,8 @@ Public Class FilterUtils
       command = New Janus.Windows.UI.CommandBars.UICommand(toolbar.Commands.Count)
       command.Tag = currentFilter
       command.Enabled = Janus.Windows.UI.InheritableBoolean.[False]
-      command.Text = Foundation.Instances.Resources.GetText(194, "Common") ' (Invalid filtering definition)
-      command.ToolTipText = Foundation.Instances.Resources.GetText(195, "Common") ' (Invalid filtering definition)
+      command.Text = Foundation.Instances.Resources.GetText(Lang.Invalid, "Common") ' (Invalid filtering definition)
+      command.ToolTipText = Foundation.Instances.Resources.GetText(Lang.InvalidFilterOptionForThisField, "Common") ' (Invalid filtering definition)
       toolbar.Commands.Add(command)
    End Sub
 
@@ -269,8 +269,8 @@ Public Class FilterUtils
       combo.Sorted = False
 
       dataSource = Foundation.Instances.Application.BusinessObjectsUtils.GetDataSource(member.DataSource, Nothing, True, Nothing, 0, Nothing, Nothing)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(190, "Common"), OptionNone) ' (None)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.All, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.None, "Common"), OptionNone) ' (None)
       dataSource.Sort()
       For Each dataSourceItem In dataSource
          combo.Items.Add(dataSourceItem.Value, dataSourceItem.ID)
@@ -281,13 +281,13 @@ Public Class FilterUtils
       combo.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
       combo.Sorted = False
 
-      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.All, "Common"), OptionAll) ' (All)
       ' The (Null) entry is offered only for non-required members on SQL Server.
       If Not member.Required AndAlso Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deSQLServer Then
-         combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), OptionNone) ' (Null)
+         combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Null, "Common"), OptionNone) ' (Null)
       End If
-      combo.Items.Add(Foundation.Instances.Resources.GetText(198, "Common"), 1) ' (True)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(199, "Common"), 2) ' (False)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.[True], "Common"), 1) ' (True)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.[False], "Common"), 2) ' (False)
    End Sub
 
    ''' <summary>
@@ -302,40 +302,40 @@ Public Class FilterUtils
 
       ' ParseFilter recognises the All and None entries only through the text "-1" and "0". These
       ' option values must convert to the same strings as OptionAll and OptionNone.
-      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), DateFilterOption.All) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.All, "Common"), DateFilterOption.All) ' (All)
       If Not member.Required AndAlso Foundation.Instances.Application.Database.DBMS = SysaFen.DBMSEnum.deSQLServer Then
-         combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), DateFilterOption.None) ' (Null)
+         combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Null, "Common"), DateFilterOption.None) ' (Null)
       End If
-      combo.Items.Add(Foundation.Instances.Resources.GetText(200, "Common"), DateFilterOption.Today)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(201, "Common"), DateFilterOption.TodayLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(202, "Common"), DateFilterOption.Yesterday)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(203, "Common"), DateFilterOption.YesterdayLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(204, "Common"), DateFilterOption.ThisWeek)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(205, "Common"), DateFilterOption.ThisWeekToDate)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(206, "Common"), DateFilterOption.ThisWeekLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(207, "Common"), DateFilterOption.ThisWeekToDateLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(208, "Common"), DateFilterOption.Last7Days)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(209, "Common"), DateFilterOption.Last7DaysLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(210, "Common"), DateFilterOption.ThisMonth)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(211, "Common"), DateFilterOption.ThisMonthToDate)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(212, "Common"), DateFilterOption.ThisMonthLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(213, "Common"), DateFilterOption.ThisMonthToDateLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(214, "Common"), DateFilterOption.Last30Days)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(215, "Common"), DateFilterOption.Last30DaysLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(216, "Common"), DateFilterOption.LastMonth)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(217, "Common"), DateFilterOption.LastMonthLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(218, "Common"), DateFilterOption.ThisYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(219, "Common"), DateFilterOption.ThisYearToDate)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(220, "Common"), DateFilterOption.LastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(221, "Common"), DateFilterOption.LastYearToDate)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(222, "Common"), DateFilterOption.ThisQuarter)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(223, "Common"), DateFilterOption.ThisQuarterToDate)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(224, "Common"), DateFilterOption.ThisQuarterLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(225, "Common"), DateFilterOption.ThisQuarterToDateLastYear)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(226, "Common"), DateFilterOption.NextWeek)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(227, "Common"), DateFilterOption.NextMonth)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(228, "Common"), DateFilterOption.NextQuarter)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(229, "Common"), DateFilterOption.Custom)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Today, "Common"), DateFilterOption.Today)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.TodayLastYear, "Common"), DateFilterOption.TodayLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Yesterday, "Common"), DateFilterOption.Yesterday)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.YesterdayLastYear, "Common"), DateFilterOption.YesterdayLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisWeek, "Common"), DateFilterOption.ThisWeek)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisWeekToDate, "Common"), DateFilterOption.ThisWeekToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisWeekLastYear, "Common"), DateFilterOption.ThisWeekLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisWeekToDateLastYear, "Common"), DateFilterOption.ThisWeekToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Last7Days, "Common"), DateFilterOption.Last7Days)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Last7DaysLastYear, "Common"), DateFilterOption.Last7DaysLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisMonth, "Common"), DateFilterOption.ThisMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisMonthToDate, "Common"), DateFilterOption.ThisMonthToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisMonthLastYear, "Common"), DateFilterOption.ThisMonthLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisMonthToDateLastYear, "Common"), DateFilterOption.ThisMonthToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Last30Days, "Common"), DateFilterOption.Last30Days)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Last30DaysLastYear, "Common"), DateFilterOption.Last30DaysLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.LastMonth, "Common"), DateFilterOption.LastMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.LastMonthLastYear, "Common"), DateFilterOption.LastMonthLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisYear, "Common"), DateFilterOption.ThisYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisYearToDate, "Common"), DateFilterOption.ThisYearToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.LastYear, "Common"), DateFilterOption.LastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.LastYearToDate, "Common"), DateFilterOption.LastYearToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisQuarter, "Common"), DateFilterOption.ThisQuarter)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisQuarterToDate, "Common"), DateFilterOption.ThisQuarterToDate)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisQuarterLastYear, "Common"), DateFilterOption.ThisQuarterLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.ThisQuarterToDateLastYear, "Common"), DateFilterOption.ThisQuarterToDateLastYear)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.NextWeek, "Common"), DateFilterOption.NextWeek)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.NextMonth, "Common"), DateFilterOption.NextMonth)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.NextQuarter, "Common"), DateFilterOption.NextQuarter)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Custom, "Common"), DateFilterOption.Custom)
    End Sub
 
    Private Shared Sub FillDropDownListWithUniqueValues(ByVal combo As Janus.Windows.EditControls.UIComboBox, ByVal member As EvmeVio.IMember)
@@ -348,14 +348,14 @@ Public Class FilterUtils
       ' A member without a source field gets a message and an empty list, with no (All) or (Null)
       ' rows.
       If member.SourceField = "" Then
-         MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(230, "Common"), member.Description),
+         MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.MemberXisADisplayFieldAndCannotBeUsedAsFilter, "Common"), member.Description),
            Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
          '(Operation not allowed for member {0} because it is not related to any field)
          Return
       End If
 
-      combo.Items.Add(Foundation.Instances.Resources.GetText(196, "Common"), OptionAll) ' (All)
-      combo.Items.Add(Foundation.Instances.Resources.GetText(197, "Common"), OptionNone) ' (Null)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.All, "Common"), OptionAll) ' (All)
+      combo.Items.Add(Foundation.Instances.Resources.GetText(Lang.Null, "Common"), OptionNone) ' (Null)
       'Get Query for unique values
       Try
          ' NULLs are excluded because the (Null) row already covers them, which also keeps CStr
@@ -502,15 +502,15 @@ Public Class FilterUtils
                                              Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command2.ControlValue).AddDays(1), False) & _
                                              ")"
                                        Else
-                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                           pattern2 = GetAllValueCriteria(sourceField)
                                        End If
                                     Catch
-                                       MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                       MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                        pattern2 = GetAllValueCriteria(sourceField)
                                     End Try
                                  Else
-                                    MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     pattern2 = GetAllValueCriteria(sourceField)
                                  End If
                            End Select
@@ -538,12 +538,12 @@ Public Class FilterUtils
                                              pattern2 = "(" & sourceField & ">=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(value1), True) & " AND " & sourceField & "<=" & Foundation.Instances.Application.Database.DatabaseObject.Connection.FormatSQLDate(CDate(command1.ControlValue), True) & ")"
                                           End If
                                        Else
-                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                          MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                           pattern2 = GetAllValueCriteria(sourceField)
                                        End If
                                  End Select
                               Else
-                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                  pattern2 = GetAllValueCriteria(sourceField)
                               End If
                            End If
@@ -573,7 +573,7 @@ Public Class FilterUtils
                               If Foundation.Instances.Application.Utils.UtilsObject.ValidateValue(command.ControlValue, currentFilter.Member.DataType, currentFilter.Member.MaxLen, True, False) Then
                                  pattern2 = sourceField & "=" & value1
                               Else
-                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(231, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                 MessageBox.Show(String.Format(Foundation.Instances.Resources.GetText(Lang.ValueForFieldXIsInvalidFilterIgnored, "Common"), currentFilter.Member.Description), Foundation.Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                  pattern2 = GetAllValueCriteria(sourceField)
                               End If
                            End If
