@@ -139,20 +139,20 @@ Public Class FreeQueryBuilder
             ' The query and drill-down tabs show different help for gauge chart styles.
             Case Me.FreeQueryTabControl.SelectedTab Is Me.QueryPage
                 If ChartUtils.IsGaugeChartStyle(_chartType) Then
-                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(232, "Common"))
+                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(Lang.NoteFreeQueryGauge, "Common"))
                 Else
-                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(233, "Common"))
+                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(Lang.NoteFreeQueryHistogram, "Common"))
                 End If
 
             Case Me.FreeQueryTabControl.SelectedTab Is Me.DrillDownQueryPage
                 If ChartUtils.IsGaugeChartStyle(_chartType) Then
-                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(475, "Common"))
+                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(Lang.NoteFreeQueryDrillDownCriteriaGauge, "Common"))
                 Else
-                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(476, "Common"))
+                    Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(Lang.NoteFreeQueryDrillDownCriteriaHistogram, "Common"))
                 End If
 
             Case Me.FreeQueryTabControl.SelectedTab Is Me.OptionsPage
-                Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(477, "Common"))
+                Foundation.Instances.Application.ShowMessage(Foundation.Instances.Resources.GetText(Lang.NoteFreeQueryMoreOptions, "Common"))
 
         End Select
 
@@ -175,7 +175,7 @@ Public Class FreeQueryBuilder
         Me.FormIDComboBox.Sorted = True
         ' The placeholder is a plain string rather than a ToStringWrapper, so GetSelectedFormID
         ' returns "" while it is selected.
-        Dim nIndex As Integer = Me.FormIDComboBox.Items.Add(Foundation.Instances.Resources.GetText(190, "Common"))
+        Dim nIndex As Integer = Me.FormIDComboBox.Items.Add(Foundation.Instances.Resources.GetText(Lang.None, "Common"))
         Me.FormIDComboBox.SelectedIndex = nIndex
 
         If Not dataObject Is Nothing Then
