@@ -5,7 +5,7 @@ Partial Public Class IndicatorHost
   Public Sub New()
     MyBase.New()
     InitializeComponent()
-    Me.Text = Instances.Resources.GetText(576, "Common")
+    Me.Text = Instances.Resources.GetText(Lang.IndicatorHost, "Common")
   End Sub
 
 #Region " Public Methods "
