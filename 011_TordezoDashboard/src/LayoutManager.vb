@@ -217,7 +217,7 @@ Public Class LayoutManager
         If LayoutsList.SelectedItems.Count = 1 Then
             layout = CType(LayoutsList.SelectedItems(0).Tag, Layout)
             ' Button2 makes No the default, so pressing Enter does not delete.
-            If MessageBox.Show(Me, String.Format(Instances.Resources.GetText(240, "Common"), layout.Title), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+            If MessageBox.Show(Me, String.Format(Instances.Resources.GetText(Lang.DeleteLayoutX, "Common"), layout.Title), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 If layout.Delete() Then
                     ' The item stays in the list if Delete reports failure.
                     LayoutsList.Items.Remove(LayoutsList.SelectedItems(0))
@@ -293,7 +293,7 @@ Public Class LayoutManager
                         If imported.IsSystem Then
                             result = DialogResult.Yes
                         Else
-                            result = MessageBox.Show(Instances.Resources.GetText(472, "Common"), Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                            result = MessageBox.Show(Instances.Resources.GetText(Lang.LayoutAlreadyExists, "Common"), Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                         End If
                         Select Case result
                             Case DialogResult.Cancel : Return Nothing
