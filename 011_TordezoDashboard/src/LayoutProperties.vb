@@ -46,7 +46,7 @@ Public Class LayoutProperties
 		Foundation.Instances.Application.Utils.InitializeForm(Me, "Common")
 
 		If _duplicate Then
-			NameTextBox.Text = _layout.Title & " " & Foundation.Instances.Resources.GetText(242, "Common")
+			NameTextBox.Text = _layout.Title & " " & Foundation.Instances.Resources.GetText(Lang.Copy, "Common")
 		Else
 			NameTextBox.Text = _layout.Name
 		End If
@@ -127,6 +127,6 @@ Public Class LayoutProperties
 
 		Cursor.Current = Cursors.Default
 
-		Foundation.Instances.Application.Security.ShowDashboardLayoutPermissions(Foundation.Instances.Resources.GetText(243, "Common"), _layout.ID, "", Foundation.Instances.Application.Security.GetPermissionItems(Foundation.Instances.Application.Utils.GetPermissionViewGUID, Foundation.Instances.Application.Utils.GetPermissionEditGUID))
+		Foundation.Instances.Application.Security.ShowDashboardLayoutPermissions(Foundation.Instances.Resources.GetText(Lang.LayoutPermissions, "Common"), _layout.ID, "", Foundation.Instances.Application.Security.GetPermissionItems(Foundation.Instances.Application.Utils.GetPermissionViewGUID, Foundation.Instances.Application.Utils.GetPermissionEditGUID))
 	End Sub
 End Class
