@@ -520,7 +520,7 @@ Partial Public Class Main
     Private Function CreateChart() As Boolean
         Dim properties As New ChartProperties
         Dim appChart As New Chart
-        appChart.Title = Foundation.Instances.Resources.GetText(253, "Common")
+        appChart.Title = Foundation.Instances.Resources.GetText(Lang.NewChart, "Common")
         ' Cancelling the dialog creates no chart.
         If Not properties.Display(Me, appChart, _layout.IsSystem, True) Then
             Return False
@@ -641,7 +641,7 @@ Partial Public Class Main
     Private Function CreateDataGrid() As Boolean
         Dim properties As New DataGridProperties
         Dim dataGrid As New DataGrid
-        dataGrid.Title = Foundation.Instances.Resources.GetText(254, "Common")
+        dataGrid.Title = Foundation.Instances.Resources.GetText(Lang.NewDataGrid, "Common")
         ' Cancelling the dialog still returns True.
         If Not properties.Display(dataGrid, True, _layout.IsSystem) Then
             Return True
