@@ -163,7 +163,7 @@ Partial Public Class Main
         If Instances.Application.Database.Connection Is Nothing Then
             Return True
         End If
-        Dim result As DialogResult = MessageBox.Show(Instances.Resources.GetText(35, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim result As DialogResult = MessageBox.Show(Instances.Resources.GetText(Lang.MustCloseCurrentCompany, "Common"), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = System.Windows.Forms.DialogResult.Yes Then
             Return CloseDatabase()
         End If
@@ -239,7 +239,7 @@ Partial Public Class Main
             End If
         End If
         Dim panel As New Panel
-        panel.Name = Instances.Resources.GetText(66, "Common")
+        panel.Name = Instances.Resources.GetText(Lang.NewPanel, "Common")
         _layout.Panels.Add(panel)
         If AttachPanel(panel) Then
             panel.Show()
@@ -312,7 +312,7 @@ Partial Public Class Main
         If Not CloseLayout() Then Return False
         _layout = New Layout
         InitializeLayout()
-        _layout.Name = Instances.Resources.GetText(58, "Common")
+        _layout.Name = Instances.Resources.GetText(Lang.NewLayout, "Common")
         RefreshLayoutInfo()
         Return True
     End Function
@@ -414,7 +414,7 @@ Partial Public Class Main
                     ShowLayout()
                     defaultLayoutSuccessfullyOpened = True
                 Else
-                    MessageBox.Show(Instances.Resources.GetText(249, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(Instances.Resources.GetText(Lang.CannotOpenLastUsedLayoutAccessDenied, "Common"), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The stored ID is removed so the layout that was refused is not tried again
                     ' at the next login.
                     ClearLastLayoutInfo()
@@ -443,7 +443,7 @@ Partial Public Class Main
         Dim autoSaveData As Boolean
         ' The prompt defaults to Cancel (Button3), so Enter does not discard or overwrite changes.
         If _layoutIsDirty And Not _layout.ReadOnly And _allowLayoutsSave Then
-            Dim result As DialogResult = MessageBox.Show(String.Format(Instances.Resources.GetText(251, "Common"), _layout.Title), Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.DefaultDesktopOnly)
+            Dim result As DialogResult = MessageBox.Show(String.Format(Instances.Resources.GetText(Lang.LayoutHasChangedDoyouWantToSaveChanges, "Common"), _layout.Title), Instances.Application.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3, MessageBoxOptions.DefaultDesktopOnly)
             Select Case result
                 Case System.Windows.Forms.DialogResult.Yes
                     OK = SaveLayout(False, False, True)
