@@ -44,10 +44,9 @@ Friend Class ConnectionManager
     End Property
     Public Function Connect(Optional ByVal popupSelectWindow As Boolean = False, Optional ByVal importTasks As Boolean = True) As Boolean
 
-        ' Despite its name, bCanceled is True only when a database was opened, and it is the
-        ' function's return value.
-        Dim bCanceled As Boolean
-        Dim clsTemp As TaskSynchronizeHandler
+        ' True only when a database was opened; it is the function's return value.
+        Dim bOpened As Boolean
+        Dim clsTaskSync As TaskSynchronizeHandler
         Dim exp As Exception
         Try
             'Display the disconnected message if the system closed the connection.
@@ -65,34 +64,34 @@ Friend Class ConnectionManager
                 'IF CALLER WANTS TO RESELECT THE DATABASE EVEN IF THE SYSTEM MUST CONNECT AUTOMATICALLY 
                 ' OR MANUAL SELECTION MODE IS SET OPEN DIALOG FOR SELECTION 
                 If Tordezo.Foundation.Instances.Application.Database.SelectDatabase(30, False) Then
-                    bCanceled = True
+                    bOpened = True
                 Else
                     AddInCommon.WriteToTrace("Connection canceled", "")
-                    bCanceled = False
+                    bOpened = False
 
                 End If
             Else
                 'CONNECT TO THE LAST DATABASE 
                 If Tordezo.Foundation.Instances.Application.Database.OpenLastDatabase Then
-                    bCanceled = True
+                    bOpened = True
                 Else
                     'IF ERROR ASK AGAIN FOR ALL DATABASES
-                    bCanceled = Tordezo.Foundation.Instances.Application.Database.SelectDatabase(30, False)
+                    bOpened = Tordezo.Foundation.Instances.Application.Database.SelectDatabase(30, False)
                 End If
             End If
 
             'If Connection is established, then synchronize.                
-            If bCanceled = True Then
+            If bOpened = True Then
                 ' Listeners hear of the open connection before any tasks are imported.
                 RaiseEvent ConnectionOpened(Me, System.EventArgs.Empty)
 
                 If importTasks = True Then
                     'SYNCHRONIZE TO IMPORT ALL TASKS OF TECHNICAL MANAGEMENT
-                    clsTemp = New TaskSynchronizeHandler()
+                    clsTaskSync = New TaskSynchronizeHandler()
                     ' Tasks are imported only when a database was opened and the caller asked
                     ' for it.
-                    clsTemp.OnSynchronize(False)
-                    clsTemp = Nothing
+                    clsTaskSync.OnSynchronize(False)
+                    clsTaskSync = Nothing
                 End If
 
             End If
@@ -102,7 +101,7 @@ Friend Class ConnectionManager
             MsgBox(exp.ToString(), MsgBoxStyle.Critical, AddInCommon.GetMessageTitle())
         End Try
 
-        Return bCanceled
+        Return bOpened
     End Function
     Public Sub Disconnect(ByVal systemDisconnect As Boolean)
         Dim exp As Exception
