@@ -191,13 +191,13 @@ Public Class AddIn
     Private Sub UnInitHandler()
 
         Try
-            Dim o As IDisposable
+            Dim handler As IDisposable
 
             ' Handlers are disposed before the Outlook references they were built on are
             ' released.
             If Not m_Toolbars Is Nothing Then
-                For Each o In m_Toolbars
-                    o.Dispose()
+                For Each handler In m_Toolbars
+                    handler.Dispose()
                 Next
 
                 m_Toolbars.Clear()
@@ -281,21 +281,21 @@ Public Class AddIn
 
     Public Sub SetupInspectorToolbarHandler(ByVal inspector As Microsoft.Office.Interop.Outlook.Inspector)
         Try
-            Dim o As Object
-            Dim m As MailItem
-            Dim c As ContactItem
+            Dim item As Object
+            Dim mail As MailItem
+            Dim contact As ContactItem
             Dim Handler As InspectorToolbarHandler
 
 
-            o = inspector.CurrentItem
+            item = inspector.CurrentItem
 
-            If TypeOf o Is MailItem Then
-                m = DirectCast(o, MailItem)
+            If TypeOf item Is MailItem Then
+                mail = DirectCast(item, MailItem)
                 ' A mail toolbar needs a saved item with an EntryID and non-empty recipient
                 ' and sender names. And, not AndAlso, is used, so all three checks always run.
-                If Not m.EntryID Is Nothing And _
-                    GetSafeToName(m) <> "" And _
-                    GetSafeSenderName(m) <> "" Then
+                If Not mail.EntryID Is Nothing And _
+                    GetSafeToName(mail) <> "" And _
+                    GetSafeSenderName(mail) <> "" Then
 
                     Handler = New AttachInspectorToolbar(inspector, m_ConnectionManager)
                     m_Toolbars.Add(Handler)
@@ -304,25 +304,25 @@ Public Class AddIn
 
                 End If
 
-                ' The typed reference is released here, and the item reference o is released
+                ' The typed reference is released here, and the item reference is released
                 ' again below.
-                DisposeObject(m)
+                DisposeObject(mail)
 
-            ElseIf TypeOf o Is ContactItem Then
-                c = DirectCast(o, ContactItem)
+            ElseIf TypeOf item Is ContactItem Then
+                contact = DirectCast(item, ContactItem)
 
                 ' Contacts without a FileAs value get no toolbar.
-                If c.FileAs <> "" Then
+                If contact.FileAs <> "" Then
                     Handler = New ContactInspectorToolbar(inspector, m_ConnectionManager)
                     m_Toolbars.Add(Handler)
 
                     AddHandler Handler.Close, AddressOf ToolbarHandlerClose
 
                 End If
-                DisposeObject(c)
+                DisposeObject(contact)
             End If
 
-            DisposeObject(o)
+            DisposeObject(item)
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
@@ -334,30 +334,30 @@ Public Class AddIn
 
         WriteToTrace("Entering ToolbarHandlerClose", "")
 
-        Dim b As Boolean
+        Dim closing As Boolean
         Dim found As Boolean
-        Dim c As Boolean
+        Dim lastHandler As Boolean
 
         ' Walks backwards so RemoveAt only shifts entries already visited. Every handler tied
         ' to the closing window is removed, not just the sender.
         For i As Integer = m_Toolbars.Count - 1 To 0 Step -1
 
-            b = False
+            closing = False
 
-            ' c is True only while a single handler is left, and it is passed to
+            ' lastHandler is True only while a single handler is left, and it is passed to
             ' DeleteToolbar.
             If m_Toolbars.Count = 1 Then
-                c = True
+                lastHandler = True
             Else
-                c = False
+                lastHandler = False
             End If
 
             If TypeOf m_Toolbars(i) Is ExplorerToolbarHandler Then
                 If TypeOf sender Is ExplorerToolbarHandler Then
                     If DirectCast(m_Toolbars(i), ExplorerToolbarHandler).ActiveExplorer Is DirectCast(sender, ExplorerToolbarHandler).ActiveExplorer Then
 
-                        DirectCast(m_Toolbars(i), ExplorerToolbarHandler).DeleteToolbar(c)
-                        b = True
+                        DirectCast(m_Toolbars(i), ExplorerToolbarHandler).DeleteToolbar(lastHandler)
+                        closing = True
 
                     End If
                 End If
@@ -366,8 +366,8 @@ Public Class AddIn
                 If TypeOf sender Is InspectorToolbarHandler Then
                     If DirectCast(m_Toolbars(i), InspectorToolbarHandler).ActiveInspector Is DirectCast(sender, InspectorToolbarHandler).ActiveInspector Then
 
-                        DirectCast(m_Toolbars(i), InspectorToolbarHandler).DeleteToolbar(c)
-                        b = True
+                        DirectCast(m_Toolbars(i), InspectorToolbarHandler).DeleteToolbar(lastHandler)
+                        closing = True
 
                     End If
                 End If
@@ -378,13 +378,13 @@ Public Class AddIn
                 ' DeleteToolbar call.
                 If TypeOf sender Is ExplorerToolbarHandler Then
                     If DirectCast(m_Toolbars(i), ExplorerContextMenuHandler).ActiveExplorer Is DirectCast(sender, ExplorerToolbarHandler).ActiveExplorer Then
-                        b = True
+                        closing = True
 
                     End If
                 End If
             End If
 
-            If b = True Then
+            If closing = True Then
                 found = True
 
                 WriteToTrace("Disposing and removing toolbar handler from collection", DirectCast(sender, ToolbarHandler).InstanceGuid.ToString())
