@@ -263,8 +263,8 @@ Friend Module AddInCommon
     ''' </summary>
     Public Function GetDynaKey(ByVal baseKey As RegistryKey, ByVal findKeyName As String, Optional ByVal writePermission As Boolean = False) As RegistryKey
         Try
-            Dim tmpKey As RegistryKey
-            Dim tmpValue As String
+            Dim subKey As RegistryKey
+            Dim subKeyName As String
 
             If baseKey Is Nothing Then    'Finished early if no base key Found
                 Return (Nothing)
@@ -276,15 +276,15 @@ Friend Module AddInCommon
                 Return (baseKey)
             End If
 
-            For Each tmpValue In baseKey.GetSubKeyNames()
-                tmpKey = baseKey.OpenSubKey(tmpValue, writePermission)
-                Dim itmKey As RegistryKey = GetDynaKey(tmpKey, findKeyName, writePermission)
+            For Each subKeyName In baseKey.GetSubKeyNames()
+                subKey = baseKey.OpenSubKey(subKeyName, writePermission)
+                Dim foundKey As RegistryKey = GetDynaKey(subKey, findKeyName, writePermission)
 
-                If itmKey IsNot Nothing Then
-                    If itmKey IsNot tmpKey Then tmpKey.Close()
-                    Return (itmKey)
+                If foundKey IsNot Nothing Then
+                    If foundKey IsNot subKey Then subKey.Close()
+                    Return (foundKey)
                 Else
-                    tmpKey.Close()
+                    subKey.Close()
                 End If
             Next
 

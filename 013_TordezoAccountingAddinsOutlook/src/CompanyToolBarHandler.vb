@@ -74,8 +74,8 @@ Partial Friend Class CompanyToolBarHandler
     Private Sub m_AboutButton_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean)
         Try
             ' A new About is built on each click, so it shows the connection state at that moment.
-            Using frmTemp As About = New About
-                frmTemp.ShowDialog()
+            Using frmAbout As About = New About
+                frmAbout.ShowDialog()
             End Using
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
