@@ -49,7 +49,7 @@ Partial Friend NotInheritable Class ContactCommon
                            CStr(ContactCommon.GetUserPropertyFromType(selectedItem.UserProperties, _
                                                                       upType).Value)
             'Execute query
-            dataSetTemp = SearchForExistingRecord(valueId, searchString, 4)
+            dataSetTemp = SearchForExistingRecord(valueId, searchString, EvmeVio.OpenModeEnum.omReadOnly)
 
             'Check if record exist
             If (Not dataSetTemp Is Nothing AndAlso Not dataSetTemp.EOF) Then
@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class ContactCommon
 
                   If result = FindDifferenceResult.different Then
                      If silentMode Then
-                        msgboxValue = 6
+                        msgboxValue = MsgBoxResult.Yes
                      Else
                         'Notify user for override
                         msgboxValue = MsgBox(String.Format(Foundation.Application.AppObject.GetText(7231), _
@@ -75,9 +75,8 @@ Partial Friend NotInheritable Class ContactCommon
                                                            AddInCommon.GetMessageTitle())
                      End If
 
-                     ' 6 is the Yes result of MsgBox. In silent mode the overwrite is taken as
-                     ' confirmed without asking.
-                     If msgboxValue = 6 Then
+                     ' In silent mode the overwrite is taken as confirmed without asking.
+                     If msgboxValue = MsgBoxResult.Yes Then
 
                         ' A fresh data object is loaded for writing, separate from the search
                         ' result. Its header is opened by the parent id so that the detail of the
@@ -155,17 +154,17 @@ Partial Friend NotInheritable Class ContactCommon
       dataSet = SearchForExistingRecord(valueId, _
                                         GetIdByType(type) & "=" & _
                                         CType(GetUserPropertyFromType(selectedItem.UserProperties, type).Value, String), _
-                                        4)
+                                        EvmeVio.OpenModeEnum.omReadOnly)
 
       result = FindDifference(SearchForExistingRecord(valueId, _
                                                       GetIdByType(type) & "=" & _
                                                       CType(GetUserPropertyFromType(selectedItem.UserProperties, type).Value, String), _
-                                                      4), type, selectedItem)
+                                                      EvmeVio.OpenModeEnum.omReadOnly), type, selectedItem)
       If result = FindDifferenceResult.Different Then
 
          If silentMode Then
-            ' 6 is the Yes result of MsgBox. Silent mode overwrites without asking.
-            msgboxValue = 6
+            ' Silent mode overwrites without asking.
+            msgboxValue = MsgBoxResult.Yes
          Else
             msgboxValue = MsgBox(String.Format(Foundation.Application.AppObject.GetText(7231), _
                                                    selectedItem.FileAs, _
@@ -174,7 +173,7 @@ Partial Friend NotInheritable Class ContactCommon
                                                    AddInCommon.GetMessageTitle())
          End If
 
-         If msgboxValue = 6 Then
+         If msgboxValue = MsgBoxResult.Yes Then
 
             'Open record for edit
             bobject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(valueId)
@@ -246,7 +245,7 @@ Partial Friend NotInheritable Class ContactCommon
                                            ContactCommon.BuildSearchString(String.Empty, _
                                                                            "Name", _
                                                                            contName), _
-                                           4)
+                                           EvmeVio.OpenModeEnum.omReadOnly)
 
       ElseIf type = ContactType.Employee Then
 
@@ -258,7 +257,7 @@ Partial Friend NotInheritable Class ContactCommon
                                                                            selectedItem.FirstName), _
                                                                            "LastName", _
                                            selectedItem.LastName), _
-                                           4)
+                                           EvmeVio.OpenModeEnum.omReadOnly)
 
       End If
 
@@ -299,14 +298,14 @@ Partial Friend NotInheritable Class ContactCommon
                                              selectedItem.FileAs, _
                                              GetTextFromType(type, True, True))
             If silentMode Then
-               msgboxValue = 6
+               msgboxValue = MsgBoxResult.Yes
             Else
                msgboxValue = MsgBox(searchString, _
                                       MsgBoxStyle.Question + MsgBoxStyle.YesNo, _
                                       AddInCommon.GetMessageTitle())
             End If
             ' Only on Yes is a second record with the same name created.
-            If msgboxValue = 6 Then
+            If msgboxValue = MsgBoxResult.Yes Then
                If Not ContactCommon.CheckSectionAccess(True, bobject.Sections.Header) Then
                   bobject.Sections.Header.DataSet.CloseObject()
                   Exit Function
