@@ -298,17 +298,17 @@ Partial Friend NotInheritable Class ContactCommon
     ''' the data. valueId is used only for the child contact types.
     ''' </summary>
     Private Shared Function SearchForIDInTordezo(ByVal userProperties As UserProperties, ByVal type As ContactType, Optional ByVal valueId As String = "") As Boolean
-        Dim customFldCustomerIdLabel As UserProperty = Nothing
+        Dim idProperty As UserProperty = Nothing
 
         Try
             ' Any type not listed leaves the property as Nothing, which gives False.
             Select Case type
                 Case ContactType.Customer
-                    customFldCustomerIdLabel = userProperties.Find(CustomerParameter)
+                    idProperty = userProperties.Find(CustomerParameter)
                 Case ContactType.Supplier
-                    customFldCustomerIdLabel = userProperties.Find(SupplierParameter)
+                    idProperty = userProperties.Find(SupplierParameter)
                 Case ContactType.Employee
-                    customFldCustomerIdLabel = userProperties.Find(EmployeeParameter)
+                    idProperty = userProperties.Find(EmployeeParameter)
                 ' Child contact types are resolved by SearchForChildRecord and skip the lookup
                 ' below.
                 Case ContactType.CustContact, ContactType.SuppContact
@@ -316,10 +316,10 @@ Partial Friend NotInheritable Class ContactCommon
             End Select
 
             ' A contact without the property for this type gives False without querying.
-            If Not customFldCustomerIdLabel Is Nothing Then
+            If Not idProperty Is Nothing Then
                 ' The filter is the type's ID field, "=", and the stored value as text, opened
                 ' read-only. Any matching row, meaning not at EOF, counts as existing.
-                If Not SearchForExistingRecord(GetDataIdFromType(type), GetIdByType(type) & "=" & CStr(customFldCustomerIdLabel.Value), OpenModeEnum.omReadOnly).EOF Then
+                If Not SearchForExistingRecord(GetDataIdFromType(type), GetIdByType(type) & "=" & CStr(idProperty.Value), OpenModeEnum.omReadOnly).EOF Then
                     Return True
                 End If
             End If
@@ -327,7 +327,7 @@ Partial Friend NotInheritable Class ContactCommon
             ' After the message the function ends without a Return, so the caller gets False.
             MsgBox(ex.ToString, MsgBoxStyle.Critical, AddInCommon.GetMessageTitle)
         Finally
-            AddInCommon.DisposeObject(customFldCustomerIdLabel)
+            AddInCommon.DisposeObject(idProperty)
         End Try
     End Function
 
