@@ -346,7 +346,7 @@ Partial Friend NotInheritable Class ContactCommon
             For Each member In Section.Members
                 ' A null value always counts as missing. Only character and blob members also get
                 ' the blank check below.
-                If member.Required AndAlso member.DataType <> 65536 Then 'Exclude Logical
+                If member.Required AndAlso member.DataType <> EvmeVio.DataTypeEnum.dtIdentity Then 'Exclude Identity
                     If member.Value.IsNull Then
                         Return True
                     Else
