@@ -44,13 +44,13 @@ Partial Friend NotInheritable Class ContactCommon
 
             ' Linking is refused while the contact has unsaved changes.
             If ((contactItem.Saved) = False) Then
-                MsgBox(String.Format(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7296, Nothing), GetTextFromType(selectedType, False, False)), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
+                MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7296, Nothing), GetTextFromType(selectedType, False, False)), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
                 Exit Sub
             End If
 
             ' An existing link of the same type is only replaced after the user answers Yes.
             If Not GetUserPropertyFromType(contactItem.UserProperties, selectedType) Is Nothing Then
-                If MsgBox(String.Format(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7294, Nothing), GetTextFromType(selectedType, True, True)), MsgBoxStyle.Question + MsgBoxStyle.YesNo, AddInCommon.GetMessageTitle()) <> MsgBoxResult.Yes Then
+                If MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7294, Nothing), GetTextFromType(selectedType, True, True)), MsgBoxStyle.Question + MsgBoxStyle.YesNo, AddInCommon.GetMessageTitle()) <> MsgBoxResult.Yes Then
                     Exit Sub
                 End If
             End If
@@ -64,15 +64,15 @@ Partial Friend NotInheritable Class ContactCommon
                 ' failed link.
                 If Not s.DataSet.EOF Then
                     SetObjectIdToContact(s.DataSet, contactItem, selectedType)
-                    MsgBox(String.Format(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7293, Nothing), contactItem.FileAs), MsgBoxStyle.Information, AddInCommon.GetMessageTitle())
+                    MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7293, Nothing), contactItem.FileAs), MsgBoxStyle.Information, AddInCommon.GetMessageTitle())
                 Else
-                    MsgBox(String.Format(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7292, Nothing), contactItem.FileAs), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
+                    MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7292, Nothing), contactItem.FileAs), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
                 End If
                 ' The search object's header data set is closed whether or not a record was
                 ' linked.
                 dataObject.Sections.Header.DataSet.CloseObject()
             Else
-                MsgBox(String.Format(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7292, Nothing), contactItem.FileAs), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
+                MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7292, Nothing), contactItem.FileAs), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
             End If
             ' This runs after success, failure and an empty search alike, so the actions match
             ' the contact's current links.
@@ -102,7 +102,7 @@ Partial Friend NotInheritable Class ContactCommon
                     'different database id
                     'the contact is the same as an existing contact in another db
                     If showMessages Then
-                        If MsgBox(CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7448, Nothing), MsgBoxStyle.Question + MsgBoxStyle.YesNo, AddInCommon.GetMessageTitle()) = MsgBoxResult.Yes Then
+                        If MsgBox(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7448, Nothing), MsgBoxStyle.Question + MsgBoxStyle.YesNo, AddInCommon.GetMessageTitle()) = MsgBoxResult.Yes Then
                             'supress associations
                             SupressAssociations(userProperties)
                             ' The links have just been deleted and saved, so the contact is
@@ -143,43 +143,43 @@ Partial Friend NotInheritable Class ContactCommon
             Select Case type
                 Case ContactType.Customer
                     If singular And lowercase Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7385, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(7385, Nothing)
                     ElseIf singular Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(1573, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(1573, Nothing)
                     Else
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(2094, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(2094, Nothing)
                     End If
                 Case ContactType.Supplier
                     If singular And lowercase Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7386, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(7386, Nothing)
                     ElseIf singular Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(1781, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(1781, Nothing)
                     Else
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(2095, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(2095, Nothing)
                     End If
                 Case ContactType.Employee
                     If singular And lowercase Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(7387, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(7387, Nothing)
                     ElseIf singular Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(1782, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(1782, Nothing)
                     Else
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(2212, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(2212, Nothing)
                     End If
                 Case ContactType.CustContact
                     If singular And lowercase Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(3898, Nothing).ToLower
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(3898, Nothing).ToLower
                     ElseIf singular Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(3898, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(3898, Nothing)
                     Else
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(13252, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(13252, Nothing)
                     End If
                 Case ContactType.SuppContact
                     If singular And lowercase Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(4299, Nothing).ToLower
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(4299, Nothing).ToLower
                     ElseIf singular Then
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(4299, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(4299, Nothing)
                     Else
-                        Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).GetText(13253, Nothing)
+                        Return Tordezo.Accounting.Foundation.Application.AppObject.GetText(13253, Nothing)
                     End If
                 Case Else
                     ' An unknown type gives an empty string, which then fills the message
@@ -276,15 +276,15 @@ Partial Friend NotInheritable Class ContactCommon
     Public Shared Function GetDataIdFromType(ByVal itemType As ContactType) As String
         Try
             If itemType = ContactType.Customer Then
-                Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).Declares.DATA_CUST
+                Return Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_CUST
             ElseIf itemType = ContactType.Supplier Then
-                Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).Declares.DATA_SUPP
+                Return Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_SUPP
             ElseIf itemType = ContactType.Employee Then
-                Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).Declares.DATA_EMPL
+                Return Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_EMPL
             ElseIf itemType = ContactType.CustContact Then
-                Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).Declares.DATA_CUST
+                Return Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_CUST
             ElseIf itemType = ContactType.SuppContact Then
-                Return CType(Tordezo.Accounting.Foundation.Application.AppObject, CPhoenixApp).Declares.DATA_SUPP
+                Return Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_SUPP
             Else
                 Return ""
             End If
