@@ -165,7 +165,7 @@ Public Class ContactSave
    End Function
 
    Private Function SaveCustomerContact(ByVal dataSet As IDataSet, ByVal outlookContact As Op.ContactItem) As Boolean
-      Dim userProperty As Op.UserProperty, userProperty1 As Op.UserProperty, contact As Op.ContactItem
+      Dim userProperty As Op.UserProperty, userProperty1 As Op.UserProperty
 
       Try
          With outlookContact
@@ -225,7 +225,6 @@ Public Class ContactSave
             userProperty.Value = Tordezo.Foundation.Instances.Application.Database.DatabaseID
             .Save()
 
-            contact = Nothing
             SaveCustomerContact = True
 
             DisposeObject(userProperty)
@@ -236,7 +235,7 @@ Public Class ContactSave
    End Function
 
    Private Function SaveSupplierContact(ByVal dataSet As IDataSet, ByVal outlookContact As Op.ContactItem) As Boolean
-      Dim userProperty As Op.UserProperty, userProperty1 As Op.UserProperty, contact As Op.ContactItem
+      Dim userProperty As Op.UserProperty, userProperty1 As Op.UserProperty
 
       Try
          With outlookContact
@@ -278,7 +277,6 @@ Public Class ContactSave
             userProperty.Value = Tordezo.Foundation.Instances.Application.Database.DatabaseID
             .Save()
 
-            contact = Nothing
             SaveSupplierContact = True
 
             DisposeObject(userProperty)
