@@ -10,7 +10,7 @@ Partial Friend NotInheritable Class ContactCommon
     ''' <summary>
     ''' This is created on first use by GetMemberValue and shared by all calls.
     ''' </summary>
-    Private Shared d As LormeVio.CUtils
+    Private Shared rtfUtils As LormeVio.CUtils
 
 #End Region
 
@@ -55,15 +55,15 @@ Partial Friend NotInheritable Class ContactCommon
                 End If
             End If
 
-            Dim s As ISection = Nothing
-            ' s is read after the call, so ShowSearch must set it whenever it returns a data
+            Dim section As ISection = Nothing
+            ' section is read after the call, so ShowSearch must set it whenever it returns a data
             ' object.
-            dataObject = ShowSearch(selectedType, Nothing, False, "", s)
+            dataObject = ShowSearch(selectedType, Nothing, False, "", section)
             If Not dataObject Is Nothing Then
                 ' EOF means the search closed without a current record, which is reported as a
                 ' failed link.
-                If Not s.DataSet.EOF Then
-                    SetObjectIdToContact(s.DataSet, contactItem, selectedType)
+                If Not section.DataSet.EOF Then
+                    SetObjectIdToContact(section.DataSet, contactItem, selectedType)
                     MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7293, Nothing), contactItem.FileAs), MsgBoxStyle.Information, AddInCommon.GetMessageTitle())
                 Else
                     MsgBox(String.Format(Tordezo.Accounting.Foundation.Application.AppObject.GetText(7292, Nothing), contactItem.FileAs), MsgBoxStyle.Exclamation, AddInCommon.GetMessageTitle())
@@ -337,10 +337,10 @@ Partial Friend NotInheritable Class ContactCommon
             Return String.Empty
         ElseIf member.IsRTF Then
             ' The shared CUtils is created on first RTF conversion and reused afterwards.
-            If d Is Nothing Then
-                d = New LormeVio.CUtils
+            If rtfUtils Is Nothing Then
+                rtfUtils = New LormeVio.CUtils
             End If
-            Return d.ConvertRTF2Text(CStr(member.Value.CurrentValue))
+            Return rtfUtils.ConvertRTF2Text(CStr(member.Value.CurrentValue))
         Else
             Return CStr(member.Value.CurrentValue)
         End If
