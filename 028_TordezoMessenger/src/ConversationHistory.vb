@@ -115,7 +115,7 @@ Public Class ConversationHistory
 
             If Not value Is Nothing Then
                 Dim row As DataRow
-                Dim PeivusToName As String
+                Dim SenderName As String
                 Dim PrevMsgType As App.MessageType
                 Dim CurrMsgType As App.MessageType
                 Dim PrevSentDate As Date
@@ -128,10 +128,10 @@ Public Class ConversationHistory
                         ' user are tagged ToUser and shown under their own display name.
                         If String.Compare(CStr(row("FromUserName")), UserName) = 0 Then
                             CurrMsgType = App.MessageType.ToUser
-                            PeivusToName = DisplayName
+                            SenderName = DisplayName
                         Else
                             CurrMsgType = App.MessageType.FromUser
-                            PeivusToName = _userDisplayName
+                            SenderName = _userDisplayName
                         End If
 
                         ' A header starts a new block when the direction changes or when at least
@@ -148,7 +148,7 @@ Public Class ConversationHistory
                             Else
                                 .SelectionColor = Color.Orange
                             End If
-                            .SelectedText = PeivusToName & " - " & CStr(row("SentDate"))
+                            .SelectedText = SenderName & " - " & CStr(row("SentDate"))
                             .SelectionFont = regularFont
                             .SelectionColor = Color.Black
                             .SelectedText = Environment.NewLine
