@@ -1119,8 +1119,7 @@ Public Class Main
     ''' aborted.
     ''' </summary>
     Private Function ThumbnailImageAbort() As Boolean
-        Dim result As Boolean = False
-        Return result
+        Return False
     End Function
 
     Private Sub UserPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserPicture.Click

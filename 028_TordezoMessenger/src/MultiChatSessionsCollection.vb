@@ -10,8 +10,7 @@ Public Class MultiChatSessionsCollection
     Default Public ReadOnly Property Item(ByVal sessionId As Guid) As MultiChat
         Get
             ' An unknown ID yields Nothing rather than an exception.
-            Dim multiChat As MultiChat = DirectCast(_sessions.Item(sessionId), MultiChat)
-            Return multiChat
+            Return DirectCast(_sessions.Item(sessionId), MultiChat)
         End Get
     End Property
     Public Sub Add(ByVal session As MultiChat)
