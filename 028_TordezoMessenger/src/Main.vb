@@ -84,9 +84,9 @@ Public Class Main
             Case "ToolsOptions"
                 Application.Settings.ShowEditor(, "Messenger", "MessengerGeneral")
             Case "PurgeHistory"
-                Dim refrm As New HistoryPurge
-                refrm.ShowDialog()
-                refrm.Dispose()
+                Dim purgeForm As New HistoryPurge
+                purgeForm.ShowDialog()
+                purgeForm.Dispose()
             Case "MultiChat"
                 _conversationManager.InitiateMultiChatSession()
             Case "SendEmail"
