@@ -82,7 +82,7 @@ Public Class Translator
 
         Dim N As Integer = 0
         Dim R = True
-        Dim FieldsToUpdate = GetFieldUpatersList()
+        Dim FieldsToUpdate = GetFieldUpdatersList()
 
         For N = 1 To FieldsToUpdate.Count
             ' Assigning the WithEvents field attaches the handler below to this updater, so its
@@ -111,7 +111,7 @@ Public Class Translator
     ''' <summary>
     ''' Entries are processed in list order, and the list length is the divisor for ProgressMajor.
     ''' </summary>
-    Private Function GetFieldUpatersList() As List(Of FieldUpdater)
+    Private Function GetFieldUpdatersList() As List(Of FieldUpdater)
 
         Dim L As New List(Of FieldUpdater)
 
