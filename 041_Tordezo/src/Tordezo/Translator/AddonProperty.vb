@@ -51,12 +51,12 @@ Public Class AddonProperty
         ' Messages are keyed by control Name. Every control passed to the validation handlers
         ' needs an entry here, or the lookup throws.
         _errorMessages = New Dictionary(Of String, String)(6)
-        Me._errorMessages.Add(Me.NameEditBox.Name, Lang.GetText(638))
-        Me._errorMessages.Add(Me.AbstractEditBox.Name, Lang.GetText(639))
-        Me._errorMessages.Add(Me.LanguageComboBox.Name, Lang.GetText(640))
-        Me._errorMessages.Add(Me.AuthorEditBox.Name, Lang.GetText(641))
-        Me._errorMessages.Add(Me.UrlEditBox.Name, Lang.GetText(642))
-        Me._errorMessages.Add(Me.DescriptionEditBox.Name, Lang.GetText(643))
+        Me._errorMessages.Add(Me.NameEditBox.Name, Lang.GetText(Lang.MustProvideName))
+        Me._errorMessages.Add(Me.AbstractEditBox.Name, Lang.GetText(Lang.MustProvideSummary))
+        Me._errorMessages.Add(Me.LanguageComboBox.Name, Lang.GetText(Lang.MustProvideLanguage))
+        Me._errorMessages.Add(Me.AuthorEditBox.Name, Lang.GetText(Lang.MustProvideAuthor))
+        Me._errorMessages.Add(Me.UrlEditBox.Name, Lang.GetText(Lang.MustProvideWebsite))
+        Me._errorMessages.Add(Me.DescriptionEditBox.Name, Lang.GetText(Lang.MustProvideDescription))
     End Sub
     Private Sub HandleEmptyEditBoxValidation(ByVal sender As Object, ByVal errorList As List(Of String))
         Dim editControl As Control

@@ -181,11 +181,11 @@ Public Class Culture
         Dim oCultureWrapper As CultureWrapper = Nothing
         If String.IsNullOrEmpty(sLcid) = False Then
             If _staticLanguageDictionary.TryGetValue(sLcid, oCultureWrapper) = False Then
-                Return Lang.GetText(1131)
+                Return Lang.GetText(Lang.NotSupportedLanguage)
             End If
             Return oCultureWrapper.Culture.DisplayName
         End If
-        Return Lang.GetText(1132)
+        Return Lang.GetText(Lang.UnspecifiedLanguage)
     End Function
 
 #End Region 'Manage languages

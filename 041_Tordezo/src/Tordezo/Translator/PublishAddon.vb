@@ -64,10 +64,10 @@ Public Class PublishAddon
         Dim NonNeutralEntriesCount As Integer = _addon.Language.Entries.Count - _addon.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfNotEmptyEntries)
         ' No prompt appears when all entries are neutral. Answering No cancels the request.
         If NonNeutralEntriesCount > 1 Then
-            e.Cancel = (Instances.Application.ShowMessage(String.Format(Lang.GetText(712), NonNeutralEntriesCount), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No)
+            e.Cancel = (Instances.Application.ShowMessage(String.Format(Lang.GetText(Lang.EmptyResourcesPublishAnyway), NonNeutralEntriesCount), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No)
         End If
         If NonNeutralEntriesCount = 1 Then
-            e.Cancel = (Instances.Application.ShowMessage(Lang.GetText(713), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No)
+            e.Cancel = (Instances.Application.ShowMessage(Lang.GetText(Lang.EmptyResourcePublishAnyway), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No)
         End If
         If e.Cancel Then
             Exit Sub

@@ -287,7 +287,7 @@ Namespace Tordezo.Translator
       End If
 
       UpdateButtonVisibility(True)
-      Instances.Application.ShowMessage(String.Format(Lang.GetText(721), _findPattern), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+      Instances.Application.ShowMessage(String.Format(Lang.GetText(Lang.NoResourceContainsText), _findPattern), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
     End Sub
 
     Private Sub HandleFindPreviousButtonClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -304,7 +304,7 @@ Namespace Tordezo.Translator
       End If
 
       UpdateButtonVisibility(True)
-      Instances.Application.ShowMessage(String.Format(Lang.GetText(721), _findPattern), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+      Instances.Application.ShowMessage(String.Format(Lang.GetText(Lang.NoResourceContainsText), _findPattern), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
     End Sub
 
     Private Sub HandleApplyFilterClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -314,7 +314,7 @@ Namespace Tordezo.Translator
       If Not _entries.ApplyFilter(_inputSource, _findPattern, _stringComp) Then
         _entries.DisposeFilter()
 
-        Instances.Application.ShowMessage(Lang.GetText(1130), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Instances.Application.ShowMessage(Lang.GetText(Lang.NoTextFilter), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
       End If
     End Sub
     Private Sub HandleFilterTextKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)

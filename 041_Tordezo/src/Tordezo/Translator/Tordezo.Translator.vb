@@ -64,9 +64,9 @@ Public NotInheritable Class Starter
         REM Sets the default labels for the UI tasks that execute after the 
         REM framework was successfully loaded.
         REM -----------------------------------------------------------------------
-        TaskRunner.SetDefaultTexts(Lang.GetText(1254), _
-                                   Lang.GetText(1255), _
-                                   Lang.GetText(1256))
+        TaskRunner.SetDefaultTexts(Lang.GetText(Lang.MessageProcess), _
+                                   Lang.GetText(Lang.MessageDone), _
+                                   Lang.GetText(Lang.MessagePleaseWait))
 
         REM -----------------------------------------------------------------------
         REM Sets additional options for the default progressbar form.

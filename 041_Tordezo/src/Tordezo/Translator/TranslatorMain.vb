@@ -199,7 +199,7 @@ Namespace Tordezo.Translator
          End If
 
          'Si on doit activer le licencing
-         If Foundation.Instances.Application.ShowMessage(Lang.GetText(1236), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+         If Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.NeedDevelopperLicense), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
              Return LicensingHelper.CheckLicenses()
          End If
 
@@ -272,15 +272,15 @@ Namespace Tordezo.Translator
 
              Case SearchInputSource.SearchInSourceSection
 
-                 Me.ButtonFilterSource.Text = Lang.GetText(1122)
+                 Me.ButtonFilterSource.Text = Lang.GetText(Lang.RemoveFilter)
                  Me.ButtonFilterSource.Tag = SearchEventAction.DisposeAction
-                 Me.SourceHeaderLabel.Text = String.Format(Lang.GetText(1123), text)
+                 Me.SourceHeaderLabel.Text = String.Format(Lang.GetText(Lang.SourceFiltered), text)
 
              Case SearchInputSource.SearchInTranslationSection
 
-                 Me.ButtonFilterTranslation.Text = Lang.GetText(1122)
+                 Me.ButtonFilterTranslation.Text = Lang.GetText(Lang.RemoveFilter)
                  Me.ButtonFilterTranslation.Tag = SearchEventAction.DisposeAction
-                 Me.TranslationHeaderLabel.Text = String.Format(Lang.GetText(1124), text)
+                 Me.TranslationHeaderLabel.Text = String.Format(Lang.GetText(Lang.TranslationFiltered), text)
          End Select
      End Sub
 
@@ -289,12 +289,12 @@ Namespace Tordezo.Translator
      ''' </summary>
      Private Sub RemoveFilter()
 
-         Me.ButtonFilterTranslation.Text = Lang.GetText(720)
+         Me.ButtonFilterTranslation.Text = Lang.GetText(Lang.FilterLabel)
          Me.ButtonFilterTranslation.Tag = SearchEventAction.NewAction
-         Me.ButtonFilterSource.Text = Lang.GetText(720)
+         Me.ButtonFilterSource.Text = Lang.GetText(Lang.FilterLabel)
          Me.ButtonFilterSource.Tag = SearchEventAction.NewAction
-         Me.SourceHeaderLabel.Text = Lang.GetText(723)
-         Me.TranslationHeaderLabel.Text = Lang.GetText(630)
+         Me.SourceHeaderLabel.Text = Lang.GetText(Lang.SourceLabel)
+         Me.TranslationHeaderLabel.Text = Lang.GetText(Lang.TranslationLabel)
 
          Me.MenuFilterTagModified.Checked = False
          Me.ToolFilterModified.Checked = False
@@ -326,7 +326,7 @@ Namespace Tordezo.Translator
          If Not Me.ActiveDevelopperLicense() Then Exit Sub
 
          'Si le fichier peut être sauvegardé et qu'il y a eu des changements
-         If Not String.IsNullOrEmpty(_filename) AndAlso Me._fileDirty AndAlso Foundation.Instances.Application.ShowMessage(Lang.GetText(1126), _appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
+         If Not String.IsNullOrEmpty(_filename) AndAlso Me._fileDirty AndAlso Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.SaveModifications), _appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
              succeed = Me.SaveResource
          Else
              succeed = True
@@ -339,7 +339,7 @@ Namespace Tordezo.Translator
 
          If resultAddon Is Nothing Then
 
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1125), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.DLRConversionFail), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
              Exit Sub
          End If
 
@@ -382,7 +382,7 @@ Namespace Tordezo.Translator
          ' Publishing needs a successful save, which for an addon includes the property check.
          If Not SaveResource() Then
 
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1233), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.CannotPublishAddonEmptyProperty), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
              Exit Sub
          End If
 
@@ -391,7 +391,7 @@ Namespace Tordezo.Translator
          Dim countEntries As Integer = _resource.Language.Entries.Count - _resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfNotEmptyEntries)
 
          'Si la traduction est à 100%
-         If countEntries = 0 OrElse Foundation.Instances.Application.ShowMessage(If(countEntries = 1, Lang.GetText(713), String.Format(Lang.GetText(712), countEntries)), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+         If countEntries = 0 OrElse Foundation.Instances.Application.ShowMessage(If(countEntries = 1, Lang.GetText(Lang.EmptyResourcePublishAnyway), String.Format(Lang.GetText(Lang.EmptyResourcesPublishAnyway), countEntries)), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
              'Demander la confirmation s'il reste des modifications à sauvegarder avant d'obtenir l'identifiant
              Dim form As New PublishAddon()
@@ -442,10 +442,10 @@ Namespace Tordezo.Translator
          searchDescription = Nothing
          If Me._entries.IsFiltered Then
 
-             searchDescription = Lang.GetText(722)
+             searchDescription = Lang.GetText(Lang.OfXFiltered)
          Else
 
-             searchDescription = Lang.GetText(650)
+             searchDescription = Lang.GetText(Lang.OfX)
          End If
 
          ' The count text differs when a filter is active.
@@ -487,22 +487,22 @@ Namespace Tordezo.Translator
 
          If Me._entries Is Nothing OrElse Not Me._validateMaximumLength Then
 
-             If Me._notifier.ContainsMessage(657) Then
+             If Me._notifier.ContainsMessage(Lang.TextExceedsMaximumLength) Then
 
-                 Me._notifier.RemoveMessage(657)
+                 Me._notifier.RemoveMessage(Lang.TextExceedsMaximumLength)
              End If
              Exit Sub
          End If
 
          If Me.TranslationEditBox.Text.Length > Me._maximumLength Then
 
-             If Not Me._notifier.ContainsMessage(657) Then
+             If Not Me._notifier.ContainsMessage(Lang.TextExceedsMaximumLength) Then
 
-                 Me._notifier.AddMessage(657, String.Format(Lang.GetText(657), Me._maximumLength))
+                 Me._notifier.AddMessage(Lang.TextExceedsMaximumLength, String.Format(Lang.GetText(Lang.TextExceedsMaximumLength), Me._maximumLength))
              End If
-         ElseIf Me._notifier.ContainsMessage(657) Then
+         ElseIf Me._notifier.ContainsMessage(Lang.TextExceedsMaximumLength) Then
 
-             Me._notifier.RemoveMessage(657)
+             Me._notifier.RemoveMessage(Lang.TextExceedsMaximumLength)
          End If
      End Sub
 
@@ -510,13 +510,13 @@ Namespace Tordezo.Translator
 
          ' This matches an ampersand with no ampersand on either side. "&&" and "&&&" count zero,
          ' so "&Save && exit" counts 1.
-         ValidateSpecialCharacter(String.Format("(?<!{0}){0}(?!{0})", "&"), 716)
+         ValidateSpecialCharacter(String.Format("(?<!{0}){0}(?!{0})", "&"), Lang.MustIdentifyShortcutKey)
          ' Same rule for a slash: "a/b" counts 1, "a//b" counts 0.
-         ValidateSpecialCharacter(String.Format("(?<!{0}){0}(?!{0})", "/"), 717)
+         ValidateSpecialCharacter(String.Format("(?<!{0}){0}(?!{0})", "/"), Lang.MustIdentifySubmenus)
          ' This matches placeholders with one or two digits, {0} to {99}. "{100}" is not counted.
-         ValidateSpecialCharacter("\{\d?\d\}", 718)
+         ValidateSpecialCharacter("\{\d?\d\}", Lang.MustIdentifyParameters)
          ' Only CRLF pairs are counted, so a bare line feed does not count.
-         ValidateSpecialCharacter("\r\n", 719)
+         ValidateSpecialCharacter("\r\n", Lang.MustIdentifyNewLines)
      End Sub
 
      ''' <summary>
@@ -574,23 +574,23 @@ Namespace Tordezo.Translator
          Me.AddonCultureToolStrip.Text = Culture.GetCultureAddonDisplayName(Me._resource)
          If TypeOf Me._resource Is Addon Then
 
-             Me.AddonTypeToolStrip.Text = Lang.GetText(1111)
+             Me.AddonTypeToolStrip.Text = Lang.GetText(Lang.LanguageAddonLabel)
          Else
 
-             Me.AddonTypeToolStrip.Text = String.Format(Lang.GetText(1112), Foundation.Instances.Application.AppObject.Company.Name)
+             Me.AddonTypeToolStrip.Text = String.Format(Lang.GetText(Lang.PersonalizedLanguageLabel), Foundation.Instances.Application.AppObject.Company.Name)
          End If
      End Sub
 
      Private Sub UpdateTranslationStatus()
 
-         Me.EmptyResourceToolStrip.Text = String.Format(Lang.GetText(1113), GetPercentageEmptyEntries().ToString("##0.00"))
-         Me.RevisedResourceToolStrip.Text = String.Format(Lang.GetText(1114), GetPercentageRevisedEntries().ToString("##0.00"))
+         Me.EmptyResourceToolStrip.Text = String.Format(Lang.GetText(Lang.EmptyEntryStatus), GetPercentageEmptyEntries().ToString("##0.00"))
+         Me.RevisedResourceToolStrip.Text = String.Format(Lang.GetText(Lang.RevisedEntryStatus), GetPercentageRevisedEntries().ToString("##0.00"))
 
          ' The label is hidden when the difference is zero; 1 uses the singular text.
          Dim CountOldEntries As Integer = Me._entries.TotalCount - Me._resource.Language.WorkProgress.Count(WorkProgessCountInfo.CountOfUpToDateSourceEntries)
          If CountOldEntries <> 0 Then
 
-             Me.SourceModifiedEntriesToolStrip.Text = If(CountOldEntries = 1, Lang.GetText(1115), String.Format(Lang.GetText(1116), CountOldEntries))
+             Me.SourceModifiedEntriesToolStrip.Text = If(CountOldEntries = 1, Lang.GetText(Lang.SourceTextModifiedOneEntry), String.Format(Lang.GetText(Lang.SourceTextModifiedXEntries), CountOldEntries))
              Me.SourceModifiedEntriesToolStrip.Visible = True
          Else
              Me.SourceModifiedEntriesToolStrip.Visible = False
@@ -672,11 +672,11 @@ Namespace Tordezo.Translator
 
          If DirectCast(Me._resource, LanguageResource).Commit Then
 
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1120), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.ApplingDLRSucceed), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
              Me._companyDirty = False
              Return True
          Else
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1121), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.ApplingDLRFailed), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
              Return False
          End If
      End Function
@@ -694,7 +694,7 @@ Namespace Tordezo.Translator
              Return True
          End If
 
-         result = Foundation.Instances.Application.ShowMessage(Lang.GetText(1126), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
+         result = Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.SaveModifications), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
 
          cancel = result = DialogResult.Cancel
          If result = DialogResult.Yes Then
@@ -721,7 +721,7 @@ Namespace Tordezo.Translator
 
              succeed = Me.ValidateAddonIdent(DirectCast(Me._resource, Addon))
              If Not succeed Then
-                 Foundation.Instances.Application.ShowMessage(Lang.GetText(1187), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                 Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.EnterAddonProperties), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                  Me.ShowAddonProperties()
                  succeed = Me.ValidateAddonIdent(DirectCast(Me._resource, Addon))
              End If
@@ -953,17 +953,17 @@ Namespace Tordezo.Translator
 
              If Me._entries.Count > 0 Then
 
-                 Foundation.Instances.Application.ShowMessage(Lang.GetText(1127), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                 Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.NoTextCriteria), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
              Else
 
-                 Foundation.Instances.Application.ShowMessage(Lang.GetText(1128), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                 Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.EmptyList), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
              End If
          Else
 
              Me._fileDirty = True
              Me._companyDirty = True
              RefreshDisplay()
-             Foundation.Instances.Application.ShowMessage(String.Format(Lang.GetText(1129), count), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+             Foundation.Instances.Application.ShowMessage(String.Format(Lang.GetText(Lang.NTextModified), count), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
          End If
 
      End Sub
@@ -1108,7 +1108,7 @@ Namespace Tordezo.Translator
          If Not Me._entries.ApplyFilter(SearchOnEntryProperty.Revised, False) Then
 
              Me.RemoveFilter()
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1130), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.NoTextFilter), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
          End If
      End Sub
 
@@ -1121,7 +1121,7 @@ Namespace Tordezo.Translator
          If Not Me._entries.ApplyFilter(SearchOnEntryProperty.IsUpToDate, False) Then
 
              Me.RemoveFilter()
-             Foundation.Instances.Application.ShowMessage(Lang.GetText(1130), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+             Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.NoTextFilter), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
          End If
      End Sub
 
@@ -1272,12 +1272,12 @@ Namespace Tordezo.Translator
 
              If TypeOf Me._resource Is Addon Then
 
-                 result = Foundation.Instances.Application.ShowMessage(Lang.GetText(1203), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                 result = Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.ApplyAddonNow), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                  okToSave = result = DialogResult.Yes
                  If okToSave Then okToSave = Me.CheckAddonProperties()
              Else
 
-                 result = Foundation.Instances.Application.ShowMessage(Lang.GetText(1204), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                 result = Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.ApplyDLRNow), Me._appTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                  okToSave = result = DialogResult.Yes
              End If
 
@@ -1387,13 +1387,13 @@ Namespace Tordezo.Translator
 
      Private Sub HandleToolRemoveDLRMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolRemoveDLRMenu.Click
 
-         If TypeOf Me._resource Is LanguageResource AndAlso Foundation.Instances.Application.ShowMessage(Lang.GetText(1237), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+         If TypeOf Me._resource Is LanguageResource AndAlso Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.RemoveDLR), Me._appTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
              If DirectCast(Me._resource, LanguageResource).Remove Then
 
-                 Foundation.Instances.Application.ShowMessage(Lang.GetText(1238), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                 Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.RemoveDLRSuccess), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
              Else
 
-                 Foundation.Instances.Application.ShowMessage(Lang.GetText(1239), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                 Foundation.Instances.Application.ShowMessage(Lang.GetText(Lang.RemoveDLRFailed), Me._appTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
              End If
          End If
      End Sub

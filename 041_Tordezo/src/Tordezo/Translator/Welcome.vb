@@ -333,7 +333,7 @@ Public Class Welcome
 
         If selectedCulture Is Nothing Then
             Application.ShowMessage( _
-            Lang.GetText(1168), _
+            Lang.GetText(Lang.ChooseTemplateLanguage), _
             Application.Title, _
             MessageBoxButtons.OK, _
             MessageBoxIcon.Error, _
@@ -394,7 +394,7 @@ Public Class Welcome
 
                 ElseIf Not TypeOf languageInterface Is Addon Then
                     Application.ShowMessage( _
-                        Lang.GetText(1234), _
+                        Lang.GetText(Lang.FileShouldBePluginNotDLR), _
                         Application.Title, _
                         MessageBoxButtons.OK, _
                         MessageBoxIcon.Error)
@@ -411,7 +411,7 @@ Public Class Welcome
             Catch
                 ' Error Opening File
                 Application.ShowMessage( _
-                    Lang.GetText(1235), _
+                    Lang.GetText(Lang.FileShouldBePlugin), _
                     Application.Title, _
                     MessageBoxButtons.OK, _
                     MessageBoxIcon.Error)
@@ -522,7 +522,7 @@ Public Class Welcome
             ' CreateAddon panel.
             canChangePage = False
             Application.ShowMessage( _
-                Lang.GetText(1168), _
+                Lang.GetText(Lang.ChooseTemplateLanguage), _
                 Application.Title, _
                 MessageBoxButtons.OK, _
                 MessageBoxIcon.Error, _
@@ -610,26 +610,26 @@ Public Class Welcome
             Select Case _currentStep
 
                 Case Steps.StartTranslation
-                    Return Lang.GetText(1102)
+                    Return Lang.GetText(Lang.WelcomeTranslatorActionLabel)
 
                 Case Steps.CreateResource
-                    Return Lang.GetText(1226)
+                    Return Lang.GetText(Lang.WelcomeCreateResourceTitleLabel)
 
                 Case Steps.CreateAddon
-                    Return Lang.GetText(1228)
+                    Return Lang.GetText(Lang.WelcomeCreateAddonTitleLabel)
 
                 Case Steps.CreateDLR
-                    Return Lang.GetText(1199)
+                    Return Lang.GetText(Lang.WelcomeLangTitleLabel)
 
                 Case Steps.ModifyResource
-                    Return Lang.GetText(1230)
+                    Return Lang.GetText(Lang.WelcomeModifyResourceTitleLabel)
 
                 Case Steps.SelectDatabase
-                    Return Lang.GetText(413)
+                    Return Lang.GetText(Lang.WelcomeOpenCompanyTitleLabel)
 
                 ' Unknown steps fall back to the title of the first step.
                 Case Else
-                    Return Lang.GetText(1102)
+                    Return Lang.GetText(Lang.WelcomeTranslatorActionLabel)
 
             End Select
 
@@ -648,22 +648,22 @@ Public Class Welcome
 
                 Case Steps.StartTranslation
                     ' Text 1103 is a format string that takes the application title.
-                    Return String.Format(Lang.GetText(1103), Application.Title)
+                    Return String.Format(Lang.GetText(Lang.WelcomeDescriptionLabel), Application.Title)
 
                 Case Steps.CreateResource
-                    Return Lang.GetText(1227)
+                    Return Lang.GetText(Lang.WelcomeCreateResourceTitleDescription)
 
                 Case Steps.CreateAddon
-                    Return Lang.GetText(1229)
+                    Return Lang.GetText(Lang.WelcomeCreateAddonDescriptionLabel)
 
                 Case Steps.CreateDLR
-                    Return Lang.GetText(1200)
+                    Return Lang.GetText(Lang.WelcomeLangDescriptionLabel)
 
                 Case Steps.ModifyResource
-                    Return Lang.GetText(1231)
+                    Return Lang.GetText(Lang.WelcomeModifyResourceDescriptionLabel)
 
                 Case Steps.SelectDatabase
-                    Return Lang.GetText(1198)
+                    Return Lang.GetText(Lang.WelcomeOpenCompanyDescriptionLabel)
 
                 Case Else
                     Return Nothing
@@ -713,7 +713,7 @@ Public Class Welcome
             ' This step is reached only from CheckDatabase while Connection is set, so the company
             ' name is normally available. Otherwise DatabaseTitle keeps its previous text.
             If Not Application.AppObject.Database.Connection Is Nothing Then
-                DatabaseTitle.Text = String.Format(Lang.GetText(1197), Application.AppObject.Company.Name)
+                DatabaseTitle.Text = String.Format(Lang.GetText(Lang.YouAreConnectedTo), Application.AppObject.Company.Name)
             End If
         End If
 
@@ -915,7 +915,7 @@ Public Class Welcome
         If selectedCulture Is Nothing Then
 
             Application.ShowMessage( _
-                Lang.GetText(1168), _
+                Lang.GetText(Lang.ChooseTemplateLanguage), _
                 Application.Title, _
                 MessageBoxButtons.OK, _
                 MessageBoxIcon.Error, _

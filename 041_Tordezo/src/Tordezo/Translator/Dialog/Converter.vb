@@ -98,7 +98,7 @@ Namespace Tordezo.Translator.Dialog
 		Private Function PerformActionForThisStep() As Boolean
 			If _currentStep = Steps.SaveDLR Then
 				If SaveDLRRadionButton.Checked AndAlso Not IsValidFilename() Then
-					Instances.Application.ShowMessage(Lang.GetText(1154), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+					Instances.Application.ShowMessage(Lang.GetText(Lang.SpecifyDLRFilename), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 					Return False
 				End If
 				' The existence check uses the name with its extension set to .dlr, not the raw
@@ -107,11 +107,11 @@ Namespace Tordezo.Translator.Dialog
 					Return True
 				End If
 				' ask user if we can overwrite existing file
-				Return (Instances.Application.ShowMessage(Lang.GetText(1265), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
+				Return (Instances.Application.ShowMessage(Lang.GetText(Lang.OverwriteFile), Instances.Application.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
 			End If
 			If _currentStep = Steps.NameDLR Then
 				If String.IsNullOrEmpty(AddonNameTextBox.Text) Then
-					Instances.Application.ShowMessage(Lang.GetText(1155), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+					Instances.Application.ShowMessage(Lang.GetText(Lang.SpecifyAddonShortName), Instances.Application.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 					Return False
 				End If
 			ElseIf _currentStep = Steps.ReadyToConvert Then
