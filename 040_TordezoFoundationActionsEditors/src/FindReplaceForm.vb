@@ -29,7 +29,7 @@ Public Class FindReplaceForm
 
         ' The same status message is set again on close, so it is restored once the dialog goes
         ' away.
-        ownerForm.SetStatusMessage(ownerForm.GetText(300))
+        ownerForm.SetStatusMessage(ownerForm.GetText(ScriptEditor.LNG_READY))
 
         ' The list holds only one item; the check box alone decides the search type.
         searchTypeDropDownList.SelectedIndex = 0
@@ -74,7 +74,7 @@ Public Class FindReplaceForm
     End Sub
 
     Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
-        m_ownerForm.SetStatusMessage(m_ownerForm.GetText(300))
+        m_ownerForm.SetStatusMessage(m_ownerForm.GetText(ScriptEditor.LNG_READY))
         MyBase.OnClosed(e)
     End Sub
 
@@ -102,14 +102,14 @@ Public Class FindReplaceForm
 
         Dim resultSet As ActiproSoftware.SyntaxEditor.FindReplaceResultSet
 
-        m_ownerForm.SetStatusMessage(GetText(302) & " """ & m_options.FindText.ToString & """")
+        m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_SEARCH) & " """ & m_options.FindText.ToString & """")
 
         'find text
         resultSet = m_editor.Document.FindReplace.Find(m_options)
         ' Reaching the end of the document only updates the status bar and does not stop the
         ' search.
         If resultSet.PastEndOfDocument Then
-            m_ownerForm.SetStatusMessage(GetText(303))
+            m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_PAST_END_OF_DOC))
         End If
         ' Checked before the empty-result case, so the wrap-around message takes precedence over
         ' "not found".
@@ -152,12 +152,12 @@ Public Class FindReplaceForm
 
         Dim resultSet As ActiproSoftware.SyntaxEditor.FindReplaceResultSet
 
-        m_ownerForm.SetStatusMessage(GetText(304) & " """ & m_options.FindText & """, " & GetText(305) & " """ & m_options.ReplaceText & """")
+        m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_REPLACE) & " """ & m_options.FindText & """, " & GetText(ScriptEditor.LNG_WITH) & " """ & m_options.ReplaceText & """")
 
         'find and replace
         resultSet = m_editor.Document.FindReplace.Replace(m_options)
         If resultSet.PastEndOfDocument Then
-            m_ownerForm.SetStatusMessage(GetText(303))
+            m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_PAST_END_OF_DOC))
         End If
 
         If resultSet.Count = 0 Then
