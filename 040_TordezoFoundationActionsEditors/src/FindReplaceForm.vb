@@ -102,7 +102,7 @@ Public Class FindReplaceForm
 
         Dim resultSet As ActiproSoftware.SyntaxEditor.FindReplaceResultSet
 
-        m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_SEARCH) & " """ & m_options.FindText.ToString & """")
+        m_ownerForm.SetStatusMessage(GetText(ScriptEditor.LNG_SEARCH) & " """ & m_options.FindText & """")
 
         'find text
         resultSet = m_editor.Document.FindReplace.Find(m_options)
