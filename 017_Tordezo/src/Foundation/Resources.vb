@@ -60,12 +60,12 @@ Public Class Resources
         If value <> Nothing AndAlso value.Length > 0 Then
             ctrl.Text = GetText(value, project)
         End If
-        Dim control1 As Control
+        Dim child As Control
         Dim liste As Boolean = False
         ' Children are translated before the control's own Janus handling, so nested controls are
         ' reached at any depth.
-        For Each control1 In ctrl.Controls
-            TranslateControl(control1, project)
+        For Each child In ctrl.Controls
+            TranslateControl(child, project)
         Next
 
         Select Case True
