@@ -27,22 +27,20 @@ Module Main
     End Sub
 
     Private Function GetCommandLine() As String
-        Dim tmpArray As String()
+        Dim arguments As String()
         Dim cmd As String = ""
-        Dim tmpIndex, tmpCount, i As Integer
+        Dim i As Integer
 
-        tmpArray = System.Environment.GetCommandLineArgs()
+        arguments = System.Environment.GetCommandLineArgs()
 
-        tmpIndex = 1
-        tmpCount = UBound(tmpArray)
         ' Index 0 is the executable; the rest are rejoined with single spaces so an unquoted path
         ' containing spaces still forms one path. With no arguments the loop never runs and an
         ' empty string comes back.
-        For i = tmpIndex To tmpCount
+        For i = 1 To UBound(arguments)
             If i = 1 Then
-                cmd = cmd & tmpArray(i)
+                cmd = cmd & arguments(i)
             Else
-                cmd = cmd & " " & tmpArray(i)
+                cmd = cmd & " " & arguments(i)
             End If
         Next
         Return cmd
