@@ -2,17 +2,17 @@ Module Main
 
     Sub Main()
         Dim oRegSvc As New System.Runtime.InteropServices.RegistrationServices
-        Dim bSwitch As Boolean
+        Dim bUnregister As Boolean
         Dim ex As Exception
 
         ' Element 0 is the executable itself, so three entries mean an assembly path plus a
         ' switch, matched case-insensitively.
         If System.Environment.GetCommandLineArgs.Length = 3 Then
             If StrComp(System.Environment.GetCommandLineArgs.GetValue(2).ToString, "/unregister", CompareMethod.Text) = 0 Then
-                bSwitch = True
+                bUnregister = True
             End If
         End If
-        If bSwitch = True Then
+        If bUnregister = True Then
             Try
                 oRegSvc.UnregisterAssembly(Reflection.Assembly.LoadFrom(System.Environment.GetCommandLineArgs.GetValue(1).ToString))
             Catch ex
