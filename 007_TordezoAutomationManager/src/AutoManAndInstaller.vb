@@ -458,12 +458,10 @@ Private components As System.ComponentModel.IContainer
                     'delete and recreate this event source
                     EventLog.DeleteEventSource("Tordezo Automation Manager Service")
                     'create the new source
-                    'Related to WI20769
                     EventLog.CreateEventSource("Tordezo Automation Manager Service", "Tordezo")
                 End If
             Else
                 'create the new source
-                'Related to WI20769
                 EventLog.CreateEventSource("Tordezo Automation Manager Service", "Tordezo")
             End If
 
@@ -499,7 +497,6 @@ Private components As System.ComponentModel.IContainer
                 EventLog.Delete(LogName)
             End If
         End If
-        'Related to WI20679
     End Sub
 
     Protected Overrides Sub OnAfterRollback(ByVal savedState As System.Collections.IDictionary)

@@ -250,7 +250,6 @@ Public Class Config
             End Try
         End If
 
-        '//AMN-63
         Try
             m_EmailAddress = lNode.GetAttribute("Email")
         Catch ex As Exception
