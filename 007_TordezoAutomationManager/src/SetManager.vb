@@ -166,7 +166,7 @@ Friend Class SetManager
   End Sub
 
   Private Sub ProcessTasks(ByVal state As Object)
-    Dim ItemsToProcess As Integer
+    Dim ServerID As Integer
     Dim Utils As GarreZo.CUtils
     Dim Cancel As Boolean
 
@@ -181,13 +181,13 @@ Friend Class SetManager
       ' with the next back-off delay.
       m_Timer.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
 
-      ItemsToProcess = GetServerID()
+      ServerID = GetServerID()
 
       Utils = New GarreZo.CUtilsClass()
-      If Utils.IsServerUpdateRequired(ItemsToProcess) Then
-        RaiseEvent ServerUpdateRequired(ItemsToProcess, Cancel)
+      If Utils.IsServerUpdateRequired(ServerID) Then
+        RaiseEvent ServerUpdateRequired(ServerID, Cancel)
         ' The flag is cleared even when a handler cancels the update.
-        Utils.SetServerUpdateRequired(ItemsToProcess, False)
+        Utils.SetServerUpdateRequired(ServerID, False)
 
         If Cancel = True Then
           'The server update could not be performed yet, see you soon
