@@ -169,7 +169,7 @@ Public Class SQLSMO
     Public Function RestoreDatabase(ByVal database As String, ByVal sourceFile As String, Optional ByVal callBackObject As Object = Nothing, Optional ByRef msgError As String = "") As Boolean
         Dim restoreDB As Restore = New Restore
         Dim bdi As BackupDeviceItem = New BackupDeviceItem(sourceFile, DeviceType.File)
-        Dim logFile As String
+        Dim dataName As String
         _callBackObject = callBackObject
         With restoreDB
             .Database = database
@@ -186,12 +186,12 @@ Public Class SQLSMO
                     ' The logical names of the data and log files are read from the file list
                     ' by their file type.
                     Dim fileList As DataTable = restoreDB.ReadFileList(_server)
-                    logFile = fileList.Rows(0).Item(0)
-                    Dim logName As String = logFile & "_Log"
+                    dataName = fileList.Rows(0).Item(0)
+                    Dim logName As String = dataName & "_Log"
                     Dim dataFound As Boolean = False
                     For Each row As DataRow In fileList.Rows
                         If CStr(row("Type")) = "D" AndAlso Not dataFound Then
-                            logFile = CStr(row("LogicalName"))
+                            dataName = CStr(row("LogicalName"))
                             dataFound = True
                         ElseIf CStr(row("Type")) = "L" Then
                             logName = CStr(row("LogicalName"))
@@ -199,7 +199,7 @@ Public Class SQLSMO
                     Next
                     ' Both files go to the master database folder and are named after the target
                     ' database, e.g. database "Sales" gives Sales.mdf and Sales_log.ldf there.
-                    .RelocateFiles.Add(New RelocateFile(logFile, _server.Information.MasterDBPath & "\" & database & ".mdf"))
+                    .RelocateFiles.Add(New RelocateFile(dataName, _server.Information.MasterDBPath & "\" & database & ".mdf"))
                     .RelocateFiles.Add(New RelocateFile(logName, _server.Information.MasterDBPath & "\" & database & "_log.ldf"))
                     .ReplaceDatabase = True
                 Else
