@@ -136,7 +136,6 @@ Public Class SQLSMO
     Public Function BackupDatabase(ByVal database As String, ByVal targetFile As String, Optional ByVal callBackObject As Object = Nothing) As Boolean
         Dim backupDB As Backup = New Backup
         Dim bdi As BackupDeviceItem = New BackupDeviceItem(targetFile, DeviceType.File)
-        Dim ret As Boolean
         ' The progress handler reads this field, so it must be set before SqlBackup starts.
         _callBackObject = callBackObject
         With backupDB
@@ -154,8 +153,7 @@ Public Class SQLSMO
         backupDB.Devices.Remove(bdi)
         _callBackObject = Nothing
         ' Returns True whenever SqlBackup returns, and a failed backup surfaces as an exception.
-        ret = True
-        Return ret
+        Return True
     End Function
 
     ''' <summary>
