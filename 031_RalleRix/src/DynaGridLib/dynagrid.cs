@@ -175,9 +175,9 @@ namespace DynaGridLib
 		/// Keeps the connection point container only; no advise happens until the first handler is
 		/// added.
 		/// </summary>
-		public __CColumnsInfo_EventProvider(object param0)
+		public __CColumnsInfo_EventProvider(object container)
 		{
-			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		public void Dispose()

@@ -45,7 +45,7 @@ namespace EvmeVio
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_BeforeAdd(__CSectionEvents_BeforeAddEventHandler param0)
+		public void add_BeforeAdd(__CSectionEvents_BeforeAddEventHandler handler)
 		{
 			// The provider instance itself is the lock, so every add and remove across all event
 			// kinds is serialized. This keeps the list, the cookies and the connection point
@@ -69,12 +69,12 @@ namespace EvmeVio
 				eventSinkHelper.m_dwCookie = cookie;
 				// Only this one delegate field is set. Remove methods for other events skip this
 				// helper because their field here stays null.
-				eventSinkHelper.m_BeforeAddDelegate = param0;
+				eventSinkHelper.m_BeforeAddDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
 
-		public void remove_BeforeAdd(__CSectionEvents_BeforeAddEventHandler param0)
+		public void remove_BeforeAdd(__CSectionEvents_BeforeAddEventHandler handler)
 		{
 			lock(this)
 			{
@@ -94,7 +94,7 @@ namespace EvmeVio
 					// the same method on the same object matches. The null test skips helpers that
 					// belong to other events. Only the first match is removed; a handler that
 					// matches nothing leaves everything unchanged.
-					if (eventSinkHelper.m_BeforeAddDelegate != null && eventSinkHelper.m_BeforeAddDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeAddDelegate != null && eventSinkHelper.m_BeforeAddDelegate.Equals(handler))
 					{
 						// RemoveAt shifts the later items down, which is why the loop stops with
 						// break right after a match instead of going on with stale indexes.
@@ -125,7 +125,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterAddDelegate.
 		/// </summary>
-		public void add_AfterAdd(__CSectionEvents_AfterAddEventHandler param0)
+		public void add_AfterAdd(__CSectionEvents_AfterAddEventHandler handler)
 		{
 			lock(this)
 			{
@@ -136,7 +136,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterAddDelegate = param0;
+				eventSinkHelper.m_AfterAddDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -145,7 +145,7 @@ namespace EvmeVio
 		/// Removes the first helper whose m_AfterAddDelegate equals the handler, releasing the
 		/// connection point if it was the last helper.
 		/// </summary>
-		public void remove_AfterAdd(__CSectionEvents_AfterAddEventHandler param0)
+		public void remove_AfterAdd(__CSectionEvents_AfterAddEventHandler handler)
 		{
 			lock(this)
 			{
@@ -157,7 +157,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterAddDelegate != null && eventSinkHelper.m_AfterAddDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterAddDelegate != null && eventSinkHelper.m_AfterAddDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -176,7 +176,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeDeleteDelegate.
 		/// </summary>
-		public void add_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler param0)
+		public void add_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -187,7 +187,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeDeleteDelegate = param0;
+				eventSinkHelper.m_BeforeDeleteDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -196,7 +196,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeDelete helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler param0)
+		public void remove_BeforeDelete(__CSectionEvents_BeforeDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -208,7 +208,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeDeleteDelegate != null && eventSinkHelper.m_BeforeDeleteDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeDeleteDelegate != null && eventSinkHelper.m_BeforeDeleteDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -227,7 +227,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeginDeleteDelegate.
 		/// </summary>
-		public void add_BeginDelete(__CSectionEvents_BeginDeleteEventHandler param0)
+		public void add_BeginDelete(__CSectionEvents_BeginDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -238,7 +238,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeginDeleteDelegate = param0;
+				eventSinkHelper.m_BeginDeleteDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -247,7 +247,7 @@ namespace EvmeVio
 		/// Removes the first matching BeginDelete helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_BeginDelete(__CSectionEvents_BeginDeleteEventHandler param0)
+		public void remove_BeginDelete(__CSectionEvents_BeginDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -259,7 +259,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeginDeleteDelegate != null && eventSinkHelper.m_BeginDeleteDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeginDeleteDelegate != null && eventSinkHelper.m_BeginDeleteDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -278,7 +278,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterDeleteDelegate.
 		/// </summary>
-		public void add_AfterDelete(__CSectionEvents_AfterDeleteEventHandler param0)
+		public void add_AfterDelete(__CSectionEvents_AfterDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -289,7 +289,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterDeleteDelegate = param0;
+				eventSinkHelper.m_AfterDeleteDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -298,7 +298,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterDelete helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_AfterDelete(__CSectionEvents_AfterDeleteEventHandler param0)
+		public void remove_AfterDelete(__CSectionEvents_AfterDeleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -310,7 +310,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterDeleteDelegate != null && eventSinkHelper.m_AfterDeleteDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterDeleteDelegate != null && eventSinkHelper.m_AfterDeleteDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -329,7 +329,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeSaveDelegate.
 		/// </summary>
-		public void add_BeforeSave(__CSectionEvents_BeforeSaveEventHandler param0)
+		public void add_BeforeSave(__CSectionEvents_BeforeSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -340,7 +340,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeSaveDelegate = param0;
+				eventSinkHelper.m_BeforeSaveDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -349,7 +349,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeSave helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_BeforeSave(__CSectionEvents_BeforeSaveEventHandler param0)
+		public void remove_BeforeSave(__CSectionEvents_BeforeSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -361,7 +361,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeSaveDelegate != null && eventSinkHelper.m_BeforeSaveDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeSaveDelegate != null && eventSinkHelper.m_BeforeSaveDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -380,7 +380,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeSaveNewDelegate.
 		/// </summary>
-		public void add_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler param0)
+		public void add_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler handler)
 		{
 			lock(this)
 			{
@@ -391,7 +391,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeSaveNewDelegate = param0;
+				eventSinkHelper.m_BeforeSaveNewDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -400,7 +400,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeSaveNew helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler param0)
+		public void remove_BeforeSaveNew(__CSectionEvents_BeforeSaveNewEventHandler handler)
 		{
 			lock(this)
 			{
@@ -412,7 +412,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeSaveNewDelegate != null && eventSinkHelper.m_BeforeSaveNewDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeSaveNewDelegate != null && eventSinkHelper.m_BeforeSaveNewDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -431,7 +431,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeginSaveDelegate.
 		/// </summary>
-		public void add_BeginSave(__CSectionEvents_BeginSaveEventHandler param0)
+		public void add_BeginSave(__CSectionEvents_BeginSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -442,7 +442,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeginSaveDelegate = param0;
+				eventSinkHelper.m_BeginSaveDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -451,7 +451,7 @@ namespace EvmeVio
 		/// Removes the first matching BeginSave helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_BeginSave(__CSectionEvents_BeginSaveEventHandler param0)
+		public void remove_BeginSave(__CSectionEvents_BeginSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -463,7 +463,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeginSaveDelegate != null && eventSinkHelper.m_BeginSaveDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeginSaveDelegate != null && eventSinkHelper.m_BeginSaveDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -482,7 +482,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_EndSaveDelegate.
 		/// </summary>
-		public void add_EndSave(__CSectionEvents_EndSaveEventHandler param0)
+		public void add_EndSave(__CSectionEvents_EndSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -493,7 +493,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_EndSaveDelegate = param0;
+				eventSinkHelper.m_EndSaveDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -502,7 +502,7 @@ namespace EvmeVio
 		/// Removes the first matching EndSave helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_EndSave(__CSectionEvents_EndSaveEventHandler param0)
+		public void remove_EndSave(__CSectionEvents_EndSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -514,7 +514,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_EndSaveDelegate != null && eventSinkHelper.m_EndSaveDelegate.Equals(param0))
+					if (eventSinkHelper.m_EndSaveDelegate != null && eventSinkHelper.m_EndSaveDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -533,7 +533,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterSaveNewDelegate.
 		/// </summary>
-		public void add_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler param0)
+		public void add_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler handler)
 		{
 			lock(this)
 			{
@@ -544,7 +544,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterSaveNewDelegate = param0;
+				eventSinkHelper.m_AfterSaveNewDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -553,7 +553,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterSaveNew helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler param0)
+		public void remove_AfterSaveNew(__CSectionEvents_AfterSaveNewEventHandler handler)
 		{
 			lock(this)
 			{
@@ -565,7 +565,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterSaveNewDelegate != null && eventSinkHelper.m_AfterSaveNewDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterSaveNewDelegate != null && eventSinkHelper.m_AfterSaveNewDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -584,7 +584,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterSaveDelegate.
 		/// </summary>
-		public void add_AfterSave(__CSectionEvents_AfterSaveEventHandler param0)
+		public void add_AfterSave(__CSectionEvents_AfterSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -595,7 +595,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterSaveDelegate = param0;
+				eventSinkHelper.m_AfterSaveDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -604,7 +604,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterSave helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_AfterSave(__CSectionEvents_AfterSaveEventHandler param0)
+		public void remove_AfterSave(__CSectionEvents_AfterSaveEventHandler handler)
 		{
 			lock(this)
 			{
@@ -616,7 +616,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterSaveDelegate != null && eventSinkHelper.m_AfterSaveDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterSaveDelegate != null && eventSinkHelper.m_AfterSaveDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -635,7 +635,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeCancelDelegate.
 		/// </summary>
-		public void add_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler param0)
+		public void add_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler handler)
 		{
 			lock(this)
 			{
@@ -646,7 +646,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeCancelDelegate = param0;
+				eventSinkHelper.m_BeforeCancelDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -655,7 +655,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeCancel helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler param0)
+		public void remove_BeforeCancel(__CSectionEvents_BeforeCancelEventHandler handler)
 		{
 			lock(this)
 			{
@@ -667,7 +667,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeCancelDelegate != null && eventSinkHelper.m_BeforeCancelDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeCancelDelegate != null && eventSinkHelper.m_BeforeCancelDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -686,7 +686,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterCancelDelegate.
 		/// </summary>
-		public void add_AfterCancel(__CSectionEvents_AfterCancelEventHandler param0)
+		public void add_AfterCancel(__CSectionEvents_AfterCancelEventHandler handler)
 		{
 			lock(this)
 			{
@@ -697,7 +697,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterCancelDelegate = param0;
+				eventSinkHelper.m_AfterCancelDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -706,7 +706,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterCancel helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_AfterCancel(__CSectionEvents_AfterCancelEventHandler param0)
+		public void remove_AfterCancel(__CSectionEvents_AfterCancelEventHandler handler)
 		{
 			lock(this)
 			{
@@ -718,7 +718,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterCancelDelegate != null && eventSinkHelper.m_AfterCancelDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterCancelDelegate != null && eventSinkHelper.m_AfterCancelDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -737,7 +737,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_ValidateDelegate.
 		/// </summary>
-		public void add_Validate(__CSectionEvents_ValidateEventHandler param0)
+		public void add_Validate(__CSectionEvents_ValidateEventHandler handler)
 		{
 			lock(this)
 			{
@@ -748,7 +748,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_ValidateDelegate = param0;
+				eventSinkHelper.m_ValidateDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -757,7 +757,7 @@ namespace EvmeVio
 		/// Removes the first matching Validate helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_Validate(__CSectionEvents_ValidateEventHandler param0)
+		public void remove_Validate(__CSectionEvents_ValidateEventHandler handler)
 		{
 			lock(this)
 			{
@@ -769,7 +769,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ValidateDelegate != null && eventSinkHelper.m_ValidateDelegate.Equals(param0))
+					if (eventSinkHelper.m_ValidateDelegate != null && eventSinkHelper.m_ValidateDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -788,7 +788,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeOpenDataSetDelegate.
 		/// </summary>
-		public void add_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler param0)
+		public void add_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler handler)
 		{
 			lock(this)
 			{
@@ -799,7 +799,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeOpenDataSetDelegate = param0;
+				eventSinkHelper.m_BeforeOpenDataSetDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -808,7 +808,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeOpenDataSet helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler param0)
+		public void remove_BeforeOpenDataSet(__CSectionEvents_BeforeOpenDataSetEventHandler handler)
 		{
 			lock(this)
 			{
@@ -820,7 +820,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeOpenDataSetDelegate != null && eventSinkHelper.m_BeforeOpenDataSetDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeOpenDataSetDelegate != null && eventSinkHelper.m_BeforeOpenDataSetDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -839,7 +839,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterOpenDataSetDelegate.
 		/// </summary>
-		public void add_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler param0)
+		public void add_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler handler)
 		{
 			lock(this)
 			{
@@ -850,7 +850,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterOpenDataSetDelegate = param0;
+				eventSinkHelper.m_AfterOpenDataSetDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -859,7 +859,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterOpenDataSet helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler param0)
+		public void remove_AfterOpenDataSet(__CSectionEvents_AfterOpenDataSetEventHandler handler)
 		{
 			lock(this)
 			{
@@ -871,7 +871,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterOpenDataSetDelegate != null && eventSinkHelper.m_AfterOpenDataSetDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterOpenDataSetDelegate != null && eventSinkHelper.m_AfterOpenDataSetDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -890,7 +890,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_InitialFetchCompleteDelegate.
 		/// </summary>
-		public void add_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler param0)
+		public void add_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -901,7 +901,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_InitialFetchCompleteDelegate = param0;
+				eventSinkHelper.m_InitialFetchCompleteDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -910,7 +910,7 @@ namespace EvmeVio
 		/// Removes the first matching InitialFetchComplete helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler param0)
+		public void remove_InitialFetchComplete(__CSectionEvents_InitialFetchCompleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -922,7 +922,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_InitialFetchCompleteDelegate != null && eventSinkHelper.m_InitialFetchCompleteDelegate.Equals(param0))
+					if (eventSinkHelper.m_InitialFetchCompleteDelegate != null && eventSinkHelper.m_InitialFetchCompleteDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -941,7 +941,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_FetchProgressDelegate.
 		/// </summary>
-		public void add_FetchProgress(__CSectionEvents_FetchProgressEventHandler param0)
+		public void add_FetchProgress(__CSectionEvents_FetchProgressEventHandler handler)
 		{
 			lock(this)
 			{
@@ -952,7 +952,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_FetchProgressDelegate = param0;
+				eventSinkHelper.m_FetchProgressDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -961,7 +961,7 @@ namespace EvmeVio
 		/// Removes the first matching FetchProgress helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_FetchProgress(__CSectionEvents_FetchProgressEventHandler param0)
+		public void remove_FetchProgress(__CSectionEvents_FetchProgressEventHandler handler)
 		{
 			lock(this)
 			{
@@ -973,7 +973,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FetchProgressDelegate != null && eventSinkHelper.m_FetchProgressDelegate.Equals(param0))
+					if (eventSinkHelper.m_FetchProgressDelegate != null && eventSinkHelper.m_FetchProgressDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -992,7 +992,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_FetchCompleteDelegate.
 		/// </summary>
-		public void add_FetchComplete(__CSectionEvents_FetchCompleteEventHandler param0)
+		public void add_FetchComplete(__CSectionEvents_FetchCompleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1003,7 +1003,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_FetchCompleteDelegate = param0;
+				eventSinkHelper.m_FetchCompleteDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1012,7 +1012,7 @@ namespace EvmeVio
 		/// Removes the first matching FetchComplete helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_FetchComplete(__CSectionEvents_FetchCompleteEventHandler param0)
+		public void remove_FetchComplete(__CSectionEvents_FetchCompleteEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1024,7 +1024,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FetchCompleteDelegate != null && eventSinkHelper.m_FetchCompleteDelegate.Equals(param0))
+					if (eventSinkHelper.m_FetchCompleteDelegate != null && eventSinkHelper.m_FetchCompleteDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1043,7 +1043,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterResyncOnConflictDelegate.
 		/// </summary>
-		public void add_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler param0)
+		public void add_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1054,7 +1054,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterResyncOnConflictDelegate = param0;
+				eventSinkHelper.m_AfterResyncOnConflictDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1063,7 +1063,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterResyncOnConflict helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler param0)
+		public void remove_AfterResyncOnConflict(__CSectionEvents_AfterResyncOnConflictEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1075,7 +1075,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterResyncOnConflictDelegate != null && eventSinkHelper.m_AfterResyncOnConflictDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterResyncOnConflictDelegate != null && eventSinkHelper.m_AfterResyncOnConflictDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1094,7 +1094,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterRollbackDelegate.
 		/// </summary>
-		public void add_AfterRollback(__CSectionEvents_AfterRollbackEventHandler param0)
+		public void add_AfterRollback(__CSectionEvents_AfterRollbackEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1105,7 +1105,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterRollbackDelegate = param0;
+				eventSinkHelper.m_AfterRollbackDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1114,7 +1114,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterRollback helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_AfterRollback(__CSectionEvents_AfterRollbackEventHandler param0)
+		public void remove_AfterRollback(__CSectionEvents_AfterRollbackEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1126,7 +1126,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterRollbackDelegate != null && eventSinkHelper.m_AfterRollbackDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterRollbackDelegate != null && eventSinkHelper.m_AfterRollbackDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1145,7 +1145,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_RecordLoadedDelegate.
 		/// </summary>
-		public void add_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler param0)
+		public void add_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1156,7 +1156,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_RecordLoadedDelegate = param0;
+				eventSinkHelper.m_RecordLoadedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1165,7 +1165,7 @@ namespace EvmeVio
 		/// Removes the first matching RecordLoaded helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler param0)
+		public void remove_RecordLoaded(__CSectionEvents_RecordLoadedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1177,7 +1177,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RecordLoadedDelegate != null && eventSinkHelper.m_RecordLoadedDelegate.Equals(param0))
+					if (eventSinkHelper.m_RecordLoadedDelegate != null && eventSinkHelper.m_RecordLoadedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1196,7 +1196,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_BeforeValueChangedDelegate.
 		/// </summary>
-		public void add_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler param0)
+		public void add_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1207,7 +1207,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_BeforeValueChangedDelegate = param0;
+				eventSinkHelper.m_BeforeValueChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1216,7 +1216,7 @@ namespace EvmeVio
 		/// Removes the first matching BeforeValueChanged helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler param0)
+		public void remove_BeforeValueChanged(__CSectionEvents_BeforeValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1228,7 +1228,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_BeforeValueChangedDelegate != null && eventSinkHelper.m_BeforeValueChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_BeforeValueChangedDelegate != null && eventSinkHelper.m_BeforeValueChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1247,7 +1247,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_ValueChangedDelegate.
 		/// </summary>
-		public void add_ValueChanged(__CSectionEvents_ValueChangedEventHandler param0)
+		public void add_ValueChanged(__CSectionEvents_ValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1258,7 +1258,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_ValueChangedDelegate = param0;
+				eventSinkHelper.m_ValueChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1267,7 +1267,7 @@ namespace EvmeVio
 		/// Removes the first matching ValueChanged helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_ValueChanged(__CSectionEvents_ValueChangedEventHandler param0)
+		public void remove_ValueChanged(__CSectionEvents_ValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1279,7 +1279,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ValueChangedDelegate != null && eventSinkHelper.m_ValueChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_ValueChangedDelegate != null && eventSinkHelper.m_ValueChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1298,7 +1298,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_AfterValueChangedDelegate.
 		/// </summary>
-		public void add_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler param0)
+		public void add_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1309,7 +1309,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterValueChangedDelegate = param0;
+				eventSinkHelper.m_AfterValueChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1318,7 +1318,7 @@ namespace EvmeVio
 		/// Removes the first matching AfterValueChanged helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler param0)
+		public void remove_AfterValueChanged(__CSectionEvents_AfterValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1330,7 +1330,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_AfterValueChangedDelegate != null && eventSinkHelper.m_AfterValueChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_AfterValueChangedDelegate != null && eventSinkHelper.m_AfterValueChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1349,7 +1349,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_RefreshValueDelegate.
 		/// </summary>
-		public void add_RefreshValue(__CSectionEvents_RefreshValueEventHandler param0)
+		public void add_RefreshValue(__CSectionEvents_RefreshValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1360,7 +1360,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_RefreshValueDelegate = param0;
+				eventSinkHelper.m_RefreshValueDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1369,7 +1369,7 @@ namespace EvmeVio
 		/// Removes the first matching RefreshValue helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_RefreshValue(__CSectionEvents_RefreshValueEventHandler param0)
+		public void remove_RefreshValue(__CSectionEvents_RefreshValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1381,7 +1381,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RefreshValueDelegate != null && eventSinkHelper.m_RefreshValueDelegate.Equals(param0))
+					if (eventSinkHelper.m_RefreshValueDelegate != null && eventSinkHelper.m_RefreshValueDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1400,7 +1400,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_DataSourceChangedDelegate.
 		/// </summary>
-		public void add_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler param0)
+		public void add_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1411,7 +1411,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_DataSourceChangedDelegate = param0;
+				eventSinkHelper.m_DataSourceChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1420,7 +1420,7 @@ namespace EvmeVio
 		/// Removes the first matching DataSourceChanged helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler param0)
+		public void remove_DataSourceChanged(__CSectionEvents_DataSourceChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1432,7 +1432,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_DataSourceChangedDelegate != null && eventSinkHelper.m_DataSourceChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_DataSourceChangedDelegate != null && eventSinkHelper.m_DataSourceChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1451,7 +1451,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_DefaultValueChangedDelegate.
 		/// </summary>
-		public void add_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler param0)
+		public void add_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1462,7 +1462,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_DefaultValueChangedDelegate = param0;
+				eventSinkHelper.m_DefaultValueChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1471,7 +1471,7 @@ namespace EvmeVio
 		/// Removes the first matching DefaultValueChanged helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler param0)
+		public void remove_DefaultValueChanged(__CSectionEvents_DefaultValueChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1483,7 +1483,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_DefaultValueChangedDelegate != null && eventSinkHelper.m_DefaultValueChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_DefaultValueChangedDelegate != null && eventSinkHelper.m_DefaultValueChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1502,7 +1502,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_VisibilityChangedDelegate.
 		/// </summary>
-		public void add_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler param0)
+		public void add_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1513,7 +1513,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_VisibilityChangedDelegate = param0;
+				eventSinkHelper.m_VisibilityChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1522,7 +1522,7 @@ namespace EvmeVio
 		/// Removes the first matching VisibilityChanged helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler param0)
+		public void remove_VisibilityChanged(__CSectionEvents_VisibilityChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1534,7 +1534,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_VisibilityChangedDelegate != null && eventSinkHelper.m_VisibilityChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_VisibilityChangedDelegate != null && eventSinkHelper.m_VisibilityChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1553,7 +1553,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_ReadOnlyChangedDelegate.
 		/// </summary>
-		public void add_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler param0)
+		public void add_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1564,7 +1564,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_ReadOnlyChangedDelegate = param0;
+				eventSinkHelper.m_ReadOnlyChangedDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1573,7 +1573,7 @@ namespace EvmeVio
 		/// Removes the first matching ReadOnlyChanged helper; the last removal of any kind releases
 		/// the connection point.
 		/// </summary>
-		public void remove_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler param0)
+		public void remove_ReadOnlyChanged(__CSectionEvents_ReadOnlyChangedEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1585,7 +1585,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_ReadOnlyChangedDelegate != null && eventSinkHelper.m_ReadOnlyChangedDelegate.Equals(param0))
+					if (eventSinkHelper.m_ReadOnlyChangedDelegate != null && eventSinkHelper.m_ReadOnlyChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1604,7 +1604,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_RequestVirtualValueDelegate.
 		/// </summary>
-		public void add_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler param0)
+		public void add_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1615,7 +1615,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_RequestVirtualValueDelegate = param0;
+				eventSinkHelper.m_RequestVirtualValueDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1624,7 +1624,7 @@ namespace EvmeVio
 		/// Removes the first matching RequestVirtualValue helper; the last removal of any kind
 		/// releases the connection point.
 		/// </summary>
-		public void remove_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler param0)
+		public void remove_RequestVirtualValue(__CSectionEvents_RequestVirtualValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1636,7 +1636,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_RequestVirtualValueDelegate != null && eventSinkHelper.m_RequestVirtualValueDelegate.Equals(param0))
+					if (eventSinkHelper.m_RequestVirtualValueDelegate != null && eventSinkHelper.m_RequestVirtualValueDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1655,7 +1655,7 @@ namespace EvmeVio
 		/// <summary>
 		/// Same steps as add_BeforeAdd, storing the handler in m_FormatValueDelegate.
 		/// </summary>
-		public void add_FormatValue(__CSectionEvents_FormatValueEventHandler param0)
+		public void add_FormatValue(__CSectionEvents_FormatValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1666,7 +1666,7 @@ namespace EvmeVio
 				int cookie = 0;
 				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
 				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_FormatValueDelegate = param0;
+				eventSinkHelper.m_FormatValueDelegate = handler;
 				m_aEventSinkHelpers.Add(eventSinkHelper);
 			}
 		}
@@ -1675,7 +1675,7 @@ namespace EvmeVio
 		/// Removes the first matching FormatValue helper; the last removal of any kind releases the
 		/// connection point.
 		/// </summary>
-		public void remove_FormatValue(__CSectionEvents_FormatValueEventHandler param0)
+		public void remove_FormatValue(__CSectionEvents_FormatValueEventHandler handler)
 		{
 			lock(this)
 			{
@@ -1687,7 +1687,7 @@ namespace EvmeVio
 				for (int index = 0; index < count; ++index)
 				{
 					__CSectionEvents_SinkHelper eventSinkHelper = (__CSectionEvents_SinkHelper) m_aEventSinkHelpers[index];
-					if (eventSinkHelper.m_FormatValueDelegate != null && eventSinkHelper.m_FormatValueDelegate.Equals(param0))
+					if (eventSinkHelper.m_FormatValueDelegate != null && eventSinkHelper.m_FormatValueDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -1706,12 +1706,12 @@ namespace EvmeVio
 		/// <summary>
 		/// Takes the COM source object whose events this provider relays to .NET handlers.
 		/// </summary>
-		public __CSectionEvents_EventProvider(object param0)
+		public __CSectionEvents_EventProvider(object container)
 		{
 			// The cast throws InvalidCastException when the object does not implement
 			// IConnectionPointContainer. No connection is made here; that waits until the first
 			// handler is added.
-			m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+			m_ConnectionPointContainer = (IConnectionPointContainer) container;
 		}
 
 		/// <summary>

@@ -65,7 +65,7 @@ namespace LormeVio
       this.m_aEventSinkHelpers = new ArrayList();
     }
 
-    public void add_Hide(__CMSAgent_HideEventHandler param0)
+    public void add_Hide(__CMSAgent_HideEventHandler handler)
     {
       // Subscribe and unsubscribe lock the provider itself, so the helper list and connection
       // point change under one lock. Other code that locks this instance shares that lock.
@@ -84,7 +84,7 @@ namespace LormeVio
         // The cookie is what Unadvise needs later. Losing it would leave the source calling into
         // this helper after the handler is removed.
         cmsAgentSinkHelper.m_dwCookie = pdwCookie;
-        cmsAgentSinkHelper.m_HideDelegate = param0;
+        cmsAgentSinkHelper.m_HideDelegate = handler;
         this.m_aEventSinkHelpers.Add(cmsAgentSinkHelper);
       }
       finally
@@ -93,7 +93,7 @@ namespace LormeVio
       }
     }
 
-    public void remove_Hide(__CMSAgent_HideEventHandler param0)
+    public void remove_Hide(__CMSAgent_HideEventHandler handler)
     {
       Monitor.Enter(this);
       try
@@ -106,10 +106,10 @@ namespace LormeVio
         int index = 0;
         if (0 >= count)
           return;
-        // Stops at the first helper whose delegate equals param0, so a handler added twice needs
+        // Stops at the first helper whose delegate equals handler, so a handler added twice needs
         // one remove per add, and each remove unadvises only one cookie. A handler that was never
         // added leaves the list and connection untouched.
-        while (!(this.m_aEventSinkHelpers[index] is __CMSAgent_SinkHelper cmsAgentSinkHelper) || cmsAgentSinkHelper.m_HideDelegate == null || !cmsAgentSinkHelper.m_HideDelegate.Equals(param0))
+        while (!(this.m_aEventSinkHelpers[index] is __CMSAgent_SinkHelper cmsAgentSinkHelper) || cmsAgentSinkHelper.m_HideDelegate == null || !cmsAgentSinkHelper.m_HideDelegate.Equals(handler))
         {
           ++index;
           if (index >= count)
@@ -136,10 +136,10 @@ namespace LormeVio
     }
 
     /// <summary>
-    /// param0 must be the COM object that raises the events and must implement
+    /// container must be the COM object that raises the events and must implement
     /// IConnectionPointContainer, or the cast throws here.
     /// </summary>
-    public __CMSAgent_EventProvider(object param0) => this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+    public __CMSAgent_EventProvider(object container) => this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
 
     /// <summary>
     /// Runs the finalizer logic immediately and then suppresses it, so cleanup does not run a

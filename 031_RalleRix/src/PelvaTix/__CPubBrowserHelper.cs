@@ -111,7 +111,7 @@ namespace PelvaTix
         /// Each call advises a new sink, even when the same delegate is added twice. Removing that
         /// delegate therefore detaches only one of its connections per call.
         /// </summary>
-        public void add_DisplayBrowser(__CPubBrowserHelper_DisplayBrowserEventHandler param0)
+        public void add_DisplayBrowser(__CPubBrowserHelper_DisplayBrowserEventHandler handler)
         {
             // The lock on this covers the lazy Init, Advise and list update together, so
             // concurrent adds and removes cannot see a half-built connection point or list.
@@ -129,7 +129,7 @@ namespace PelvaTix
                 // recorded and no cookie is left over.
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_DisplayBrowserDelegate = param0;
+                aSinkHelper.m_DisplayBrowserDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -137,11 +137,11 @@ namespace PelvaTix
         }
         
         /// <summary>
-        /// Finds the first sink whose delegate for this event equals param0, then unadvises it.
+        /// Finds the first sink whose delegate for this event equals handler, then unadvises it.
         /// Sinks made for other events have a null field here and are skipped. A delegate that was
         /// never added is ignored.
         /// </summary>
-        public void remove_DisplayBrowser(__CPubBrowserHelper_DisplayBrowserEventHandler param0)
+        public void remove_DisplayBrowser(__CPubBrowserHelper_DisplayBrowserEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -157,7 +157,7 @@ namespace PelvaTix
                         {
                             __CPubBrowserHelper_SinkHelper anItem = ((__CPubBrowserHelper_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_DisplayBrowserDelegate != null) 
-                                        && anItem.m_DisplayBrowserDelegate.Equals(param0)))
+                                        && anItem.m_DisplayBrowserDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -188,7 +188,7 @@ namespace PelvaTix
         /// <summary>
         /// Same pattern as add_DisplayBrowser, but only the video delegate is set on the new sink.
         /// </summary>
-        public void add_DisplayVideo(__CPubBrowserHelper_DisplayVideoEventHandler param0)
+        public void add_DisplayVideo(__CPubBrowserHelper_DisplayVideoEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -200,7 +200,7 @@ namespace PelvaTix
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_DisplayVideoDelegate = param0;
+                aSinkHelper.m_DisplayVideoDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -210,7 +210,7 @@ namespace PelvaTix
         /// <summary>
         /// Same search as remove_DisplayBrowser, but it matches on the video delegate.
         /// </summary>
-        public void remove_DisplayVideo(__CPubBrowserHelper_DisplayVideoEventHandler param0)
+        public void remove_DisplayVideo(__CPubBrowserHelper_DisplayVideoEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -224,7 +224,7 @@ namespace PelvaTix
                         {
                             __CPubBrowserHelper_SinkHelper anItem = ((__CPubBrowserHelper_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_DisplayVideoDelegate != null) 
-                                        && anItem.m_DisplayVideoDelegate.Equals(param0)))
+                                        && anItem.m_DisplayVideoDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -251,9 +251,9 @@ namespace PelvaTix
         /// The argument must implement IConnectionPointContainer, or the cast throws here. No
         /// connection is made until the first handler is added.
         /// </summary>
-        public __CPubBrowserHelper_EventProvider(object param0)
+        public __CPubBrowserHelper_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = ((IConnectionPointContainer)(param0));
+            this.m_ConnectionPointContainer = ((IConnectionPointContainer)(container));
         }
         
         public void Dispose()

@@ -150,7 +150,7 @@ namespace QuabeVik
         /// All add_ methods on this provider share one lock, connection point and list. Every call
         /// advises a new sink, even for a duplicate delegate.
         /// </summary>
-        public void add_UpdateProgress(__CBackup_UpdateProgressEventHandler param0)
+        public void add_UpdateProgress(__CBackup_UpdateProgressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -164,7 +164,7 @@ namespace QuabeVik
                 // the list.
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_UpdateProgressDelegate = param0;
+                aSinkHelper.m_UpdateProgressDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -172,10 +172,10 @@ namespace QuabeVik
         }
         
         /// <summary>
-        /// Removes the first sink whose progress delegate equals param0. Sinks made for the other
+        /// Removes the first sink whose progress delegate equals handler. Sinks made for the other
         /// five events have a null field here and are passed over.
         /// </summary>
-        public void remove_UpdateProgress(__CBackup_UpdateProgressEventHandler param0)
+        public void remove_UpdateProgress(__CBackup_UpdateProgressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -190,7 +190,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_UpdateProgressDelegate != null) 
-                                        && anItem.m_UpdateProgressDelegate.Equals(param0)))
+                                        && anItem.m_UpdateProgressDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -221,7 +221,7 @@ namespace QuabeVik
         /// <summary>
         /// Same pattern as add_UpdateProgress, but it sets only the message delegate.
         /// </summary>
-        public void add_ShowMessage(__CBackup_ShowMessageEventHandler param0)
+        public void add_ShowMessage(__CBackup_ShowMessageEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -233,7 +233,7 @@ namespace QuabeVik
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_ShowMessageDelegate = param0;
+                aSinkHelper.m_ShowMessageDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -243,7 +243,7 @@ namespace QuabeVik
         /// <summary>
         /// Same search and teardown as remove_UpdateProgress, matching on the message delegate.
         /// </summary>
-        public void remove_ShowMessage(__CBackup_ShowMessageEventHandler param0)
+        public void remove_ShowMessage(__CBackup_ShowMessageEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -257,7 +257,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_ShowMessageDelegate != null) 
-                                        && anItem.m_ShowMessageDelegate.Equals(param0)))
+                                        && anItem.m_ShowMessageDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -283,7 +283,7 @@ namespace QuabeVik
         /// <summary>
         /// Same pattern as add_UpdateProgress, for the corruption event.
         /// </summary>
-        public void add_DatabaseCorruptionFound(__CBackup_DatabaseCorruptionFoundEventHandler param0)
+        public void add_DatabaseCorruptionFound(__CBackup_DatabaseCorruptionFoundEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -295,7 +295,7 @@ namespace QuabeVik
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_DatabaseCorruptionFoundDelegate = param0;
+                aSinkHelper.m_DatabaseCorruptionFoundDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -305,7 +305,7 @@ namespace QuabeVik
         /// <summary>
         /// Same as remove_UpdateProgress, matching on the corruption delegate.
         /// </summary>
-        public void remove_DatabaseCorruptionFound(__CBackup_DatabaseCorruptionFoundEventHandler param0)
+        public void remove_DatabaseCorruptionFound(__CBackup_DatabaseCorruptionFoundEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -319,7 +319,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_DatabaseCorruptionFoundDelegate != null) 
-                                        && anItem.m_DatabaseCorruptionFoundDelegate.Equals(param0)))
+                                        && anItem.m_DatabaseCorruptionFoundDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -345,7 +345,7 @@ namespace QuabeVik
         /// <summary>
         /// Same pattern as add_UpdateProgress, for the additional-files request.
         /// </summary>
-        public void add_RequestAdditionalFiles(__CBackup_RequestAdditionalFilesEventHandler param0)
+        public void add_RequestAdditionalFiles(__CBackup_RequestAdditionalFilesEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -357,7 +357,7 @@ namespace QuabeVik
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_RequestAdditionalFilesDelegate = param0;
+                aSinkHelper.m_RequestAdditionalFilesDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -367,7 +367,7 @@ namespace QuabeVik
         /// <summary>
         /// Same as remove_UpdateProgress, matching on the request delegate.
         /// </summary>
-        public void remove_RequestAdditionalFiles(__CBackup_RequestAdditionalFilesEventHandler param0)
+        public void remove_RequestAdditionalFiles(__CBackup_RequestAdditionalFilesEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -381,7 +381,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_RequestAdditionalFilesDelegate != null) 
-                                        && anItem.m_RequestAdditionalFilesDelegate.Equals(param0)))
+                                        && anItem.m_RequestAdditionalFilesDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -407,7 +407,7 @@ namespace QuabeVik
         /// <summary>
         /// Same pattern as add_UpdateProgress, for the restore event.
         /// </summary>
-        public void add_RestoreAdditionalFiles(__CBackup_RestoreAdditionalFilesEventHandler param0)
+        public void add_RestoreAdditionalFiles(__CBackup_RestoreAdditionalFilesEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -419,7 +419,7 @@ namespace QuabeVik
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_RestoreAdditionalFilesDelegate = param0;
+                aSinkHelper.m_RestoreAdditionalFilesDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -429,7 +429,7 @@ namespace QuabeVik
         /// <summary>
         /// Same as remove_UpdateProgress, matching on the restore delegate.
         /// </summary>
-        public void remove_RestoreAdditionalFiles(__CBackup_RestoreAdditionalFilesEventHandler param0)
+        public void remove_RestoreAdditionalFiles(__CBackup_RestoreAdditionalFilesEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -443,7 +443,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_RestoreAdditionalFilesDelegate != null) 
-                                        && anItem.m_RestoreAdditionalFilesDelegate.Equals(param0)))
+                                        && anItem.m_RestoreAdditionalFilesDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -469,7 +469,7 @@ namespace QuabeVik
         /// <summary>
         /// Same pattern as add_UpdateProgress, for folder choice.
         /// </summary>
-        public void add_SelectFolder(__CBackup_SelectFolderEventHandler param0)
+        public void add_SelectFolder(__CBackup_SelectFolderEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -481,7 +481,7 @@ namespace QuabeVik
                 int aCookie = 0;
                 this.m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
                 aSinkHelper.m_dwCookie = aCookie;
-                aSinkHelper.m_SelectFolderDelegate = param0;
+                aSinkHelper.m_SelectFolderDelegate = handler;
                 this.m_aEventSinkHelpers.Add(aSinkHelper);
             }finally {
                 System.Threading.Monitor.Exit(this);
@@ -491,7 +491,7 @@ namespace QuabeVik
         /// <summary>
         /// Same as remove_UpdateProgress, matching on the folder delegate.
         /// </summary>
-        public void remove_SelectFolder(__CBackup_SelectFolderEventHandler param0)
+        public void remove_SelectFolder(__CBackup_SelectFolderEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try {
@@ -505,7 +505,7 @@ namespace QuabeVik
                         {
                             __CBackup_SinkHelper anItem = ((__CBackup_SinkHelper)(this.m_aEventSinkHelpers[aIndex]));
                             if (((anItem.m_SelectFolderDelegate != null) 
-                                        && anItem.m_SelectFolderDelegate.Equals(param0)))
+                                        && anItem.m_SelectFolderDelegate.Equals(handler)))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(aIndex);
                                 this.m_ConnectionPoint.Unadvise(anItem.m_dwCookie);
@@ -531,9 +531,9 @@ namespace QuabeVik
         /// <summary>
         /// The argument must implement IConnectionPointContainer, or the cast throws here.
         /// </summary>
-        public __CBackup_EventProvider(object param0)
+        public __CBackup_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = ((IConnectionPointContainer)(param0));
+            this.m_ConnectionPointContainer = ((IConnectionPointContainer)(container));
         }
         
         public void Dispose()

@@ -28,7 +28,7 @@ internal sealed class __CEvents_EventProvider
 		m_ConnectionPoint = tp;
 		m_aEventSinkHelpers = new ArrayList();
 	}
-	public void add_RaisingEvent( __CEvents_RaisingEventEventHandler param0 )
+	public void add_RaisingEvent( __CEvents_RaisingEventEventHandler handler )
 	{
 		System.Threading.Monitor.Enter(this);
 		try
@@ -41,7 +41,7 @@ internal sealed class __CEvents_EventProvider
 			// unchanged. The cookie is what Unadvise needs later.
 			m_ConnectionPoint.Advise(helper, out pdwCookie );
 			helper.m_dwCookie = pdwCookie;
-			helper.m_RaisingEventDelegate = param0;
+			helper.m_RaisingEventDelegate = handler;
 			m_aEventSinkHelpers.Add(helper);
 		}
 		finally
@@ -49,7 +49,7 @@ internal sealed class __CEvents_EventProvider
 			System.Threading.Monitor.Exit(this);
 		}
 	}
-	public void remove_RaisingEvent( __CEvents_RaisingEventEventHandler param0 )
+	public void remove_RaisingEvent( __CEvents_RaisingEventEventHandler handler )
 	{
 		System.Threading.Monitor.Enter(this);
 		try
@@ -62,7 +62,7 @@ internal sealed class __CEvents_EventProvider
 					__CEvents_SinkHelper helper = (__CEvents_SinkHelper)m_aEventSinkHelpers[i];
 					// Only the first matching helper is removed, so a handler added twice needs
 					// two removes.
-					if( helper.m_RaisingEventDelegate != null && helper.m_RaisingEventDelegate.Equals(param0) )
+					if( helper.m_RaisingEventDelegate != null && helper.m_RaisingEventDelegate.Equals(handler) )
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -85,7 +85,7 @@ internal sealed class __CEvents_EventProvider
 			System.Threading.Monitor.Exit(this);
 		}
 	}
-	public void add_CanExecuteAction( __CEvents_CanExecuteActionEventHandler param0 )
+	public void add_CanExecuteAction( __CEvents_CanExecuteActionEventHandler handler )
 	{
 		System.Threading.Monitor.Enter(this);
 		try
@@ -96,7 +96,7 @@ internal sealed class __CEvents_EventProvider
 			int pdwCookie = 0;
 			m_ConnectionPoint.Advise(helper, out pdwCookie );
 			helper.m_dwCookie = pdwCookie;
-			helper.m_CanExecuteActionDelegate = param0;
+			helper.m_CanExecuteActionDelegate = handler;
 			m_aEventSinkHelpers.Add(helper);
 		}
 		finally
@@ -104,7 +104,7 @@ internal sealed class __CEvents_EventProvider
 			System.Threading.Monitor.Exit(this);
 		}
 	}
-	public void remove_CanExecuteAction( __CEvents_CanExecuteActionEventHandler param0 )
+	public void remove_CanExecuteAction( __CEvents_CanExecuteActionEventHandler handler )
 	{
 		System.Threading.Monitor.Enter(this);
 		try
@@ -115,7 +115,7 @@ internal sealed class __CEvents_EventProvider
 				for(int i = 0; i < len; i++)
 				{
 					__CEvents_SinkHelper helper = (__CEvents_SinkHelper)m_aEventSinkHelpers[i];
-					if( helper.m_CanExecuteActionDelegate != null && helper.m_CanExecuteActionDelegate.Equals(param0) )
+					if( helper.m_CanExecuteActionDelegate != null && helper.m_CanExecuteActionDelegate.Equals(handler) )
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						m_ConnectionPoint.Unadvise(helper.m_dwCookie);

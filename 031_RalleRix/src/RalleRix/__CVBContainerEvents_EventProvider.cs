@@ -704,9 +704,9 @@ namespace RalleRix
 		/// The argument must implement IConnectionPointContainer, or the cast throws
 		/// InvalidCastException here. No connection is made until the first handler is added.
 		/// </summary>
-		public __CVBContainerEvents_EventProvider(object param0)
+		public __CVBContainerEvents_EventProvider(object container)
 		{
-			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		public void Dispose()

@@ -31,7 +31,7 @@ namespace StdFormat
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
-        public void add_Changed(IStdDataFormatEvents_ChangedEventHandler param0)
+        public void add_Changed(IStdDataFormatEvents_ChangedEventHandler handler)
         {
             // Locks on this instance, so add, remove and Init never interleave.
             Monitor.Enter(this);
@@ -49,7 +49,7 @@ namespace StdFormat
                 // the list.
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ChangedDelegate = param0;
+                helper.m_ChangedDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -58,7 +58,7 @@ namespace StdFormat
             }
         }
 
-        public void add_Format(IStdDataFormatEvents_FormatEventHandler param0)
+        public void add_Format(IStdDataFormatEvents_FormatEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -73,7 +73,7 @@ namespace StdFormat
                 // advises twice.
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_FormatDelegate = param0;
+                helper.m_FormatDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -82,7 +82,7 @@ namespace StdFormat
             }
         }
 
-        public void add_UnFormat(IStdDataFormatEvents_UnFormatEventHandler param0)
+        public void add_UnFormat(IStdDataFormatEvents_UnFormatEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -95,7 +95,7 @@ namespace StdFormat
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_UnFormatDelegate = param0;
+                helper.m_UnFormatDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -115,7 +115,7 @@ namespace StdFormat
             GC.SuppressFinalize(this);
         }
 
-        public void remove_Changed(IStdDataFormatEvents_ChangedEventHandler param0)
+        public void remove_Changed(IStdDataFormatEvents_ChangedEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -130,7 +130,7 @@ namespace StdFormat
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // Only the first matching sink is removed. A delegate that was added twice
                         // needs two removes.
-                        if ((helper.m_ChangedDelegate != null) && helper.m_ChangedDelegate.Equals(param0))
+                        if ((helper.m_ChangedDelegate != null) && helper.m_ChangedDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -154,7 +154,7 @@ namespace StdFormat
             }
         }
 
-        public void remove_Format(IStdDataFormatEvents_FormatEventHandler param0)
+        public void remove_Format(IStdDataFormatEvents_FormatEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -167,7 +167,7 @@ namespace StdFormat
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // Matches by delegate equality, so an equal delegate built separately also
                         // removes the handler.
-                        if ((helper.m_FormatDelegate != null) && helper.m_FormatDelegate.Equals(param0))
+                        if ((helper.m_FormatDelegate != null) && helper.m_FormatDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -188,7 +188,7 @@ namespace StdFormat
             }
         }
 
-        public void remove_UnFormat(IStdDataFormatEvents_UnFormatEventHandler param0)
+        public void remove_UnFormat(IStdDataFormatEvents_UnFormatEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -200,7 +200,7 @@ namespace StdFormat
                     {
                         IStdDataFormatEvents_SinkHelper helper = (IStdDataFormatEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // The break is required because the index is stale after RemoveAt.
-                        if ((helper.m_UnFormatDelegate != null) && helper.m_UnFormatDelegate.Equals(param0))
+                        if ((helper.m_UnFormatDelegate != null) && helper.m_UnFormatDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -225,9 +225,9 @@ namespace StdFormat
         /// The argument must implement IConnectionPointContainer, or the cast throws. No connection
         /// is made until the first add.
         /// </summary>
-        public IStdDataFormatEvents_EventProvider(object param0)
+        public IStdDataFormatEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
         event IStdDataFormatEvents_FormatEventHandler IStdDataFormatEvents_Event.Format { add { add_Format(value); } remove { remove_Format(value); } }
         event IStdDataFormatEvents_UnFormatEventHandler IStdDataFormatEvents_Event.UnFormat { add { add_UnFormat(value); } remove { remove_UnFormat(value); } }

@@ -22,7 +22,7 @@ namespace SysaFen
         /// Same pattern as the control events: lock, lazy Init, one advised sink helper per
         /// delegate, and the cookie kept for Unadvise.
         /// </summary>
-        public void add_FetchComplete(__CRecordset_FetchCompleteEventHandler param0)
+        public void add_FetchComplete(__CRecordset_FetchCompleteEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -37,7 +37,7 @@ namespace SysaFen
                 // helpers with live cookies.
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_FetchCompleteDelegate = param0;
+                sinkHelper.m_FetchCompleteDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -46,7 +46,7 @@ namespace SysaFen
             }
         }
 
-        public void add_FetchProgress(__CRecordset_FetchProgressEventHandler param0)
+        public void add_FetchProgress(__CRecordset_FetchProgressEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -59,7 +59,7 @@ namespace SysaFen
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_FetchProgressDelegate = param0;
+                sinkHelper.m_FetchProgressDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -68,7 +68,7 @@ namespace SysaFen
             }
         }
 
-        public void add_FieldsResetted(__CRecordset_FieldsResettedEventHandler param0)
+        public void add_FieldsResetted(__CRecordset_FieldsResettedEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -81,7 +81,7 @@ namespace SysaFen
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_FieldsResettedDelegate = param0;
+                sinkHelper.m_FieldsResettedDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -90,7 +90,7 @@ namespace SysaFen
             }
         }
 
-        public void add_InitialFetchComplete(__CRecordset_InitialFetchCompleteEventHandler param0)
+        public void add_InitialFetchComplete(__CRecordset_InitialFetchCompleteEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -103,7 +103,7 @@ namespace SysaFen
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_InitialFetchCompleteDelegate = param0;
+                sinkHelper.m_InitialFetchCompleteDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -138,7 +138,7 @@ namespace SysaFen
         /// Removes only the first helper whose delegate equals the argument, and releases the
         /// connection point when that was the last helper.
         /// </summary>
-        public void remove_FetchComplete(__CRecordset_FetchCompleteEventHandler param0)
+        public void remove_FetchComplete(__CRecordset_FetchCompleteEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -154,7 +154,7 @@ namespace SysaFen
                         while (true)
                         {
                             __CRecordset_SinkHelper helper = (__CRecordset_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_FetchCompleteDelegate != null) && helper.m_FetchCompleteDelegate.Equals(param0))
+                            if ((helper.m_FetchCompleteDelegate != null) && helper.m_FetchCompleteDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 // The helper is already out of the list, so if Unadvise throws,
@@ -185,7 +185,7 @@ namespace SysaFen
             }
         }
 
-        public void remove_FetchProgress(__CRecordset_FetchProgressEventHandler param0)
+        public void remove_FetchProgress(__CRecordset_FetchProgressEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -199,7 +199,7 @@ namespace SysaFen
                         while (true)
                         {
                             __CRecordset_SinkHelper helper = (__CRecordset_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_FetchProgressDelegate != null) && helper.m_FetchProgressDelegate.Equals(param0))
+                            if ((helper.m_FetchProgressDelegate != null) && helper.m_FetchProgressDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -226,7 +226,7 @@ namespace SysaFen
             }
         }
 
-        public void remove_FieldsResetted(__CRecordset_FieldsResettedEventHandler param0)
+        public void remove_FieldsResetted(__CRecordset_FieldsResettedEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -240,7 +240,7 @@ namespace SysaFen
                         while (true)
                         {
                             __CRecordset_SinkHelper helper = (__CRecordset_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_FieldsResettedDelegate != null) && helper.m_FieldsResettedDelegate.Equals(param0))
+                            if ((helper.m_FieldsResettedDelegate != null) && helper.m_FieldsResettedDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -267,7 +267,7 @@ namespace SysaFen
             }
         }
 
-        public void remove_InitialFetchComplete(__CRecordset_InitialFetchCompleteEventHandler param0)
+        public void remove_InitialFetchComplete(__CRecordset_InitialFetchCompleteEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -281,7 +281,7 @@ namespace SysaFen
                         while (true)
                         {
                             __CRecordset_SinkHelper helper = (__CRecordset_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_InitialFetchCompleteDelegate != null) && helper.m_InitialFetchCompleteDelegate.Equals(param0))
+                            if ((helper.m_InitialFetchCompleteDelegate != null) && helper.m_InitialFetchCompleteDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);

@@ -47,7 +47,7 @@ namespace ValraTro
             this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
-        public void add_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler param0)
+        public void add_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler handler)
         {
             __CSecsEvntDispatch_SinkHelper tmp;
             int tmp2;
@@ -72,7 +72,7 @@ namespace ValraTro
                 // The cookie is kept on the sink so that remove can pass it to Unadvise. Without
                 // it, the sink could never be detached from the connection point.
                 tmp.m_dwCookie = tmp2;
-                tmp.m_FormatValueDelegate = param0;
+                tmp.m_FormatValueDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -80,7 +80,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler param0)
+        public void remove_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -104,7 +104,7 @@ namespace ValraTro
                             // different events on this provider. Only the first matching sink is
                             // removed. If the same delegate was added twice, a second remove is
                             // needed for the second sink.
-                            if (tmp_2.m_FormatValueDelegate != null && tmp_2.m_FormatValueDelegate.Equals(param0))
+                            if (tmp_2.m_FormatValueDelegate != null && tmp_2.m_FormatValueDelegate.Equals(handler))
                             {
                                 // The sink is taken off the list before Unadvise. If Unadvise
                                 // throws, the list and the connection point no longer agree: this
@@ -150,9 +150,9 @@ namespace ValraTro
         /// or this cast throws InvalidCastException. No connection is made until the first handler
         /// is added.
         /// </summary>
-        public __CSecsEvntDispatch_EventProvider(object param0)
+        public __CSecsEvntDispatch_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
         /// <summary>
         /// Dispose runs the finalizer logic directly and then suppresses the finalizer, so that
@@ -326,7 +326,7 @@ namespace ValraTro
         }
 
         #region __CDefSegHandler_Event RequestAccountIds
-        public void add_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler param0)
+        public void add_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -341,7 +341,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_RequestAccountIdsDelegate = param0;
+                tmp.m_RequestAccountIdsDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -353,7 +353,7 @@ namespace ValraTro
         /// Removal only looks at sinks whose RequestAccountIds delegate matches. Sinks registered
         /// for other events in the shared list are skipped.
         /// </summary>
-        public void remove_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler param0)
+        public void remove_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -367,7 +367,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestAccountIdsDelegate != null && tmp_2.m_RequestAccountIdsDelegate.Equals(param0))
+                            if (tmp_2.m_RequestAccountIdsDelegate != null && tmp_2.m_RequestAccountIdsDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -402,7 +402,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event RequestSectionMemberValue
-        public void add_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler param0)
+        public void add_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -417,7 +417,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_RequestSectionMemberValueDelegate = param0;
+                tmp.m_RequestSectionMemberValueDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -425,7 +425,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler param0)
+        public void remove_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -439,7 +439,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestSectionMemberValueDelegate != null && tmp_2.m_RequestSectionMemberValueDelegate.Equals(param0))
+                            if (tmp_2.m_RequestSectionMemberValueDelegate != null && tmp_2.m_RequestSectionMemberValueDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -471,7 +471,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event RequestSegmentValue
-        public void add_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler param0)
+        public void add_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -486,7 +486,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_RequestSegmentValueDelegate = param0;
+                tmp.m_RequestSegmentValueDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -494,7 +494,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler param0)
+        public void remove_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -508,7 +508,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestSegmentValueDelegate != null && tmp_2.m_RequestSegmentValueDelegate.Equals(param0))
+                            if (tmp_2.m_RequestSegmentValueDelegate != null && tmp_2.m_RequestSegmentValueDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -540,7 +540,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event RequestDetailCount
-        public void add_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler param0)
+        public void add_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -555,7 +555,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_RequestDetailCountDelegate = param0;
+                tmp.m_RequestDetailCountDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -563,7 +563,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler param0)
+        public void remove_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -577,7 +577,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestDetailCountDelegate != null && tmp_2.m_RequestDetailCountDelegate.Equals(param0))
+                            if (tmp_2.m_RequestDetailCountDelegate != null && tmp_2.m_RequestDetailCountDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -609,7 +609,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event SegmentValidationFailed
-        public void add_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler param0)
+        public void add_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -624,7 +624,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_SegmentValidationFailedDelegate = param0;
+                tmp.m_SegmentValidationFailedDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -632,7 +632,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler param0)
+        public void remove_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -646,7 +646,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SegmentValidationFailedDelegate != null && tmp_2.m_SegmentValidationFailedDelegate.Equals(param0))
+                            if (tmp_2.m_SegmentValidationFailedDelegate != null && tmp_2.m_SegmentValidationFailedDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -678,7 +678,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event SetUnboundDefaultSegment
-        public void add_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler param0)
+        public void add_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -693,7 +693,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_SetUnboundDefaultSegmentDelegate = param0;
+                tmp.m_SetUnboundDefaultSegmentDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -701,7 +701,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler param0)
+        public void remove_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -715,7 +715,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SetUnboundDefaultSegmentDelegate != null && tmp_2.m_SetUnboundDefaultSegmentDelegate.Equals(param0))
+                            if (tmp_2.m_SetUnboundDefaultSegmentDelegate != null && tmp_2.m_SetUnboundDefaultSegmentDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -747,7 +747,7 @@ namespace ValraTro
         }
         #endregion
         #region __CDefSegHandler_Event RequestValidationProgressStatus
-        public void add_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler param0)
+        public void add_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler handler)
         {
             __CDefSegHandler_SinkHelper tmp;
             int tmp2;
@@ -762,7 +762,7 @@ namespace ValraTro
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_RequestValidationProgressStatusDelegate = param0;
+                tmp.m_RequestValidationProgressStatusDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -770,7 +770,7 @@ namespace ValraTro
                 Monitor.Exit(this);
             }
         }
-        public void remove_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler param0)
+        public void remove_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -784,7 +784,7 @@ namespace ValraTro
                         while (true)
                         {
                             __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestValidationProgressStatusDelegate != null && tmp_2.m_RequestValidationProgressStatusDelegate.Equals(param0))
+                            if (tmp_2.m_RequestValidationProgressStatusDelegate != null && tmp_2.m_RequestValidationProgressStatusDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -818,9 +818,9 @@ namespace ValraTro
         /// <summary>
         /// The argument must implement IConnectionPointContainer, or the cast throws.
         /// </summary>
-        public __CDefSegHandler_EventProvider(object param0)
+        public __CDefSegHandler_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
         public void Dispose()
         {
@@ -910,7 +910,7 @@ namespace LormeVio
             this.m_ConnectionPoint = tmp;
             this.m_aEventSinkHelpers = new ArrayList();
         }
-        public void add_Change(__CVirtualText_ChangeEventHandler param0)
+        public void add_Change(__CVirtualText_ChangeEventHandler handler)
         {
             __CVirtualText_SinkHelper tmp;
             int tmp2;
@@ -925,7 +925,7 @@ namespace LormeVio
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_ChangeDelegate = param0;
+                tmp.m_ChangeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -933,7 +933,7 @@ namespace LormeVio
                 Monitor.Exit(this);
             }
         }
-        public void remove_Change(__CVirtualText_ChangeEventHandler param0)
+        public void remove_Change(__CVirtualText_ChangeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -947,7 +947,7 @@ namespace LormeVio
                         while (true)
                         {
                             __CVirtualText_SinkHelper tmp_2 = (__CVirtualText_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_ChangeDelegate != null && tmp_2.m_ChangeDelegate.Equals(param0))
+                            if (tmp_2.m_ChangeDelegate != null && tmp_2.m_ChangeDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -979,9 +979,9 @@ namespace LormeVio
                 Monitor.Exit(this);
             }
         }
-        public __CVirtualText_EventProvider(object param0)
+        public __CVirtualText_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
         public void Dispose()
         {
@@ -1069,7 +1069,7 @@ namespace LormeVio
             this.m_aEventSinkHelpers = new ArrayList();
         }
         #region __CSplitter_Event Split
-        public void add_Split(__CSplitter_SplitEventHandler param0)
+        public void add_Split(__CSplitter_SplitEventHandler handler)
         {
             __CSplitter_SinkHelper tmp;
             int tmp2;
@@ -1084,7 +1084,7 @@ namespace LormeVio
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_SplitDelegate = param0;
+                tmp.m_SplitDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -1092,7 +1092,7 @@ namespace LormeVio
                 Monitor.Exit(this);
             }
         }
-        public void remove_Split(__CSplitter_SplitEventHandler param0)
+        public void remove_Split(__CSplitter_SplitEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -1106,7 +1106,7 @@ namespace LormeVio
                         while (true)
                         {
                             __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SplitDelegate != null && tmp_2.m_SplitDelegate.Equals(param0))
+                            if (tmp_2.m_SplitDelegate != null && tmp_2.m_SplitDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -1141,7 +1141,7 @@ namespace LormeVio
         }
         #endregion
         #region __CSplitter_Event ResizePanels
-        public void add_ResizePanels(__CSplitter_ResizePanelsEventHandler param0)
+        public void add_ResizePanels(__CSplitter_ResizePanelsEventHandler handler)
         {
             __CSplitter_SinkHelper tmp;
             int tmp2;
@@ -1156,7 +1156,7 @@ namespace LormeVio
                 tmp2 = 0;
                 this.m_ConnectionPoint.Advise(tmp, out tmp2);
                 tmp.m_dwCookie = tmp2;
-                tmp.m_ResizePanelsDelegate = param0;
+                tmp.m_ResizePanelsDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmp);
             }
             finally
@@ -1164,7 +1164,7 @@ namespace LormeVio
                 Monitor.Exit(this);
             }
         }
-        public void remove_ResizePanels(__CSplitter_ResizePanelsEventHandler param0)
+        public void remove_ResizePanels(__CSplitter_ResizePanelsEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -1178,7 +1178,7 @@ namespace LormeVio
                         while (true)
                         {
                             __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_ResizePanelsDelegate != null && tmp_2.m_ResizePanelsDelegate.Equals(param0))
+                            if (tmp_2.m_ResizePanelsDelegate != null && tmp_2.m_ResizePanelsDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(tmp);
                                 this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
@@ -1212,9 +1212,9 @@ namespace LormeVio
         /// <summary>
         /// The argument must be a COM connection point container, or this cast throws.
         /// </summary>
-        public __CSplitter_EventProvider(object param0)
+        public __CSplitter_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
         public void Dispose()
         {

@@ -34,7 +34,7 @@ namespace ValraTro
       this.m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
 
-    public void add_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler param0)
+    public void add_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler handler)
     {
       // Locking on this serializes add and remove so the sink list, cookies and connection point
       // stay consistent.
@@ -49,12 +49,12 @@ namespace ValraTro
         // twice and needs two removes.
         this.m_ConnectionPoint.Advise(memberHelperSinkHelper, out Cookie);
         memberHelperSinkHelper.m_dwCookie = Cookie;
-        memberHelperSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate = param0;
+        memberHelperSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate = handler;
         this.m_aEventSinkHelpers.Add(memberHelperSinkHelper);
       }
     }
 
-    public void remove_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler param0)
+    public void remove_RetrieveLcidForDescriptionXml(__CVMemberHelper_RetrieveLcidForDescriptionXmlEventHandler handler)
     {
       lock (this)
       {
@@ -68,7 +68,7 @@ namespace ValraTro
           __CVMemberHelper_SinkHelper aEventSinkHelper = (__CVMemberHelper_SinkHelper) this.m_aEventSinkHelpers[index];
           // Only the first sink whose delegate equals the handler is unadvised, and the loop stops
           // after it.
-          if (aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate != null && aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate.Equals(param0))
+          if (aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate != null && aEventSinkHelper.m_RetrieveLcidForDescriptionXmlDelegate.Equals(handler))
           {
             this.m_aEventSinkHelpers.RemoveAt(index);
             this.m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
@@ -89,9 +89,9 @@ namespace ValraTro
       }
     }
 
-    public __CVMemberHelper_EventProvider(object param0)
+    public __CVMemberHelper_EventProvider(object container)
     {
-      this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) param0;
+      this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) container;
     }
 
     public void Dispose()

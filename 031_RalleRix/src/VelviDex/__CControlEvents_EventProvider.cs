@@ -28,7 +28,7 @@ namespace VelviDex
         /// Every add_ method follows the same pattern: lock, lazy Init, a fresh sink helper,
         /// Advise, store the cookie and delegate, then record the helper.
         /// </summary>
-        public void add_EndFadeFx(__CControlEvents_EndFadeFxEventHandler param0)
+        public void add_EndFadeFx(__CControlEvents_EndFadeFxEventHandler handler)
         {
             // Locking on this serialises add_ and remove_ calls, so the connection point and
             // helper list never change under a concurrent subscriber.
@@ -53,7 +53,7 @@ namespace VelviDex
                 sinkHelper.m_dwCookie = dw;
                 // Only this one delegate field is set; the helper's other event fields stay null,
                 // and its handlers for those events do nothing.
-                sinkHelper.m_EndFadeFxDelegate = param0;
+                sinkHelper.m_EndFadeFxDelegate = handler;
                 // The helper is recorded only after a successful Advise, so every listed helper
                 // holds a live cookie.
                 this.m_aEventSinkHelpers.Add(sinkHelper);
@@ -64,7 +64,7 @@ namespace VelviDex
             }
         }
 
-        public void add_ExecuteAction(__CControlEvents_ExecuteActionEventHandler param0)
+        public void add_ExecuteAction(__CControlEvents_ExecuteActionEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -77,7 +77,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_ExecuteActionDelegate = param0;
+                sinkHelper.m_ExecuteActionDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -86,7 +86,7 @@ namespace VelviDex
             }
         }
 
-        public void add_KeyDown(__CControlEvents_KeyDownEventHandler param0)
+        public void add_KeyDown(__CControlEvents_KeyDownEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -99,7 +99,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_KeyDownDelegate = param0;
+                sinkHelper.m_KeyDownDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -108,7 +108,7 @@ namespace VelviDex
             }
         }
 
-        public void add_LaunchAddFieldWizard(__CControlEvents_LaunchAddFieldWizardEventHandler param0)
+        public void add_LaunchAddFieldWizard(__CControlEvents_LaunchAddFieldWizardEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -121,7 +121,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_LaunchAddFieldWizardDelegate = param0;
+                sinkHelper.m_LaunchAddFieldWizardDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -130,7 +130,7 @@ namespace VelviDex
             }
         }
 
-        public void add_LockNotifications(__CControlEvents_LockNotificationsEventHandler param0)
+        public void add_LockNotifications(__CControlEvents_LockNotificationsEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -143,7 +143,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_LockNotificationsDelegate = param0;
+                sinkHelper.m_LockNotificationsDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -152,7 +152,7 @@ namespace VelviDex
             }
         }
 
-        public void add_RequestDataSource(__CControlEvents_RequestDataSourceEventHandler param0)
+        public void add_RequestDataSource(__CControlEvents_RequestDataSourceEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -165,7 +165,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_RequestDataSourceDelegate = param0;
+                sinkHelper.m_RequestDataSourceDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -174,7 +174,7 @@ namespace VelviDex
             }
         }
 
-        public void add_RequestFoundationHelper(__CControlEvents_RequestFoundationHelperEventHandler param0)
+        public void add_RequestFoundationHelper(__CControlEvents_RequestFoundationHelperEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -187,7 +187,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_RequestFoundationHelperDelegate = param0;
+                sinkHelper.m_RequestFoundationHelperDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -196,7 +196,7 @@ namespace VelviDex
             }
         }
 
-        public void add_ShowAssociatedForm(__CControlEvents_ShowAssociatedFormEventHandler param0)
+        public void add_ShowAssociatedForm(__CControlEvents_ShowAssociatedFormEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -209,7 +209,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_ShowAssociatedFormDelegate = param0;
+                sinkHelper.m_ShowAssociatedFormDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -218,7 +218,7 @@ namespace VelviDex
             }
         }
 
-        public void add_Validate(__CControlEvents_ValidateEventHandler param0)
+        public void add_Validate(__CControlEvents_ValidateEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -231,7 +231,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_ValidateDelegate = param0;
+                sinkHelper.m_ValidateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -240,7 +240,7 @@ namespace VelviDex
             }
         }
 
-        public void add_ValidateValue(__CControlEvents_ValidateValueEventHandler param0)
+        public void add_ValidateValue(__CControlEvents_ValidateValueEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -253,7 +253,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_ValidateValueDelegate = param0;
+                sinkHelper.m_ValidateValueDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -262,7 +262,7 @@ namespace VelviDex
             }
         }
 
-        public void add_ValueChange(__CControlEvents_ValueChangeEventHandler param0)
+        public void add_ValueChange(__CControlEvents_ValueChangeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -275,7 +275,7 @@ namespace VelviDex
                 int dw = 0;
                 this.m_ConnectionPoint.Advise(sinkHelper, out dw);
                 sinkHelper.m_dwCookie = dw;
-                sinkHelper.m_ValueChangeDelegate = param0;
+                sinkHelper.m_ValueChangeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -323,7 +323,7 @@ namespace VelviDex
         /// equals the argument, unadvise it, and tear down the connection when it was the last
         /// helper.
         /// </summary>
-        public void remove_EndFadeFx(__CControlEvents_EndFadeFxEventHandler param0)
+        public void remove_EndFadeFx(__CControlEvents_EndFadeFxEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -344,7 +344,7 @@ namespace VelviDex
                             // Delegate.Equals compares target and method, so a new delegate for
                             // the same handler matches. Only the first match is removed, so a
                             // duplicate subscription needs one remove per add.
-                            if ((helper.m_EndFadeFxDelegate != null) && helper.m_EndFadeFxDelegate.Equals(param0))
+                            if ((helper.m_EndFadeFxDelegate != null) && helper.m_EndFadeFxDelegate.Equals(handler))
                             {
                                 // The helper is dropped from the list before Unadvise, so if
                                 // Unadvise throws, the helper has already been removed but the
@@ -383,7 +383,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_ExecuteAction(__CControlEvents_ExecuteActionEventHandler param0)
+        public void remove_ExecuteAction(__CControlEvents_ExecuteActionEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -397,7 +397,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_ExecuteActionDelegate != null) && helper.m_ExecuteActionDelegate.Equals(param0))
+                            if ((helper.m_ExecuteActionDelegate != null) && helper.m_ExecuteActionDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -424,7 +424,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_KeyDown(__CControlEvents_KeyDownEventHandler param0)
+        public void remove_KeyDown(__CControlEvents_KeyDownEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -438,7 +438,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_KeyDownDelegate != null) && helper.m_KeyDownDelegate.Equals(param0))
+                            if ((helper.m_KeyDownDelegate != null) && helper.m_KeyDownDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -465,7 +465,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_LaunchAddFieldWizard(__CControlEvents_LaunchAddFieldWizardEventHandler param0)
+        public void remove_LaunchAddFieldWizard(__CControlEvents_LaunchAddFieldWizardEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -479,7 +479,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_LaunchAddFieldWizardDelegate != null) && helper.m_LaunchAddFieldWizardDelegate.Equals(param0))
+                            if ((helper.m_LaunchAddFieldWizardDelegate != null) && helper.m_LaunchAddFieldWizardDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -506,7 +506,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_LockNotifications(__CControlEvents_LockNotificationsEventHandler param0)
+        public void remove_LockNotifications(__CControlEvents_LockNotificationsEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -520,7 +520,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_LockNotificationsDelegate != null) && helper.m_LockNotificationsDelegate.Equals(param0))
+                            if ((helper.m_LockNotificationsDelegate != null) && helper.m_LockNotificationsDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -547,7 +547,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_RequestDataSource(__CControlEvents_RequestDataSourceEventHandler param0)
+        public void remove_RequestDataSource(__CControlEvents_RequestDataSourceEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -561,7 +561,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_RequestDataSourceDelegate != null) && helper.m_RequestDataSourceDelegate.Equals(param0))
+                            if ((helper.m_RequestDataSourceDelegate != null) && helper.m_RequestDataSourceDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -588,7 +588,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_RequestFoundationHelper(__CControlEvents_RequestFoundationHelperEventHandler param0)
+        public void remove_RequestFoundationHelper(__CControlEvents_RequestFoundationHelperEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -602,7 +602,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_RequestFoundationHelperDelegate != null) && helper.m_RequestFoundationHelperDelegate.Equals(param0))
+                            if ((helper.m_RequestFoundationHelperDelegate != null) && helper.m_RequestFoundationHelperDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -629,7 +629,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_ShowAssociatedForm(__CControlEvents_ShowAssociatedFormEventHandler param0)
+        public void remove_ShowAssociatedForm(__CControlEvents_ShowAssociatedFormEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -643,7 +643,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_ShowAssociatedFormDelegate != null) && helper.m_ShowAssociatedFormDelegate.Equals(param0))
+                            if ((helper.m_ShowAssociatedFormDelegate != null) && helper.m_ShowAssociatedFormDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -670,7 +670,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_Validate(__CControlEvents_ValidateEventHandler param0)
+        public void remove_Validate(__CControlEvents_ValidateEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -684,7 +684,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_ValidateDelegate != null) && helper.m_ValidateDelegate.Equals(param0))
+                            if ((helper.m_ValidateDelegate != null) && helper.m_ValidateDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -711,7 +711,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_ValidateValue(__CControlEvents_ValidateValueEventHandler param0)
+        public void remove_ValidateValue(__CControlEvents_ValidateValueEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -725,7 +725,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_ValidateValueDelegate != null) && helper.m_ValidateValueDelegate.Equals(param0))
+                            if ((helper.m_ValidateValueDelegate != null) && helper.m_ValidateValueDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -752,7 +752,7 @@ namespace VelviDex
             }
         }
 
-        public void remove_ValueChange(__CControlEvents_ValueChangeEventHandler param0)
+        public void remove_ValueChange(__CControlEvents_ValueChangeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -766,7 +766,7 @@ namespace VelviDex
                         while (true)
                         {
                             __CControlEvents_SinkHelper helper = (__CControlEvents_SinkHelper) this.m_aEventSinkHelpers[index];
-                            if ((helper.m_ValueChangeDelegate != null) && helper.m_ValueChangeDelegate.Equals(param0))
+                            if ((helper.m_ValueChangeDelegate != null) && helper.m_ValueChangeDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);

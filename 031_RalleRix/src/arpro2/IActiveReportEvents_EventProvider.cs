@@ -63,7 +63,7 @@ namespace arpro2
         
         #region IActiveReportEvents_Event Members
 
-        public void add_ReportStart(IActiveReportEvents_ReportStartEventHandler param0)
+        public void add_ReportStart(IActiveReportEvents_ReportStartEventHandler handler)
         {
 
             // Locks on this instance, so add and remove calls for any event kind take turns over
@@ -94,7 +94,7 @@ namespace arpro2
                 // The delegate set on the helper decides which event it forwards. The remove
                 // methods find the helper again by comparing this field with Equals, so any
                 // delegate with the same method and target matches, not only this instance.
-                SinkHelper.m_ReportStartDelegate = param0;
+                SinkHelper.m_ReportStartDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -106,7 +106,7 @@ namespace arpro2
         }
 
 
-        public void remove_ReportStart(IActiveReportEvents_ReportStartEventHandler param0)
+        public void remove_ReportStart(IActiveReportEvents_ReportStartEventHandler handler)
         {
 
             // Takes the same lock as the add methods, so a remove never sees the list while an add
@@ -128,7 +128,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_ReportStartDelegate != null
-                            && SinkHelper.m_ReportStartDelegate.Equals(param0))
+                            && SinkHelper.m_ReportStartDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -171,7 +171,7 @@ namespace arpro2
         /// Same pattern as add_ReportStart, with a separate helper and cookie for each ReportEnd
         /// handler, advised under the instance lock.
         /// </summary>
-        public void add_ReportEnd(IActiveReportEvents_ReportEndEventHandler param0)
+        public void add_ReportEnd(IActiveReportEvents_ReportEndEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -187,7 +187,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_ReportEndDelegate = param0;
+                SinkHelper.m_ReportEndDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -200,10 +200,10 @@ namespace arpro2
 
 
         /// <summary>
-        /// Drops only the first helper whose ReportEnd delegate equals param0. The connection point
+        /// Drops only the first helper whose ReportEnd delegate equals handler. The connection point
         /// is released when that leaves the shared list empty.
         /// </summary>
-        public void remove_ReportEnd(IActiveReportEvents_ReportEndEventHandler param0)
+        public void remove_ReportEnd(IActiveReportEvents_ReportEndEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -221,7 +221,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_ReportEndDelegate != null
-                            && SinkHelper.m_ReportEndDelegate.Equals(param0))
+                            && SinkHelper.m_ReportEndDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -253,7 +253,7 @@ namespace arpro2
         /// Same pattern as add_ReportStart, storing the handler in the helper's PageStart slot
         /// after Advise succeeds.
         /// </summary>
-        public void add_PageStart(IActiveReportEvents_PageStartEventHandler param0)
+        public void add_PageStart(IActiveReportEvents_PageStartEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -269,7 +269,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_PageStartDelegate = param0;
+                SinkHelper.m_PageStartDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -285,7 +285,7 @@ namespace arpro2
         /// Matches on the PageStart slot only. Helpers added for other events leave it null and are
         /// passed over.
         /// </summary>
-        public void remove_PageStart(IActiveReportEvents_PageStartEventHandler param0)
+        public void remove_PageStart(IActiveReportEvents_PageStartEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -303,7 +303,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_PageStartDelegate != null
-                            && SinkHelper.m_PageStartDelegate.Equals(param0))
+                            && SinkHelper.m_PageStartDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -335,7 +335,7 @@ namespace arpro2
         /// Same pattern as add_ReportStart. Adding the same PageEnd delegate twice advises twice,
         /// and it is delivered to twice.
         /// </summary>
-        public void add_PageEnd(IActiveReportEvents_PageEndEventHandler param0)
+        public void add_PageEnd(IActiveReportEvents_PageEndEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -351,7 +351,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_PageEndDelegate = param0;
+                SinkHelper.m_PageEndDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -367,7 +367,7 @@ namespace arpro2
         /// One call removes one PageEnd subscription. Repeat the call once for each time the
         /// delegate was added.
         /// </summary>
-        public void remove_PageEnd(IActiveReportEvents_PageEndEventHandler param0)
+        public void remove_PageEnd(IActiveReportEvents_PageEndEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -385,7 +385,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_PageEndDelegate != null
-                            && SinkHelper.m_PageEndDelegate.Equals(param0))
+                            && SinkHelper.m_PageEndDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -416,7 +416,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for the NoData handler, with its own helper and cookie.
         /// </summary>
-        public void add_NoData(IActiveReportEvents_NoDataEventHandler param0)
+        public void add_NoData(IActiveReportEvents_NoDataEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -432,7 +432,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_NoDataDelegate = param0;
+                SinkHelper.m_NoDataDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -448,7 +448,7 @@ namespace arpro2
         /// Removes the first NoData helper with an equal delegate and releases the connection point
         /// if no helpers of any kind remain.
         /// </summary>
-        public void remove_NoData(IActiveReportEvents_NoDataEventHandler param0)
+        public void remove_NoData(IActiveReportEvents_NoDataEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -466,7 +466,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_NoDataDelegate != null
-                            && SinkHelper.m_NoDataDelegate.Equals(param0))
+                            && SinkHelper.m_NoDataDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -498,7 +498,7 @@ namespace arpro2
         /// Same pattern as add_ReportStart for PrintProgress. The lock is held across Init and
         /// Advise.
         /// </summary>
-        public void add_PrintProgress(IActiveReportEvents_PrintProgressEventHandler param0)
+        public void add_PrintProgress(IActiveReportEvents_PrintProgressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -514,7 +514,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_PrintProgressDelegate = param0;
+                SinkHelper.m_PrintProgressDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -530,7 +530,7 @@ namespace arpro2
         /// Removes one PrintProgress subscription. A later add after the list has emptied runs Init
         /// again.
         /// </summary>
-        public void remove_PrintProgress(IActiveReportEvents_PrintProgressEventHandler param0)
+        public void remove_PrintProgress(IActiveReportEvents_PrintProgressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -548,7 +548,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_PrintProgressDelegate != null
-                            && SinkHelper.m_PrintProgressDelegate.Equals(param0))
+                            && SinkHelper.m_PrintProgressDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -580,7 +580,7 @@ namespace arpro2
         /// Same pattern as add_ReportStart for the Error handler. If Advise fails, the handler is
         /// not stored.
         /// </summary>
-        public void add_Error(IActiveReportEvents_ErrorEventHandler param0)
+        public void add_Error(IActiveReportEvents_ErrorEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -596,7 +596,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_ErrorDelegate = param0;
+                SinkHelper.m_ErrorDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -612,7 +612,7 @@ namespace arpro2
         /// Removes the first matching Error helper. A delegate that matches none leaves the list
         /// and connection point untouched.
         /// </summary>
-        public void remove_Error(IActiveReportEvents_ErrorEventHandler param0)
+        public void remove_Error(IActiveReportEvents_ErrorEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -630,7 +630,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_ErrorDelegate != null
-                            && SinkHelper.m_ErrorDelegate.Equals(param0))
+                            && SinkHelper.m_ErrorDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -661,7 +661,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for ToolbarClick, with its own helper and cookie.
         /// </summary>
-        public void add_ToolbarClick(IActiveReportEvents_ToolbarClickEventHandler param0)
+        public void add_ToolbarClick(IActiveReportEvents_ToolbarClickEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -677,7 +677,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_ToolbarClickDelegate = param0;
+                SinkHelper.m_ToolbarClickDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -692,7 +692,7 @@ namespace arpro2
         /// <summary>
         /// Matches ToolbarClick delegates by Equals and removes only the first match.
         /// </summary>
-        public void remove_ToolbarClick(IActiveReportEvents_ToolbarClickEventHandler param0)
+        public void remove_ToolbarClick(IActiveReportEvents_ToolbarClickEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -710,7 +710,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_ToolbarClickDelegate != null
-                            && SinkHelper.m_ToolbarClickDelegate.Equals(param0))
+                            && SinkHelper.m_ToolbarClickDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -741,7 +741,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for TOCClick, stored after Advise returns its cookie.
         /// </summary>
-        public void add_TOCClick(IActiveReportEvents_TOCClickEventHandler param0)
+        public void add_TOCClick(IActiveReportEvents_TOCClickEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -757,7 +757,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_TOCClickDelegate = param0;
+                SinkHelper.m_TOCClickDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -773,7 +773,7 @@ namespace arpro2
         /// Removes one TOCClick helper and releases the connection point once the shared list is
         /// empty.
         /// </summary>
-        public void remove_TOCClick(IActiveReportEvents_TOCClickEventHandler param0)
+        public void remove_TOCClick(IActiveReportEvents_TOCClickEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -791,7 +791,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_TOCClickDelegate != null
-                            && SinkHelper.m_TOCClickDelegate.Equals(param0))
+                            && SinkHelper.m_TOCClickDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -822,7 +822,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for TOCSelChange.
         /// </summary>
-        public void add_TOCSelChange(IActiveReportEvents_TOCSelChangeEventHandler param0)
+        public void add_TOCSelChange(IActiveReportEvents_TOCSelChangeEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -838,7 +838,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_TOCSelChangeDelegate = param0;
+                SinkHelper.m_TOCSelChangeDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -851,9 +851,9 @@ namespace arpro2
 
 
         /// <summary>
-        /// Removes the first TOCSelChange helper whose delegate equals param0.
+        /// Removes the first TOCSelChange helper whose delegate equals handler.
         /// </summary>
-        public void remove_TOCSelChange(IActiveReportEvents_TOCSelChangeEventHandler param0)
+        public void remove_TOCSelChange(IActiveReportEvents_TOCSelChangeEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -871,7 +871,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_TOCSelChangeDelegate != null
-                            && SinkHelper.m_TOCSelChangeDelegate.Equals(param0))
+                            && SinkHelper.m_TOCSelChangeDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -902,7 +902,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for KeyDown. Each add advises a separate sink.
         /// </summary>
-        public void add_KeyDown(IActiveReportEvents_KeyDownEventHandler param0)
+        public void add_KeyDown(IActiveReportEvents_KeyDownEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -918,7 +918,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_KeyDownDelegate = param0;
+                SinkHelper.m_KeyDownDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -934,7 +934,7 @@ namespace arpro2
         /// Removes one KeyDown subscription. Helpers for KeyUp and KeyPress are separate entries
         /// and are not touched.
         /// </summary>
-        public void remove_KeyDown(IActiveReportEvents_KeyDownEventHandler param0)
+        public void remove_KeyDown(IActiveReportEvents_KeyDownEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -952,7 +952,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_KeyDownDelegate != null
-                            && SinkHelper.m_KeyDownDelegate.Equals(param0))
+                            && SinkHelper.m_KeyDownDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -983,7 +983,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for KeyUp.
         /// </summary>
-        public void add_KeyUp(IActiveReportEvents_KeyUpEventHandler param0)
+        public void add_KeyUp(IActiveReportEvents_KeyUpEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -999,7 +999,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_KeyUpDelegate = param0;
+                SinkHelper.m_KeyUpDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1014,7 +1014,7 @@ namespace arpro2
         /// <summary>
         /// Removes the first KeyUp helper with an equal delegate.
         /// </summary>
-        public void remove_KeyUp(IActiveReportEvents_KeyUpEventHandler param0)
+        public void remove_KeyUp(IActiveReportEvents_KeyUpEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1032,7 +1032,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_KeyUpDelegate != null
-                            && SinkHelper.m_KeyUpDelegate.Equals(param0))
+                            && SinkHelper.m_KeyUpDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1063,7 +1063,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for KeyPress.
         /// </summary>
-        public void add_KeyPress(IActiveReportEvents_KeyPressEventHandler param0)
+        public void add_KeyPress(IActiveReportEvents_KeyPressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1079,7 +1079,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_KeyPressDelegate = param0;
+                SinkHelper.m_KeyPressDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1095,7 +1095,7 @@ namespace arpro2
         /// Removes the first KeyPress helper with an equal delegate and releases the connection
         /// point if it was the last helper of any kind.
         /// </summary>
-        public void remove_KeyPress(IActiveReportEvents_KeyPressEventHandler param0)
+        public void remove_KeyPress(IActiveReportEvents_KeyPressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1113,7 +1113,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_KeyPressDelegate != null
-                            && SinkHelper.m_KeyPressDelegate.Equals(param0))
+                            && SinkHelper.m_KeyPressDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1144,7 +1144,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for PrintAborted.
         /// </summary>
-        public void add_PrintAborted(IActiveReportEvents_PrintAbortedEventHandler param0)
+        public void add_PrintAborted(IActiveReportEvents_PrintAbortedEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1160,7 +1160,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_PrintAbortedDelegate = param0;
+                SinkHelper.m_PrintAbortedDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1175,7 +1175,7 @@ namespace arpro2
         /// <summary>
         /// Removes one PrintAborted subscription by delegate equality.
         /// </summary>
-        public void remove_PrintAborted(IActiveReportEvents_PrintAbortedEventHandler param0)
+        public void remove_PrintAborted(IActiveReportEvents_PrintAbortedEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1193,7 +1193,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_PrintAbortedDelegate != null
-                            && SinkHelper.m_PrintAbortedDelegate.Equals(param0))
+                            && SinkHelper.m_PrintAbortedDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1224,7 +1224,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for DataInitialize.
         /// </summary>
-        public void add_DataInitialize(IActiveReportEvents_DataInitializeEventHandler param0)
+        public void add_DataInitialize(IActiveReportEvents_DataInitializeEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1240,7 +1240,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_DataInitializeDelegate = param0;
+                SinkHelper.m_DataInitializeDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1255,7 +1255,7 @@ namespace arpro2
         /// <summary>
         /// Removes the first DataInitialize helper with an equal delegate.
         /// </summary>
-        public void remove_DataInitialize(IActiveReportEvents_DataInitializeEventHandler param0)
+        public void remove_DataInitialize(IActiveReportEvents_DataInitializeEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1273,7 +1273,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_DataInitializeDelegate != null
-                            && SinkHelper.m_DataInitializeDelegate.Equals(param0))
+                            && SinkHelper.m_DataInitializeDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1304,7 +1304,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for FetchData, with its own helper and cookie.
         /// </summary>
-        public void add_FetchData(IActiveReportEvents_FetchDataEventHandler param0)
+        public void add_FetchData(IActiveReportEvents_FetchDataEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1320,7 +1320,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_FetchDataDelegate = param0;
+                SinkHelper.m_FetchDataDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1336,7 +1336,7 @@ namespace arpro2
         /// Removes one FetchData subscription. The connection point goes only when no helpers of
         /// any kind remain.
         /// </summary>
-        public void remove_FetchData(IActiveReportEvents_FetchDataEventHandler param0)
+        public void remove_FetchData(IActiveReportEvents_FetchDataEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1354,7 +1354,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_FetchDataDelegate != null
-                            && SinkHelper.m_FetchDataDelegate.Equals(param0))
+                            && SinkHelper.m_FetchDataDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1385,7 +1385,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for hyperLink.
         /// </summary>
-        public void add_hyperLink(IActiveReportEvents_hyperLinkEventHandler param0)
+        public void add_hyperLink(IActiveReportEvents_hyperLinkEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1401,7 +1401,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_hyperLinkDelegate = param0;
+                SinkHelper.m_hyperLinkDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1414,9 +1414,9 @@ namespace arpro2
 
 
         /// <summary>
-        /// Removes the first hyperLink helper whose delegate equals param0.
+        /// Removes the first hyperLink helper whose delegate equals handler.
         /// </summary>
-        public void remove_hyperLink(IActiveReportEvents_hyperLinkEventHandler param0)
+        public void remove_hyperLink(IActiveReportEvents_hyperLinkEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1434,7 +1434,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_hyperLinkDelegate != null
-                            && SinkHelper.m_hyperLinkDelegate.Equals(param0))
+                            && SinkHelper.m_hyperLinkDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1465,7 +1465,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for MouseOver.
         /// </summary>
-        public void add_MouseOver(IActiveReportEvents_MouseOverEventHandler param0)
+        public void add_MouseOver(IActiveReportEvents_MouseOverEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1481,7 +1481,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_MouseOverDelegate = param0;
+                SinkHelper.m_MouseOverDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1496,7 +1496,7 @@ namespace arpro2
         /// <summary>
         /// Removes one MouseOver subscription by delegate equality.
         /// </summary>
-        public void remove_MouseOver(IActiveReportEvents_MouseOverEventHandler param0)
+        public void remove_MouseOver(IActiveReportEvents_MouseOverEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1514,7 +1514,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_MouseOverDelegate != null
-                            && SinkHelper.m_MouseOverDelegate.Equals(param0))
+                            && SinkHelper.m_MouseOverDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1545,7 +1545,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for FindProgress.
         /// </summary>
-        public void add_FindProgress(IActiveReportEvents_FindProgressEventHandler param0)
+        public void add_FindProgress(IActiveReportEvents_FindProgressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1561,7 +1561,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_FindProgressDelegate = param0;
+                SinkHelper.m_FindProgressDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1576,7 +1576,7 @@ namespace arpro2
         /// <summary>
         /// Removes the first FindProgress helper with an equal delegate.
         /// </summary>
-        public void remove_FindProgress(IActiveReportEvents_FindProgressEventHandler param0)
+        public void remove_FindProgress(IActiveReportEvents_FindProgressEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1594,7 +1594,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_FindProgressDelegate != null
-                            && SinkHelper.m_FindProgressDelegate.Equals(param0))
+                            && SinkHelper.m_FindProgressDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1625,7 +1625,7 @@ namespace arpro2
         /// <summary>
         /// Same pattern as add_ReportStart for PromptDialogClosed.
         /// </summary>
-        public void add_PromptDialogClosed(IActiveReportEvents_PromptDialogClosedEventHandler param0)
+        public void add_PromptDialogClosed(IActiveReportEvents_PromptDialogClosedEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1641,7 +1641,7 @@ namespace arpro2
 
                 this.m_ConnectionPoint.Advise(SinkHelper, out cookie);
                 SinkHelper.m_dwCookie = cookie;
-                SinkHelper.m_PromptDialogClosedDelegate = param0;
+                SinkHelper.m_PromptDialogClosedDelegate = handler;
 
                 this.m_aEventSinkHelpers.Add(SinkHelper);
 
@@ -1657,7 +1657,7 @@ namespace arpro2
         /// Removes one PromptDialogClosed subscription and releases the connection point if the
         /// shared list is left empty.
         /// </summary>
-        public void remove_PromptDialogClosed(IActiveReportEvents_PromptDialogClosedEventHandler param0)
+        public void remove_PromptDialogClosed(IActiveReportEvents_PromptDialogClosedEventHandler handler)
         {
 
             Monitor.Enter(this);
@@ -1675,7 +1675,7 @@ namespace arpro2
                         // if we found the sink helper with the matching delegate, 
                         // then unhook the connection point.
                         if (SinkHelper.m_PromptDialogClosedDelegate != null
-                            && SinkHelper.m_PromptDialogClosedDelegate.Equals(param0))
+                            && SinkHelper.m_PromptDialogClosedDelegate.Equals(handler))
                         {
                             // unadvise the connection point.
                             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -1712,9 +1712,9 @@ namespace arpro2
         /// the object does not implement IConnectionPointContainer. No connection point is fetched
         /// until the first add.
         /// </summary>
-        public IActiveReportEvents_EventProvider(object param0)
+        public IActiveReportEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
 
         #endregion

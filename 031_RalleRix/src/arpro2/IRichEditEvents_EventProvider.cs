@@ -30,7 +30,7 @@ namespace arpro2
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_Change(IRichEditEvents_ChangeEventHandler param0)
+		public void add_Change(IRichEditEvents_ChangeEventHandler handler)
 		{
 			// Every add and remove locks this instance, so adds, removes and the lazy Init are
 			// serialized per provider.
@@ -48,7 +48,7 @@ namespace arpro2
 				// added to the list and the handler is not registered.
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_ChangeDelegate = param0;
+				helper.m_ChangeDelegate = handler;
 				// The helper is kept in the list so its cookie can be found later for Unadvise and
 				// the helper stays reachable while advised.
 				m_aEventSinkHelpers.Add(helper);
@@ -59,7 +59,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_Change(IRichEditEvents_ChangeEventHandler param0)
+		public void remove_Change(IRichEditEvents_ChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -77,7 +77,7 @@ namespace arpro2
 						// Only the first helper whose delegate equals the argument is removed; a
 						// handler registered twice needs two calls, and a handler never added is
 						// ignored.
-						if (helper.m_ChangeDelegate != null && helper.m_ChangeDelegate.Equals(param0))
+						if (helper.m_ChangeDelegate != null && helper.m_ChangeDelegate.Equals(handler))
 						{
 							// RemoveAt shifts later items down, which is fine because the loop
 							// breaks right after.
@@ -106,7 +106,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_Click(IRichEditEvents_ClickEventHandler param0)
+		public void add_Click(IRichEditEvents_ClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -120,7 +120,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_ClickDelegate = param0;
+				helper.m_ClickDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -129,7 +129,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_Click(IRichEditEvents_ClickEventHandler param0)
+		public void remove_Click(IRichEditEvents_ClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -140,7 +140,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_ClickDelegate != null && helper.m_ClickDelegate.Equals(param0))
+						if (helper.m_ClickDelegate != null && helper.m_ClickDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -160,7 +160,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_DblClick(IRichEditEvents_DblClickEventHandler param0)
+		public void add_DblClick(IRichEditEvents_DblClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -174,7 +174,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_DblClickDelegate = param0;
+				helper.m_DblClickDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -183,7 +183,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_DblClick(IRichEditEvents_DblClickEventHandler param0)
+		public void remove_DblClick(IRichEditEvents_DblClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -194,7 +194,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_DblClickDelegate != null && helper.m_DblClickDelegate.Equals(param0))
+						if (helper.m_DblClickDelegate != null && helper.m_DblClickDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -214,7 +214,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_KeyDown(IRichEditEvents_KeyDownEventHandler param0)
+		public void add_KeyDown(IRichEditEvents_KeyDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -228,7 +228,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_KeyDownDelegate = param0;
+				helper.m_KeyDownDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -237,7 +237,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_KeyDown(IRichEditEvents_KeyDownEventHandler param0)
+		public void remove_KeyDown(IRichEditEvents_KeyDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -248,7 +248,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_KeyDownDelegate != null && helper.m_KeyDownDelegate.Equals(param0))
+						if (helper.m_KeyDownDelegate != null && helper.m_KeyDownDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -268,7 +268,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_KeyUp(IRichEditEvents_KeyUpEventHandler param0)
+		public void add_KeyUp(IRichEditEvents_KeyUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -282,7 +282,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_KeyUpDelegate = param0;
+				helper.m_KeyUpDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -291,7 +291,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_KeyUp(IRichEditEvents_KeyUpEventHandler param0)
+		public void remove_KeyUp(IRichEditEvents_KeyUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -302,7 +302,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_KeyUpDelegate != null && helper.m_KeyUpDelegate.Equals(param0))
+						if (helper.m_KeyUpDelegate != null && helper.m_KeyUpDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -322,7 +322,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_KeyPress(IRichEditEvents_KeyPressEventHandler param0)
+		public void add_KeyPress(IRichEditEvents_KeyPressEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -336,7 +336,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_KeyPressDelegate = param0;
+				helper.m_KeyPressDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -345,7 +345,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_KeyPress(IRichEditEvents_KeyPressEventHandler param0)
+		public void remove_KeyPress(IRichEditEvents_KeyPressEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -356,7 +356,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_KeyPressDelegate != null && helper.m_KeyPressDelegate.Equals(param0))
+						if (helper.m_KeyPressDelegate != null && helper.m_KeyPressDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -376,7 +376,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_MouseDown(IRichEditEvents_MouseDownEventHandler param0)
+		public void add_MouseDown(IRichEditEvents_MouseDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -390,7 +390,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_MouseDownDelegate = param0;
+				helper.m_MouseDownDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -399,7 +399,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_MouseDown(IRichEditEvents_MouseDownEventHandler param0)
+		public void remove_MouseDown(IRichEditEvents_MouseDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -410,7 +410,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_MouseDownDelegate != null && helper.m_MouseDownDelegate.Equals(param0))
+						if (helper.m_MouseDownDelegate != null && helper.m_MouseDownDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -430,7 +430,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_MouseMove(IRichEditEvents_MouseMoveEventHandler param0)
+		public void add_MouseMove(IRichEditEvents_MouseMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -444,7 +444,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_MouseMoveDelegate = param0;
+				helper.m_MouseMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -453,7 +453,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_MouseMove(IRichEditEvents_MouseMoveEventHandler param0)
+		public void remove_MouseMove(IRichEditEvents_MouseMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -464,7 +464,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_MouseMoveDelegate != null && helper.m_MouseMoveDelegate.Equals(param0))
+						if (helper.m_MouseMoveDelegate != null && helper.m_MouseMoveDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -484,7 +484,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_MouseUp(IRichEditEvents_MouseUpEventHandler param0)
+		public void add_MouseUp(IRichEditEvents_MouseUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -498,7 +498,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_MouseUpDelegate = param0;
+				helper.m_MouseUpDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -507,7 +507,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_MouseUp(IRichEditEvents_MouseUpEventHandler param0)
+		public void remove_MouseUp(IRichEditEvents_MouseUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -518,7 +518,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_MouseUpDelegate != null && helper.m_MouseUpDelegate.Equals(param0))
+						if (helper.m_MouseUpDelegate != null && helper.m_MouseUpDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -538,7 +538,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_SelChange(IRichEditEvents_SelChangeEventHandler param0)
+		public void add_SelChange(IRichEditEvents_SelChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -552,7 +552,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_SelChangeDelegate = param0;
+				helper.m_SelChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -561,7 +561,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_SelChange(IRichEditEvents_SelChangeEventHandler param0)
+		public void remove_SelChange(IRichEditEvents_SelChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -572,7 +572,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_SelChangeDelegate != null && helper.m_SelChangeDelegate.Equals(param0))
+						if (helper.m_SelChangeDelegate != null && helper.m_SelChangeDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -592,7 +592,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_Error(IRichEditEvents_ErrorEventHandler param0)
+		public void add_Error(IRichEditEvents_ErrorEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -606,7 +606,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_ErrorDelegate = param0;
+				helper.m_ErrorDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -615,7 +615,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_Error(IRichEditEvents_ErrorEventHandler param0)
+		public void remove_Error(IRichEditEvents_ErrorEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -626,7 +626,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_ErrorDelegate != null && helper.m_ErrorDelegate.Equals(param0))
+						if (helper.m_ErrorDelegate != null && helper.m_ErrorDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -646,7 +646,7 @@ namespace arpro2
 			}
 		}
 
-		public void add_FormatChange(IRichEditEvents_FormatChangeEventHandler param0)
+		public void add_FormatChange(IRichEditEvents_FormatChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -660,7 +660,7 @@ namespace arpro2
 				int dwCookie;
 				m_ConnectionPoint.Advise(helper,out dwCookie);
 				helper.m_dwCookie = dwCookie;
-				helper.m_FormatChangeDelegate = param0;
+				helper.m_FormatChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -669,7 +669,7 @@ namespace arpro2
 			}
 		}
 
-		public void remove_FormatChange(IRichEditEvents_FormatChangeEventHandler param0)
+		public void remove_FormatChange(IRichEditEvents_FormatChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -680,7 +680,7 @@ namespace arpro2
 					for (int index = 0; index < cnt; index++)
 					{
 						IRichEditEvents_SinkHelper helper = (IRichEditEvents_SinkHelper)m_aEventSinkHelpers[index];
-						if (helper.m_FormatChangeDelegate != null && helper.m_FormatChangeDelegate.Equals(param0))
+						if (helper.m_FormatChangeDelegate != null && helper.m_FormatChangeDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -705,11 +705,11 @@ namespace arpro2
 		/// throws InvalidCastException otherwise. No connection point is looked up until the first
 		/// add.
 		/// </summary>
-		public IRichEditEvents_EventProvider(object param0)
+		public IRichEditEvents_EventProvider(object container)
 		{
 			// Only the container is stored here; m_ConnectionPoint and m_aEventSinkHelpers stay
 			// null until Init.
-			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		/// <summary>
