@@ -57,7 +57,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// The lock on this instance serialises subscribe and unsubscribe so Init and the shared
 		/// list are not raced.
 		/// </summary>
-		public void add_Activate(ExplorerEvents_ActivateEventHandler param0)
+		public void add_Activate(ExplorerEvents_ActivateEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -73,7 +73,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// is released.
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_ActivateDelegate = param0;
+				sinkObject.m_ActivateDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -87,7 +87,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// twice needs two removals, and an unknown handler or a call before any subscription does
 		/// nothing.
 		/// </summary>
-		public void remove_Activate(ExplorerEvents_ActivateEventHandler param0)
+		public void remove_Activate(ExplorerEvents_ActivateEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -100,7 +100,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_ActivateDelegate != null && eventSinkHelper.m_ActivateDelegate.Equals(param0))
+						if (eventSinkHelper.m_ActivateDelegate != null && eventSinkHelper.m_ActivateDelegate.Equals(handler))
 						{
 							// The sink leaves the list before Unadvise. If Unadvise throws, the
 							// list no longer holds that cookie, and the connection point is not
@@ -127,7 +127,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_FolderSwitch(ExplorerEvents_FolderSwitchEventHandler param0)
+		public void add_FolderSwitch(ExplorerEvents_FolderSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -140,7 +140,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_FolderSwitchDelegate = param0;
+				sinkObject.m_FolderSwitchDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -153,7 +153,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// Follows the same matching and teardown rules as remove_Activate, keyed on the
 		/// FolderSwitch delegate.
 		/// </summary>
-		public void remove_FolderSwitch(ExplorerEvents_FolderSwitchEventHandler param0)
+		public void remove_FolderSwitch(ExplorerEvents_FolderSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -164,7 +164,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_FolderSwitchDelegate != null && eventSinkHelper.m_FolderSwitchDelegate.Equals(param0))
+						if (eventSinkHelper.m_FolderSwitchDelegate != null && eventSinkHelper.m_FolderSwitchDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -185,7 +185,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_BeforeFolderSwitch(ExplorerEvents_BeforeFolderSwitchEventHandler param0)
+		public void add_BeforeFolderSwitch(ExplorerEvents_BeforeFolderSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -198,7 +198,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_BeforeFolderSwitchDelegate = param0;
+				sinkObject.m_BeforeFolderSwitchDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -207,7 +207,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeFolderSwitch(ExplorerEvents_BeforeFolderSwitchEventHandler param0)
+		public void remove_BeforeFolderSwitch(ExplorerEvents_BeforeFolderSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -218,7 +218,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_BeforeFolderSwitchDelegate != null && eventSinkHelper.m_BeforeFolderSwitchDelegate.Equals(param0))
+						if (eventSinkHelper.m_BeforeFolderSwitchDelegate != null && eventSinkHelper.m_BeforeFolderSwitchDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -239,7 +239,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_ViewSwitch(ExplorerEvents_ViewSwitchEventHandler param0)
+		public void add_ViewSwitch(ExplorerEvents_ViewSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -252,7 +252,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_ViewSwitchDelegate = param0;
+				sinkObject.m_ViewSwitchDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -261,7 +261,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_ViewSwitch(ExplorerEvents_ViewSwitchEventHandler param0)
+		public void remove_ViewSwitch(ExplorerEvents_ViewSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -272,7 +272,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_ViewSwitchDelegate != null && eventSinkHelper.m_ViewSwitchDelegate.Equals(param0))
+						if (eventSinkHelper.m_ViewSwitchDelegate != null && eventSinkHelper.m_ViewSwitchDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -293,7 +293,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_BeforeViewSwitch(ExplorerEvents_BeforeViewSwitchEventHandler param0)
+		public void add_BeforeViewSwitch(ExplorerEvents_BeforeViewSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -306,7 +306,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_BeforeViewSwitchDelegate = param0;
+				sinkObject.m_BeforeViewSwitchDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -315,7 +315,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeViewSwitch(ExplorerEvents_BeforeViewSwitchEventHandler param0)
+		public void remove_BeforeViewSwitch(ExplorerEvents_BeforeViewSwitchEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -326,7 +326,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_BeforeViewSwitchDelegate != null && eventSinkHelper.m_BeforeViewSwitchDelegate.Equals(param0))
+						if (eventSinkHelper.m_BeforeViewSwitchDelegate != null && eventSinkHelper.m_BeforeViewSwitchDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -347,7 +347,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Deactivate(ExplorerEvents_DeactivateEventHandler param0)
+		public void add_Deactivate(ExplorerEvents_DeactivateEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -360,7 +360,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_DeactivateDelegate = param0;
+				sinkObject.m_DeactivateDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -369,7 +369,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Deactivate(ExplorerEvents_DeactivateEventHandler param0)
+		public void remove_Deactivate(ExplorerEvents_DeactivateEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -380,7 +380,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_DeactivateDelegate != null && eventSinkHelper.m_DeactivateDelegate.Equals(param0))
+						if (eventSinkHelper.m_DeactivateDelegate != null && eventSinkHelper.m_DeactivateDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -401,7 +401,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_SelectionChange(ExplorerEvents_SelectionChangeEventHandler param0)
+		public void add_SelectionChange(ExplorerEvents_SelectionChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -414,7 +414,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_SelectionChangeDelegate = param0;
+				sinkObject.m_SelectionChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -423,7 +423,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_SelectionChange(ExplorerEvents_SelectionChangeEventHandler param0)
+		public void remove_SelectionChange(ExplorerEvents_SelectionChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -434,7 +434,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_SelectionChangeDelegate != null && eventSinkHelper.m_SelectionChangeDelegate.Equals(param0))
+						if (eventSinkHelper.m_SelectionChangeDelegate != null && eventSinkHelper.m_SelectionChangeDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -455,7 +455,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Close(ExplorerEvents_CloseEventHandler param0)
+		public void add_Close(ExplorerEvents_CloseEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -468,7 +468,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(sinkObject, out pdwCookie);
 				sinkObject.m_dwCookie = pdwCookie;
-				sinkObject.m_CloseDelegate = param0;
+				sinkObject.m_CloseDelegate = handler;
 				m_aEventSinkHelpers.Add(sinkObject);
 			}
 			finally
@@ -477,7 +477,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Close(ExplorerEvents_CloseEventHandler param0)
+		public void remove_Close(ExplorerEvents_CloseEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -488,7 +488,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (int i = 0; i < count; i++)
 					{
 						ExplorerEvents_SinkHelper eventSinkHelper = (ExplorerEvents_SinkHelper)m_aEventSinkHelpers[i];
-						if (eventSinkHelper.m_CloseDelegate != null && eventSinkHelper.m_CloseDelegate.Equals(param0))
+						if (eventSinkHelper.m_CloseDelegate != null && eventSinkHelper.m_CloseDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
@@ -513,9 +513,9 @@ namespace Microsoft.Office.Interop.Outlook
 		/// The argument must implement IConnectionPointContainer, or the cast throws here rather
 		/// than at the first subscription.
 		/// </summary>
-		public ExplorerEvents_EventProvider(object param0)
+		public ExplorerEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (IConnectionPointContainer)container;
 		}
 
 		/// <summary>

@@ -563,9 +563,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// The cast throws InvalidCastException at construction if the object is not a connection
         /// point container. No connection is made until the first handler is added.
         /// </summary>
-        public InspectorEvents_10_EventProvider(object param0)
+        public InspectorEvents_10_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
         }
 
         public void Dispose()

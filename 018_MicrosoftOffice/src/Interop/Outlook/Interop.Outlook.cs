@@ -336,11 +336,11 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         ///Constructs a new instance of the OutlookBarShortcutsEvents_EventProvider class
         /// </summary>
-        public OutlookBarShortcutsEvents_EventProvider(object param0)
+        public OutlookBarShortcutsEvents_EventProvider(object container)
         {
             // The argument must implement IConnectionPointContainer, or this cast throws
             // InvalidCastException. No connection is made until the first handler is added.
-            m_ConnectionPointContainer = ((IConnectionPointContainer) (param0));
+            m_ConnectionPointContainer = ((IConnectionPointContainer) (container));
         }
 
         /// <summary>
@@ -499,11 +499,11 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         ///Constructs a new instance of the NavigationPaneEvents_12_EventProvider class
         /// </summary>
-        public NavigationPaneEvents_12_EventProvider(object param0)
+        public NavigationPaneEvents_12_EventProvider(object container)
         {
             // The argument must implement IConnectionPointContainer, or the cast throws.
             // Connecting is deferred until the first add.
-            m_ConnectionPointContainer = ((IConnectionPointContainer) (param0));
+            m_ConnectionPointContainer = ((IConnectionPointContainer) (container));
         }
         
         /// <summary>
@@ -698,11 +698,11 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         ///Constructs a new instance of the AccountSelectorEvents_EventProvider class
         /// </summary>
-        public AccountSelectorEvents_EventProvider(object param0)
+        public AccountSelectorEvents_EventProvider(object container)
         {
             // The argument must implement IConnectionPointContainer, or the cast throws.
             // Connecting is deferred until the first add.
-            m_ConnectionPointContainer = ((IConnectionPointContainer) (param0));
+            m_ConnectionPointContainer = ((IConnectionPointContainer) (container));
         }
         
         /// <summary>
@@ -896,11 +896,11 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         ///Constructs a new instance of the AccountsEvents_EventProvider class
         /// </summary>
-        public AccountsEvents_EventProvider(object param0)
+        public AccountsEvents_EventProvider(object container)
         {
             // The argument must implement IConnectionPointContainer, or the cast throws.
             // Connecting is deferred until the first add.
-            m_ConnectionPointContainer = ((IConnectionPointContainer) (param0));
+            m_ConnectionPointContainer = ((IConnectionPointContainer) (container));
         }
         
         /// <summary>

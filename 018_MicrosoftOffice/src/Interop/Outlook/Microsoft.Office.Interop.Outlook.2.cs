@@ -43,7 +43,7 @@ namespace Microsoft.Office.Interop.Outlook
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
-		public void add_ItemSend(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ItemSendEventHandler param0)
+		public void add_ItemSend(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ItemSendEventHandler handler)
 		{
 			// Every add and remove locks on this same instance. That keeps the list, the
 			// connection point and the Init/teardown steps consistent across threads.
@@ -64,7 +64,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// The cookie is the only handle Unadvise accepts. Keep it with the helper that
 				// owns it.
 				helper.m_dwCookie = cookie;
-				helper.m_ItemSendDelegate = param0;
+				helper.m_ItemSendDelegate = handler;
 				// Adding the same handler twice creates two helpers with two cookies, so it also
 				// needs two removes.
 				m_aEventSinkHelpers.Add(helper);
@@ -79,7 +79,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// Detaches the first helper whose ItemSend delegate equals the given handler. Delegate
 		/// equality compares target and method. With no match, or no list, nothing happens.
 		/// </summary>
-		public void remove_ItemSend(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ItemSendEventHandler param0)
+		public void remove_ItemSend(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ItemSendEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -97,7 +97,7 @@ namespace Microsoft.Office.Interop.Outlook
 						// Helpers created for other events leave this field null and are skipped.
 						if (null != helper.m_ItemSendDelegate)
 						{
-							if (helper.m_ItemSendDelegate.Equals(param0))
+							if (helper.m_ItemSendDelegate.Equals(handler))
 							{
 								// The helper leaves the list before Unadvise. If Unadvise throws,
 								// the list no longer refers to it.
@@ -130,7 +130,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend. Only the NewMail field is filled.
 		/// </summary>
-		public void add_NewMail(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_NewMailEventHandler param0)
+		public void add_NewMail(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_NewMailEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -143,7 +143,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_NewMailDelegate = param0;
+				helper.m_NewMailDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -155,7 +155,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the NewMail field.
 		/// </summary>
-		public void remove_NewMail(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_NewMailEventHandler param0)
+		public void remove_NewMail(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_NewMailEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -168,7 +168,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_NewMailDelegate)
 						{
-							if (helper.m_NewMailDelegate.Equals(param0))
+							if (helper.m_NewMailDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -194,7 +194,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for Reminder.
 		/// </summary>
-		public void add_Reminder(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ReminderEventHandler param0)
+		public void add_Reminder(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ReminderEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -207,7 +207,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_ReminderDelegate = param0;
+				helper.m_ReminderDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -219,7 +219,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the Reminder field.
 		/// </summary>
-		public void remove_Reminder(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ReminderEventHandler param0)
+		public void remove_Reminder(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_ReminderEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -232,7 +232,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_ReminderDelegate)
 						{
-							if (helper.m_ReminderDelegate.Equals(param0))
+							if (helper.m_ReminderDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -258,7 +258,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for OptionsPagesAdd.
 		/// </summary>
-		public void add_OptionsPagesAdd(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_OptionsPagesAddEventHandler param0)
+		public void add_OptionsPagesAdd(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_OptionsPagesAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -271,7 +271,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_OptionsPagesAddDelegate = param0;
+				helper.m_OptionsPagesAddDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -283,7 +283,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the OptionsPagesAdd field.
 		/// </summary>
-		public void remove_OptionsPagesAdd(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_OptionsPagesAddEventHandler param0)
+		public void remove_OptionsPagesAdd(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_OptionsPagesAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -296,7 +296,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_OptionsPagesAddDelegate)
 						{
-							if (helper.m_OptionsPagesAddDelegate.Equals(param0))
+							if (helper.m_OptionsPagesAddDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -322,7 +322,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for Startup.
 		/// </summary>
-		public void add_Startup(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_StartupEventHandler param0)
+		public void add_Startup(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_StartupEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -335,7 +335,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_StartupDelegate = param0;
+				helper.m_StartupDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -347,7 +347,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the Startup field.
 		/// </summary>
-		public void remove_Startup(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_StartupEventHandler param0)
+		public void remove_Startup(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_StartupEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -360,7 +360,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_StartupDelegate)
 						{
-							if (helper.m_StartupDelegate.Equals(param0))
+							if (helper.m_StartupDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -386,7 +386,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for Quit.
 		/// </summary>
-		public void add_Quit(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_QuitEventHandler param0)
+		public void add_Quit(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_QuitEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -399,7 +399,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_QuitDelegate = param0;
+				helper.m_QuitDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -411,7 +411,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the Quit field.
 		/// </summary>
-		public void remove_Quit(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_QuitEventHandler param0)
+		public void remove_Quit(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_QuitEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -424,7 +424,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_QuitDelegate)
 						{
-							if (helper.m_QuitDelegate.Equals(param0))
+							if (helper.m_QuitDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -450,7 +450,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for AdvancedSearchComplete.
 		/// </summary>
-		public void add_AdvancedSearchComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchCompleteEventHandler param0)
+		public void add_AdvancedSearchComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchCompleteEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -463,7 +463,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_AdvancedSearchCompleteDelegate = param0;
+				helper.m_AdvancedSearchCompleteDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -475,7 +475,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the AdvancedSearchComplete field.
 		/// </summary>
-		public void remove_AdvancedSearchComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchCompleteEventHandler param0)
+		public void remove_AdvancedSearchComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchCompleteEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -488,7 +488,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_AdvancedSearchCompleteDelegate)
 						{
-							if (helper.m_AdvancedSearchCompleteDelegate.Equals(param0))
+							if (helper.m_AdvancedSearchCompleteDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -514,7 +514,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for AdvancedSearchStopped.
 		/// </summary>
-		public void add_AdvancedSearchStopped(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchStoppedEventHandler param0)
+		public void add_AdvancedSearchStopped(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchStoppedEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -527,7 +527,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_AdvancedSearchStoppedDelegate = param0;
+				helper.m_AdvancedSearchStoppedDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -539,7 +539,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the AdvancedSearchStopped field.
 		/// </summary>
-		public void remove_AdvancedSearchStopped(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchStoppedEventHandler param0)
+		public void remove_AdvancedSearchStopped(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_AdvancedSearchStoppedEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -552,7 +552,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_AdvancedSearchStoppedDelegate)
 						{
-							if (helper.m_AdvancedSearchStoppedDelegate.Equals(param0))
+							if (helper.m_AdvancedSearchStoppedDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -578,7 +578,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as add_ItemSend, for MAPILogonComplete.
 		/// </summary>
-		public void add_MAPILogonComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_MAPILogonCompleteEventHandler param0)
+		public void add_MAPILogonComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_MAPILogonCompleteEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -591,7 +591,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int cookie;
 				m_ConnectionPoint.Advise(helper, out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_MAPILogonCompleteDelegate = param0;
+				helper.m_MAPILogonCompleteDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -603,7 +603,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// Same pattern as remove_ItemSend, matching on the MAPILogonComplete field.
 		/// </summary>
-		public void remove_MAPILogonComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_MAPILogonCompleteEventHandler param0)
+		public void remove_MAPILogonComplete(Microsoft.Office.Interop.Outlook.ApplicationEvents_10_MAPILogonCompleteEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -616,7 +616,7 @@ namespace Microsoft.Office.Interop.Outlook
 						ApplicationEvents_10_SinkHelper helper = (ApplicationEvents_10_SinkHelper)m_aEventSinkHelpers[i];
 						if (null != helper.m_MAPILogonCompleteDelegate)
 						{
-							if (helper.m_MAPILogonCompleteDelegate.Equals(param0))
+							if (helper.m_MAPILogonCompleteDelegate.Equals(handler))
 							{
 								m_aEventSinkHelpers.RemoveAt(i);
 								m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -643,9 +643,9 @@ namespace Microsoft.Office.Interop.Outlook
 		/// The cast throws InvalidCastException if the object is not a connection point container.
 		/// No connection is made here.
 		/// </summary>
-		public ApplicationEvents_10_EventProvider(object param0)
+		public ApplicationEvents_10_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		public void Dispose()

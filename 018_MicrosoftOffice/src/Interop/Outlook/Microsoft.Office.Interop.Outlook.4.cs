@@ -58,9 +58,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// Only keeps the container. No connection is made until the first subscription. The cast
         /// throws if the object does not implement IConnectionPointContainer.
         /// </summary>
-        public _DRecipientControlEvents_EventProvider(object param0)
+        public _DRecipientControlEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
 
 
@@ -140,7 +140,7 @@ namespace Microsoft.Office.Core
         /// Adds one handler. Each call creates its own sink and its own Advise cookie, so adding
         /// the same handler twice gives two callbacks per event.
         /// </summary>
-        public void add_Click(_CommandBarButtonEvents_ClickEventHandler param0)
+        public void add_Click(_CommandBarButtonEvents_ClickEventHandler handler)
         {
             // Locks on the provider instance. Add and remove are serialized, and so is any other
             // code that locks on this object.
@@ -161,7 +161,7 @@ namespace Microsoft.Office.Core
                 helper.m_dwCookie = pdwCookie;
                 // The delegate is set after Advise. An event that arrives in between finds a null
                 // delegate and is dropped.
-                helper.m_ClickDelegate = param0;
+                helper.m_ClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -174,7 +174,7 @@ namespace Microsoft.Office.Core
         /// Removes one subscription for the handler. A handler that was never added, or no
         /// subscriptions at all, leaves everything unchanged.
         /// </summary>
-        public void remove_Click(_CommandBarButtonEvents_ClickEventHandler param0)
+        public void remove_Click(_CommandBarButtonEvents_ClickEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -190,7 +190,7 @@ namespace Microsoft.Office.Core
                         _CommandBarButtonEvents_SinkHelper helper = (_CommandBarButtonEvents_SinkHelper) this.m_aEventSinkHelpers[i];
                         // Delegate equality decides the match, and only the first matching sink is
                         // removed. A handler added twice needs two removals.
-                        if ((helper.m_ClickDelegate != null) && helper.m_ClickDelegate.Equals(param0))
+                        if ((helper.m_ClickDelegate != null) && helper.m_ClickDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             // The stored cookie ends exactly this sink's subscription and leaves
@@ -224,9 +224,9 @@ namespace Microsoft.Office.Core
         /// <summary>
         /// Only keeps the container. The first add_Click connects.
         /// </summary>
-        public _CommandBarButtonEvents_EventProvider(object param0)
+        public _CommandBarButtonEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
 
 
@@ -303,7 +303,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// BeforeStoreRemove and StoreAdd share one connection point and one sink list. The
         /// connection is opened by whichever is subscribed first.
         /// </summary>
-        public void add_BeforeStoreRemove(StoresEvents_12_BeforeStoreRemoveEventHandler param0)
+        public void add_BeforeStoreRemove(StoresEvents_12_BeforeStoreRemoveEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -318,7 +318,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_BeforeStoreRemoveDelegate = param0;
+                helper.m_BeforeStoreRemoveDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -331,7 +331,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Only sinks created for BeforeStoreRemove can match. A StoreAdd subscription with an
         /// equal delegate is skipped because that field is null here.
         /// </summary>
-        public void remove_BeforeStoreRemove(StoresEvents_12_BeforeStoreRemoveEventHandler param0)
+        public void remove_BeforeStoreRemove(StoresEvents_12_BeforeStoreRemoveEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -342,7 +342,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         StoresEvents_12_SinkHelper helper = (StoresEvents_12_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_BeforeStoreRemoveDelegate != null) && helper.m_BeforeStoreRemoveDelegate.Equals(param0))
+                        if ((helper.m_BeforeStoreRemoveDelegate != null) && helper.m_BeforeStoreRemoveDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -385,7 +385,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Adds a StoreAdd subscription on the shared connection. Each call gets its own sink and
         /// cookie.
         /// </summary>
-        public void add_StoreAdd(StoresEvents_12_StoreAddEventHandler param0)
+        public void add_StoreAdd(StoresEvents_12_StoreAddEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -398,7 +398,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_StoreAddDelegate = param0;
+                helper.m_StoreAddDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -410,7 +410,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Mirrors remove_BeforeStoreRemove, but matches only the StoreAdd delegate.
         /// </summary>
-        public void remove_StoreAdd(StoresEvents_12_StoreAddEventHandler param0)
+        public void remove_StoreAdd(StoresEvents_12_StoreAddEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -421,7 +421,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         StoresEvents_12_SinkHelper helper = (StoresEvents_12_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_StoreAddDelegate != null) && helper.m_StoreAddDelegate.Equals(param0))
+                        if ((helper.m_StoreAddDelegate != null) && helper.m_StoreAddDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -448,9 +448,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Only keeps the container. The first add of either event connects.
         /// </summary>
-        public StoresEvents_12_EventProvider(object param0)
+        public StoresEvents_12_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
 
 
@@ -475,7 +475,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// All six reminder events share this one connection point and sink list. Each subscription
         /// adds its own sink with only that event's delegate set.
         /// </summary>
-        public void add_BeforeReminderShow(ReminderCollectionEvents_BeforeReminderShowEventHandler param0)
+        public void add_BeforeReminderShow(ReminderCollectionEvents_BeforeReminderShowEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -490,7 +490,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_BeforeReminderShowDelegate = param0;
+                helper.m_BeforeReminderShowDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -503,7 +503,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Matches only sinks whose BeforeReminderShow delegate equals the handler, and removes the
         /// first one found.
         /// </summary>
-        public void remove_BeforeReminderShow(ReminderCollectionEvents_BeforeReminderShowEventHandler param0)
+        public void remove_BeforeReminderShow(ReminderCollectionEvents_BeforeReminderShowEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -514,7 +514,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_BeforeReminderShowDelegate != null) && helper.m_BeforeReminderShowDelegate.Equals(param0))
+                        if ((helper.m_BeforeReminderShowDelegate != null) && helper.m_BeforeReminderShowDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -557,7 +557,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_BeforeReminderShow, with only the ReminderAdd delegate set.
         /// </summary>
-        public void add_ReminderAdd(ReminderCollectionEvents_ReminderAddEventHandler param0)
+        public void add_ReminderAdd(ReminderCollectionEvents_ReminderAddEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -570,7 +570,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ReminderAddDelegate = param0;
+                helper.m_ReminderAddDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -583,7 +583,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Removes the first sink whose ReminderAdd delegate matches. Other reminder subscriptions
         /// stay connected.
         /// </summary>
-        public void remove_ReminderAdd(ReminderCollectionEvents_ReminderAddEventHandler param0)
+        public void remove_ReminderAdd(ReminderCollectionEvents_ReminderAddEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -594,7 +594,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_ReminderAddDelegate != null) && helper.m_ReminderAddDelegate.Equals(param0))
+                        if ((helper.m_ReminderAddDelegate != null) && helper.m_ReminderAddDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -618,7 +618,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern, with only the ReminderChange delegate set.
         /// </summary>
-        public void add_ReminderChange(ReminderCollectionEvents_ReminderChangeEventHandler param0)
+        public void add_ReminderChange(ReminderCollectionEvents_ReminderChangeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -631,7 +631,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ReminderChangeDelegate = param0;
+                helper.m_ReminderChangeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -643,7 +643,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Removes the first sink whose ReminderChange delegate matches.
         /// </summary>
-        public void remove_ReminderChange(ReminderCollectionEvents_ReminderChangeEventHandler param0)
+        public void remove_ReminderChange(ReminderCollectionEvents_ReminderChangeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -654,7 +654,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_ReminderChangeDelegate != null) && helper.m_ReminderChangeDelegate.Equals(param0))
+                        if ((helper.m_ReminderChangeDelegate != null) && helper.m_ReminderChangeDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -678,7 +678,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern, with only the ReminderFire delegate set.
         /// </summary>
-        public void add_ReminderFire(ReminderCollectionEvents_ReminderFireEventHandler param0)
+        public void add_ReminderFire(ReminderCollectionEvents_ReminderFireEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -691,7 +691,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ReminderFireDelegate = param0;
+                helper.m_ReminderFireDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -703,7 +703,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Removes the first sink whose ReminderFire delegate matches.
         /// </summary>
-        public void remove_ReminderFire(ReminderCollectionEvents_ReminderFireEventHandler param0)
+        public void remove_ReminderFire(ReminderCollectionEvents_ReminderFireEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -714,7 +714,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_ReminderFireDelegate != null) && helper.m_ReminderFireDelegate.Equals(param0))
+                        if ((helper.m_ReminderFireDelegate != null) && helper.m_ReminderFireDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -738,7 +738,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern, with only the ReminderRemove delegate set.
         /// </summary>
-        public void add_ReminderRemove(ReminderCollectionEvents_ReminderRemoveEventHandler param0)
+        public void add_ReminderRemove(ReminderCollectionEvents_ReminderRemoveEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -751,7 +751,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ReminderRemoveDelegate = param0;
+                helper.m_ReminderRemoveDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -763,7 +763,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Removes the first sink whose ReminderRemove delegate matches.
         /// </summary>
-        public void remove_ReminderRemove(ReminderCollectionEvents_ReminderRemoveEventHandler param0)
+        public void remove_ReminderRemove(ReminderCollectionEvents_ReminderRemoveEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -774,7 +774,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_ReminderRemoveDelegate != null) && helper.m_ReminderRemoveDelegate.Equals(param0))
+                        if ((helper.m_ReminderRemoveDelegate != null) && helper.m_ReminderRemoveDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -798,7 +798,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern, with only the Snooze delegate set.
         /// </summary>
-        public void add_Snooze(ReminderCollectionEvents_SnoozeEventHandler param0)
+        public void add_Snooze(ReminderCollectionEvents_SnoozeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -811,7 +811,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_SnoozeDelegate = param0;
+                helper.m_SnoozeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally
@@ -824,7 +824,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Removes the first sink whose Snooze delegate matches. The connection closes only if it
         /// was the last reminder sink.
         /// </summary>
-        public void remove_Snooze(ReminderCollectionEvents_SnoozeEventHandler param0)
+        public void remove_Snooze(ReminderCollectionEvents_SnoozeEventHandler handler)
         {
             Monitor.Enter(this);
             try
@@ -835,7 +835,7 @@ namespace Microsoft.Office.Interop.Outlook
                     for (int i = 0; i < count; i++)
                     {
                         ReminderCollectionEvents_SinkHelper helper = (ReminderCollectionEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-                        if ((helper.m_SnoozeDelegate != null) && helper.m_SnoozeDelegate.Equals(param0))
+                        if ((helper.m_SnoozeDelegate != null) && helper.m_SnoozeDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -860,9 +860,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Only keeps the container. The first add of any reminder event connects.
         /// </summary>
-        public ReminderCollectionEvents_EventProvider(object param0)
+        public ReminderCollectionEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer) param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer) container;
         }
 
 

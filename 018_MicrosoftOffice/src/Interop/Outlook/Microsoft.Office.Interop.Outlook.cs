@@ -565,14 +565,14 @@ namespace Microsoft.Office.Interop.Outlook
         }
 
         /// <summary>
-        /// The cast throws InvalidCastException if param0 does not implement
+        /// The cast throws InvalidCastException if container does not implement
         /// IConnectionPointContainer. Construction does not connect anything; the first add_ call
         /// does that.
         /// </summary>
-        public ApplicationEvents_EventProvider(object param0) : 
+        public ApplicationEvents_EventProvider(object container) : 
                 base()
         {
-            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
 
         public void Dispose()
@@ -806,13 +806,13 @@ namespace Microsoft.Office.Interop.Outlook
         }
 
         /// <summary>
-        /// Throws InvalidCastException if param0 is not a connection point container. Nothing is
+        /// Throws InvalidCastException if container is not a connection point container. Nothing is
         /// advised until the first add_ call.
         /// </summary>
-        public OutlookBarPaneEvents_EventProvider(object param0) : 
+        public OutlookBarPaneEvents_EventProvider(object container) : 
                 base()
         {
-            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
 
         public void Dispose()
@@ -883,12 +883,12 @@ namespace Microsoft.Office.Interop.Outlook
         }
 
         /// <summary>
-        /// The cast fails with InvalidCastException if param0 is not a connection point container.
+        /// The cast fails with InvalidCastException if container is not a connection point container.
         /// </summary>
-        public OlkPageControlEvents_EventProvider(object param0) : 
+        public OlkPageControlEvents_EventProvider(object container) : 
                 base()
         {
-            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+            m_ConnectionPointContainer = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
 
         public void Dispose()

@@ -906,12 +906,12 @@ namespace Microsoft.Office.Interop.Outlook
         }
         
         // Constructor
-        public OlkTextBoxEvents_EventProvider(object param0)
+        public OlkTextBoxEvents_EventProvider(object container)
         {
             // The argument must implement IConnectionPointContainer, or the cast throws
             // InvalidCastException here. No connection point is looked up yet; that waits until
             // the first handler is added.
-            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
         public void Dispose()

@@ -36,7 +36,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OlkInfoBarEvents.Click wrappers
 		//
-		public void add_Click(OlkInfoBarEvents_ClickEventHandler param0)
+		public void add_Click(OlkInfoBarEvents_ClickEventHandler handler)
 		{
 			// Every add and remove locks this instance, so the connection point, the sink list and
 			// the cookies change together. Two threads cannot both see a null connection point and
@@ -57,7 +57,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// returns. If Advise throws, nothing is recorded, and the lock is still released
 				// by the finally block.
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_ClickDelegate = param0;
+				tmpSinkHelper.m_ClickDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -68,7 +68,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Click(OlkInfoBarEvents_ClickEventHandler param0)
+		public void remove_Click(OlkInfoBarEvents_ClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -84,7 +84,7 @@ namespace Microsoft.Office.Interop.Outlook
 						OlkInfoBarEvents_SinkHelper tmpSinkHelper = ((OlkInfoBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
 						// Each sink carries a delegate for one event only. The null check skips
 						// sinks that were created for the other events of this interface.
-						if ((null != tmpSinkHelper.m_ClickDelegate) && (tmpSinkHelper.m_ClickDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_ClickDelegate) && (tmpSinkHelper.m_ClickDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							// The cookie returned by Advise in the add method is what the source
@@ -104,7 +104,7 @@ namespace Microsoft.Office.Interop.Outlook
 								// m_ConnectionPoint, and remove methods test only this list.
 								m_aEventSinkHelpers = null;
 							}
-							// Only the first sink whose delegate equals param0 is removed. If the
+							// Only the first sink whose delegate equals handler is removed. If the
 							// same handler was added twice, it stays subscribed once until it is
 							// removed again.
 							break;
@@ -121,7 +121,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OlkInfoBarEvents.DoubleClick wrappers
 		//
-		public void add_DoubleClick(OlkInfoBarEvents_DoubleClickEventHandler param0)
+		public void add_DoubleClick(OlkInfoBarEvents_DoubleClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -132,7 +132,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_DoubleClickDelegate = param0;
+				tmpSinkHelper.m_DoubleClickDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -141,7 +141,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_DoubleClick(OlkInfoBarEvents_DoubleClickEventHandler param0)
+		public void remove_DoubleClick(OlkInfoBarEvents_DoubleClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -152,7 +152,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OlkInfoBarEvents_SinkHelper tmpSinkHelper = ((OlkInfoBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_DoubleClickDelegate) && (tmpSinkHelper.m_DoubleClickDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_DoubleClickDelegate) && (tmpSinkHelper.m_DoubleClickDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -176,7 +176,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OlkInfoBarEvents.MouseDown wrappers
 		//
-		public void add_MouseDown(OlkInfoBarEvents_MouseDownEventHandler param0)
+		public void add_MouseDown(OlkInfoBarEvents_MouseDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -187,7 +187,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_MouseDownDelegate = param0;
+				tmpSinkHelper.m_MouseDownDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -196,7 +196,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseDown(OlkInfoBarEvents_MouseDownEventHandler param0)
+		public void remove_MouseDown(OlkInfoBarEvents_MouseDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -207,7 +207,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OlkInfoBarEvents_SinkHelper tmpSinkHelper = ((OlkInfoBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_MouseDownDelegate) && (tmpSinkHelper.m_MouseDownDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_MouseDownDelegate) && (tmpSinkHelper.m_MouseDownDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -231,7 +231,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OlkInfoBarEvents.MouseMove wrappers
 		//
-		public void add_MouseMove(OlkInfoBarEvents_MouseMoveEventHandler param0)
+		public void add_MouseMove(OlkInfoBarEvents_MouseMoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -242,7 +242,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_MouseMoveDelegate = param0;
+				tmpSinkHelper.m_MouseMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -251,7 +251,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseMove(OlkInfoBarEvents_MouseMoveEventHandler param0)
+		public void remove_MouseMove(OlkInfoBarEvents_MouseMoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -262,7 +262,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OlkInfoBarEvents_SinkHelper tmpSinkHelper = ((OlkInfoBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_MouseMoveDelegate) && (tmpSinkHelper.m_MouseMoveDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_MouseMoveDelegate) && (tmpSinkHelper.m_MouseMoveDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -286,7 +286,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OlkInfoBarEvents.MouseUp wrappers
 		//
-		public void add_MouseUp(OlkInfoBarEvents_MouseUpEventHandler param0)
+		public void add_MouseUp(OlkInfoBarEvents_MouseUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -297,7 +297,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_MouseUpDelegate = param0;
+				tmpSinkHelper.m_MouseUpDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -306,7 +306,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseUp(OlkInfoBarEvents_MouseUpEventHandler param0)
+		public void remove_MouseUp(OlkInfoBarEvents_MouseUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -317,7 +317,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OlkInfoBarEvents_SinkHelper tmpSinkHelper = ((OlkInfoBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_MouseUpDelegate) && (tmpSinkHelper.m_MouseUpDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_MouseUpDelegate) && (tmpSinkHelper.m_MouseUpDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -341,12 +341,12 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// IDisposable
 		//
-		public OlkInfoBarEvents_EventProvider(object param0)
+		public OlkInfoBarEvents_EventProvider(object container)
 		{
-			// The cast throws InvalidCastException at construction if param0 does not implement
+			// The cast throws InvalidCastException at construction if container does not implement
 			// IConnectionPointContainer. The connection point itself is not looked up until the
 			// first add.
-			m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+			m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
 		}
 
 		public void Dispose()
@@ -459,7 +459,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OutlookBarGroupsEvents.GroupAdd wrappers
 		//
-		public void add_GroupAdd(OutlookBarGroupsEvents_GroupAddEventHandler param0)
+		public void add_GroupAdd(OutlookBarGroupsEvents_GroupAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -470,7 +470,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_GroupAddDelegate = param0;
+				tmpSinkHelper.m_GroupAddDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -479,7 +479,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_GroupAdd(OutlookBarGroupsEvents_GroupAddEventHandler param0)
+		public void remove_GroupAdd(OutlookBarGroupsEvents_GroupAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -492,7 +492,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OutlookBarGroupsEvents_SinkHelper tmpSinkHelper = ((OutlookBarGroupsEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_GroupAddDelegate) && (tmpSinkHelper.m_GroupAddDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_GroupAddDelegate) && (tmpSinkHelper.m_GroupAddDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -520,7 +520,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OutlookBarGroupsEvents.BeforeGroupAdd wrappers
 		//
-		public void add_BeforeGroupAdd(OutlookBarGroupsEvents_BeforeGroupAddEventHandler param0)
+		public void add_BeforeGroupAdd(OutlookBarGroupsEvents_BeforeGroupAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -531,7 +531,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_BeforeGroupAddDelegate = param0;
+				tmpSinkHelper.m_BeforeGroupAddDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -540,7 +540,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeGroupAdd(OutlookBarGroupsEvents_BeforeGroupAddEventHandler param0)
+		public void remove_BeforeGroupAdd(OutlookBarGroupsEvents_BeforeGroupAddEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -551,7 +551,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OutlookBarGroupsEvents_SinkHelper tmpSinkHelper = ((OutlookBarGroupsEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_BeforeGroupAddDelegate) && (tmpSinkHelper.m_BeforeGroupAddDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_BeforeGroupAddDelegate) && (tmpSinkHelper.m_BeforeGroupAddDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -575,7 +575,7 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// Event OutlookBarGroupsEvents.BeforeGroupRemove wrappers
 		//
-		public void add_BeforeGroupRemove(OutlookBarGroupsEvents_BeforeGroupRemoveEventHandler param0)
+		public void add_BeforeGroupRemove(OutlookBarGroupsEvents_BeforeGroupRemoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -586,7 +586,7 @@ namespace Microsoft.Office.Interop.Outlook
 				Int32 tmpCookie;
 				m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
 				tmpSinkHelper.m_dwCookie = tmpCookie;
-				tmpSinkHelper.m_BeforeGroupRemoveDelegate = param0;
+				tmpSinkHelper.m_BeforeGroupRemoveDelegate = handler;
 				m_aEventSinkHelpers.Add(tmpSinkHelper);
 			}
 			finally
@@ -595,7 +595,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_BeforeGroupRemove(OutlookBarGroupsEvents_BeforeGroupRemoveEventHandler param0)
+		public void remove_BeforeGroupRemove(OutlookBarGroupsEvents_BeforeGroupRemoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -606,7 +606,7 @@ namespace Microsoft.Office.Interop.Outlook
 					for (Int32 i = 0; i < imax; i++)
 						{
 						OutlookBarGroupsEvents_SinkHelper tmpSinkHelper = ((OutlookBarGroupsEvents_SinkHelper)(m_aEventSinkHelpers[i]));
-						if ((null != tmpSinkHelper.m_BeforeGroupRemoveDelegate) && (tmpSinkHelper.m_BeforeGroupRemoveDelegate.Equals(param0) == true))
+						if ((null != tmpSinkHelper.m_BeforeGroupRemoveDelegate) && (tmpSinkHelper.m_BeforeGroupRemoveDelegate.Equals(handler) == true))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
@@ -630,9 +630,9 @@ namespace Microsoft.Office.Interop.Outlook
 		//
 		// IDisposable
 		//
-		public OutlookBarGroupsEvents_EventProvider(object param0)
+		public OutlookBarGroupsEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+			m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
 		}
 
 		public void Dispose()

@@ -45,7 +45,7 @@ namespace Microsoft.Office.Interop.Outlook
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
-        public void add_Click(OlkCategoryEvents_ClickEventHandler param0)
+        public void add_Click(OlkCategoryEvents_ClickEventHandler handler)
         {
             // The lock is on the provider itself. Every add and remove takes it, so the sink list
             // and the connection point change together.
@@ -62,7 +62,7 @@ namespace Microsoft.Office.Interop.Outlook
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 // The cookie is the only key Unadvise accepts, so each sink must keep its own.
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ClickDelegate = param0;
+                EventSink.m_ClickDelegate = handler;
                 // Adding the same delegate twice makes two sinks and two connections. Each remove
                 // call undoes only one of them.
                 m_aEventSinkHelpers.Add(EventSink);
@@ -78,7 +78,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Nothing happens if no sink matches or nothing was ever added. A null argument never
         /// matches, because null delegates are skipped.
         /// </summary>
-        public void remove_Click(OlkCategoryEvents_ClickEventHandler param0)
+        public void remove_Click(OlkCategoryEvents_ClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -98,7 +98,7 @@ namespace Microsoft.Office.Interop.Outlook
                             // Sinks made for other event kinds have a null delegate for this
                             // event, so the scan passes over them.
                             if (sink.m_ClickDelegate != null)
-                                if (sink.m_ClickDelegate.Equals(param0) == true)
+                                if (sink.m_ClickDelegate.Equals(handler) == true)
                                 {
                                     // The sink is taken out of the list before Unadvise. If
                                     // Unadvise throws, the list has already forgotten it.
@@ -130,7 +130,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, with the sink's DoubleClick delegate set.
         /// </summary>
-        public void add_DoubleClick(OlkCategoryEvents_DoubleClickEventHandler param0)
+        public void add_DoubleClick(OlkCategoryEvents_DoubleClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -140,7 +140,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_DoubleClickDelegate = param0;
+                EventSink.m_DoubleClickDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -152,7 +152,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the DoubleClick delegate.
         /// </summary>
-        public void remove_DoubleClick(OlkCategoryEvents_DoubleClickEventHandler param0)
+        public void remove_DoubleClick(OlkCategoryEvents_DoubleClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -167,7 +167,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_DoubleClickDelegate != null)
-                                if (sink.m_DoubleClickDelegate.Equals(param0) == true)
+                                if (sink.m_DoubleClickDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -194,7 +194,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for MouseDown.
         /// </summary>
-        public void add_MouseDown(OlkCategoryEvents_MouseDownEventHandler param0)
+        public void add_MouseDown(OlkCategoryEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -204,7 +204,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_MouseDownDelegate = param0;
+                EventSink.m_MouseDownDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -216,7 +216,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the MouseDown delegate.
         /// </summary>
-        public void remove_MouseDown(OlkCategoryEvents_MouseDownEventHandler param0)
+        public void remove_MouseDown(OlkCategoryEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -231,7 +231,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_MouseDownDelegate != null)
-                                if (sink.m_MouseDownDelegate.Equals(param0) == true)
+                                if (sink.m_MouseDownDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -256,7 +256,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for MouseMove.
         /// </summary>
-        public void add_MouseMove(OlkCategoryEvents_MouseMoveEventHandler param0)
+        public void add_MouseMove(OlkCategoryEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -266,7 +266,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_MouseMoveDelegate = param0;
+                EventSink.m_MouseMoveDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -278,7 +278,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the MouseMove delegate.
         /// </summary>
-        public void remove_MouseMove(OlkCategoryEvents_MouseMoveEventHandler param0)
+        public void remove_MouseMove(OlkCategoryEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -293,7 +293,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_MouseMoveDelegate != null)
-                                if (sink.m_MouseMoveDelegate.Equals(param0) == true)
+                                if (sink.m_MouseMoveDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -318,7 +318,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for MouseUp.
         /// </summary>
-        public void add_MouseUp(OlkCategoryEvents_MouseUpEventHandler param0)
+        public void add_MouseUp(OlkCategoryEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -328,7 +328,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_MouseUpDelegate = param0;
+                EventSink.m_MouseUpDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -340,7 +340,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the MouseUp delegate.
         /// </summary>
-        public void remove_MouseUp(OlkCategoryEvents_MouseUpEventHandler param0)
+        public void remove_MouseUp(OlkCategoryEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -355,7 +355,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_MouseUpDelegate != null)
-                                if (sink.m_MouseUpDelegate.Equals(param0) == true)
+                                if (sink.m_MouseUpDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -380,7 +380,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for Enter.
         /// </summary>
-        public void add_Enter(OlkCategoryEvents_EnterEventHandler param0)
+        public void add_Enter(OlkCategoryEvents_EnterEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -390,7 +390,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_EnterDelegate = param0;
+                EventSink.m_EnterDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -402,7 +402,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the Enter delegate.
         /// </summary>
-        public void remove_Enter(OlkCategoryEvents_EnterEventHandler param0)
+        public void remove_Enter(OlkCategoryEvents_EnterEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -417,7 +417,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_EnterDelegate != null)
-                                if (sink.m_EnterDelegate.Equals(param0) == true)
+                                if (sink.m_EnterDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -442,7 +442,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for Exit.
         /// </summary>
-        public void add_Exit(OlkCategoryEvents_ExitEventHandler param0)
+        public void add_Exit(OlkCategoryEvents_ExitEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -452,7 +452,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ExitDelegate = param0;
+                EventSink.m_ExitDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -464,7 +464,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the Exit delegate.
         /// </summary>
-        public void remove_Exit(OlkCategoryEvents_ExitEventHandler param0)
+        public void remove_Exit(OlkCategoryEvents_ExitEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -479,7 +479,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_ExitDelegate != null)
-                                if (sink.m_ExitDelegate.Equals(param0) == true)
+                                if (sink.m_ExitDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -504,7 +504,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for KeyDown.
         /// </summary>
-        public void add_KeyDown(OlkCategoryEvents_KeyDownEventHandler param0)
+        public void add_KeyDown(OlkCategoryEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -514,7 +514,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_KeyDownDelegate = param0;
+                EventSink.m_KeyDownDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -526,7 +526,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the KeyDown delegate.
         /// </summary>
-        public void remove_KeyDown(OlkCategoryEvents_KeyDownEventHandler param0)
+        public void remove_KeyDown(OlkCategoryEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -541,7 +541,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_KeyDownDelegate != null)
-                                if (sink.m_KeyDownDelegate.Equals(param0) == true)
+                                if (sink.m_KeyDownDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -566,7 +566,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for KeyPress.
         /// </summary>
-        public void add_KeyPress(OlkCategoryEvents_KeyPressEventHandler param0)
+        public void add_KeyPress(OlkCategoryEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -576,7 +576,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_KeyPressDelegate = param0;
+                EventSink.m_KeyPressDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -588,7 +588,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the KeyPress delegate.
         /// </summary>
-        public void remove_KeyPress(OlkCategoryEvents_KeyPressEventHandler param0)
+        public void remove_KeyPress(OlkCategoryEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -603,7 +603,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_KeyPressDelegate != null)
-                                if (sink.m_KeyPressDelegate.Equals(param0) == true)
+                                if (sink.m_KeyPressDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -628,7 +628,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for KeyUp.
         /// </summary>
-        public void add_KeyUp(OlkCategoryEvents_KeyUpEventHandler param0)
+        public void add_KeyUp(OlkCategoryEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -638,7 +638,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_KeyUpDelegate = param0;
+                EventSink.m_KeyUpDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -650,7 +650,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the KeyUp delegate.
         /// </summary>
-        public void remove_KeyUp(OlkCategoryEvents_KeyUpEventHandler param0)
+        public void remove_KeyUp(OlkCategoryEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -665,7 +665,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_KeyUpDelegate != null)
-                                if (sink.m_KeyUpDelegate.Equals(param0) == true)
+                                if (sink.m_KeyUpDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -690,7 +690,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same pattern as add_Click, for Change.
         /// </summary>
-        public void add_Change(OlkCategoryEvents_ChangeEventHandler param0)
+        public void add_Change(OlkCategoryEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -700,7 +700,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ChangeDelegate = param0;
+                EventSink.m_ChangeDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -712,7 +712,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, matched on the Change delegate.
         /// </summary>
-        public void remove_Change(OlkCategoryEvents_ChangeEventHandler param0)
+        public void remove_Change(OlkCategoryEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -727,7 +727,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             OlkCategoryEvents_SinkHelper sink = (OlkCategoryEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_ChangeDelegate != null)
-                                if (sink.m_ChangeDelegate.Equals(param0) == true)
+                                if (sink.m_ChangeDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -753,9 +753,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// The argument must implement IConnectionPointContainer. If it does not, the cast throws
         /// InvalidCastException here, at construction.
         /// </summary>
-        public OlkCategoryEvents_EventProvider(object param0)
+        public OlkCategoryEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
 
         public void Dispose()

@@ -272,7 +272,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_Click(OlkDateControlEvents_ClickEventHandler param0)
+		public void add_Click(OlkDateControlEvents_ClickEventHandler handler)
 		{
 			// Every add and remove locks this same object. That keeps Init, Advise and the list
 			// changes atomic against each other, so two threads cannot both see a null connection
@@ -297,7 +297,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// kept.
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_ClickDelegate = param0;
+				helper.m_ClickDelegate = handler;
 				// The helper is added to the list only after Advise succeeds. If Advise throws,
 				// the list stays unchanged and no cookie is left without an owner.
 				m_aEventSinkHelpers.Add(helper);
@@ -309,7 +309,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_Click(OlkDateControlEvents_ClickEventHandler param0)
+		public void remove_Click(OlkDateControlEvents_ClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -332,7 +332,7 @@ namespace Microsoft.Office.Interop.Outlook
 						// compares target and method, so a new delegate built from the same method
 						// and instance still matches.
 						if((tmpHelper.m_ClickDelegate != null)
-							&& tmpHelper.m_ClickDelegate.Equals(param0))
+							&& tmpHelper.m_ClickDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							// The helper leaves the list before Unadvise. If Unadvise throws, the
@@ -374,7 +374,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_DoubleClick(OlkDateControlEvents_DoubleClickEventHandler param0)
+		public void add_DoubleClick(OlkDateControlEvents_DoubleClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -388,7 +388,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_DoubleClickDelegate = param0;
+				helper.m_DoubleClickDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -398,7 +398,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_DoubleClick(OlkDateControlEvents_DoubleClickEventHandler param0)
+		public void remove_DoubleClick(OlkDateControlEvents_DoubleClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -413,7 +413,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_DoubleClickDelegate != null)
-							&& tmpHelper.m_DoubleClickDelegate.Equals(param0))
+							&& tmpHelper.m_DoubleClickDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -440,7 +440,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_MouseDown(OlkDateControlEvents_MouseDownEventHandler param0)
+		public void add_MouseDown(OlkDateControlEvents_MouseDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -454,7 +454,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_MouseDownDelegate = param0;
+				helper.m_MouseDownDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -464,7 +464,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_MouseDown(OlkDateControlEvents_MouseDownEventHandler param0)
+		public void remove_MouseDown(OlkDateControlEvents_MouseDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -479,7 +479,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_MouseDownDelegate != null)
-							&& tmpHelper.m_MouseDownDelegate.Equals(param0))
+							&& tmpHelper.m_MouseDownDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -506,7 +506,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_MouseMove(OlkDateControlEvents_MouseMoveEventHandler param0)
+		public void add_MouseMove(OlkDateControlEvents_MouseMoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -520,7 +520,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_MouseMoveDelegate = param0;
+				helper.m_MouseMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -530,7 +530,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_MouseMove(OlkDateControlEvents_MouseMoveEventHandler param0)
+		public void remove_MouseMove(OlkDateControlEvents_MouseMoveEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -545,7 +545,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_MouseMoveDelegate != null)
-							&& tmpHelper.m_MouseMoveDelegate.Equals(param0))
+							&& tmpHelper.m_MouseMoveDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -572,7 +572,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_MouseUp(OlkDateControlEvents_MouseUpEventHandler param0)
+		public void add_MouseUp(OlkDateControlEvents_MouseUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -586,7 +586,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_MouseUpDelegate = param0;
+				helper.m_MouseUpDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -596,7 +596,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_MouseUp(OlkDateControlEvents_MouseUpEventHandler param0)
+		public void remove_MouseUp(OlkDateControlEvents_MouseUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -611,7 +611,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_MouseUpDelegate != null)
-							&& tmpHelper.m_MouseUpDelegate.Equals(param0))
+							&& tmpHelper.m_MouseUpDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -638,7 +638,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_Enter(OlkDateControlEvents_EnterEventHandler param0)
+		public void add_Enter(OlkDateControlEvents_EnterEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -652,7 +652,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_EnterDelegate = param0;
+				helper.m_EnterDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -662,7 +662,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_Enter(OlkDateControlEvents_EnterEventHandler param0)
+		public void remove_Enter(OlkDateControlEvents_EnterEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -677,7 +677,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_EnterDelegate != null)
-							&& tmpHelper.m_EnterDelegate.Equals(param0))
+							&& tmpHelper.m_EnterDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -704,7 +704,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_Exit(OlkDateControlEvents_ExitEventHandler param0)
+		public void add_Exit(OlkDateControlEvents_ExitEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -718,7 +718,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_ExitDelegate = param0;
+				helper.m_ExitDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -728,7 +728,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_Exit(OlkDateControlEvents_ExitEventHandler param0)
+		public void remove_Exit(OlkDateControlEvents_ExitEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -743,7 +743,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_ExitDelegate != null)
-							&& tmpHelper.m_ExitDelegate.Equals(param0))
+							&& tmpHelper.m_ExitDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -770,7 +770,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_KeyDown(OlkDateControlEvents_KeyDownEventHandler param0)
+		public void add_KeyDown(OlkDateControlEvents_KeyDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -784,7 +784,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_KeyDownDelegate = param0;
+				helper.m_KeyDownDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -794,7 +794,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_KeyDown(OlkDateControlEvents_KeyDownEventHandler param0)
+		public void remove_KeyDown(OlkDateControlEvents_KeyDownEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -809,7 +809,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_KeyDownDelegate != null)
-							&& tmpHelper.m_KeyDownDelegate.Equals(param0))
+							&& tmpHelper.m_KeyDownDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -836,7 +836,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_KeyPress(OlkDateControlEvents_KeyPressEventHandler param0)
+		public void add_KeyPress(OlkDateControlEvents_KeyPressEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -850,7 +850,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_KeyPressDelegate = param0;
+				helper.m_KeyPressDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -860,7 +860,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_KeyPress(OlkDateControlEvents_KeyPressEventHandler param0)
+		public void remove_KeyPress(OlkDateControlEvents_KeyPressEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -875,7 +875,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_KeyPressDelegate != null)
-							&& tmpHelper.m_KeyPressDelegate.Equals(param0))
+							&& tmpHelper.m_KeyPressDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -902,7 +902,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_KeyUp(OlkDateControlEvents_KeyUpEventHandler param0)
+		public void add_KeyUp(OlkDateControlEvents_KeyUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -916,7 +916,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_KeyUpDelegate = param0;
+				helper.m_KeyUpDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -926,7 +926,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_KeyUp(OlkDateControlEvents_KeyUpEventHandler param0)
+		public void remove_KeyUp(OlkDateControlEvents_KeyUpEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -941,7 +941,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_KeyUpDelegate != null)
-							&& tmpHelper.m_KeyUpDelegate.Equals(param0))
+							&& tmpHelper.m_KeyUpDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -968,7 +968,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_Change(OlkDateControlEvents_ChangeEventHandler param0)
+		public void add_Change(OlkDateControlEvents_ChangeEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -982,7 +982,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_ChangeDelegate = param0;
+				helper.m_ChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -992,7 +992,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_Change(OlkDateControlEvents_ChangeEventHandler param0)
+		public void remove_Change(OlkDateControlEvents_ChangeEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1007,7 +1007,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_ChangeDelegate != null)
-							&& tmpHelper.m_ChangeDelegate.Equals(param0))
+							&& tmpHelper.m_ChangeDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -1034,7 +1034,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_DropButtonClick(OlkDateControlEvents_DropButtonClickEventHandler param0)
+		public void add_DropButtonClick(OlkDateControlEvents_DropButtonClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1048,7 +1048,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_DropButtonClickDelegate = param0;
+				helper.m_DropButtonClickDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -1058,7 +1058,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_DropButtonClick(OlkDateControlEvents_DropButtonClickEventHandler param0)
+		public void remove_DropButtonClick(OlkDateControlEvents_DropButtonClickEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1073,7 +1073,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_DropButtonClickDelegate != null)
-							&& tmpHelper.m_DropButtonClickDelegate.Equals(param0))
+							&& tmpHelper.m_DropButtonClickDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -1100,7 +1100,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_AfterUpdate(OlkDateControlEvents_AfterUpdateEventHandler param0)
+		public void add_AfterUpdate(OlkDateControlEvents_AfterUpdateEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1114,7 +1114,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_AfterUpdateDelegate = param0;
+				helper.m_AfterUpdateDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -1124,7 +1124,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_AfterUpdate(OlkDateControlEvents_AfterUpdateEventHandler param0)
+		public void remove_AfterUpdate(OlkDateControlEvents_AfterUpdateEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1139,7 +1139,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_AfterUpdateDelegate != null)
-							&& tmpHelper.m_AfterUpdateDelegate.Equals(param0))
+							&& tmpHelper.m_AfterUpdateDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);
@@ -1166,7 +1166,7 @@ namespace Microsoft.Office.Interop.Outlook
 
 
 		//custom event registration methods
-		public void add_BeforeUpdate(OlkDateControlEvents_BeforeUpdateEventHandler param0)
+		public void add_BeforeUpdate(OlkDateControlEvents_BeforeUpdateEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1180,7 +1180,7 @@ namespace Microsoft.Office.Interop.Outlook
 				OlkDateControlEvents_SinkHelper helper = new OlkDateControlEvents_SinkHelper();
 				m_ConnectionPoint.Advise((Object)helper,out cookie);
 				helper.m_dwCookie = cookie;
-				helper.m_BeforeUpdateDelegate = param0;
+				helper.m_BeforeUpdateDelegate = handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
 			finally
@@ -1190,7 +1190,7 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 
-		public void remove_BeforeUpdate(OlkDateControlEvents_BeforeUpdateEventHandler param0)
+		public void remove_BeforeUpdate(OlkDateControlEvents_BeforeUpdateEventHandler handler)
 		{
 			System.Threading.Monitor.Enter(this);
 
@@ -1205,7 +1205,7 @@ namespace Microsoft.Office.Interop.Outlook
 					{
 						tmpHelper = (OlkDateControlEvents_SinkHelper)m_aEventSinkHelpers[i];
 						if((tmpHelper.m_BeforeUpdateDelegate != null)
-							&& tmpHelper.m_BeforeUpdateDelegate.Equals(param0))
+							&& tmpHelper.m_BeforeUpdateDelegate.Equals(handler))
 						{
 							m_aEventSinkHelpers.RemoveAt(i);
 							m_ConnectionPoint.Unadvise(tmpHelper.m_dwCookie);

@@ -42,7 +42,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Locks on this instance, so adds and removes of every event on the same provider are
         /// serialized.
         /// </summary>
-        public void add_Click(OlkOptionButtonEvents_ClickEventHandler param0)
+        public void add_Click(OlkOptionButtonEvents_ClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -63,7 +63,7 @@ namespace Microsoft.Office.Interop.Outlook
                 tmpSinkHelper.m_dwCookie = tmpCookie;
                 // Only this event's delegate is set on the sink. Its other delegate fields stay
                 // null, so it ignores the other events it receives.
-                tmpSinkHelper.m_ClickDelegate = param0;
+                tmpSinkHelper.m_ClickDelegate = handler;
                 // Adding the same handler twice creates two sinks and two advises. Each one needs
                 // its own remove.
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
@@ -77,7 +77,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Removes at most one sink whose Click delegate equals the handler. A handler that was
         /// never added, or a null one, does nothing.
         /// </summary>
-        public void remove_Click(OlkOptionButtonEvents_ClickEventHandler param0)
+        public void remove_Click(OlkOptionButtonEvents_ClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -97,7 +97,7 @@ namespace Microsoft.Office.Interop.Outlook
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
                             // Delegate Equals compares target and method. A new delegate that
                             // wraps the same method on the same object therefore matches.
-                            if (tmpSink.m_ClickDelegate != null && tmpSink.m_ClickDelegate.Equals(param0))
+                            if (tmpSink.m_ClickDelegate != null && tmpSink.m_ClickDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 // The sink leaves the list before Unadvise. If Unadvise throws,
@@ -131,7 +131,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Same as add_Click, but it stores the handler in the DoubleClick field. The sink serves
         /// this event only.
         /// </summary>
-        public void add_DoubleClick(OlkOptionButtonEvents_DoubleClickEventHandler param0)
+        public void add_DoubleClick(OlkOptionButtonEvents_DoubleClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -144,7 +144,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_DoubleClickDelegate = param0;
+                tmpSinkHelper.m_DoubleClickDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -156,7 +156,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Same as remove_Click, but it matches on the DoubleClick field. Sinks created for other
         /// events are skipped because that field is null.
         /// </summary>
-        public void remove_DoubleClick(OlkOptionButtonEvents_DoubleClickEventHandler param0)
+        public void remove_DoubleClick(OlkOptionButtonEvents_DoubleClickEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -170,7 +170,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_DoubleClickDelegate != null && tmpSink.m_DoubleClickDelegate.Equals(param0))
+                            if (tmpSink.m_DoubleClickDelegate != null && tmpSink.m_DoubleClickDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -200,7 +200,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the MouseDown field.
         /// </summary>
-        public void add_MouseDown(OlkOptionButtonEvents_MouseDownEventHandler param0)
+        public void add_MouseDown(OlkOptionButtonEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -213,7 +213,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_MouseDownDelegate = param0;
+                tmpSinkHelper.m_MouseDownDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -225,7 +225,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Same as remove_Click, but it matches on the MouseDown field. Only the first match is
         /// removed.
         /// </summary>
-        public void remove_MouseDown(OlkOptionButtonEvents_MouseDownEventHandler param0)
+        public void remove_MouseDown(OlkOptionButtonEvents_MouseDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -239,7 +239,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_MouseDownDelegate != null && tmpSink.m_MouseDownDelegate.Equals(param0))
+                            if (tmpSink.m_MouseDownDelegate != null && tmpSink.m_MouseDownDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -267,7 +267,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Same as add_Click, but it stores the handler in the MouseMove field. Each add costs one
         /// Advise call across the COM boundary.
         /// </summary>
-        public void add_MouseMove(OlkOptionButtonEvents_MouseMoveEventHandler param0)
+        public void add_MouseMove(OlkOptionButtonEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -280,7 +280,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_MouseMoveDelegate = param0;
+                tmpSinkHelper.m_MouseMoveDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -291,7 +291,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the MouseMove field.
         /// </summary>
-        public void remove_MouseMove(OlkOptionButtonEvents_MouseMoveEventHandler param0)
+        public void remove_MouseMove(OlkOptionButtonEvents_MouseMoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -305,7 +305,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_MouseMoveDelegate != null && tmpSink.m_MouseMoveDelegate.Equals(param0))
+                            if (tmpSink.m_MouseMoveDelegate != null && tmpSink.m_MouseMoveDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -332,7 +332,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the MouseUp field.
         /// </summary>
-        public void add_MouseUp(OlkOptionButtonEvents_MouseUpEventHandler param0)
+        public void add_MouseUp(OlkOptionButtonEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -345,7 +345,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_MouseUpDelegate = param0;
+                tmpSinkHelper.m_MouseUpDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -356,7 +356,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the MouseUp field.
         /// </summary>
-        public void remove_MouseUp(OlkOptionButtonEvents_MouseUpEventHandler param0)
+        public void remove_MouseUp(OlkOptionButtonEvents_MouseUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -370,7 +370,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_MouseUpDelegate != null && tmpSink.m_MouseUpDelegate.Equals(param0))
+                            if (tmpSink.m_MouseUpDelegate != null && tmpSink.m_MouseUpDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -397,7 +397,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the Enter field.
         /// </summary>
-        public void add_Enter(OlkOptionButtonEvents_EnterEventHandler param0)
+        public void add_Enter(OlkOptionButtonEvents_EnterEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -410,7 +410,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_EnterDelegate = param0;
+                tmpSinkHelper.m_EnterDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -421,7 +421,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the Enter field.
         /// </summary>
-        public void remove_Enter(OlkOptionButtonEvents_EnterEventHandler param0)
+        public void remove_Enter(OlkOptionButtonEvents_EnterEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -435,7 +435,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_EnterDelegate != null && tmpSink.m_EnterDelegate.Equals(param0))
+                            if (tmpSink.m_EnterDelegate != null && tmpSink.m_EnterDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -462,7 +462,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the Exit field.
         /// </summary>
-        public void add_Exit(OlkOptionButtonEvents_ExitEventHandler param0)
+        public void add_Exit(OlkOptionButtonEvents_ExitEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -475,7 +475,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_ExitDelegate = param0;
+                tmpSinkHelper.m_ExitDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -486,7 +486,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the Exit field.
         /// </summary>
-        public void remove_Exit(OlkOptionButtonEvents_ExitEventHandler param0)
+        public void remove_Exit(OlkOptionButtonEvents_ExitEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -500,7 +500,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_ExitDelegate != null && tmpSink.m_ExitDelegate.Equals(param0))
+                            if (tmpSink.m_ExitDelegate != null && tmpSink.m_ExitDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -527,7 +527,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the KeyDown field.
         /// </summary>
-        public void add_KeyDown(OlkOptionButtonEvents_KeyDownEventHandler param0)
+        public void add_KeyDown(OlkOptionButtonEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -540,7 +540,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_KeyDownDelegate = param0;
+                tmpSinkHelper.m_KeyDownDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -551,7 +551,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the KeyDown field.
         /// </summary>
-        public void remove_KeyDown(OlkOptionButtonEvents_KeyDownEventHandler param0)
+        public void remove_KeyDown(OlkOptionButtonEvents_KeyDownEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -565,7 +565,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_KeyDownDelegate != null && tmpSink.m_KeyDownDelegate.Equals(param0))
+                            if (tmpSink.m_KeyDownDelegate != null && tmpSink.m_KeyDownDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -592,7 +592,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the KeyPress field.
         /// </summary>
-        public void add_KeyPress(OlkOptionButtonEvents_KeyPressEventHandler param0)
+        public void add_KeyPress(OlkOptionButtonEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -605,7 +605,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_KeyPressDelegate = param0;
+                tmpSinkHelper.m_KeyPressDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -616,7 +616,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the KeyPress field.
         /// </summary>
-        public void remove_KeyPress(OlkOptionButtonEvents_KeyPressEventHandler param0)
+        public void remove_KeyPress(OlkOptionButtonEvents_KeyPressEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -630,7 +630,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_KeyPressDelegate != null && tmpSink.m_KeyPressDelegate.Equals(param0))
+                            if (tmpSink.m_KeyPressDelegate != null && tmpSink.m_KeyPressDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -657,7 +657,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the KeyUp field.
         /// </summary>
-        public void add_KeyUp(OlkOptionButtonEvents_KeyUpEventHandler param0)
+        public void add_KeyUp(OlkOptionButtonEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -670,7 +670,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_KeyUpDelegate = param0;
+                tmpSinkHelper.m_KeyUpDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -681,7 +681,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the KeyUp field.
         /// </summary>
-        public void remove_KeyUp(OlkOptionButtonEvents_KeyUpEventHandler param0)
+        public void remove_KeyUp(OlkOptionButtonEvents_KeyUpEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -695,7 +695,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_KeyUpDelegate != null && tmpSink.m_KeyUpDelegate.Equals(param0))
+                            if (tmpSink.m_KeyUpDelegate != null && tmpSink.m_KeyUpDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -722,7 +722,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the Change field.
         /// </summary>
-        public void add_Change(OlkOptionButtonEvents_ChangeEventHandler param0)
+        public void add_Change(OlkOptionButtonEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -735,7 +735,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_ChangeDelegate = param0;
+                tmpSinkHelper.m_ChangeDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -746,7 +746,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the Change field.
         /// </summary>
-        public void remove_Change(OlkOptionButtonEvents_ChangeEventHandler param0)
+        public void remove_Change(OlkOptionButtonEvents_ChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -760,7 +760,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_ChangeDelegate != null && tmpSink.m_ChangeDelegate.Equals(param0))
+                            if (tmpSink.m_ChangeDelegate != null && tmpSink.m_ChangeDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -787,7 +787,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the AfterUpdate field.
         /// </summary>
-        public void add_AfterUpdate(OlkOptionButtonEvents_AfterUpdateEventHandler param0)
+        public void add_AfterUpdate(OlkOptionButtonEvents_AfterUpdateEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -800,7 +800,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_AfterUpdateDelegate = param0;
+                tmpSinkHelper.m_AfterUpdateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -811,7 +811,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_Click, but it matches on the AfterUpdate field.
         /// </summary>
-        public void remove_AfterUpdate(OlkOptionButtonEvents_AfterUpdateEventHandler param0)
+        public void remove_AfterUpdate(OlkOptionButtonEvents_AfterUpdateEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -825,7 +825,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_AfterUpdateDelegate != null && tmpSink.m_AfterUpdateDelegate.Equals(param0))
+                            if (tmpSink.m_AfterUpdateDelegate != null && tmpSink.m_AfterUpdateDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
@@ -852,7 +852,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as add_Click, but it stores the handler in the BeforeUpdate field.
         /// </summary>
-        public void add_BeforeUpdate(OlkOptionButtonEvents_BeforeUpdateEventHandler param0)
+        public void add_BeforeUpdate(OlkOptionButtonEvents_BeforeUpdateEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -865,7 +865,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int tmpCookie;
                 this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
                 tmpSinkHelper.m_dwCookie = tmpCookie;
-                tmpSinkHelper.m_BeforeUpdateDelegate = param0;
+                tmpSinkHelper.m_BeforeUpdateDelegate = handler;
                 this.m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
             finally
@@ -877,7 +877,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Same as remove_Click, but it matches on the BeforeUpdate field. When the list had one
         /// entry, the connection point is released.
         /// </summary>
-        public void remove_BeforeUpdate(OlkOptionButtonEvents_BeforeUpdateEventHandler param0)
+        public void remove_BeforeUpdate(OlkOptionButtonEvents_BeforeUpdateEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -891,7 +891,7 @@ namespace Microsoft.Office.Interop.Outlook
                         do
                         {
                             OlkOptionButtonEvents_SinkHelper tmpSink = (OlkOptionButtonEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                            if (tmpSink.m_BeforeUpdateDelegate != null && tmpSink.m_BeforeUpdateDelegate.Equals(param0))
+                            if (tmpSink.m_BeforeUpdateDelegate != null && tmpSink.m_BeforeUpdateDelegate.Equals(handler))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
                                 this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);

@@ -95,7 +95,7 @@ namespace Microsoft.Office.Interop.Outlook
 			m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}
 
-		public void add_Activate(InspectorEvents_ActivateEventHandler param0)
+		public void add_Activate(InspectorEvents_ActivateEventHandler handler)
 		{
 			// The add and remove methods all lock on this provider, so advising, unadvising and
 			// the helper list change one caller at a time.
@@ -116,7 +116,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// helper.
 				m_ConnectionPoint.Advise(inspectorEvents_SinkHelper, out pdwCookie);
 				inspectorEvents_SinkHelper.m_dwCookie = pdwCookie;
-				inspectorEvents_SinkHelper.m_ActivateDelegate = param0;
+				inspectorEvents_SinkHelper.m_ActivateDelegate = handler;
 				// The helper is added to the list only after Advise returns. If Advise throws,
 				// nothing is recorded and a later remove finds nothing to unadvise.
 				m_aEventSinkHelpers.Add(inspectorEvents_SinkHelper);
@@ -127,7 +127,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Activate(InspectorEvents_ActivateEventHandler param0)
+		public void remove_Activate(InspectorEvents_ActivateEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -148,7 +148,7 @@ namespace Microsoft.Office.Interop.Outlook
 							// Only the first helper whose delegate for this event equals the
 							// handler is removed; a handler added twice needs two removals, and a
 							// handler that was never added leaves everything unchanged.
-							if (inspectorEvents_SinkHelper.m_ActivateDelegate == null || !inspectorEvents_SinkHelper.m_ActivateDelegate.Equals(param0))
+							if (inspectorEvents_SinkHelper.m_ActivateDelegate == null || !inspectorEvents_SinkHelper.m_ActivateDelegate.Equals(handler))
 							{
 								// In a do-while, continue jumps to the ++num < count test, so the
 								// scan moves on to the next helper instead of restarting.
@@ -184,7 +184,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Deactivate(InspectorEvents_DeactivateEventHandler param0)
+		public void add_Deactivate(InspectorEvents_DeactivateEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -197,7 +197,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(inspectorEvents_SinkHelper, out pdwCookie);
 				inspectorEvents_SinkHelper.m_dwCookie = pdwCookie;
-				inspectorEvents_SinkHelper.m_DeactivateDelegate = param0;
+				inspectorEvents_SinkHelper.m_DeactivateDelegate = handler;
 				m_aEventSinkHelpers.Add(inspectorEvents_SinkHelper);
 			}
 			finally
@@ -206,7 +206,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Deactivate(InspectorEvents_DeactivateEventHandler param0)
+		public void remove_Deactivate(InspectorEvents_DeactivateEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -220,7 +220,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (inspectorEvents_SinkHelper.m_DeactivateDelegate == null || !inspectorEvents_SinkHelper.m_DeactivateDelegate.Equals(param0))
+							if (inspectorEvents_SinkHelper.m_DeactivateDelegate == null || !inspectorEvents_SinkHelper.m_DeactivateDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -245,7 +245,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Close(InspectorEvents_CloseEventHandler param0)
+		public void add_Close(InspectorEvents_CloseEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -258,7 +258,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(inspectorEvents_SinkHelper, out pdwCookie);
 				inspectorEvents_SinkHelper.m_dwCookie = pdwCookie;
-				inspectorEvents_SinkHelper.m_CloseDelegate = param0;
+				inspectorEvents_SinkHelper.m_CloseDelegate = handler;
 				m_aEventSinkHelpers.Add(inspectorEvents_SinkHelper);
 			}
 			finally
@@ -267,7 +267,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Close(InspectorEvents_CloseEventHandler param0)
+		public void remove_Close(InspectorEvents_CloseEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -281,7 +281,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (inspectorEvents_SinkHelper.m_CloseDelegate == null || !inspectorEvents_SinkHelper.m_CloseDelegate.Equals(param0))
+							if (inspectorEvents_SinkHelper.m_CloseDelegate == null || !inspectorEvents_SinkHelper.m_CloseDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -309,9 +309,9 @@ namespace Microsoft.Office.Interop.Outlook
 		/// The object passed in must implement IConnectionPointContainer; otherwise this cast
 		/// throws InvalidCastException at construction, before any add is attempted.
 		/// </summary>
-		public InspectorEvents_EventProvider(object param0)
+		public InspectorEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		/// <summary>
@@ -446,7 +446,7 @@ namespace Microsoft.Office.Interop.Outlook
 			m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}
 
-		public void add_Click(OlkSenderPhotoEvents_ClickEventHandler param0)
+		public void add_Click(OlkSenderPhotoEvents_ClickEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -459,7 +459,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_ClickDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_ClickDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -468,7 +468,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Click(OlkSenderPhotoEvents_ClickEventHandler param0)
+		public void remove_Click(OlkSenderPhotoEvents_ClickEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -482,7 +482,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_ClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ClickDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_ClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ClickDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -507,7 +507,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_DoubleClick(OlkSenderPhotoEvents_DoubleClickEventHandler param0)
+		public void add_DoubleClick(OlkSenderPhotoEvents_DoubleClickEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -520,7 +520,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -529,7 +529,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_DoubleClick(OlkSenderPhotoEvents_DoubleClickEventHandler param0)
+		public void remove_DoubleClick(OlkSenderPhotoEvents_DoubleClickEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -543,7 +543,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -568,7 +568,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_MouseDown(OlkSenderPhotoEvents_MouseDownEventHandler param0)
+		public void add_MouseDown(OlkSenderPhotoEvents_MouseDownEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -581,7 +581,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -590,7 +590,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseDown(OlkSenderPhotoEvents_MouseDownEventHandler param0)
+		public void remove_MouseDown(OlkSenderPhotoEvents_MouseDownEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -604,7 +604,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -629,7 +629,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_MouseMove(OlkSenderPhotoEvents_MouseMoveEventHandler param0)
+		public void add_MouseMove(OlkSenderPhotoEvents_MouseMoveEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -642,7 +642,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -651,7 +651,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseMove(OlkSenderPhotoEvents_MouseMoveEventHandler param0)
+		public void remove_MouseMove(OlkSenderPhotoEvents_MouseMoveEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -665,7 +665,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -690,7 +690,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_MouseUp(OlkSenderPhotoEvents_MouseUpEventHandler param0)
+		public void add_MouseUp(OlkSenderPhotoEvents_MouseUpEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -703,7 +703,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -712,7 +712,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseUp(OlkSenderPhotoEvents_MouseUpEventHandler param0)
+		public void remove_MouseUp(OlkSenderPhotoEvents_MouseUpEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -726,7 +726,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -751,7 +751,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Change(OlkSenderPhotoEvents_ChangeEventHandler param0)
+		public void add_Change(OlkSenderPhotoEvents_ChangeEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -764,7 +764,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkSenderPhotoEvents_SinkHelper, out pdwCookie);
 				olkSenderPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate = param0;
+				olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(olkSenderPhotoEvents_SinkHelper);
 			}
 			finally
@@ -773,7 +773,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Change(OlkSenderPhotoEvents_ChangeEventHandler param0)
+		public void remove_Change(OlkSenderPhotoEvents_ChangeEventHandler handler)
 		{
 			global::System.Threading.Monitor.Enter(this);
 			try
@@ -787,7 +787,7 @@ namespace Microsoft.Office.Interop.Outlook
 						do
 						{
 							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate.Equals(param0))
+							if (olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate.Equals(handler))
 							{
 								continue;
 							}
@@ -815,9 +815,9 @@ namespace Microsoft.Office.Interop.Outlook
 		/// The argument must implement IConnectionPointContainer, or this cast throws at
 		/// construction.
 		/// </summary>
-		public OlkSenderPhotoEvents_EventProvider(object param0)
+		public OlkSenderPhotoEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (global::System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		public void Dispose()

@@ -147,7 +147,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// Every subscription gets its own sink and its own Advise cookie, even when the same
 		/// delegate is added twice. The other add_* methods follow this same pattern.
 		/// </summary>
-		public void add_Click(OlkContactPhotoEvents_ClickEventHandler param0)
+		public void add_Click(OlkContactPhotoEvents_ClickEventHandler handler)
 		{
 			// Locking on this serializes all add_* and remove_* calls on one provider. Without it,
 			// Init, the list and the connection point could be changed concurrently.
@@ -166,7 +166,7 @@ namespace Microsoft.Office.Interop.Outlook
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
 				// The delegate is assigned after Advise returns. An event arriving in between
 				// reaches the sink with a null field and is ignored.
-				olkContactPhotoEvents_SinkHelper.m_ClickDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_ClickDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -176,12 +176,12 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 		/// <summary>
-		/// This removes the first sink, in subscription order, whose Click delegate equals param0
+		/// This removes the first sink, in subscription order, whose Click delegate equals handler
 		/// under Delegate.Equals. If one handler was added twice, each call removes only one copy.
 		/// An unknown or null handler returns without any change. The other remove_* methods follow
 		/// this same pattern.
 		/// </summary>
-		public void remove_Click(OlkContactPhotoEvents_ClickEventHandler param0)
+		public void remove_Click(OlkContactPhotoEvents_ClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -204,7 +204,7 @@ namespace Microsoft.Office.Interop.Outlook
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
 					// The null test skips sinks created for other events, whose field for this
 					// event is null.
-					if (olkContactPhotoEvents_SinkHelper.m_ClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ClickDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_ClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ClickDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -241,7 +241,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// This uses the same per-subscription sink as add_Click, storing the handler in
 		/// m_DoubleClickDelegate.
 		/// </summary>
-		public void add_DoubleClick(OlkContactPhotoEvents_DoubleClickEventHandler param0)
+		public void add_DoubleClick(OlkContactPhotoEvents_DoubleClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -254,7 +254,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -267,7 +267,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// This matches only against m_DoubleClickDelegate, so a DoubleClick handler cannot remove
 		/// a sink created for another event.
 		/// </summary>
-		public void remove_DoubleClick(OlkContactPhotoEvents_DoubleClickEventHandler param0)
+		public void remove_DoubleClick(OlkContactPhotoEvents_DoubleClickEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -285,7 +285,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -315,7 +315,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// The sink advised here forwards the button, shift state and X/Y position to the handler.
 		/// </summary>
-		public void add_MouseDown(OlkContactPhotoEvents_MouseDownEventHandler param0)
+		public void add_MouseDown(OlkContactPhotoEvents_MouseDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -328,7 +328,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -337,7 +337,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseDown(OlkContactPhotoEvents_MouseDownEventHandler param0)
+		public void remove_MouseDown(OlkContactPhotoEvents_MouseDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -355,7 +355,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -382,7 +382,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_MouseMove(OlkContactPhotoEvents_MouseMoveEventHandler param0)
+		public void add_MouseMove(OlkContactPhotoEvents_MouseMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -395,7 +395,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -404,7 +404,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseMove(OlkContactPhotoEvents_MouseMoveEventHandler param0)
+		public void remove_MouseMove(OlkContactPhotoEvents_MouseMoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -422,7 +422,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -449,7 +449,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_MouseUp(OlkContactPhotoEvents_MouseUpEventHandler param0)
+		public void add_MouseUp(OlkContactPhotoEvents_MouseUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -462,7 +462,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -471,7 +471,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_MouseUp(OlkContactPhotoEvents_MouseUpEventHandler param0)
+		public void remove_MouseUp(OlkContactPhotoEvents_MouseUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -489,7 +489,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -516,7 +516,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Enter(OlkContactPhotoEvents_EnterEventHandler param0)
+		public void add_Enter(OlkContactPhotoEvents_EnterEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -529,7 +529,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_EnterDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_EnterDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -538,7 +538,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Enter(OlkContactPhotoEvents_EnterEventHandler param0)
+		public void remove_Enter(OlkContactPhotoEvents_EnterEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -556,7 +556,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_EnterDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_EnterDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_EnterDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_EnterDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -586,7 +586,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// The Exit handler receives Cancel by ref through the sink.
 		/// </summary>
-		public void add_Exit(OlkContactPhotoEvents_ExitEventHandler param0)
+		public void add_Exit(OlkContactPhotoEvents_ExitEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -599,7 +599,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_ExitDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_ExitDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -608,7 +608,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Exit(OlkContactPhotoEvents_ExitEventHandler param0)
+		public void remove_Exit(OlkContactPhotoEvents_ExitEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -626,7 +626,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_ExitDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ExitDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_ExitDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ExitDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -657,7 +657,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// KeyDown and KeyUp handlers receive KeyCode by ref, so their changes flow back to the
 		/// client.
 		/// </summary>
-		public void add_KeyDown(OlkContactPhotoEvents_KeyDownEventHandler param0)
+		public void add_KeyDown(OlkContactPhotoEvents_KeyDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -670,7 +670,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -679,7 +679,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_KeyDown(OlkContactPhotoEvents_KeyDownEventHandler param0)
+		public void remove_KeyDown(OlkContactPhotoEvents_KeyDownEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -697,7 +697,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -724,7 +724,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_KeyPress(OlkContactPhotoEvents_KeyPressEventHandler param0)
+		public void add_KeyPress(OlkContactPhotoEvents_KeyPressEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -737,7 +737,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -746,7 +746,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_KeyPress(OlkContactPhotoEvents_KeyPressEventHandler param0)
+		public void remove_KeyPress(OlkContactPhotoEvents_KeyPressEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -764,7 +764,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -791,7 +791,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_KeyUp(OlkContactPhotoEvents_KeyUpEventHandler param0)
+		public void add_KeyUp(OlkContactPhotoEvents_KeyUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -804,7 +804,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -813,7 +813,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_KeyUp(OlkContactPhotoEvents_KeyUpEventHandler param0)
+		public void remove_KeyUp(OlkContactPhotoEvents_KeyUpEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -831,7 +831,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -858,7 +858,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void add_Change(OlkContactPhotoEvents_ChangeEventHandler param0)
+		public void add_Change(OlkContactPhotoEvents_ChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -871,7 +871,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(olkContactPhotoEvents_SinkHelper, out pdwCookie);
 				olkContactPhotoEvents_SinkHelper.m_dwCookie = pdwCookie;
-				olkContactPhotoEvents_SinkHelper.m_ChangeDelegate = param0;
+				olkContactPhotoEvents_SinkHelper.m_ChangeDelegate = handler;
 				m_aEventSinkHelpers.Add(olkContactPhotoEvents_SinkHelper);
 			}
 			finally
@@ -880,7 +880,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_Change(OlkContactPhotoEvents_ChangeEventHandler param0)
+		public void remove_Change(OlkContactPhotoEvents_ChangeEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -898,7 +898,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (olkContactPhotoEvents_SinkHelper.m_ChangeDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ChangeDelegate).Equals(param0))
+					if (olkContactPhotoEvents_SinkHelper.m_ChangeDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ChangeDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -927,11 +927,11 @@ namespace Microsoft.Office.Interop.Outlook
 
 		/// <summary>
 		/// Nothing is connected here. The first add_* call performs the connection point lookup.
-		/// The cast fails if param0 does not implement IConnectionPointContainer.
+		/// The cast fails if container does not implement IConnectionPointContainer.
 		/// </summary>
-		public OlkContactPhotoEvents_EventProvider(object param0)
+		public OlkContactPhotoEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		/// <summary>

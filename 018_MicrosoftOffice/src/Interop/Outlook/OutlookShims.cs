@@ -53,7 +53,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Each call advises a new sink with its own cookie, even for a delegate already added.
         /// Adding the same handler twice delivers each Click twice and needs two removes.
         /// </summary>
-        public void add_Click(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ClickEventHandler param0) {
+        public void add_Click(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ClickEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             // Add and remove lock this instance, so the connection point and the helper list
@@ -70,7 +70,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 // The cookie is kept on the helper because Unadvise in the matching remove needs
                 // it.
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_ClickDelegate = param0;
+                sinkHelper.m_ClickDelegate = handler;
                 // The helper is added only after Advise returns. If Advise throws, the list is
                 // left as it was and the finally still releases the lock.
                 m_aEventSinkHelpers.Add(sinkHelper);
@@ -84,7 +84,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Removing a handler that was never added, or removing after every handler is gone, does
         /// nothing.
         /// </summary>
-        public void remove_Click(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ClickEventHandler param0) {
+        public void remove_Click(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 // The list is null before the first add and after the last remove, and this check
@@ -102,7 +102,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         // skipped by this check. The single | makes both the operator test and
                         // Equals run.
                         if (((sinkHelper.m_ClickDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_ClickDelegate == param0) | sinkHelper.m_ClickDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_ClickDelegate == handler) | sinkHelper.m_ClickDelegate.Equals(handler)))))) {
                             // Taking the helper out of the list before Unadvise keeps it out even
                             // if Unadvise throws.
                             m_aEventSinkHelpers.RemoveAt(index);
@@ -130,7 +130,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the DoubleClick slot.
         /// </summary>
-        public void add_DoubleClick(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_DoubleClickEventHandler param0) {
+        public void add_DoubleClick(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_DoubleClickEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -141,7 +141,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_DoubleClickDelegate = param0;
+                sinkHelper.m_DoubleClickDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -153,7 +153,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// Same pattern as remove_Click, matching on the DoubleClick slot. Only the first equal
         /// handler is removed.
         /// </summary>
-        public void remove_DoubleClick(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_DoubleClickEventHandler param0) {
+        public void remove_DoubleClick(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_DoubleClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -164,7 +164,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_DoubleClickDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_DoubleClickDelegate == param0) | sinkHelper.m_DoubleClickDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_DoubleClickDelegate == handler) | sinkHelper.m_DoubleClickDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             // The release happens only when this removal empties the list shared
@@ -187,7 +187,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the MouseDown slot.
         /// </summary>
-        public void add_MouseDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseDownEventHandler param0) {
+        public void add_MouseDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseDownEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -198,7 +198,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_MouseDownDelegate = param0;
+                sinkHelper.m_MouseDownDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -209,7 +209,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the MouseDown slot.
         /// </summary>
-        public void remove_MouseDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseDownEventHandler param0) {
+        public void remove_MouseDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseDownEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -220,7 +220,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_MouseDownDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseDownDelegate == param0) | sinkHelper.m_MouseDownDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseDownDelegate == handler) | sinkHelper.m_MouseDownDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -241,7 +241,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the MouseMove slot.
         /// </summary>
-        public void add_MouseMove(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseMoveEventHandler param0) {
+        public void add_MouseMove(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseMoveEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -252,7 +252,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_MouseMoveDelegate = param0;
+                sinkHelper.m_MouseMoveDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -263,7 +263,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the MouseMove slot.
         /// </summary>
-        public void remove_MouseMove(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseMoveEventHandler param0) {
+        public void remove_MouseMove(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseMoveEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -274,7 +274,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_MouseMoveDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseMoveDelegate == param0) | sinkHelper.m_MouseMoveDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseMoveDelegate == handler) | sinkHelper.m_MouseMoveDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -295,7 +295,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the MouseUp slot.
         /// </summary>
-        public void add_MouseUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseUpEventHandler param0) {
+        public void add_MouseUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseUpEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -306,7 +306,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_MouseUpDelegate = param0;
+                sinkHelper.m_MouseUpDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -317,7 +317,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the MouseUp slot.
         /// </summary>
-        public void remove_MouseUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseUpEventHandler param0) {
+        public void remove_MouseUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_MouseUpEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -328,7 +328,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_MouseUpDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseUpDelegate == param0) | sinkHelper.m_MouseUpDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_MouseUpDelegate == handler) | sinkHelper.m_MouseUpDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -349,7 +349,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the Enter slot.
         /// </summary>
-        public void add_Enter(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_EnterEventHandler param0) {
+        public void add_Enter(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_EnterEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -360,7 +360,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_EnterDelegate = param0;
+                sinkHelper.m_EnterDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -371,7 +371,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the Enter slot.
         /// </summary>
-        public void remove_Enter(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_EnterEventHandler param0) {
+        public void remove_Enter(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_EnterEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -382,7 +382,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_EnterDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_EnterDelegate == param0) | sinkHelper.m_EnterDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_EnterDelegate == handler) | sinkHelper.m_EnterDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -403,7 +403,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the Exit slot.
         /// </summary>
-        public void add_Exit(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ExitEventHandler param0) {
+        public void add_Exit(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ExitEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -414,7 +414,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_ExitDelegate = param0;
+                sinkHelper.m_ExitDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -425,7 +425,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the Exit slot.
         /// </summary>
-        public void remove_Exit(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ExitEventHandler param0) {
+        public void remove_Exit(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ExitEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -436,7 +436,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_ExitDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_ExitDelegate == param0) | sinkHelper.m_ExitDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_ExitDelegate == handler) | sinkHelper.m_ExitDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -457,7 +457,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the KeyDown slot.
         /// </summary>
-        public void add_KeyDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyDownEventHandler param0) {
+        public void add_KeyDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyDownEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -468,7 +468,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_KeyDownDelegate = param0;
+                sinkHelper.m_KeyDownDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -479,7 +479,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the KeyDown slot.
         /// </summary>
-        public void remove_KeyDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyDownEventHandler param0) {
+        public void remove_KeyDown(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyDownEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -490,7 +490,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_KeyDownDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyDownDelegate == param0) | sinkHelper.m_KeyDownDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyDownDelegate == handler) | sinkHelper.m_KeyDownDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -511,7 +511,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the KeyPress slot.
         /// </summary>
-        public void add_KeyPress(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyPressEventHandler param0) {
+        public void add_KeyPress(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyPressEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -522,7 +522,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_KeyPressDelegate = param0;
+                sinkHelper.m_KeyPressDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -533,7 +533,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the KeyPress slot.
         /// </summary>
-        public void remove_KeyPress(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyPressEventHandler param0) {
+        public void remove_KeyPress(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyPressEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -544,7 +544,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_KeyPressDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyPressDelegate == param0) | sinkHelper.m_KeyPressDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyPressDelegate == handler) | sinkHelper.m_KeyPressDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -565,7 +565,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the KeyUp slot.
         /// </summary>
-        public void add_KeyUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyUpEventHandler param0) {
+        public void add_KeyUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyUpEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -576,7 +576,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_KeyUpDelegate = param0;
+                sinkHelper.m_KeyUpDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -587,7 +587,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the KeyUp slot.
         /// </summary>
-        public void remove_KeyUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyUpEventHandler param0) {
+        public void remove_KeyUp(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_KeyUpEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -598,7 +598,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_KeyUpDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyUpDelegate == param0) | sinkHelper.m_KeyUpDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_KeyUpDelegate == handler) | sinkHelper.m_KeyUpDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -619,7 +619,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the Change slot.
         /// </summary>
-        public void add_Change(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ChangeEventHandler param0) {
+        public void add_Change(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ChangeEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -630,7 +630,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_ChangeDelegate = param0;
+                sinkHelper.m_ChangeDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -641,7 +641,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the Change slot.
         /// </summary>
-        public void remove_Change(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ChangeEventHandler param0) {
+        public void remove_Change(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_ChangeEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -652,7 +652,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_ChangeDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_ChangeDelegate == param0) | sinkHelper.m_ChangeDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_ChangeDelegate == handler) | sinkHelper.m_ChangeDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -673,7 +673,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the AfterUpdate slot.
         /// </summary>
-        public void add_AfterUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_AfterUpdateEventHandler param0) {
+        public void add_AfterUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_AfterUpdateEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -684,7 +684,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_AfterUpdateDelegate = param0;
+                sinkHelper.m_AfterUpdateDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -695,7 +695,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the AfterUpdate slot.
         /// </summary>
-        public void remove_AfterUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_AfterUpdateEventHandler param0) {
+        public void remove_AfterUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_AfterUpdateEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -706,7 +706,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_AfterUpdateDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_AfterUpdateDelegate == param0) | sinkHelper.m_AfterUpdateDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_AfterUpdateDelegate == handler) | sinkHelper.m_AfterUpdateDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -727,7 +727,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as add_Click, storing the delegate in the BeforeUpdate slot.
         /// </summary>
-        public void add_BeforeUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_BeforeUpdateEventHandler param0) {
+        public void add_BeforeUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_BeforeUpdateEventHandler handler) {
             OlkListBoxEvents_SinkHelper sinkHelper;
             int dwCookie = 0;
             System.Threading.Monitor.Enter(this);
@@ -738,7 +738,7 @@ namespace Microsoft.Office.Interop.Outlook {
                 sinkHelper = new OlkListBoxEvents_SinkHelper();
                 ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_BeforeUpdateDelegate = param0;
+                sinkHelper.m_BeforeUpdateDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
@@ -749,7 +749,7 @@ namespace Microsoft.Office.Interop.Outlook {
         /// <summary>
         /// Same pattern as remove_Click, matching on the BeforeUpdate slot.
         /// </summary>
-        public void remove_BeforeUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_BeforeUpdateEventHandler param0) {
+        public void remove_BeforeUpdate(Microsoft.Office.Interop.Outlook.OlkListBoxEvents_BeforeUpdateEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((m_aEventSinkHelpers != null)) {
@@ -760,7 +760,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         OlkListBoxEvents_SinkHelper sinkHelper;
                         sinkHelper = ((OlkListBoxEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                         if (((sinkHelper.m_BeforeUpdateDelegate != null) 
-                                    && (System.Convert.ToBoolean(((sinkHelper.m_BeforeUpdateDelegate == param0) | sinkHelper.m_BeforeUpdateDelegate.Equals(param0)))))) {
+                                    && (System.Convert.ToBoolean(((sinkHelper.m_BeforeUpdateDelegate == handler) | sinkHelper.m_BeforeUpdateDelegate.Equals(handler)))))) {
                             m_aEventSinkHelpers.RemoveAt(index);
                             ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(m_ConnectionPoint)).Unadvise(sinkHelper.m_dwCookie);
                             if ((cnt == 1)) {
@@ -782,8 +782,8 @@ namespace Microsoft.Office.Interop.Outlook {
         /// The argument must implement IConnectionPointContainer, or this cast throws
         /// InvalidCastException. No connection is made until the first handler is added.
         /// </summary>
-        public OlkListBoxEvents_EventProvider(object param0) {
-            m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(param0));
+        public OlkListBoxEvents_EventProvider(object container) {
+            m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
         public void Dispose() {

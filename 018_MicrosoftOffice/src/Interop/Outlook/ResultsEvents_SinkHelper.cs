@@ -78,7 +78,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// Makes a sink and advises it before recording it, so a failed Advise leaves no entry
         /// behind.
         /// </summary>
-        public void add_ItemAdd(ResultsEvents_ItemAddEventHandler param0)
+        public void add_ItemAdd(ResultsEvents_ItemAddEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -88,7 +88,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ItemAddDelegate = param0;
+                EventSink.m_ItemAddDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -102,7 +102,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// it also releases the connection point and resets the fields so the next add_ starts
         /// again.
         /// </summary>
-        public void remove_ItemAdd(ResultsEvents_ItemAddEventHandler param0)
+        public void remove_ItemAdd(ResultsEvents_ItemAddEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -117,7 +117,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             ResultsEvents_SinkHelper sink = (ResultsEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_ItemAddDelegate != null)
-                                if (sink.m_ItemAddDelegate.Equals(param0) == true)
+                                if (sink.m_ItemAddDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -141,7 +141,7 @@ namespace Microsoft.Office.Interop.Outlook
             }
         }
 
-        public void add_ItemChange(ResultsEvents_ItemChangeEventHandler param0)
+        public void add_ItemChange(ResultsEvents_ItemChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -151,7 +151,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ItemChangeDelegate = param0;
+                EventSink.m_ItemChangeDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -163,7 +163,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_ItemAdd, matched on the ItemChange delegate.
         /// </summary>
-        public void remove_ItemChange(ResultsEvents_ItemChangeEventHandler param0)
+        public void remove_ItemChange(ResultsEvents_ItemChangeEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -178,7 +178,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             ResultsEvents_SinkHelper sink = (ResultsEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_ItemChangeDelegate != null)
-                                if (sink.m_ItemChangeDelegate.Equals(param0) == true)
+                                if (sink.m_ItemChangeDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -200,7 +200,7 @@ namespace Microsoft.Office.Interop.Outlook
             }
         }
 
-        public void add_ItemRemove(ResultsEvents_ItemRemoveEventHandler param0)
+        public void add_ItemRemove(ResultsEvents_ItemRemoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -210,7 +210,7 @@ namespace Microsoft.Office.Interop.Outlook
                 int cookie = 0;
                 this.m_ConnectionPoint.Advise(EventSink, out cookie);
                 EventSink.m_dwCookie = cookie;
-                EventSink.m_ItemRemoveDelegate = param0;
+                EventSink.m_ItemRemoveDelegate = handler;
                 m_aEventSinkHelpers.Add(EventSink);
             }
             finally
@@ -222,7 +222,7 @@ namespace Microsoft.Office.Interop.Outlook
         /// <summary>
         /// Same as remove_ItemAdd, matched on the ItemRemove delegate.
         /// </summary>
-        public void remove_ItemRemove(ResultsEvents_ItemRemoveEventHandler param0)
+        public void remove_ItemRemove(ResultsEvents_ItemRemoveEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
             try
@@ -237,7 +237,7 @@ namespace Microsoft.Office.Interop.Outlook
                         {
                             ResultsEvents_SinkHelper sink = (ResultsEvents_SinkHelper)m_aEventSinkHelpers[n1];
                             if (sink.m_ItemRemoveDelegate != null)
-                                if (sink.m_ItemRemoveDelegate.Equals(param0) == true)
+                                if (sink.m_ItemRemoveDelegate.Equals(handler) == true)
                                 {
                                     m_aEventSinkHelpers.RemoveAt(n1);
                                     m_ConnectionPoint.Unadvise(sink.m_dwCookie);
@@ -263,9 +263,9 @@ namespace Microsoft.Office.Interop.Outlook
         /// The argument must be an IConnectionPointContainer, or this cast throws
         /// InvalidCastException.
         /// </summary>
-        public ResultsEvents_EventProvider(object param0)
+        public ResultsEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
 
         /// <summary>

@@ -27,9 +27,9 @@ namespace Microsoft.Office.Interop.Outlook
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
-        public _DDocSiteControlEvents_EventProvider(object param0)
+        public _DDocSiteControlEvents_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = (IConnectionPointContainer)param0;
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
 
         /// <summary>

@@ -40,7 +40,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// Each ViewAdd subscription advises its own sink and keeps that sink's cookie for
 		/// Unadvise.
 		/// </summary>
-		public void add_ViewAdd(_ViewsEvents_ViewAddEventHandler param0)
+		public void add_ViewAdd(_ViewsEvents_ViewAddEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -54,7 +54,7 @@ namespace Microsoft.Office.Interop.Outlook
 				// If Advise throws, the sink is never added to the list.
 				m_ConnectionPoint.Advise(@_ViewsEvents_SinkHelper, out pdwCookie);
 				@_ViewsEvents_SinkHelper.m_dwCookie = pdwCookie;
-				@_ViewsEvents_SinkHelper.m_ViewAddDelegate = param0;
+				@_ViewsEvents_SinkHelper.m_ViewAddDelegate = handler;
 				m_aEventSinkHelpers.Add(@_ViewsEvents_SinkHelper);
 			}
 			finally
@@ -64,10 +64,10 @@ namespace Microsoft.Office.Interop.Outlook
 		}
 
 		/// <summary>
-		/// This removes the first sink whose ViewAdd delegate equals param0, one per call. If no
+		/// This removes the first sink whose ViewAdd delegate equals handler, one per call. If no
 		/// sink matches, it returns without changes.
 		/// </summary>
-		public void remove_ViewAdd(_ViewsEvents_ViewAddEventHandler param0)
+		public void remove_ViewAdd(_ViewsEvents_ViewAddEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -87,7 +87,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewAddDelegate).Equals(param0))
+					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewAddDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -119,7 +119,7 @@ namespace Microsoft.Office.Interop.Outlook
 		/// <summary>
 		/// ViewRemove follows the same pattern as ViewAdd, with its own sink per handler.
 		/// </summary>
-		public void add_ViewRemove(_ViewsEvents_ViewRemoveEventHandler param0)
+		public void add_ViewRemove(_ViewsEvents_ViewRemoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -132,7 +132,7 @@ namespace Microsoft.Office.Interop.Outlook
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(@_ViewsEvents_SinkHelper, out pdwCookie);
 				@_ViewsEvents_SinkHelper.m_dwCookie = pdwCookie;
-				@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate = param0;
+				@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate = handler;
 				m_aEventSinkHelpers.Add(@_ViewsEvents_SinkHelper);
 			}
 			finally
@@ -141,7 +141,7 @@ namespace Microsoft.Office.Interop.Outlook
 			}
 		}
 
-		public void remove_ViewRemove(_ViewsEvents_ViewRemoveEventHandler param0)
+		public void remove_ViewRemove(_ViewsEvents_ViewRemoveEventHandler handler)
 		{
 			Monitor.Enter(this);
 			try
@@ -159,7 +159,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
-					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate).Equals(param0))
+					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate).Equals(handler))
 					{
 						break;
 					}
@@ -190,9 +190,9 @@ namespace Microsoft.Office.Interop.Outlook
 		/// No connection is made until the first add. The argument must implement
 		/// IConnectionPointContainer.
 		/// </summary>
-		public _ViewsEvents_EventProvider(object param0)
+		public _ViewsEvents_EventProvider(object container)
 		{
-			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)param0;
+			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
 		}
 
 		public void Dispose()
