@@ -76,9 +76,9 @@ namespace Microsoft.Office.Interop.Outlook
                     {
                         // The count is taken before RemoveAt, so a value of 1 here means the list
                         // is now empty.
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -90,10 +90,10 @@ namespace Microsoft.Office.Interop.Outlook
                                     // reached.
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    // Example: with two helpers num is 2 and the connection point
+                                    // Example: with two helpers sinkCount is 2 and the connection point
                                     // stays. With one, it is released, and the next add runs Init
                                     // again.
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         // Releases the RCW for the connection point. The container
                                         // stays held for a later Init.
@@ -109,7 +109,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -143,9 +143,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -154,7 +154,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -164,7 +164,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -198,9 +198,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -209,7 +209,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -219,7 +219,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -254,9 +254,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -265,7 +265,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -275,7 +275,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -310,9 +310,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -321,7 +321,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -331,7 +331,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -365,9 +365,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -376,7 +376,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -386,7 +386,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -420,9 +420,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -431,7 +431,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -441,7 +441,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -475,9 +475,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -486,7 +486,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -496,7 +496,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }
@@ -531,9 +531,9 @@ namespace Microsoft.Office.Interop.Outlook
                 {
                     if (this.m_aEventSinkHelpers != null)
                     {
-                        int num = this.m_aEventSinkHelpers.Count;
+                        int sinkCount = this.m_aEventSinkHelpers.Count;
                         int index = 0;
-                        if (0 < num)
+                        if (0 < sinkCount)
                         {
                             do
                             {
@@ -542,7 +542,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 {
                                     this.m_aEventSinkHelpers.RemoveAt(index);
                                     this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                    if (num <= 1)
+                                    if (sinkCount <= 1)
                                     {
                                         System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                         this.m_ConnectionPoint = null;
@@ -552,7 +552,7 @@ namespace Microsoft.Office.Interop.Outlook
                                 }
                                 index++;
                             }
-                            while (index < num);
+                            while (index < sinkCount);
                         }
                     }
                 }

@@ -137,27 +137,27 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					// An empty list skips the loop, and the do-while body would otherwise read
 					// index 0 of an empty list.
 					if (0 < count)
 					{
 						do
 						{
-							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[num];
+							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[index];
 							// Only the first helper whose delegate for this event equals the
 							// handler is removed; a handler added twice needs two removals, and a
 							// handler that was never added leaves everything unchanged.
 							if (inspectorEvents_SinkHelper.m_ActivateDelegate == null || !inspectorEvents_SinkHelper.m_ActivateDelegate.Equals(handler))
 							{
-								// In a do-while, continue jumps to the ++num < count test, so the
+								// In a do-while, continue jumps to the ++index < count test, so the
 								// scan moves on to the next helper instead of restarting.
 								continue;
 							}
 							// The helper leaves the list before Unadvise runs, so if Unadvise
 							// throws, the list no longer holds it even though the source may still
 							// call it.
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(inspectorEvents_SinkHelper.m_dwCookie);
 							// count is the size read before RemoveAt, so count > 1 means other
 							// helpers are still advised and the shared connection point must stay
@@ -174,7 +174,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -214,17 +214,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[num];
+							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (inspectorEvents_SinkHelper.m_DeactivateDelegate == null || !inspectorEvents_SinkHelper.m_DeactivateDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(inspectorEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -235,7 +235,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -275,17 +275,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[num];
+							InspectorEvents_SinkHelper inspectorEvents_SinkHelper = (InspectorEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (inspectorEvents_SinkHelper.m_CloseDelegate == null || !inspectorEvents_SinkHelper.m_CloseDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(inspectorEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -296,7 +296,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -476,17 +476,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_ClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ClickDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -497,7 +497,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -537,17 +537,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_DoubleClickDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -558,7 +558,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -598,17 +598,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseDownDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -619,7 +619,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -659,17 +659,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseMoveDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -680,7 +680,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -720,17 +720,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_MouseUpDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -741,7 +741,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}
@@ -781,17 +781,17 @@ namespace Microsoft.Office.Interop.Outlook
 				if (m_aEventSinkHelpers != null)
 				{
 					int count = m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+							OlkSenderPhotoEvents_SinkHelper olkSenderPhotoEvents_SinkHelper = (OlkSenderPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 							if (olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate == null || !olkSenderPhotoEvents_SinkHelper.m_ChangeDelegate.Equals(handler))
 							{
 								continue;
 							}
-							m_aEventSinkHelpers.RemoveAt(num);
+							m_aEventSinkHelpers.RemoveAt(index);
 							m_ConnectionPoint.Unadvise(olkSenderPhotoEvents_SinkHelper.m_dwCookie);
 							if (count > 1)
 							{
@@ -802,7 +802,7 @@ namespace Microsoft.Office.Interop.Outlook
 							m_aEventSinkHelpers = null;
 							break;
 						}
-						while (++num < count);
+						while (++index < count);
 					}
 				}
 			}

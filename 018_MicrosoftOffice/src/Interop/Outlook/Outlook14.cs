@@ -194,31 +194,31 @@ namespace Microsoft.Office.Interop.Outlook
 				// count is captured before RemoveAt, so the test below compares against the size
 				// before removal.
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					// The null test skips sinks created for other events, whose field for this
 					// event is null.
 					if (olkContactPhotoEvents_SinkHelper.m_ClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ClickDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				// The sink is dropped from the list before Unadvise. If Unadvise throws, the sink
 				// is no longer tracked.
-				m_aEventSinkHelpers.RemoveAt(num);
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				// Because count was taken before removal, count <= 1 means the list is now empty.
 				// Example: one sink gives count 1, and after RemoveAt the count is 0.
@@ -277,27 +277,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -347,27 +347,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -414,27 +414,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -481,27 +481,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -548,27 +548,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_EnterDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_EnterDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -618,27 +618,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_ExitDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ExitDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -689,27 +689,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -756,27 +756,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -823,27 +823,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
@@ -890,27 +890,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
+					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (olkContactPhotoEvents_SinkHelper.m_ChangeDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ChangeDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{

@@ -79,27 +79,27 @@ namespace Microsoft.Office.Interop.Outlook
 				// Because count is read before RemoveAt, count <= 1 below means the list has
 				// become empty.
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
+					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewAddDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(@_ViewsEvents_SinkHelper2.m_dwCookie);
 				// When the last sink is removed, the connection point is released and the list is
 				// nulled, so the next add runs Init again.
@@ -151,27 +151,27 @@ namespace Microsoft.Office.Interop.Outlook
 					return;
 				}
 				int count = m_aEventSinkHelpers.Count;
-				int num = 0;
+				int index = 0;
 				if (0 >= count)
 				{
 					return;
 				}
 				while (true)
 				{
-					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
+					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
 					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate).Equals(handler))
 					{
 						break;
 					}
-					num++;
-					if (num >= count)
+					index++;
+					if (index >= count)
 					{
 						return;
 					}
 				}
 
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[num];
-				m_aEventSinkHelpers.RemoveAt(num);
+				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+				m_aEventSinkHelpers.RemoveAt(index);
 				m_ConnectionPoint.Unadvise(@_ViewsEvents_SinkHelper2.m_dwCookie);
 				if (count <= 1)
 				{
