@@ -204,7 +204,7 @@ namespace Microsoft.Office.Interop.Outlook
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 					// The null test skips sinks created for other events, whose field for this
 					// event is null.
-					if (olkContactPhotoEvents_SinkHelper.m_ClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ClickDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_ClickDelegate != null && olkContactPhotoEvents_SinkHelper.m_ClickDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -285,7 +285,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate != null && olkContactPhotoEvents_SinkHelper.m_DoubleClickDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -355,7 +355,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate != null && olkContactPhotoEvents_SinkHelper.m_MouseDownDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -422,7 +422,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate != null && olkContactPhotoEvents_SinkHelper.m_MouseMoveDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -489,7 +489,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate != null && olkContactPhotoEvents_SinkHelper.m_MouseUpDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -556,7 +556,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_EnterDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_EnterDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_EnterDelegate != null && olkContactPhotoEvents_SinkHelper.m_EnterDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -626,7 +626,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_ExitDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ExitDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_ExitDelegate != null && olkContactPhotoEvents_SinkHelper.m_ExitDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -697,7 +697,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate != null && olkContactPhotoEvents_SinkHelper.m_KeyDownDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -764,7 +764,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate != null && olkContactPhotoEvents_SinkHelper.m_KeyPressDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -831,7 +831,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate != null && olkContactPhotoEvents_SinkHelper.m_KeyUpDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -898,7 +898,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (olkContactPhotoEvents_SinkHelper.m_ChangeDelegate != null && ((Delegate)(object)olkContactPhotoEvents_SinkHelper.m_ChangeDelegate).Equals(handler))
+					if (olkContactPhotoEvents_SinkHelper.m_ChangeDelegate != null && olkContactPhotoEvents_SinkHelper.m_ChangeDelegate.Equals(handler))
 					{
 						break;
 					}

@@ -87,7 +87,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewAddDelegate).Equals(handler))
+					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && @_ViewsEvents_SinkHelper.m_ViewAddDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -159,7 +159,7 @@ namespace Microsoft.Office.Interop.Outlook
 				while (true)
 				{
 					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && ((Delegate)(object)@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate).Equals(handler))
+					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && @_ViewsEvents_SinkHelper.m_ViewRemoveDelegate.Equals(handler))
 					{
 						break;
 					}
