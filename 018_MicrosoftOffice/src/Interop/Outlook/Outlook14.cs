@@ -215,11 +215,11 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				// The sink is dropped from the list before Unadvise. If Unadvise throws, the sink
 				// is no longer tracked.
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				// Because count was taken before removal, count <= 1 means the list is now empty.
 				// Example: one sink gives count 1, and after RemoveAt the count is 0.
 				if (count <= 1)
@@ -296,9 +296,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -366,9 +366,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -433,9 +433,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -500,9 +500,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -567,9 +567,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -637,9 +637,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -708,9 +708,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -775,9 +775,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -842,9 +842,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -909,9 +909,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				OlkContactPhotoEvents_SinkHelper olkContactPhotoEvents_SinkHelper2 = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
+				OlkContactPhotoEvents_SinkHelper removedSinkHelper = (OlkContactPhotoEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(olkContactPhotoEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);

@@ -98,9 +98,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+				_ViewsEvents_SinkHelper removedSinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(@_ViewsEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				// When the last sink is removed, the connection point is released and the list is
 				// nulled, so the next add runs Init again.
 				if (count <= 1)
@@ -170,9 +170,9 @@ namespace Microsoft.Office.Interop.Outlook
 					}
 				}
 
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper2 = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+				_ViewsEvents_SinkHelper removedSinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
 				m_aEventSinkHelpers.RemoveAt(index);
-				m_ConnectionPoint.Unadvise(@_ViewsEvents_SinkHelper2.m_dwCookie);
+				m_ConnectionPoint.Unadvise(removedSinkHelper.m_dwCookie);
 				if (count <= 1)
 				{
 					Marshal.ReleaseComObject(m_ConnectionPoint);
