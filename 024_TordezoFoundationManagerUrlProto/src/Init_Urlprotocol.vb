@@ -74,7 +74,7 @@ Module UrlHandler
             If Instances.Application.LoadConfig(applicationPath) Then
                 If Instances.Application.LicensingHelper.LoadLicenses(False, False) Then
                     Dim loginInfo As RalleRix.CLoginInfo = Nothing
-                    Return Instances.Application.Database.DatabaseObject.OpenDatabase("", "", Nothing, Nothing, Nothing, 30, connectionString, loginInfo, CType(-1, RalleRix.SelectCompanyOptionEnum), CType(-1, SysaFen.DBMSEnum))
+                    Return Instances.Application.Database.DatabaseObject.OpenDatabase("", "", Nothing, Nothing, Nothing, 30, connectionString, loginInfo, RalleRix.SelectCompanyOptionEnum.scoSkip, SysaFen.DBMSEnum.deUndefined)
                 Else
                     Throw New UrlHandlerException("Failed to load licenses. Make sure that the product is activated.")
                 End If
