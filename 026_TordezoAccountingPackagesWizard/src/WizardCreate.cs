@@ -88,7 +88,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 		private static string SetLang(string xml, string value)
 		{
-			return ((RalleRix._CLanguages)Tordezo.Foundation.Instances.Application.Languages).SetLang2XML(xml ?? string.Empty, value, Tordezo.Foundation.Instances.Application.Languages.XMLCulture.Key);
+			return Tordezo.Foundation.Instances.Application.Languages.SetLang2XML(xml ?? string.Empty, value, Tordezo.Foundation.Instances.Application.Languages.XMLCulture.Key);
 		}
 
 		private void CultureComboBox_SelectedIndexChanged(object sender, EventArgs e)

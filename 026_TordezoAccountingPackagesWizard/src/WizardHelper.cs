@@ -68,7 +68,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 			Package package = new Package(path);
 			// The package name is stored per language and is resolved here for the application's
 			// current display culture.
-			string name = ((RalleRix._CLanguages)Instances.Application.Languages).GetLangFromXML(package.Name, ((RalleRix._CLanguages)Instances.Application.Languages).DisplayCulture);
+			string name = Instances.Application.Languages.GetLangFromXML(package.Name, Instances.Application.Languages.DisplayCulture);
 			return name;
 		}
 
