@@ -253,9 +253,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 
 		  public bool PackageHasRecords(string path)
 		  {
-		  	bool result = Utils.PackageHasRecords(path);
-
-		  	return result;
+		  	return Utils.PackageHasRecords(path);
 		  }
 
 		  private bool ValidatePackageAcctChartType(Package package)
@@ -313,9 +311,7 @@ namespace Tordezo.Accounting.Packages.Wizard
         /// </summary>
         public bool ValidatePackageForInstallation(string path, ref bool signed, ref bool acctTypeChartMatch)
         {
-            bool result;
-            result = this.ValidatePackageForInstallation(path, Utils.GetCieAcctTypeChart(), ref signed, ref acctTypeChartMatch);
-            return result;
+            return this.ValidatePackageForInstallation(path, Utils.GetCieAcctTypeChart(), ref signed, ref acctTypeChartMatch);
         }
 
 	    /// <summary>
@@ -324,7 +320,7 @@ namespace Tordezo.Accounting.Packages.Wizard
 	    /// </summary>
 	    private ComponentType GetInstallableTypes()
 	    {
-	        ComponentType result = (ComponentType)0;
+	        ComponentType result = ComponentType.None;
 
 	        if (this._allowAddons)
 	        {
