@@ -149,7 +149,7 @@ namespace Tordezo.Security
 			}
 			else
 			{
-				string nameXML = ((RalleRix._CLanguages)Tordezo.Foundation.Instances.Application.Languages).SetLang2XML(string.Empty, name, Tordezo.Foundation.Instances.Application.Languages.DisplayCulture.Key);
+				string nameXML = Tordezo.Foundation.Instances.Application.Languages.SetLang2XML(string.Empty, name, Tordezo.Foundation.Instances.Application.Languages.DisplayCulture.Key);
 				if (Command("INSERT INTO DynaRoles (RoleGUID, RoleName, RoleType) VALUES (@NewGUID, @RoleName, " + (int)RoleType.User + ")",
 					"@NewGUID", guid, "@RoleName", nameXML).ExecuteNonQuery() == 0)
 					return false;

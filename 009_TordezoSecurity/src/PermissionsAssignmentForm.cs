@@ -107,7 +107,7 @@ namespace Tordezo.Security
             PermissionsComboBox.Items.Clear();
             foreach (string permissionGUID in _permissionsGUID)
             {
-                PermissionsComboBox.Items.Add(((LormeVio._CSecurity)Tordezo.Foundation.Instances.Application.Security).GetPermissionDescription(permissionGUID));
+                PermissionsComboBox.Items.Add(Tordezo.Foundation.Instances.Application.Security.GetPermissionDescription(permissionGUID));
             }
             if (PermissionsComboBox.Items.Count > 0)
             {

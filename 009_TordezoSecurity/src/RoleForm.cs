@@ -115,7 +115,7 @@ namespace Tordezo.Security
 			IDbCommand cmd = Connection.CreateCommand();
 			cmd.CommandType = CommandType.Text;
 			string guid = IsAddMode() ? Guid.NewGuid().ToString("b").ToUpper() : _recordGuid;
-			string nameXML = ((RalleRix._CLanguages)Tordezo.Foundation.Instances.Application.Languages).SetLang2XML(_roleNameXML, RoleNameTextBox.Text.Trim(), Tordezo.Foundation.Instances.Application.Languages.DisplayCulture.Key);
+			string nameXML = Tordezo.Foundation.Instances.Application.Languages.SetLang2XML(_roleNameXML, RoleNameTextBox.Text.Trim(), Tordezo.Foundation.Instances.Application.Languages.DisplayCulture.Key);
 			if (IsAddMode())
 				cmd.CommandText = "INSERT INTO DynaRoles (RoleGUID, RoleName, RoleType) VALUES (@RoleGUID, @RoleName, " + (int)RoleType.User + ")";
 			else
