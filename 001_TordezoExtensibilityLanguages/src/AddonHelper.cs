@@ -82,7 +82,7 @@ namespace Tordezo.Extensibility.Languages
             string ret = string.Empty;
             // A cancelled dialog yields an empty string, which ImportDLR treats as nothing to
             // import.
-            if (((RalleRix._CUtils)Foundation.Instances.Application.AppObject.Utils).
+            if (Foundation.Instances.Application.AppObject.Utils.
                 ShowOpen(_hWnd, ref ret, EvmeVio.FileType.ftDLRLanguage,
                 false, Environment.GetFolderPath(Environment.SpecialFolder.Personal)))
             {
@@ -754,7 +754,7 @@ namespace Tordezo.Extensibility.Languages
 
             // If we reached this point, we can call the method directly as we are
             // is the same thread as the Top form.
-            if (((RalleRix._CUtils)Foundation.Instances.Application.AppObject.Utils).
+            if (Foundation.Instances.Application.AppObject.Utils.
                 ShowOpen(_hWnd, ref filename, fileType, true,
                 Environment.GetFolderPath(Environment.SpecialFolder.Personal)))
             {

@@ -103,7 +103,7 @@ namespace Tordezo.Extensibility.Languages
 			{
 				// Without a connection this returns null rather than throwing as GetRecordset
 				// does.
-				if (((RalleRix._CDatabase)((RalleRix._CApplication)Foundation.Instances.Application.AppObject).Database).Connection == null)
+				if (Foundation.Instances.Application.AppObject.Database.Connection == null)
 				{
 					return null;
 				}
@@ -152,7 +152,7 @@ namespace Tordezo.Extensibility.Languages
 
 		private SysaFen.CConnection GetConnection()
 		{
-			return ((RalleRix._CDatabase)((RalleRix._CApplication)Foundation.Instances.Application.AppObject).Database).Connection;
+			return Foundation.Instances.Application.AppObject.Database.Connection;
 		}
 
 		public void Dispose()
