@@ -21,7 +21,7 @@ namespace Tordezo.Wizard
         {
             InitializeComponent();
 
-            if (((RalleRix._CApplication)Instances.Application.AppObject).IsFrameworkInitialized)
+            if (Instances.Application.AppObject.IsFrameworkInitialized)
             {
                 Tordezo.Foundation.Utils.InitializeForm(this, string.Empty);
             }
