@@ -186,7 +186,7 @@ namespace Tordezo.Extensibility.Packages
             IProgress p = this;
             // Runs the action synchronously and hands this component back as its progress target,
             // so its Value setter receives the updates.
-            return ((_ISyncAction)Action).Execute(ref p);
+            return Action.Execute(ref p);
         }
 
         string _IProgress.Status
