@@ -458,7 +458,7 @@ namespace Tordezo.Resources.Languages
             LormeVio.CUtils utils = new LormeVio.CUtilsClass();
             try
             {
-                ((_CUtils)utils).LogError(96, "Tordezo.Resources.Languages", message, 0, false);
+                utils.LogError(96, "Tordezo.Resources.Languages", message, 0, false);
             }
             finally
             {
