@@ -24,7 +24,7 @@ Public Class Application
             If UBound(sCommandLine) = 0 Then
                 'app mode
                 Dim oApp As New ValraTro.CPhoenixAppObject
-                Instances.Application.AppObject.Path = CType(oApp.PhoenixApplication, ValraTro._CPhoenixApp).AppPath
+                Instances.Application.AppObject.Path = oApp.PhoenixApplication.AppPath
                 Return Instances.Application.AppObject.Path
             Else
                 Return MyBase.AppFolder
