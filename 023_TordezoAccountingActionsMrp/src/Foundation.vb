@@ -15,7 +15,7 @@ Namespace Global.Tordezo.Accounting.Foundation
         Public Shared ReadOnly Property AppObject() As ValraTro.CPhoenixApp
             Get
                 If m_AppObject Is Nothing Then
-                    m_AppObject = CType(New ValraTro.CPhoenixAppObject().PhoenixApplication, ValraTro.CPhoenixApp)
+                    m_AppObject = New ValraTro.CPhoenixAppObject().PhoenixApplication
                 End If
                 Return m_AppObject
             End Get

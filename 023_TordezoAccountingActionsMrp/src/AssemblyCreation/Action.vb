@@ -45,7 +45,7 @@ Public Class Action
         If (DesignerObject Is Nothing) Then
             ISectionCurrentItem = CType(Properties.GetProperty("Section", Nothing), ISection)
         Else
-            ISectionCurrentItem = CType(DesignerObject.Section, ISection)
+            ISectionCurrentItem = DesignerObject.Section
         End If
 
         ' The item ID is a dynamic string resolved against the current section. A result that is
