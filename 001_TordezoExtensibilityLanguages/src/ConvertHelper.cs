@@ -9,16 +9,16 @@ namespace Tordezo.Extensibility.Languages
 		/// </summary>
 		public static bool CompatibleParse(string value)
 		{
-			int result = 0;
-			if (int.TryParse(value, out result))
+			int intValue = 0;
+			if (int.TryParse(value, out intValue))
 			{
-				return result != 0;
+				return intValue != 0;
 			}
 
-			bool result2 = false;
-			if (bool.TryParse(value, out result2))
+			bool boolValue = false;
+			if (bool.TryParse(value, out boolValue))
 			{
-				return result2;
+				return boolValue;
 			}
 
 			return false;
