@@ -23,8 +23,6 @@ namespace Tordezo.AdminTool
 		/// <returns>True when syntax is correct,false otherwise</returns>
 		public bool CheckCommandLineArgs(string[] args)
 		{
-			bool bRetVal = true;
-			string strTemp = string.Empty;
 			int nCountArgs = 0;
 			// An empty argument list passes the check; the action then stays empty and
 			// ExecuteAction reports zero.
@@ -53,7 +51,7 @@ namespace Tordezo.AdminTool
 				}
 				nCountArgs++;
 			}
-			return bRetVal;
+			return true;
 		}
 		// <summary>
 		/// Executes an action
