@@ -248,8 +248,6 @@ namespace Tordezo.Resources.Languages
             // Removes every key that starts with the culture's addon id and returns false in all
             // cases. Note that GetResourceKey puts the addon id first.
             int idx, first, last, i;
-            string[] newIndex;
-            Resource[] newResource;
 
             idx = 0;
             first = -1;
