@@ -43,7 +43,7 @@ namespace CleanDestinationFolder
           }
         }
       }
-      catch (Exception ex)
+      catch (Exception)
       {
       }
     }
