@@ -69,8 +69,8 @@ namespace DynaGridLib
 		/// </summary>
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
-			Guid tmp2 = new Guid(new byte[] {
+			System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+			Guid iid = new Guid(new byte[] {
 				(byte)190,
 				(byte)206,
 				132,
@@ -87,8 +87,8 @@ namespace DynaGridLib
 				90,
 				0,
 				73 });
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+			m_ConnectionPoint = connectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

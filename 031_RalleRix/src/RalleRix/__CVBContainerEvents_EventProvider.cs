@@ -40,8 +40,8 @@ namespace RalleRix
 		/// </summary>
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
-			Guid tmp2 = new Guid(new byte[] {
+			System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+			Guid iid = new Guid(new byte[] {
 				(byte)236,
 				(byte)185,
 				35,
@@ -60,8 +60,8 @@ namespace RalleRix
 				(byte)130 });
 			// If the container does not support this interface, the call fails and the exception
 			// leaves the add accessor, with the connection point still null.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+			m_ConnectionPoint = connectionPoint;
 			// A new list is created every time Init runs, so helpers from an earlier connection
 			// point are never mixed with the new one.
 			m_aEventSinkHelpers = new ArrayList();

@@ -20,8 +20,8 @@ namespace ValraTro
         void Init()
         {
 
-            IConnectionPoint tmp = null;
-            Guid tmp2 = new Guid(new byte[]
+            IConnectionPoint connectionPoint = null;
+            Guid iid = new Guid(new byte[]
 			{
 				0xA3,
 				0x27,
@@ -43,14 +43,14 @@ namespace ValraTro
             // This uses the container supplied to the constructor. If the component does not
             // expose this interface, FindConnectionPoint throws, and the add that triggered it
             // fails before anything is stored.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         public void add_FormatValue(__CSecsEvntDispatch_FormatValueEventHandler handler)
         {
-            __CSecsEvntDispatch_SinkHelper tmp;
-            int tmp2;
+            __CSecsEvntDispatch_SinkHelper sinkHelper;
+            int cookie;
             // Add and remove both lock on this provider instance. Because of that, Init, the list,
             // and the connection point field are only changed while the lock is held.
             Monitor.Enter(this);
@@ -64,16 +64,16 @@ namespace ValraTro
                 }
                 // Each add advises its own sink with its own cookie. With N handlers registered,
                 // the component holds N separate advisory connections.
-                tmp = new __CSecsEvntDispatch_SinkHelper();
-                tmp2 = 0;
+                sinkHelper = new __CSecsEvntDispatch_SinkHelper();
+                cookie = 0;
                 // Advise is called before the sink is stored. If it throws, nothing is added to
                 // the list, and the lock is still released by the finally block.
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 // The cookie is kept on the sink so that remove can pass it to Unadvise. Without
                 // it, the sink could never be detached from the connection point.
-                tmp.m_dwCookie = tmp2;
-                tmp.m_FormatValueDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_FormatValueDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -89,33 +89,33 @@ namespace ValraTro
                 // that case a remove has nothing to match and does nothing.
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
                     // An empty list skips the loop entirely. The count is captured once, and the
                     // loop breaks right after a removal, so the index never runs past the shrunken
                     // list.
-                    if (tmp < tmp_1)
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CSecsEvntDispatch_SinkHelper tmp_2 = (__CSecsEvntDispatch_SinkHelper)this.m_aEventSinkHelpers[tmp];
+                            __CSecsEvntDispatch_SinkHelper sinkHelper = (__CSecsEvntDispatch_SinkHelper)this.m_aEventSinkHelpers[index];
                             // Each sink helper carries one delegate, and the other handler fields
                             // are null, so the null check skips sinks that were added for
                             // different events on this provider. Only the first matching sink is
                             // removed. If the same delegate was added twice, a second remove is
                             // needed for the second sink.
-                            if (tmp_2.m_FormatValueDelegate != null && tmp_2.m_FormatValueDelegate.Equals(handler))
+                            if (sinkHelper.m_FormatValueDelegate != null && sinkHelper.m_FormatValueDelegate.Equals(handler))
                             {
                                 // The sink is taken off the list before Unadvise. If Unadvise
                                 // throws, the list and the connection point no longer agree: this
                                 // sink is gone from the list but may still be advised.
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                                 // The list count is read before RemoveAt, so a value above 1 means
                                 // other sinks remain advised and the connection point must stay
                                 // alive. For example, with 3 sinks, removing one leaves 2 and the
                                 // method stops here.
-                                if (tmp_1 > 1)
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -130,8 +130,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -300,8 +300,8 @@ namespace ValraTro
         void Init()
         {
 
-            IConnectionPoint tmp = null;
-            Guid tmp2 = new Guid(new byte[]
+            IConnectionPoint connectionPoint = null;
+            Guid iid = new Guid(new byte[]
 			{
 				0x34,
 				0xA6,
@@ -320,16 +320,16 @@ namespace ValraTro
 				0x22,
 				0x30
 			});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
         #region __CDefSegHandler_Event RequestAccountIds
         public void add_RequestAccountIds(__CDefSegHandler_RequestAccountIdsEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -337,12 +337,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_RequestAccountIdsDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_RequestAccountIdsDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -360,21 +360,21 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestAccountIdsDelegate != null && tmp_2.m_RequestAccountIdsDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_RequestAccountIdsDelegate != null && sinkHelper.m_RequestAccountIdsDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                                 // The sink list is shared by all seven events. So the connection
                                 // point is released only when the very last sink of any kind is
                                 // removed, not the last one for this event.
-                                if (tmp_1 > 1)
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -385,8 +385,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -404,8 +404,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event RequestSectionMemberValue
         public void add_RequestSectionMemberValue(__CDefSegHandler_RequestSectionMemberValueEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -413,12 +413,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_RequestSectionMemberValueDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_RequestSectionMemberValueDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -432,18 +432,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestSectionMemberValueDelegate != null && tmp_2.m_RequestSectionMemberValueDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_RequestSectionMemberValueDelegate != null && sinkHelper.m_RequestSectionMemberValueDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -454,8 +454,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -473,8 +473,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event RequestSegmentValue
         public void add_RequestSegmentValue(__CDefSegHandler_RequestSegmentValueEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -482,12 +482,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_RequestSegmentValueDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_RequestSegmentValueDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -501,18 +501,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestSegmentValueDelegate != null && tmp_2.m_RequestSegmentValueDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_RequestSegmentValueDelegate != null && sinkHelper.m_RequestSegmentValueDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -523,8 +523,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -542,8 +542,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event RequestDetailCount
         public void add_RequestDetailCount(__CDefSegHandler_RequestDetailCountEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -551,12 +551,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_RequestDetailCountDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_RequestDetailCountDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -570,18 +570,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestDetailCountDelegate != null && tmp_2.m_RequestDetailCountDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_RequestDetailCountDelegate != null && sinkHelper.m_RequestDetailCountDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -592,8 +592,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -611,8 +611,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event SegmentValidationFailed
         public void add_SegmentValidationFailed(__CDefSegHandler_SegmentValidationFailedEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -620,12 +620,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_SegmentValidationFailedDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SegmentValidationFailedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -639,18 +639,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SegmentValidationFailedDelegate != null && tmp_2.m_SegmentValidationFailedDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_SegmentValidationFailedDelegate != null && sinkHelper.m_SegmentValidationFailedDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -661,8 +661,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -680,8 +680,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event SetUnboundDefaultSegment
         public void add_SetUnboundDefaultSegment(__CDefSegHandler_SetUnboundDefaultSegmentEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -689,12 +689,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_SetUnboundDefaultSegmentDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SetUnboundDefaultSegmentDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -708,18 +708,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SetUnboundDefaultSegmentDelegate != null && tmp_2.m_SetUnboundDefaultSegmentDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_SetUnboundDefaultSegmentDelegate != null && sinkHelper.m_SetUnboundDefaultSegmentDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -730,8 +730,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -749,8 +749,8 @@ namespace ValraTro
         #region __CDefSegHandler_Event RequestValidationProgressStatus
         public void add_RequestValidationProgressStatus(__CDefSegHandler_RequestValidationProgressStatusEventHandler handler)
         {
-            __CDefSegHandler_SinkHelper tmp;
-            int tmp2;
+            __CDefSegHandler_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -758,12 +758,12 @@ namespace ValraTro
                 {
                     this.Init();
                 }
-                tmp = new __CDefSegHandler_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_RequestValidationProgressStatusDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CDefSegHandler_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_RequestValidationProgressStatusDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -777,18 +777,18 @@ namespace ValraTro
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CDefSegHandler_SinkHelper tmp_2 = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_RequestValidationProgressStatusDelegate != null && tmp_2.m_RequestValidationProgressStatusDelegate.Equals(handler))
+                            __CDefSegHandler_SinkHelper sinkHelper = (__CDefSegHandler_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_RequestValidationProgressStatusDelegate != null && sinkHelper.m_RequestValidationProgressStatusDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -799,8 +799,8 @@ namespace ValraTro
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -886,8 +886,8 @@ namespace LormeVio
         /// </summary>
         void Init()
         {        
-            IConnectionPoint tmp = null;
-            Guid tmp2 = new Guid(new byte[]
+            IConnectionPoint connectionPoint = null;
+            Guid iid = new Guid(new byte[]
 			{
 				8,
 				35,
@@ -906,14 +906,14 @@ namespace LormeVio
 				123,
 				195
 			});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         public void add_Change(__CVirtualText_ChangeEventHandler handler)
         {
-            __CVirtualText_SinkHelper tmp;
-            int tmp2;
+            __CVirtualText_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -921,12 +921,12 @@ namespace LormeVio
                 {
                     this.Init();
                 }
-                tmp = new __CVirtualText_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_ChangeDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CVirtualText_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_ChangeDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -940,18 +940,18 @@ namespace LormeVio
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CVirtualText_SinkHelper tmp_2 = (__CVirtualText_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_ChangeDelegate != null && tmp_2.m_ChangeDelegate.Equals(handler))
+                            __CVirtualText_SinkHelper sinkHelper = (__CVirtualText_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_ChangeDelegate != null && sinkHelper.m_ChangeDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -964,8 +964,8 @@ namespace LormeVio
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -1044,8 +1044,8 @@ namespace LormeVio
         /// </summary>
         void Init()
         {
-            IConnectionPoint tmp = null;
-            Guid tmp2 = new Guid(new byte[]
+            IConnectionPoint connectionPoint = null;
+            Guid iid = new Guid(new byte[]
 			{
 				138,
 				58,
@@ -1064,15 +1064,15 @@ namespace LormeVio
 				122,
 				174
 			});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         #region __CSplitter_Event Split
         public void add_Split(__CSplitter_SplitEventHandler handler)
         {
-            __CSplitter_SinkHelper tmp;
-            int tmp2;
+            __CSplitter_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -1080,12 +1080,12 @@ namespace LormeVio
                 {
                     this.Init();
                 }
-                tmp = new __CSplitter_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_SplitDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CSplitter_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SplitDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -1099,21 +1099,21 @@ namespace LormeVio
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_SplitDelegate != null && tmp_2.m_SplitDelegate.Equals(handler))
+                            __CSplitter_SinkHelper sinkHelper = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_SplitDelegate != null && sinkHelper.m_SplitDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                                 // The list is shared by Split and ResizePanels sinks. Removing the
                                 // last Split handler keeps the connection point alive while any
                                 // ResizePanels sink remains.
-                                if (tmp_1 > 1)
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -1124,8 +1124,8 @@ namespace LormeVio
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
@@ -1143,8 +1143,8 @@ namespace LormeVio
         #region __CSplitter_Event ResizePanels
         public void add_ResizePanels(__CSplitter_ResizePanelsEventHandler handler)
         {
-            __CSplitter_SinkHelper tmp;
-            int tmp2;
+            __CSplitter_SinkHelper sinkHelper;
+            int cookie;
             Monitor.Enter(this);
             try
             {
@@ -1152,12 +1152,12 @@ namespace LormeVio
                 {
                     this.Init();
                 }
-                tmp = new __CSplitter_SinkHelper();
-                tmp2 = 0;
-                this.m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_ResizePanelsDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmp);
+                sinkHelper = new __CSplitter_SinkHelper();
+                cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_ResizePanelsDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -1171,18 +1171,18 @@ namespace LormeVio
             {
                 if (this.m_aEventSinkHelpers != null)
                 {
-                    int tmp_1 = this.m_aEventSinkHelpers.Count;
-                    int tmp = 0;
-                    if (tmp < tmp_1)
+                    int sinkCount = this.m_aEventSinkHelpers.Count;
+                    int index = 0;
+                    if (index < sinkCount)
                     {
                         while (true)
                         {
-                            __CSplitter_SinkHelper tmp_2 = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[tmp];
-                            if (tmp_2.m_ResizePanelsDelegate != null && tmp_2.m_ResizePanelsDelegate.Equals(handler))
+                            __CSplitter_SinkHelper sinkHelper = (__CSplitter_SinkHelper)this.m_aEventSinkHelpers[index];
+                            if (sinkHelper.m_ResizePanelsDelegate != null && sinkHelper.m_ResizePanelsDelegate.Equals(handler))
                             {
-                                this.m_aEventSinkHelpers.RemoveAt(tmp);
-                                this.m_ConnectionPoint.Unadvise(tmp_2.m_dwCookie);
-                                if (tmp_1 > 1)
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if (sinkCount > 1)
                                 {
                                     break;
                                 }
@@ -1193,8 +1193,8 @@ namespace LormeVio
                             }
                             else
                             {
-                                tmp++;
-                                if (tmp >= tmp_1)
+                                index++;
+                                if (index >= sinkCount)
                                 {
                                     break;
                                 }
