@@ -32,15 +32,15 @@ namespace ADODB
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint tmp = null;
+			IConnectionPoint connectionPoint = null;
 			// Interface identifier passed to FindConnectionPoint; it must match the source
 			// interface that the sink helper implements, or Advise will not deliver calls to it.
 			Guid tmpGuid = new Guid(new byte[] {
 0x00,0x04,0x00,0x00,0x00,0x00,0x10,0x00,0x80,0x00,0x00,0xAA,0x00,0x6D,0x2E,0xA4});
 			// If the container does not expose this interface, the resulting null is only noticed
 			// when Advise is called.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmp);
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out connectionPoint);
+			m_ConnectionPoint = connectionPoint;
 			// A fresh list is created here rather than cleared, because the last remove sets the
 			// field to null.
 			m_aEventSinkHelpers = new ArrayList();

@@ -21,11 +21,11 @@ internal sealed class __CEvents_EventProvider
 	/// </summary>
 	private void Init()
 	{
-		System.Runtime.InteropServices.ComTypes.IConnectionPoint tp = null;
+		System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
 		// FindConnectionPoint looks up the outgoing interface with this ID.
-		Guid tmp = new Guid(new byte[]{0x60,0x4f,0xa2,0x1e,0x55,0x2f,0x9,0x4d,0x98,0xf9,0x84,0xa4,0xa6,0xcb,0xa4,0x50});
-		m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out tp );
-		m_ConnectionPoint = tp;
+		Guid iid = new Guid(new byte[]{0x60,0x4f,0xa2,0x1e,0x55,0x2f,0x9,0x4d,0x98,0xf9,0x84,0xa4,0xa6,0xcb,0xa4,0x50});
+		m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint );
+		m_ConnectionPoint = connectionPoint;
 		m_aEventSinkHelpers = new ArrayList();
 	}
 	public void add_RaisingEvent( __CEvents_RaisingEventEventHandler handler )

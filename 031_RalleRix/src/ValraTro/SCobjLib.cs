@@ -53,12 +53,12 @@ namespace ValraTro
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint tmp;
+			IConnectionPoint connectionPoint;
       Guid g = new Guid(new byte [] { 0xb3, 0x96, 0x50, 0x18, 0x93, 0xe6, 0x4b, 0x43, 0x99, 0xa5, 0xb5, 0xa4, 0x41, 0x29, 0x5f, 0xe5 });
 			// The container is asked by interface id; the cast that follows assumes an
 			// IConnectionPoint came back.
-			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out connectionPoint );
+			m_ConnectionPoint = connectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
@@ -186,10 +186,10 @@ namespace ValraTro
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint tmp;
+			IConnectionPoint connectionPoint;
       Guid g = new Guid(new byte [] { 0x07, 0x67, 0x6f, 0x37, 0xed, 0x25, 0xe0, 0x45, 0xb1, 0x2d, 0xd9, 0x53, 0x74, 0xc0, 0xac, 0x07 });
-			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out connectionPoint );
+			m_ConnectionPoint = connectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 
@@ -395,10 +395,10 @@ namespace ValraTro
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint tmp;
+			IConnectionPoint connectionPoint;
       Guid g = new Guid(new byte [] { 0xac, 0x39, 0x9d, 0x40, 0x52, 0x23, 0x24, 0x4b, 0x85, 0x2d, 0x3f, 0xb8, 0x90, 0x3f, 0xce, 0x55 });
-			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out tmp );
-			m_ConnectionPoint = tmp;
+			m_ConnectionPointContainer.FindConnectionPoint ( ref g, out connectionPoint );
+			m_ConnectionPoint = connectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

@@ -38,7 +38,7 @@ namespace arpro2
         /// </summary>
         private void Init()
         {
-            IConnectionPoint tmp = null;
+            IConnectionPoint connectionPoint = null;
 
             // The interface ID of the outgoing event interface, as the 16 bytes the Guid
             // constructor takes. It must stay exactly 16 bytes or that constructor throws.
@@ -51,9 +51,9 @@ namespace arpro2
             // If the container does not expose this interface, the call fails and interop surfaces
             // that as an exception. Both fields then stay null and the calling add method stores
             // nothing.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref TGuid, out tmp);
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref TGuid, out connectionPoint);
 
-            this.m_ConnectionPoint = tmp;
+            this.m_ConnectionPoint = connectionPoint;
 
             // A fresh list on every Init. It is set back to null only when the last helper of any
             // kind is removed.
