@@ -17,12 +17,12 @@ namespace Microsoft.Office.Interop.Outlook {
         /// connection point and the list to null, so they are always created and released together.
         /// </summary>
         private void Init() {
-            IConnectionPoint tmp;
+            IConnectionPoint connectionPoint;
             // IID of the source interface; FindConnectionPoint looks up the connection point that
             // raises the folder events.
             Guid guid = new Guid(0x00063076, 0, 0, 0xC0, 0, 0, 0, 0, 0, 0, 0x46);
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

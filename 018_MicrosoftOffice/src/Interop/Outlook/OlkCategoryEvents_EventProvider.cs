@@ -36,12 +36,12 @@ namespace Microsoft.Office.Interop.Outlook
         /// </summary>
         private void Init()
         {
-            IConnectionPoint tmp = null;
+            IConnectionPoint connectionPoint = null;
             Guid guid = new Guid(0x672f5, 0, 0, 0xc0, 0, 0, 0, 0, 0, 0, 0x46);
             // If the container does not support this interface, FindConnectionPoint fails with a
             // COM exception, and the add_ that called Init throws before any sink is created.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

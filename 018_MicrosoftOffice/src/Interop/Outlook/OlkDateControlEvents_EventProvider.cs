@@ -244,8 +244,8 @@ namespace Microsoft.Office.Interop.Outlook
 		private void Init()
 		{
 
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp;
-			Guid tmpGuild = new System.Guid(new byte[] { 251, 
+			System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint;
+			Guid iid = new System.Guid(new byte[] { 251, 
 				114, 
 				6, 
 				0, 
@@ -264,9 +264,9 @@ namespace Microsoft.Office.Interop.Outlook
 			// FindConnectionPoint takes the interface ID by reference. It must be the ID of the
 			// outgoing event interface that OlkDateControlEvents_SinkHelper implements, or the
 			// source will not call the sink.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuild,out tmp);
+			m_ConnectionPointContainer.FindConnectionPoint(ref iid,out connectionPoint);
 
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = connectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

@@ -67,10 +67,10 @@ namespace Microsoft.Office.Interop.Outlook
         /// </summary>
         private void Init()
         {
-            IConnectionPoint tmp = null;
+            IConnectionPoint connectionPoint = null;
             Guid guid = new Guid(0x6300d, 0, 0, 0xc0, 0, 0, 0, 0, 0, 0, 70);
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -20,10 +20,10 @@ namespace Microsoft.Office.Interop.Outlook
 
         private void Init()
         {
-            IConnectionPoint tmp = null;
+            IConnectionPoint connectionPoint = null;
             Guid guid = new Guid(0x50bb9b50, 0x811d, 0x11ce, 0xb5, 0x65, 0, 0xaa, 0, 0x60, 0x8f, 170);
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tmp);
-            this.m_ConnectionPoint = (IConnectionPoint)tmp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

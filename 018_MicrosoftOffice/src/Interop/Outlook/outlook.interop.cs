@@ -95,18 +95,18 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
                             // Only the helper's Open field is compared, so the same delegate
                             // attached to another event is left alone. Delegate.Equals compares
                             // target and method, so a new delegate over the same object and method
                             // removes the earlier registration. A null value never matches.
-                            if (tmp.m_OpenDelegate != null && tmp.m_OpenDelegate.Equals(value))
+                            if (helper.m_OpenDelegate != null && helper.m_OpenDelegate.Equals(value))
                             {
                                 // The helper leaves the list before Unadvise runs. If Unadvise
                                 // throws, the helper is already gone and a repeated remove finds
                                 // no match.
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 // cnt == 1 means this was the last helper for any event. Example:
                                 // with Open and Send each added once, removing Open sees cnt 2 and
                                 // the connection point is kept. Removing Send afterwards sees cnt
@@ -157,11 +157,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_CustomActionDelegate != null && tmp.m_CustomActionDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_CustomActionDelegate != null && helper.m_CustomActionDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -204,11 +204,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_CustomPropertyChangeDelegate != null && tmp.m_CustomPropertyChangeDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_CustomPropertyChangeDelegate != null && helper.m_CustomPropertyChangeDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -251,11 +251,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_ForwardDelegate != null && tmp.m_ForwardDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_ForwardDelegate != null && helper.m_ForwardDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -298,11 +298,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_CloseDelegate != null && tmp.m_CloseDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_CloseDelegate != null && helper.m_CloseDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -345,11 +345,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_PropertyChangeDelegate != null && tmp.m_PropertyChangeDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_PropertyChangeDelegate != null && helper.m_PropertyChangeDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -392,11 +392,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_ReadDelegate != null && tmp.m_ReadDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_ReadDelegate != null && helper.m_ReadDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -439,11 +439,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_ReplyDelegate != null && tmp.m_ReplyDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_ReplyDelegate != null && helper.m_ReplyDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -486,11 +486,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_ReplyAllDelegate != null && tmp.m_ReplyAllDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_ReplyAllDelegate != null && helper.m_ReplyAllDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -533,11 +533,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_SendDelegate != null && tmp.m_SendDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_SendDelegate != null && helper.m_SendDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -580,11 +580,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_WriteDelegate != null && tmp.m_WriteDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_WriteDelegate != null && helper.m_WriteDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -626,11 +626,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeCheckNamesDelegate != null && tmp.m_BeforeCheckNamesDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeCheckNamesDelegate != null && helper.m_BeforeCheckNamesDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -673,11 +673,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_AttachmentAddDelegate != null && tmp.m_AttachmentAddDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_AttachmentAddDelegate != null && helper.m_AttachmentAddDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -720,11 +720,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_AttachmentReadDelegate != null && tmp.m_AttachmentReadDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_AttachmentReadDelegate != null && helper.m_AttachmentReadDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -766,11 +766,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAttachmentSaveDelegate != null && tmp.m_BeforeAttachmentSaveDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAttachmentSaveDelegate != null && helper.m_BeforeAttachmentSaveDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -812,11 +812,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeDeleteDelegate != null && tmp.m_BeforeDeleteDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeDeleteDelegate != null && helper.m_BeforeDeleteDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -858,11 +858,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_AttachmentRemoveDelegate != null && tmp.m_AttachmentRemoveDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_AttachmentRemoveDelegate != null && helper.m_AttachmentRemoveDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -905,11 +905,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAttachmentAddDelegate != null && tmp.m_BeforeAttachmentAddDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAttachmentAddDelegate != null && helper.m_BeforeAttachmentAddDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -951,11 +951,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAttachmentPreviewDelegate != null && tmp.m_BeforeAttachmentPreviewDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAttachmentPreviewDelegate != null && helper.m_BeforeAttachmentPreviewDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -998,11 +998,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAttachmentReadDelegate != null && tmp.m_BeforeAttachmentReadDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAttachmentReadDelegate != null && helper.m_BeforeAttachmentReadDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1045,11 +1045,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAttachmentWriteToTempFileDelegate != null && tmp.m_BeforeAttachmentWriteToTempFileDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAttachmentWriteToTempFileDelegate != null && helper.m_BeforeAttachmentWriteToTempFileDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1091,11 +1091,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_UnloadDelegate != null && tmp.m_UnloadDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_UnloadDelegate != null && helper.m_UnloadDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1137,11 +1137,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeAutoSaveDelegate != null && tmp.m_BeforeAutoSaveDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeAutoSaveDelegate != null && helper.m_BeforeAutoSaveDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1184,11 +1184,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_BeforeReadDelegate != null && tmp.m_BeforeReadDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_BeforeReadDelegate != null && helper.m_BeforeReadDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -1231,11 +1231,11 @@ namespace Microsoft.Office.Interop.Outlook
                         int cnt = m_aEventSinkHelpers.Count;
                         for (int i = 0; i < cnt; i++)
                         {
-                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper tmp = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
-                            if (tmp.m_AfterWriteDelegate != null && tmp.m_AfterWriteDelegate.Equals(value))
+                            Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper helper = (Microsoft.Office.Interop.Outlook.ItemEvents_10_SinkHelper) m_aEventSinkHelpers[i];
+                            if (helper.m_AfterWriteDelegate != null && helper.m_AfterWriteDelegate.Equals(value))
                             {
                                 m_aEventSinkHelpers.RemoveAt(i);
-                                m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                                m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                                 if (cnt == 1)
                                 {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
