@@ -21,7 +21,7 @@ namespace Microsoft.Office.Core
 			IConnectionPoint tempIConnectionPoint = null;
 			Guid tempGuid = new Guid(new byte[] { 60, 3, 12, 0, 0, 0, 0, 0, 0xC0, 0, 0, 0, 0, 0, 0, 70 });
 			m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempIConnectionPoint);
-			m_ConnectionPoint = (IConnectionPoint)tempIConnectionPoint;
+			m_ConnectionPoint = tempIConnectionPoint;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

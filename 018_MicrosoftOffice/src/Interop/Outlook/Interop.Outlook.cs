@@ -58,7 +58,7 @@ namespace Microsoft.Office.Interop.Outlook
             // The container is the object passed to the constructor. Init runs lazily from the
             // first add, so nothing is looked up until a handler subscribes.
             m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
-            m_ConnectionPoint = ((IConnectionPoint) (pCP));
+            m_ConnectionPoint = pCP;
             // A fresh list is created each time Init runs. After the last handler is removed, the
             // list is nulled, and the next add rebuilds both it and the connection point.
             m_aEventSinkHelpers = new ArrayList();
@@ -404,7 +404,7 @@ namespace Microsoft.Office.Interop.Outlook
                     70};
             Guid m_EventSinkGUID = new Guid(rgb);
             m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
-            m_ConnectionPoint = ((IConnectionPoint) (pCP));
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
         
@@ -603,7 +603,7 @@ namespace Microsoft.Office.Interop.Outlook
                     70};
             Guid m_EventSinkGUID = new Guid(rgb);
             m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
-            m_ConnectionPoint = ((IConnectionPoint) (pCP));
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
         
@@ -801,7 +801,7 @@ namespace Microsoft.Office.Interop.Outlook
                     70};
             Guid m_EventSinkGUID = new Guid(rgb);
             m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
-            m_ConnectionPoint = ((IConnectionPoint) (pCP));
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
         

@@ -46,7 +46,7 @@ namespace Microsoft.Office.Interop.Outlook {
                         0,
                         70});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             // A new list is created on every Init. This is consistent because remove drops both
             // the list and the connection point together when the last sink goes.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -70,7 +70,7 @@ namespace Microsoft.Office.Interop.Outlook
             // Fails with a COM exception if the source does not expose this interface, and then
             // nothing below is assigned.
             m_ConnectionPointContainer.FindConnectionPoint (ref g, out pCP);
-            m_ConnectionPoint = (IConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
 
         }

@@ -61,7 +61,7 @@ namespace Microsoft.Office.Interop.Outlook
                                                 }
                                                 ); 
             this.m_ConnectionPointContainer.FindConnectionPoint (ref g, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
 
         }

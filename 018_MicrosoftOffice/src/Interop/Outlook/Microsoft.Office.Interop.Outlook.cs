@@ -156,7 +156,7 @@ namespace Microsoft.Office.Interop.Outlook
             // The Guid(byte[]) constructor reads the first three fields little-endian, which is
             // why the bytes above appear in a different order from the GUID text in the comment.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pICP);
-            this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pICP));
+            this.m_ConnectionPoint = pICP;
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
             return;
         }
@@ -670,7 +670,7 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     70});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pICP);
-            this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pICP));
+            this.m_ConnectionPoint = pICP;
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
             return;
         }
@@ -877,7 +877,7 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     70});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pICP);
-            this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pICP));
+            this.m_ConnectionPoint = pICP;
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
             return;
         }

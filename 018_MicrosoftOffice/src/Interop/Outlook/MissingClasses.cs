@@ -48,7 +48,7 @@ namespace Microsoft.Office.Interop.Outlook
             // leaves through the add accessor. The connection point then stays null, so a later
             // add tries Init again.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             // The list is recreated here because removing the last handler sets it to null.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }

@@ -29,7 +29,7 @@ namespace Microsoft.Office.Interop.Outlook
 			// interface named by tmpGuid. The result is cast and kept for all later Advise and
 			// Unadvise calls.
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmpConnectionPoint);
-			m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+			m_ConnectionPoint = tmpConnectionPoint;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -452,7 +452,7 @@ namespace Microsoft.Office.Interop.Outlook
 												 0xC0, 0x00, 0x00, 0x00,
 												 0x00, 0x00, 0x00, 0x46 });
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmpConnectionPoint);
-			m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmpConnectionPoint));
+			m_ConnectionPoint = tmpConnectionPoint;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 

@@ -38,7 +38,7 @@ namespace Microsoft.Office.Interop.Outlook
 			// passed to the constructor. If the container does not expose that interface, the COM
 			// call fails and nothing is initialised.
 			m_ConnectionPointContainer.FindConnectionPoint(ref guid, out tempConnectionPoint);
-			m_ConnectionPoint = (IConnectionPoint) tempConnectionPoint;
+			m_ConnectionPoint = tempConnectionPoint;
 			// A new list is created on each Init, so any earlier list set to null during final
 			// removal is never reused.
 			m_aEventSinkHelpers = new ArrayList();

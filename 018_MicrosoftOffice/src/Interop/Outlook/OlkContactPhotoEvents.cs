@@ -139,7 +139,7 @@ namespace Microsoft.Office.Interop.Outlook
 				0, 0, 0, 192, 0, 0, 0,
 				0, 0, 0, 70 });
 			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

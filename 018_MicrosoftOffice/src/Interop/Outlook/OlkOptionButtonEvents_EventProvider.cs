@@ -35,7 +35,7 @@ namespace Microsoft.Office.Interop.Outlook
             // If the container does not support this interface, the COM call fails and the
             // exception leaves Init. Both fields then keep their old values.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpIID, out tmpConnectionPoint);
-            this.m_ConnectionPoint = (IConnectionPoint)tmpConnectionPoint;
+            this.m_ConnectionPoint = tmpConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         /// <summary>

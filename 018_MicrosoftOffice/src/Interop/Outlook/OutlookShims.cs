@@ -42,7 +42,7 @@ namespace Microsoft.Office.Interop.Outlook {
             // for this interface ID, so nothing below runs in that case.
             System.Guid IID = new System.Guid(bIID);
             ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)m_ConnectionPointContainer).FindConnectionPoint(ref IID, out connectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(connectionPoint));
+            m_ConnectionPoint = connectionPoint;
             // A fresh list replaces any earlier one. This is only reached when the connection
             // point was null, and a null connection point means the list was cleared on the last
             // remove.

@@ -73,7 +73,7 @@ namespace Microsoft.Office.Interop.Outlook
 			// a connection point.
 			m_ConnectionPointContainer.FindConnectionPoint(ref IID__FormRegionEvents, out lv_ConnectionPoint);
 
-			m_ConnectionPoint = ( System.Runtime.InteropServices.ComTypes.IConnectionPoint )lv_ConnectionPoint;
+			m_ConnectionPoint = lv_ConnectionPoint;
 
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 

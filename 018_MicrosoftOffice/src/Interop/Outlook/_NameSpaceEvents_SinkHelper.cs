@@ -79,7 +79,7 @@ namespace Microsoft.Office.Interop.Outlook
 			// with no connection point.
 			m_ConnectionPointContainer.FindConnectionPoint(ref IID__NameSpaceEvents, out lv_ConnectionPoint);
 
-			m_ConnectionPoint = ( System.Runtime.InteropServices.ComTypes.IConnectionPoint )lv_ConnectionPoint;
+			m_ConnectionPoint = lv_ConnectionPoint;
 
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 

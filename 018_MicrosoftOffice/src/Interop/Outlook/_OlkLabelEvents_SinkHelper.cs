@@ -109,7 +109,7 @@ namespace Microsoft.Office.Interop.Outlook
 			// Throws if this event interface is not exposed by the container.
 			m_ConnectionPointContainer.FindConnectionPoint(ref IID__OlkLabelEvents, out lv_ConnectionPoint);
 
-			m_ConnectionPoint = ( System.Runtime.InteropServices.ComTypes.IConnectionPoint )lv_ConnectionPoint;
+			m_ConnectionPoint = lv_ConnectionPoint;
 
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 
