@@ -77,7 +77,7 @@ namespace SysaFen
             // The GUID is passed by ref because the interop signature declares it that way. It is
             // not changed by the lookup.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pNewVal));
+            this.m_ConnectionPoint = pNewVal;
             // The list is created together with the connection point. Code that uses the list can
             // therefore treat a non-null connection point as meaning the list exists.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -260,7 +260,7 @@ namespace BelraRen
                     206,
                     10});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pNewVal));
+            this.m_ConnectionPoint = pNewVal;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         /// <summary>
@@ -451,7 +451,7 @@ namespace BelraRen
                     44,
                     12});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pNewVal));
+            this.m_ConnectionPoint = pNewVal;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         /// <summary>
