@@ -36,11 +36,11 @@ namespace Microsoft.Office.Core
 				}
 				
 				_CommandBarComboBoxEvents_SinkHelper tempSinkHelper = new _CommandBarComboBoxEvents_SinkHelper();
-				Int32 tempInt32;
+				Int32 cookie;
 				// Advise hooks this helper to the event source. The returned cookie is kept so the
 				// matching remove can Unadvise it.
-				m_ConnectionPoint.Advise(tempSinkHelper, out tempInt32);
-				tempSinkHelper.m_dwCookie = tempInt32;
+				m_ConnectionPoint.Advise(tempSinkHelper, out cookie);
+				tempSinkHelper.m_dwCookie = cookie;
 				tempSinkHelper.m_ChangeDelegate = value;
 				m_aEventSinkHelpers.Add(tempSinkHelper);
 			}
@@ -58,25 +58,25 @@ namespace Microsoft.Office.Core
 			{
 				if (m_aEventSinkHelpers != null)
 				{
-					Int32 tempInt = m_aEventSinkHelpers.Count;
-					Int32 tempInt2 = 0;
-					if (0 < tempInt)
+					Int32 sinkCount = m_aEventSinkHelpers.Count;
+					Int32 index = 0;
+					if (0 < sinkCount)
 					{
 						do
 						{
-							_CommandBarComboBoxEvents_SinkHelper tempSinkHelper = (_CommandBarComboBoxEvents_SinkHelper)m_aEventSinkHelpers[tempInt2];
+							_CommandBarComboBoxEvents_SinkHelper tempSinkHelper = (_CommandBarComboBoxEvents_SinkHelper)m_aEventSinkHelpers[index];
 							// Only the first helper with an equal delegate is removed, so a
 							// handler added twice needs two removes. An unknown handler is
 							// ignored.
 							if (tempSinkHelper.m_ChangeDelegate != null && tempSinkHelper.m_ChangeDelegate.Equals(value) == true)
 							{
-								m_aEventSinkHelpers.RemoveAt(tempInt2);
+								m_aEventSinkHelpers.RemoveAt(index);
 								m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
 								
-								// tempInt holds the count before RemoveAt, so 1 means the list is
+								// sinkCount holds the count before RemoveAt, so 1 means the list is
 								// now empty. The connection point is released, and the next add
 								// runs Init again.
-								if (tempInt <= 1)
+								if (sinkCount <= 1)
 								{
 									Marshal.ReleaseComObject(m_ConnectionPoint);
 									m_ConnectionPoint = null;
@@ -85,9 +85,9 @@ namespace Microsoft.Office.Core
 								
 								break;
 							}
-							tempInt2++;
+							index++;
 						}
-						while (tempInt2 < tempInt);
+						while (index < sinkCount);
 					}
 
 				}

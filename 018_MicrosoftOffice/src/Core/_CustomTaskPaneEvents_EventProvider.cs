@@ -40,9 +40,9 @@ namespace Microsoft.Office.Core
 				// Each subscription gets its own helper and Advise cookie. Only this event's
 				// delegate is set, and the dock-position delegate stays null.
 				_CustomTaskPaneEvents_SinkHelper tempSinkHelper = new _CustomTaskPaneEvents_SinkHelper();
-				Int32 tempInt32;
-				m_ConnectionPoint.Advise(tempSinkHelper, out tempInt32);
-				tempSinkHelper.m_dwCookie = tempInt32;
+				Int32 cookie;
+				m_ConnectionPoint.Advise(tempSinkHelper, out cookie);
+				tempSinkHelper.m_dwCookie = cookie;
 				tempSinkHelper.m_VisibleStateChangeDelegate = subscriber;
 				m_aEventSinkHelpers.Add(tempSinkHelper);
 			}
@@ -60,24 +60,24 @@ namespace Microsoft.Office.Core
 			{
 				if (m_aEventSinkHelpers != null)
 				{
-					Int32 tempInt = m_aEventSinkHelpers.Count;
-					Int32 tempInt2 = 0;
-					if (0 < tempInt)
+					Int32 sinkCount = m_aEventSinkHelpers.Count;
+					Int32 index = 0;
+					if (0 < sinkCount)
 					{
 						do
 						{
-							_CustomTaskPaneEvents_SinkHelper tempSinkHelper = (_CustomTaskPaneEvents_SinkHelper)m_aEventSinkHelpers[tempInt2];
+							_CustomTaskPaneEvents_SinkHelper tempSinkHelper = (_CustomTaskPaneEvents_SinkHelper)m_aEventSinkHelpers[index];
 							// The null check skips helpers created for the dock-position event,
 							// which sit in the same list.
 							if (tempSinkHelper.m_VisibleStateChangeDelegate != null && tempSinkHelper.m_VisibleStateChangeDelegate.Equals(subscriber) == true)
 							{
-								m_aEventSinkHelpers.RemoveAt(tempInt2);
+								m_aEventSinkHelpers.RemoveAt(index);
 								m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
 								
-								// tempInt holds the count before RemoveAt. This releases the
+								// sinkCount holds the count before RemoveAt. This releases the
 								// connection point once the last helper of either event is gone,
 								// and the next add reconnects through Init.
-								if (tempInt <= 1)
+								if (sinkCount <= 1)
 								{
 									Marshal.ReleaseComObject(m_ConnectionPoint);
 									m_ConnectionPoint = null;
@@ -86,9 +86,9 @@ namespace Microsoft.Office.Core
 								
 								break;
 							}
-							tempInt2++;
+							index++;
 						}
-						while (tempInt2 < tempInt);
+						while (index < sinkCount);
 					}
 
 				}
@@ -112,9 +112,9 @@ namespace Microsoft.Office.Core
 				// Only the dock-position delegate is set here, so helpers for the two events stay
 				// distinguishable in the shared list.
 				_CustomTaskPaneEvents_SinkHelper tempSinkHelper = new _CustomTaskPaneEvents_SinkHelper();
-				Int32 tempInt32;
-				m_ConnectionPoint.Advise(tempSinkHelper, out tempInt32);
-				tempSinkHelper.m_dwCookie = tempInt32;
+				Int32 cookie;
+				m_ConnectionPoint.Advise(tempSinkHelper, out cookie);
+				tempSinkHelper.m_dwCookie = cookie;
 				tempSinkHelper.m_DockPositionStateChangeDelegate = subscriber;
 				m_aEventSinkHelpers.Add(tempSinkHelper);
 			}
@@ -132,21 +132,21 @@ namespace Microsoft.Office.Core
 			{
 				if (m_aEventSinkHelpers != null)
 				{
-					Int32 tempInt = m_aEventSinkHelpers.Count;
-					Int32 tempInt2 = 0;
-					if (0 < tempInt)
+					Int32 sinkCount = m_aEventSinkHelpers.Count;
+					Int32 index = 0;
+					if (0 < sinkCount)
 					{
 						do
 						{
-							_CustomTaskPaneEvents_SinkHelper tempSinkHelper = (_CustomTaskPaneEvents_SinkHelper)m_aEventSinkHelpers[tempInt2];
+							_CustomTaskPaneEvents_SinkHelper tempSinkHelper = (_CustomTaskPaneEvents_SinkHelper)m_aEventSinkHelpers[index];
 							// The null check skips helpers created for the visibility event. Only
 							// the first equal delegate is removed.
 							if (tempSinkHelper.m_DockPositionStateChangeDelegate != null && tempSinkHelper.m_DockPositionStateChangeDelegate.Equals(subscriber) == true)
 							{
-								m_aEventSinkHelpers.RemoveAt(tempInt2);
+								m_aEventSinkHelpers.RemoveAt(index);
 								m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
 								
-								if (tempInt <= 1)
+								if (sinkCount <= 1)
 								{
 									Marshal.ReleaseComObject(m_ConnectionPoint);
 									m_ConnectionPoint = null;
@@ -155,9 +155,9 @@ namespace Microsoft.Office.Core
 								
 								break;
 							}
-							tempInt2++;
+							index++;
 						}
-						while (tempInt2 < tempInt);
+						while (index < sinkCount);
 					}
 
 				}
