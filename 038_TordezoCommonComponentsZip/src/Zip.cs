@@ -41,12 +41,12 @@ namespace Tordezo.Common.Components.Zip
         private IEntryFactory _entryFactory = new ZipEntryFactory();
         private ZipOutputStream _zipOutputStream = null;
         private int _numberOfFiles;
-        private const int BufferZize = 4096;
+        private const int BufferSize = 4096;
         /// <summary>
         /// One buffer serves both the zip read loop and the unzip copy, so an instance can run only
         /// one operation at a time.
         /// </summary>
-        private byte [] _buffer = new byte[4096];
+        private byte [] _buffer = new byte[BufferSize];
         
         private string _error;
         private bool _recursive;
