@@ -56,8 +56,8 @@ namespace SysaFen
         /// connection point is found, FindConnectionPoint reports failure through COM interop.
         /// </summary>
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pNewVal = null;
-            System.Guid m_uuid = new System.Guid(new byte[] {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid iid = new System.Guid(new byte[] {
                     132,
                     164,
                     39,
@@ -76,8 +76,8 @@ namespace SysaFen
                     1});
             // The GUID is passed by ref because the interop signature declares it that way. It is
             // not changed by the lookup.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = pNewVal;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             // The list is created together with the connection point. Code that uses the list can
             // therefore treat a non-null connection point as meaning the list exists.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -241,8 +241,8 @@ namespace BelraRen
         /// the form event interface.
         /// </summary>
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pNewVal = null;
-            System.Guid m_uuid = new System.Guid(new byte[] {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid iid = new System.Guid(new byte[] {
                     35,
                     180,
                     15,
@@ -259,8 +259,8 @@ namespace BelraRen
                     212,
                     206,
                     10});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = pNewVal;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         /// <summary>
@@ -432,8 +432,8 @@ namespace BelraRen
         /// editor event interface.
         /// </summary>
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pNewVal = null;
-            System.Guid m_uuid = new System.Guid(new byte[] {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid iid = new System.Guid(new byte[] {
                     3,
                     181,
                     165,
@@ -450,8 +450,8 @@ namespace BelraRen
                     210,
                     44,
                     12});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref m_uuid, out pNewVal);
-            this.m_ConnectionPoint = pNewVal;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         /// <summary>
