@@ -54,10 +54,10 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     0,
                     70};
-            Guid m_EventSinkGUID = new Guid(rgb);
+            Guid eventSinkGuid = new Guid(rgb);
             // The container is the object passed to the constructor. Init runs lazily from the
             // first add, so nothing is looked up until a handler subscribes.
-            m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventSinkGuid, out pCP);
             m_ConnectionPoint = pCP;
             // A fresh list is created each time Init runs. After the last handler is removed, the
             // list is nulled, and the next add rebuilds both it and the connection point.
@@ -402,8 +402,8 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     0,
                     70};
-            Guid m_EventSinkGUID = new Guid(rgb);
-            m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
+            Guid eventSinkGuid = new Guid(rgb);
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventSinkGuid, out pCP);
             m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
@@ -601,8 +601,8 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     0,
                     70};
-            Guid m_EventSinkGUID = new Guid(rgb);
-            m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
+            Guid eventSinkGuid = new Guid(rgb);
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventSinkGuid, out pCP);
             m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
@@ -799,8 +799,8 @@ namespace Microsoft.Office.Interop.Outlook
                     0,
                     0,
                     70};
-            Guid m_EventSinkGUID = new Guid(rgb);
-            m_ConnectionPointContainer.FindConnectionPoint(ref m_EventSinkGUID, out pCP);
+            Guid eventSinkGuid = new Guid(rgb);
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventSinkGuid, out pCP);
             m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
