@@ -49,13 +49,13 @@ namespace Microsoft.Office.Interop.Outlook
 				{
 					Init();
 				}
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = new _ViewsEvents_SinkHelper();
+				_ViewsEvents_SinkHelper sinkHelper = new _ViewsEvents_SinkHelper();
 				int pdwCookie = 0;
 				// If Advise throws, the sink is never added to the list.
-				m_ConnectionPoint.Advise(@_ViewsEvents_SinkHelper, out pdwCookie);
-				@_ViewsEvents_SinkHelper.m_dwCookie = pdwCookie;
-				@_ViewsEvents_SinkHelper.m_ViewAddDelegate = handler;
-				m_aEventSinkHelpers.Add(@_ViewsEvents_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_ViewAddDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
@@ -86,8 +86,8 @@ namespace Microsoft.Office.Interop.Outlook
 				}
 				while (true)
 				{
-					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (@_ViewsEvents_SinkHelper.m_ViewAddDelegate != null && @_ViewsEvents_SinkHelper.m_ViewAddDelegate.Equals(handler))
+					_ViewsEvents_SinkHelper sinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (sinkHelper.m_ViewAddDelegate != null && sinkHelper.m_ViewAddDelegate.Equals(handler))
 					{
 						break;
 					}
@@ -128,12 +128,12 @@ namespace Microsoft.Office.Interop.Outlook
 				{
 					Init();
 				}
-				_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = new _ViewsEvents_SinkHelper();
+				_ViewsEvents_SinkHelper sinkHelper = new _ViewsEvents_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(@_ViewsEvents_SinkHelper, out pdwCookie);
-				@_ViewsEvents_SinkHelper.m_dwCookie = pdwCookie;
-				@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate = handler;
-				m_aEventSinkHelpers.Add(@_ViewsEvents_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_ViewRemoveDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
@@ -158,8 +158,8 @@ namespace Microsoft.Office.Interop.Outlook
 				}
 				while (true)
 				{
-					_ViewsEvents_SinkHelper @_ViewsEvents_SinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
-					if (@_ViewsEvents_SinkHelper.m_ViewRemoveDelegate != null && @_ViewsEvents_SinkHelper.m_ViewRemoveDelegate.Equals(handler))
+					_ViewsEvents_SinkHelper sinkHelper = (_ViewsEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (sinkHelper.m_ViewRemoveDelegate != null && sinkHelper.m_ViewRemoveDelegate.Equals(handler))
 					{
 						break;
 					}
