@@ -40,17 +40,17 @@ Public Class Action
 
         Dim DesignerObject As IDesignerObject = CType(Properties.GetProperty("DesignerObject", Nothing), IDesignerObject)
         Dim itemID As Integer
-        Dim ISectionCurrentItem As ISection
+        Dim currentSection As ISection
 
         If (DesignerObject Is Nothing) Then
-            ISectionCurrentItem = CType(Properties.GetProperty("Section", Nothing), ISection)
+            currentSection = CType(Properties.GetProperty("Section", Nothing), ISection)
         Else
-            ISectionCurrentItem = DesignerObject.Section
+            currentSection = DesignerObject.Section
         End If
 
         ' The item ID is a dynamic string resolved against the current section. A result that is
         ' not an integer makes the action report failure without touching any assembly.
-        If Integer.TryParse(Instances.Application.Utils.ParseDynamicString(Me.ActionData.ItemID, StringFormatEnum.sfDefault, ISectionCurrentItem, False, GetStringParserProperties(Properties, DesignerObject)), itemID) Then
+        If Integer.TryParse(Instances.Application.Utils.ParseDynamicString(Me.ActionData.ItemID, StringFormatEnum.sfDefault, currentSection, False, GetStringParserProperties(Properties, DesignerObject)), itemID) Then
 
             CreateAssemblies(itemID)
             Return True
@@ -69,12 +69,12 @@ Public Class Action
         ' later runs.
         Static dataObject As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_ITEM)
         Dim validationError As IDataValidationError = Nothing
-        Dim ISection As ISection
+        Dim headerSection As ISection
         Dim dataSet As IDataSet = Nothing
         Dim sbItemLog As New StringBuilder
 
-        ISection = dataObject.Sections.Header
-        dataSet = ISection.DataSet
+        headerSection = dataObject.Sections.Header
+        dataSet = headerSection.DataSet
         dataSet.OpenObject(OpenModeEnum.omReadOnly, "InItemId=?", 0, "", OpenOptionsEnum.ooDefault, itemID, False)
 
         'retrieve recordset
@@ -282,14 +282,14 @@ Public Class Action
         ' Static, so the header data object is fetched once per Action instance.
         Static assemblyHeader As CDataObject = Instances.Application.BusinessObjectsUtils.GetDataObject(Tordezo.Accounting.Foundation.Application.AppObject.Declares.DATA_ITEM_ASSEMBLY_HEADER)
         Dim validationError As IDataValidationError
-        Dim ISection As ISection
+        Dim headerSection As ISection
         Dim dataSet As IDataSet = Nothing
         Dim detailDataSet As IDataSet = Nothing
         Dim totalCost As Decimal
         Dim sql As String
 
-        ISection = assemblyHeader.Sections.Header
-        dataSet = ISection.DataSet
+        headerSection = assemblyHeader.Sections.Header
+        dataSet = headerSection.DataSet
         detailDataSet = assemblyHeader.Sections("AssemblyDet").DataSet
 
         'build sql expression based on assembly type
