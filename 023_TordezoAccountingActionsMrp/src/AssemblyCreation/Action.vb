@@ -115,8 +115,8 @@ Public Class Action
 
 
             Else
-                Dim _CAudit = New CAudit()
-                _CAudit.InsertAuditEntry( _
+                Dim audit = New CAudit()
+                audit.InsertAuditEntry( _
                     False, _
                     "ITM", _
                     itemID, _
@@ -333,9 +333,9 @@ Public Class Action
             Throw New Exception(validationError.GetMessage(""))
         End If
 
-        Dim _CAudit As CAudit = New CAudit
+        Dim audit As CAudit = New CAudit
         ' The audit pairs the cost before the change with the cost after saving.
-        _CAudit.InsertAuditEntry(False, "ASB", CInt(dataSet.Section.Members("ID").Value.CurrentValue), itemLog.ToString(), totalCost, CDec(dataSet.Section.Members("TotalCost").Value.CurrentValue))
+        audit.InsertAuditEntry(False, "ASB", CInt(dataSet.Section.Members("ID").Value.CurrentValue), itemLog.ToString(), totalCost, CDec(dataSet.Section.Members("TotalCost").Value.CurrentValue))
 
         dataSet.CloseObject()
 
