@@ -425,7 +425,7 @@ Public Class ChartSeries
                 Case "YValue"
                   newElement.YValue = CType(attribute.Value, Double)
                 Case "Name"
-                  newElement.Name = CStr(attribute.Value)
+                  newElement.Name = attribute.Value
               End Select
             Next
             Me._series.Elements.Add(newElement)
