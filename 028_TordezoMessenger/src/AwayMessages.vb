@@ -154,12 +154,8 @@ Public Class AwayMessages
         cmd.CommandType = CommandType.Text
         cmd.Parameters.Add(db.GetNewParameterObject("@1", xml))
         cmd.Parameters.Add(db.GetNewParameterObject("@2", userGUID))
-        Try
-            If Application.Database.ExecuteNonQuery(cmd, affectedRows) Then
-            End If
-        Finally
-            cmd.Dispose()
-        End Try
+        If Application.Database.ExecuteNonQuery(cmd, affectedRows) Then
+        End If
     End Sub
 
     ''' <summary>

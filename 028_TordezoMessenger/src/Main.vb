@@ -1103,13 +1103,12 @@ Public Class Main
     Private Shared Function SaveAvatar(ByVal stream As IO.MemoryStream) As Boolean
         If Not Application.Database.Connection Is Nothing Then
             With Application.Database
-                Using cmd As IDbCommand = .Connection.CreateCommand
+                Dim cmd As IDbCommand = .Connection.CreateCommand
                 cmd.CommandText = "UPDATE DynaUsers SET Avatar = @1 WHERE UserGuid = @2"
                 cmd.CommandType = CommandType.Text
                 cmd.Parameters.Add(.GetNewParameterObject("@1", stream.ToArray, DbType.Binary))
                 cmd.Parameters.Add(.GetNewParameterObject("@2", Application.Security.CurrentUser.GUID))
                 Return .ExecuteNonQuery(cmd)
-                End Using
             End With
         End If
     End Function

@@ -225,7 +225,7 @@ Public Class User
 
         With Instances.Application.Database
 
-            Using _command As IDbCommand = .Connection.CreateCommand
+            Dim _command As IDbCommand = .Connection.CreateCommand
             _command.CommandText = "INSERT INTO DynaUserMessages(FromUserName, ToUserName, SentDate, Message, SessionID, IsSystem) VALUES(@1, @2, @3, @4, @5, @6)"
             _command.CommandType = CommandType.Text
 
@@ -251,7 +251,6 @@ Public Class User
             Dim _rowsAffected As Integer
             If .ExecuteNonQuery(_command, _rowsAffected) Then
             End If
-            End Using
 
         End With
 
