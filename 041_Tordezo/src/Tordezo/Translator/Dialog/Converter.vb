@@ -80,18 +80,18 @@ Namespace Tordezo.Translator.Dialog
 			
 			' open save dialog, asking to replace existing file.
 			Using dlg As New SaveFileDialog
-			dlg.Filter = DLRfilter + "|*.dlr"
-			dlg.FileName = DLRFilenameTextBox.Text
-			' The overwrite question is asked when leaving the save step, not here.
-			dlg.OverwritePrompt = False
+				dlg.Filter = DLRfilter + "|*.dlr"
+				dlg.FileName = DLRFilenameTextBox.Text
+				' The overwrite question is asked when leaving the save step, not here.
+				dlg.OverwritePrompt = False
 			
-			' specify default directory
-			dlg.InitialDirectory = Instances.Application.GetDataPath(False)
+				' specify default directory
+				dlg.InitialDirectory = Instances.Application.GetDataPath(False)
 			
-			' execute dialog
-			If dlg.ShowDialog() = DialogResult.OK Then
-				DLRFilenameTextBox.Text = dlg.FileName
-			End If
+				' execute dialog
+				If dlg.ShowDialog() = DialogResult.OK Then
+					DLRFilenameTextBox.Text = dlg.FileName
+				End If
 			End Using
         End Sub
 		
