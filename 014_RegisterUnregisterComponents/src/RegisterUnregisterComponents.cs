@@ -48,7 +48,7 @@ namespace RegisterUnregisterComponents
 		private bool _bInstall = true;
 		private string _installationPaths = String.Empty;
 
-		private string[] _extensions = { "dll", "ocx", "gac", "register" };
+		private string[] _extensions = { "dll", "ocx", "gac", "register", "exe" };
 
 		public RegisterUnregisterComponents()
 		{
@@ -265,8 +265,7 @@ namespace RegisterUnregisterComponents
 				else if(String.Compare(file.Extension, ".exe",true) == 0)
 				{
 					// Unregistration mirrors the marker rule from the other side: an .exe is asked
-					// to unregister only if "<name>.exe.register" exists. Since ".exe" is not in
-					// _extensions, this branch runs only if such files are enumerated.
+					// to unregister only if "<name>.exe.register" exists.
 					if(File.Exists(file.FullName + ".register"))
 					{
 						if(ExecuteProcess(file.FullName, "/unregserver"))
