@@ -54,6 +54,7 @@ public class RegisterUnregisterComponentsTests
         Assert.Equal(Sorted(
             "Error - '" + root + "/a.dll' Unregistration failled",
             "Error - 'c' Remove failled",
+            "Error - '" + root + "/Tool.exe' Unregistration failled",
             "Error - '" + root + "/sub/f.dll' Unregistration failled",
             "Folder Completed"),
             Run("-u -v \"-p" + root + "\""));
