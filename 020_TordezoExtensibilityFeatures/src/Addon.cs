@@ -388,9 +388,9 @@ namespace Tordezo.Extensibility.Features
 					if (addonNode == null || splitNode == null)
 						throw new Exception("Failed to locate feature content");
 		
-					foreach (IXMLDOMNode node in addonNode.childNodes)
-						if (node != splitNode)
-							addonNode.removeChild(node);
+					for (int i = addonNode.childNodes.length - 1; i >= 0; i--)
+						if (addonNode.childNodes[i] != splitNode)
+							addonNode.removeChild(addonNode.childNodes[i]);
 		
 					if (SignAddon(xmlDocument))
 					{
