@@ -1,12 +1,12 @@
 namespace ValraTro
 {
     /// <summary>
-    /// Interface whose `new` creates CSecsEvntContainrClass; its GUID must stay identical to the
-    /// coclass GUID for activation.
+    /// Interface whose `new` creates CSecsEvntContainrClass; its GUID is that of the default
+    /// interface _CSecsEvntContainr, which the object answers to, not the coclass GUID.
     /// </summary>
     [global::System.Runtime.InteropServices.CoClassAttribute(typeof(CSecsEvntContainrClass))]
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    [global::System.Runtime.InteropServices.GuidAttribute("103EA8CC-2421-415C-A7F4-966BA47E295A")]
+    [global::System.Runtime.InteropServices.GuidAttribute("D1655DEB-EA5B-4A3D-9B2F-BFD37C4486C6")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface CSecsEvntContainr : _CSecsEvntContainr
     {
