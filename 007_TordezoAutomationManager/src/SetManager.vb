@@ -222,10 +222,11 @@ Friend Class SetManager
       m_Timer.Change(m_TimerDelay, m_TimerDelay)
       RaiseEvent TaskProcessed()
 
-    Catch
-      ' Backs off before rethrowing so the timer stays armed. Finally still releases the lock.
+    Catch ex As Exception
+      ' Backs off and logs the error, so the timer stays armed and the service keeps running.
+      ' Finally still releases the lock.
       SetNewTimerDelay()
-      Throw
+      m_EventLog.WriteEntry(ex.ToString, EventLogEntryType.Error)
 
     Finally
       Monitor.Exit(m_Monitor)
