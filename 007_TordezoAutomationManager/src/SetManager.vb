@@ -96,10 +96,13 @@ Friend Class SetManager
   End Function
 
   ''' <summary>
-  ''' After disposal, StartTimer and StopTimer throw ObjectDisposedException.
+  ''' Waits for a running pass to end. After disposal, StartTimer and StopTimer throw
+  ''' ObjectDisposedException.
   ''' </summary>
   Public Sub KillTimer()
-    m_Timer.Dispose()
+    SyncLock m_Monitor
+      m_Timer.Dispose()
+    End SyncLock
   End Sub
 
   Private Sub ExecuteTask(ByVal Task As CAutoTask)
@@ -273,7 +276,10 @@ Friend Class SetManager
 
   Public Sub StopTimer()
     m_EventLog.WriteEntry(Tordezo.Foundation.Instances.Resources.GetText(320, "Common"), EventLogEntryType.Information)
-    m_Timer.Change(System.Threading.Timeout.Infinite, System.Threading.Timeout.Infinite)
+    ' A running pass re-arms the timer when it ends, so the timer is disarmed after it.
+    SyncLock m_Monitor
+      m_Timer.Change(System.Threading.Timeout.Infinite, System.Threading.Timeout.Infinite)
+    End SyncLock
   End Sub
 
 End Class
