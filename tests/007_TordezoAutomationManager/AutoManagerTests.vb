@@ -105,13 +105,45 @@ Public Class AutoManagerTests
         Dim setManager As Object = Activator.CreateInstance(GetType(AutoManager).Assembly.GetType("Tordezo.Automation.Manager.SetManager"), True)
         Dim processTasks As MethodInfo = setManager.GetType().GetMethod("ProcessTasks", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim delay As FieldInfo = setManager.GetType().GetField("m_TimerDelay", BindingFlags.NonPublic Or BindingFlags.Instance)
+        setManager.EventLog = New EventLog("Tordezo", ".", "Tordezo Automation Manager Service")
         Try
+            ' A failed pass, run on the timer's thread, backs off and logs its error; it throws nothing.
             For Each expected As Long In {30000, 60000, 120000}
-                Assert.Throws(Of TargetInvocationException)(Function() processTasks.Invoke(setManager, {Nothing}))
+                processTasks.Invoke(setManager, {Nothing})
                 Assert.Equal(expected, CLng(delay.GetValue(setManager)))
             Next
+            Using log As New EventLog("Tordezo")
+                Assert.Contains(log.Entries.Cast(Of EventLogEntry)(), Function(e) e.EntryType = EventLogEntryType.Error AndAlso e.Message.Contains("SetManager.GetServerID"))
+            End Using
         Finally
             setManager.KillTimer()
+        End Try
+    End Sub
+
+    Private _passes As Integer
+
+    Private Sub SlowPass(ByRef cancel As Boolean)
+        _passes += 1
+        If _passes = 1 Then Threading.Thread.Sleep(1500)
+    End Sub
+
+    <Fact>
+    Public Sub StopDuringAPassKeepsTheTimerStopped()
+        _fixture.AddTask("Reminders")
+        Dim service As Service = StartBehindTheLicenceCheck()
+        Dim willProcess As EventInfo = service.SetManager.GetType().GetEvent("WillProcessTask")
+        willProcess.AddEventHandler(service.SetManager, [Delegate].CreateDelegate(willProcess.EventHandlerType, Me, "SlowPass"))
+        Try
+            service.SetManager.StartTimer()
+            While _passes = 0
+                Threading.Thread.Sleep(50)
+            End While
+            service.SetManager.StopTimer()
+            Dim stoppedAt As Integer = _passes
+            Threading.Thread.Sleep(3000)
+            Assert.Equal(stoppedAt, _passes)
+        Finally
+            service.Halt()
         End Try
     End Sub
 
