@@ -64,6 +64,7 @@ Partial Public Class IndexingEngine
             IndexingEvent.AddProperty("content", GetRecordContent(URI, dataObjectConfiguration, dataObject))
 
             TryCount = 0
+            Result = False
             Do
                 ' A failed send waits 500 ms and counts the failure. Once five failures have been
                 ' counted, the next one shows the record's title and the error, then rethrows,
