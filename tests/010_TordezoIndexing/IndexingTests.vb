@@ -85,6 +85,37 @@ Public Class IndexingTests
     End Sub
 
     <Fact>
+    Public Sub ARowWhoseSendFailsOnceIsSentAgain()
+        _fixture.Execute("DELETE FROM Cust")
+        _fixture.Execute("DELETE FROM InvoiHdr")
+        _fixture.Execute("DELETE FROM DynaParams WHERE ParamName = @p1", "IndexingLastUpdate." & Environment.MachineName)
+        For i As Integer = 1 To 40
+            _fixture.Execute("INSERT INTO Cust (CustId, Name, SolmelioStamp) VALUES (@p1, @p1, @p2)", "R" & i, Date.UtcNow.ToOADate())
+        Next
+        _fixture.Index("/register")
+        Dim indexFile As String = Path.Combine(_fixture.GoogleFolder, "Index.xml")
+        Dim components As String = Path.Combine(_fixture.GoogleFolder, "Components.xml")
+        Dim registration As String = File.ReadAllText(components)
+        File.Delete(indexFile)
+
+        ' Once the first rows are sent, the desktop search stops answering for a moment.
+        Dim outage As Threading.Tasks.Task = Threading.Tasks.Task.Run(
+            Sub()
+                Do Until File.Exists(indexFile)
+                    Threading.Thread.Sleep(1)
+                Loop
+                File.Delete(components)
+                Threading.Thread.Sleep(200)
+                File.WriteAllText(components, registration)
+            End Sub)
+        Assert.Equal(0, _fixture.Index("/index"))
+        outage.Wait()
+        Dim sent As Integer = _fixture.GoogleStore("Index.xml").SelectNodes("/Index/Event").Count
+        File.Delete(indexFile)
+        Assert.Equal(40, sent)
+    End Sub
+
+    <Fact>
     Public Sub OtherArgumentsShowTheHelpBox()
         ' The program's own Main, in this process (under xvfb-run): its command line is the test host's, not the three
         ' arguments Main takes. The box is read and closed as it comes up.
