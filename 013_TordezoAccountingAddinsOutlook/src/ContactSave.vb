@@ -178,8 +178,7 @@ Public Class ContactSave
             userProperty = .UserProperties.Add("Tordezo.CustomerID", Op.OlUserPropertyType.olNumber, True)
             userProperty.Value = GetMemberValue(dataSet.Section.Members.Item("InCustId"))
             ' The zero child ID marks this entry as the customer itself rather than one of its
-            ' contact persons. It is the value the first query in
-            ' FindContactWithIDParentIDAndDb matches.
+            ' contact persons, which FindContactWithIDParentIDAndDb never matches.
             userProperty1 = .UserProperties.Add("Tordezo.CustContactID", Op.OlUserPropertyType.olNumber, True)
             userProperty1.Value = 0
 
@@ -245,8 +244,8 @@ Public Class ContactSave
             .Categories = Tordezo.Accounting.Foundation.Application.AppObject.GetText(1781)
             userProperty = .UserProperties.Add("Tordezo.SupplierID", Op.OlUserPropertyType.olNumber, True)
             userProperty.Value = GetMemberValue(dataSet.Section.Members.Item("InSuppId"))
-            ' The zero child ID marks this entry as the supplier itself. It is the value the
-            ' first query in FindContactWithIDParentIDAndDb matches.
+            ' The zero child ID marks this entry as the supplier itself, which
+            ' FindContactWithIDParentIDAndDb never matches.
             userProperty1 = .UserProperties.Add("Tordezo.SuppContactID", Op.OlUserPropertyType.olNumber, True)
             userProperty1.Value = 0
 
@@ -456,14 +455,10 @@ Public Class ContactSave
          If contactItems Is Nothing Then
             FindContactWithIDParentIDAndDb = Nothing
          Else
-            ' A match whose child ID is 0 under the same parent and database is tried first.
-            ' The exact child ID is tried only when no such entry exists. So a record saved
-            ' with a zero child ID under this parent takes priority over the contact's own
-            ' record.
-            FindContactWithIDParentIDAndDb = CType(contactItems.Find("[" & propertyID & "] = 0 AND [" & parentPropertyID & "] = " & parentId & " AND [Tordezo.DbId] = '" & DatabaseId & "'"), Op.ContactItem)
-            If (FindContactWithIDParentIDAndDb Is Nothing) Then
-               FindContactWithIDParentIDAndDb = CType(contactItems.Find("[" & propertyID & "] = " & objectID & " AND [" & parentPropertyID & "] = " & parentId & " AND [Tordezo.DbId] = '" & DatabaseId & "'"), Op.ContactItem)
-            End If
+            ' Only the exact child ID under the same parent and database matches. The parent's
+            ' own entry carries a zero child ID, so it is never taken for one of its contact
+            ' persons.
+            FindContactWithIDParentIDAndDb = CType(contactItems.Find("[" & propertyID & "] = " & objectID & " AND [" & parentPropertyID & "] = " & parentId & " AND [Tordezo.DbId] = '" & DatabaseId & "'"), Op.ContactItem)
          End If
 
          DisposeObject(contactItems)
