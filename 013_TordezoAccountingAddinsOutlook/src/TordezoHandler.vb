@@ -79,9 +79,9 @@ Friend Class TordezoHandler
 
             objectId = GetFormIdFromAction(action, type)
 
-            ' The key is built only for insert mode; other modes pass an empty key. Example:
-            ' idValue 42 gives "<id field of the type>=42".
-            If (openMode = EvmeVio.FormOpenModeEnum.fomRecordCreator) Then
+            ' The key is built for every mode but insert, which passes an empty key and takes
+            ' its values from the properties. Example: idValue 42 gives "<id field of the type>=42".
+            If (openMode <> EvmeVio.FormOpenModeEnum.fomRecordCreator) Then
                 ObjectKey = ContactCommon.GetIdByType(type) & "=" & idValue
             End If
 
