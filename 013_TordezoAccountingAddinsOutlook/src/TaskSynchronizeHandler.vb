@@ -269,6 +269,8 @@ Friend Class TaskSynchronizeHandler
                 If .chkDontAskAgain.Checked = True And CheckboxValue = False Then
                     Tordezo.Accounting.Foundation.Application.AppObject.Settings.LetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportdontaskOutlookQuestion, "true")
                 End If
+                ' The answer given with the box checked is the one the syncs that do not ask take.
+                If .chkDontAskAgain.Checked = True Then Tordezo.Accounting.Foundation.Application.AppObject.Settings.LetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportOutlookQuestion, CStr(OpenAskQuestionForm).ToLower())
 
                 .Dispose()
             End With
