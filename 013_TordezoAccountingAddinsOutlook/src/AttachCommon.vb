@@ -132,8 +132,9 @@ Friend NotInheritable Class AttachCommon
 				Dim attachButton As Office.CommandBarButton
 
 				' Deleting the buttons leaves the popup empty, so InitAttachPopup rebuilds it when
-				' it is shown again.
-				For Each attachButton In attachPopup.Controls
+				' it is shown again. They go from the last, as a delete moves the next into its place.
+				For i As Integer = attachPopup.Controls.Count To 1 Step -1
+					attachButton = CType(attachPopup.Controls(i), Office.CommandBarButton)
 					attachButton.Delete()
 				Next
 
