@@ -25,8 +25,8 @@ Partial Friend Class ContactInspectorToolbar
             If Not ToolbarInitialized Then Exit Sub
 
             ContactCommon.ReleaseButtons(m_ActionButtons)
-            For Each ctrl As CommandBarControl In m_ContactPopupAction.Controls
-                ctrl.Delete()
+            For i As Integer = m_ContactPopupAction.Controls.Count To 1 Step -1
+                m_ContactPopupAction.Controls(i).Delete()
             Next
 
             m_ActionButtons = ContactCommon.CreateActionsButton(CommandBar.Controls, ContactCommon.GetTypesFromUserProperty(ActiveContact), m_ContactButtonAction, m_ContactPopupAction, False, AddressOf ContactButtonActionClick, AddressOf ActionButtonClick)
