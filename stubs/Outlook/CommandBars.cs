@@ -110,9 +110,12 @@ namespace Tordezo.Stubs.Outlook
             return control;
         }
 
+        // Office's walk over the controls: by position on the live list, so that a control
+        // deleted during the walk moves the next one into its place, which the walk then passes.
         public IEnumerator GetEnumerator()
         {
-            return List.ToArray().GetEnumerator();
+            for (int i = 0; i < List.Count; i++)
+                yield return List[i];
         }
 
         // The control whose caption is given, at any depth (the user finding a button).
