@@ -112,6 +112,67 @@ Partial Public Class AddInTests
     End Sub
 
     <Fact>
+    Public Sub ACustomerContactPersonIsImportedBesideItsImportedCustomer()
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('KAPPA', 'Kappa Co.')")
+        Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'KAPPA'"))
+        _outlook.Execute("INSERT INTO CustContact (ExID, ContactId, Email) VALUES (@p1, 'Kim Kappa', 'kim@kappa.test')", id)
+        _outlook.OpenCompany()
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
+            Dim import As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Import contacts from"), Popup)
+            OutlookFixture.PickRecord("KAPPA")
+            CType(import.Items.Find("Customers"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+
+            ' The contact person becomes a contact of its own; the customer's contact stays as it was.
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.PickRecord("Kim Kappa")
+            CType(import.Items.Find("Customer contacts"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal(Texts(7167), OutlookFixture.Messages)
+            Assert.Equal("kim@kappa.test", _outlook.Outlook.Contacts.List.OfType(Of Contact)().Single(Function(c) c.FullName = "Kim Kappa").Email1Address)
+            Assert.Single(_outlook.Outlook.Contacts.List.OfType(Of Contact)().Where(Function(c) c.FullName = "Kappa Co."))
+        Finally
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportToDosKeepsTheAnswerGivenWithDontAskForTheSyncOnOpening()
+        Dim settings As ValraTro._CSettings = CType(New ValraTro.CPhoenixAppObject().PhoenixApplication.Settings, ValraTro._CSettings)
+        Dim bar As Bar = OutlookFixture.TordezoBar(_outlook.Explorer.Bars)
+        _outlook.OpenCompany()
+        _outlook.Execute("INSERT INTO ToDo (Date, Descr, Done) VALUES (@p1, 'Ship the order', 0)", New Date(2026, 12, 3))
+        Try
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Tasks)
+            ' The user checks "don't ask again" and answers Yes.
+            OutlookFixture.FormActions.Enqueue(Sub(question As Form)
+                                                   question.Controls.OfType(Of CheckBox)().Single().Checked = True
+                                                   question.DialogResult = DialogResult.Yes
+                                               End Sub)
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Import to-dos")
+            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
+            OutlookFixture.Click(bar, "Close company")
+
+            ' Opening the company imports a new to-do without asking.
+            _outlook.Execute("INSERT INTO ToDo (Date, Descr, Done) VALUES (@p1, 'Pay the rent', 0)", New Date(2026, 12, 4))
+            OutlookFixture.Forms.Clear()
+            OutlookFixture.Click(bar, "Open company")
+            Assert.Empty(OutlookFixture.Forms)
+            Assert.Contains(_outlook.Outlook.Tasks.List.OfType(Of Task)(), Function(t) t.Subject = "Pay the rent")
+        Finally
+            settings.LetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportdontaskOutlookQuestion, "false")
+            settings.LetSetting(ValraTro.DynaPhoenixAppSettings.pasAskQuestionsDisplayImportOutlookQuestion, "false")
+            For Each task As Task In _outlook.Outlook.Tasks.List.OfType(Of Task)().ToList()
+                task.Delete()
+            Next
+            _outlook.Execute("DELETE FROM ToDo WHERE Descr = 'Pay the rent'")
+            OutlookFixture.Click(bar, "Close company")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AddAsAttachmentSavesTheSelectedMailOnThePickedRecord()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Attachments-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
@@ -254,6 +315,41 @@ Partial Public Class AddInTests
             Assert.Equal(id, CInt(contact.UserProperties.Find("Tordezo.SupplierID").Value))
             Assert.Equal(CStr(id), contact.CustomerID)
         Finally
+            inspector.Close()
+            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ActionsOfALinkedContactShowItsRecord()
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('OMEGA', 'Omega Co.')")
+        _outlook.Execute("INSERT INTO Supp (SuppId, Name) VALUES ('OMEGA', 'Omega Parts')")
+        Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'OMEGA'"))
+        _outlook.OpenCompany()
+        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
+        contact.FullName = "Olga Omega"
+        contact.Save()
+        Dim inspector As InspectorWindow = _outlook.Outlook.OpenInspector(contact)
+        Dim bar As Bar = OutlookFixture.TordezoBar(inspector.Bars)
+        Dim output As IO.TextWriter = Console.Out
+        Dim written As New IO.StringWriter()
+        Console.SetOut(written)
+        Try
+            OutlookFixture.PickRecord("OMEGA")
+            CType(CType(bar.Items.Find("Associate with"), Popup).Items.Find("Customer"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Dim actions As Popup = bar.Items.OfType(Of Popup)().Single(Function(p) p.Caption = "Actions")
+            CType(actions.Items.Find(Texts(7268)(0)), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Contains("ShowObjectInSystemManager FCustInfo fomRecordLocator InCustId=" & id, written.ToString())
+
+            ' Linked to a supplier too, the actions are built again, one menu a record.
+            OutlookFixture.PickRecord("OMEGA")
+            CType(CType(bar.Items.Find("Associate with"), Popup).Items.Find("Supplier"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            Assert.Equal(Texts(1573, 1781), actions.Items.OfType(Of Tordezo.Stubs.Outlook.Control)().Select(Function(c) c.Caption))
+        Finally
+            Console.SetOut(output)
             inspector.Close()
             OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
         End Try
