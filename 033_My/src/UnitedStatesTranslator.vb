@@ -41,8 +41,8 @@ Public Class UnitedStatesTranslator
             ' address parts.
             Case "SoldTo", "ShipTo"
                 ApplyCustomersReplace(Value)
-                ApplyAddressesReplace(Value)
                 ApplyCustomerAddressesReplace(Value, ReplaceSearchMode.rsmDefault)
+                ApplyAddressesReplace(Value)
                 ApplyCitiesReplace(Value, ReplaceSearchMode.rsmDefault)
                 ApplyCountriesReplace(Value)
                 ApplyAreasReplace(Value, ReplaceSearchMode.rsmDefault)
