@@ -13,6 +13,9 @@ Public Class FieldUpdater
     Private _fieldName As String
     Private _criterias As String
 
+    ' Put before each value written, so that no later row's WHERE matches a row already translated.
+    Private Const TranslatedMark As String = "~"
+
     Public Event Progress(ByVal Percentage As Integer)
 
     Public Sub New(ByVal TableName As String, ByVal FieldName As String, Optional ByVal Criterias As String = Nothing)
@@ -67,6 +70,7 @@ Public Class FieldUpdater
         Dim strselectcmd As String
         Dim TotalRows As Integer
         Dim OriginalValue As String = String.Empty
+        Dim TranslatedValues As New List(Of String)
 
         If FieldExists(Connection) Then
 
@@ -107,10 +111,11 @@ Public Class FieldUpdater
                                         ' OLE DB parameters are positional, so NewValue must be
                                         ' added before the WHERE value.
                                         innercommand.CommandText = "UPDATE [" + TableName + "] SET [" + FieldName + "]=? WHERE [" + FieldName + "]=?"
-                                        With innercommand.Parameters.Add(New OleDbParameter("NewValue", OriginalValue))
+                                        With innercommand.Parameters.Add(New OleDbParameter("NewValue", TranslatedMark + OriginalValue))
                                             .DbType = DbType.String
                                             .Direction = ParameterDirection.Input
                                         End With
+                                        TranslatedValues.Add(OriginalValue)
                                     End If
                                     ' add where clause
                                     With innercommand.Parameters.Add(New OleDbParameter("OriginalValue", CStr(row(FieldName))))
@@ -135,6 +140,15 @@ Public Class FieldUpdater
                     Next
                 End Using
             End Using
+            ' Once every row is done, the mark is taken off the values written.
+            For Each TranslatedValue As String In TranslatedValues
+                Using markcommand As OleDbCommand = Connection.CreateCommand()
+                    markcommand.CommandText = "UPDATE [" + TableName + "] SET [" + FieldName + "]=? WHERE [" + FieldName + "]=?"
+                    markcommand.Parameters.Add(New OleDbParameter("NewValue", TranslatedValue))
+                    markcommand.Parameters.Add(New OleDbParameter("MarkedValue", TranslatedMark + TranslatedValue))
+                    markcommand.ExecuteNonQuery()
+                End Using
+            Next
             Return True
         Else
             Return True
