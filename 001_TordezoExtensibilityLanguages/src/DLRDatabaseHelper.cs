@@ -70,6 +70,7 @@ namespace Tordezo.Extensibility.Languages
 					{
 						throw new System.Exception("Cannot uninstall personalized language.");
 					}
+					return true;
 				}
 			}
 			catch (System.Exception ex)
