@@ -189,6 +189,7 @@ namespace Tordezo.Common.Components.Zip
             catch (Exception e)
             {
                 _error = "ZipFiles - " + e.Message;                
+                return false;
             }        
             return true;
         }
