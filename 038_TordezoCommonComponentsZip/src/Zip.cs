@@ -319,6 +319,7 @@ namespace Tordezo.Common.Components.Zip
         /// <returns>true - Sucesso, false - Caso contrário</returns>
         private bool DecompressArchive(string zipFileName, string targetDirectory)
         {            
+            bool extracted = true;
             try
             {
                 // Convert.ToInt16 throws above 32767 entries. The catch below then returns false
@@ -335,11 +336,11 @@ namespace Tordezo.Common.Components.Zip
                         streamIn.Password = _password;                        
                         _position = 0;
                         ZipEntry entry;
-                        // The result of ExtractFile is not checked, so a cancelled or refused
-                        // entry does not stop the remaining entries.
+                        // A cancelled or refused entry does not stop the remaining entries, but
+                        // the archive is then reported as not fully extracted.
                         while ((entry= streamIn.GetNextEntry()) != null)
                         {
-                            ExtractFile(streamIn, entry, targetDirectory);
+                            extracted &= ExtractFile(streamIn, entry, targetDirectory);
                         }
                     }
                 }
@@ -349,7 +350,7 @@ namespace Tordezo.Common.Components.Zip
                 _error = "Exception decompressing - " + e.Message;
                 return false;
             }            
-            return true;
+            return extracted;
         }
 
         /// <summary>
