@@ -36,6 +36,8 @@ Public Class TranslationRulesTests
         Assert.True(changed)
         Assert.Equal("Montgomery" & vbCrLf & "GA", shipTo)
         Assert.Equal("1 GAin", Translate("InvoiHdr", "ShipTo", "1 Main", changed))
+        ' A suite on the shared street keeps its own street.
+        Assert.Equal("1400 Industrial Road", Translate("InvoiHdr", "SoldTo", "1900 Oak St. Suite 300", changed))
     End Sub
 
     <Fact>
