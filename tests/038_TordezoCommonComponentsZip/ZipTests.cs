@@ -47,6 +47,10 @@ namespace Tordezo.Common.Components.Zip.Tests
             string missing = Path.Combine(NewFolder(), "none.zip");
             Assert.False(zip.ZipFiles(new FileNameCollection(), missing));
             Assert.Equal("Missing Files", zip.Error);
+            var files = new FileNameCollection();
+            files.Add(Path.Combine(NewFolder(), "*.txt"));
+            Assert.False(zip.ZipFiles(files, Path.Combine(missing + ".folder", "out.zip")));
+            Assert.StartsWith("ZipFiles - ", zip.Error);
             Assert.False(zip.UnZipFiles(missing, null));
             Assert.Equal("Missing output file", zip.Error);
             Assert.False(zip.UnZipFiles(missing, NewFolder()));
@@ -72,7 +76,7 @@ namespace Tordezo.Common.Components.Zip.Tests
             Directory.CreateDirectory(target);
 
             var zip = new Zip();
-            zip.UnZipFiles(archive, target);
+            Assert.False(zip.UnZipFiles(archive, target));
             Assert.Contains("outside the target directory", zip.Error);
             Assert.False(File.Exists(Path.Combine(folder, "evil.txt")));
             Assert.Equal("B", File.ReadAllText(Path.Combine(target, "good.txt")));
