@@ -91,7 +91,8 @@ namespace TordezoExtensibilityLanguages.Tests
                 Assert.Equal("{DLR}", stored.Guid);
                 Assert.Equal("Annuler", stored.Language.Entries.First(entry => entry.Id == 2).Text);
                 Assert.False(new LanguageHelper().ImportDLR(file + ".missing"));
-                stored.Remove();
+                Assert.True(new DLRDatabaseHelper().TryDLRRemove(stored));
+                Assert.False(new DLRDatabaseHelper().TryDLRRemove(stored));
             }
             finally
             {
