@@ -627,9 +627,10 @@ Public Class DataGrid
 
                    For Each l_selectedItem As GridEXSelectedItem In _dataGrid.SelectedItems
                        If l_selectedItem.RowType = RowType.Record Then
-                           ' The grid row index is used as the DataTable row position. The ID
-                           ' must convert with CInt, so it has to be an integer value.
-                           Dim l_dataRow As System.Data.DataRow = l_dataTable.Rows(l_selectedItem.GetRow.RowIndex)
+                           ' The grid row's own data row is used, since sorting and grouping move
+                           ' rows away from their DataTable position. The ID must convert with
+                           ' CInt, so it has to be an integer value.
+                           Dim l_dataRow As System.Data.DataRow = CType(l_selectedItem.GetRow.DataRow, System.Data.DataRowView).Row
                            Dim l_idField As Integer = CInt(l_dataRow(0))
 
                            If l_stringList.Length <> 0 Then l_stringList.Append(",")

@@ -150,16 +150,19 @@ namespace Janus.Windows.GridEX
 
     public class GridEXRow
     {
-        internal GridEXRow(int index) { RowIndex = index; }
+        internal GridEXRow(int index, object dataRow) { RowIndex = index; DataRow = dataRow; }
         public int RowIndex { get; }
+        /// <summary>The data source's item that the row shows (a DataRowView for a DataTable).</summary>
+        public object DataRow { get; }
     }
 
     public class GridEXSelectedItem
     {
         readonly int _row;
-        internal GridEXSelectedItem(int row) { _row = row; }
+        readonly object _dataRow;
+        internal GridEXSelectedItem(int row, object dataRow) { _row = row; _dataRow = dataRow; }
         public RowType RowType => RowType.Record;
-        public GridEXRow GetRow() => new GridEXRow(_row);
+        public GridEXRow GetRow() => new GridEXRow(_row, _dataRow);
     }
 
     public class ColumnActionEventArgs : EventArgs { public ColumnActionEventArgs(GridEXColumn column) { Column = column; } public GridEXColumn Column { get; } }
@@ -250,7 +253,7 @@ namespace Janus.Windows.GridEX
         }
         public GridEXColumn CurrentColumn => _grid.CurrentCell == null ? null : ColumnOf(_grid.Columns[_grid.CurrentCell.ColumnIndex]);
         public GridEXSelectedItem[] SelectedItems =>
-            _grid.SelectedRows.Cast<DataGridViewRow>().Where(r => !r.IsNewRow).OrderBy(r => r.Index).Select(r => new GridEXSelectedItem(r.Index)).ToArray();
+            _grid.SelectedRows.Cast<DataGridViewRow>().Where(r => !r.IsNewRow).OrderBy(r => r.Index).Select(r => new GridEXSelectedItem(r.Index, r.DataBoundItem)).ToArray();
 
         public GridArea HitTest() { var p = PointToClient(Cursor.Position); return HitTest(p.X, p.Y); }
         public GridArea HitTest(int x, int y)
