@@ -742,7 +742,7 @@ Public Class DataGrid
 						Else
 							' Time buckets are compared as numbers. An empty value only
 							' matches an empty bucket.
-							l_insertRow = CDbl(l_enumValue) = CDbl(_drillDownValue)
+							l_insertRow = CStr(l_enumValue) <> "" AndAlso _drillDownValue <> "" AndAlso CDbl(l_enumValue) = CDbl(_drillDownValue)
 						End If
 					Case Else
 						l_insertRow = (String.Compare(CStr(GetValue(customFilterMember, app)), _drillDownValue, True, System.Globalization.CultureInfo.InvariantCulture) = 0)
