@@ -342,7 +342,7 @@ Partial Public Class Main
 
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
-            Dim chart As Chart = CType(GetActiveIndicator(), Chart)
+            Dim chart As IIndicator = GetActiveIndicator()
             Dim shouldMinimize As Boolean
 
             If chart Is Nothing Then
@@ -351,10 +351,10 @@ Partial Public Class Main
                 ' Escape steps one drill-down level back first; it minimizes only at the top level
                 ' or for non-chart indicators.
                 If chart.Type = IndicatorType.Chart Then
-                    If chart.DrilldownLevel = 0 Then
+                    If CType(chart, Chart).DrilldownLevel = 0 Then
                         shouldMinimize = True
                     Else
-                        chart.DrilldownBack()
+                        CType(chart, Chart).DrilldownBack()
                     End If
                 Else
                     shouldMinimize = True
