@@ -466,10 +466,10 @@ Public Class DashboardTests
     ''' The main window (behind the licence check) on a new saved layout of one panel, Invoices,
     ''' that holds one chart, Existing (on the source given, else on a free query).
     ''' </summary>
-    Private Shared Function OpenMain(ByVal layoutName As String, Optional ByVal source As IDataSource = Nothing) As Main
+    Private Shared Function OpenMain(ByVal layoutName As String, Optional ByVal source As IDataSource = Nothing, Optional ByVal indicator As IIndicator = Nothing) As Main
         Dim layout As New Layout With {.Name = layoutName}
         Dim panel As New Tordezo.Dashboard.Panel With {.Name = "Invoices"}
-        panel.Indicators.Add(NewChart("Existing", If(source, New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson"))))
+        panel.Indicators.Add(If(indicator, NewChart("Existing", If(source, New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson")))))
         layout.Panels.Add(panel)
         layout.Save()
         Dim main As Main = Tordezo.Dashboard.Application.ClassFactory.CreateMainForm()
@@ -546,6 +546,44 @@ Public Class DashboardTests
         timer.Stop()
 
         Assert.Equal(2, rows)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeIsTakenWhileAGridIsTheActiveIndicator()
+        Dim main As Main = OpenMain("Escape", indicator:=New Tordezo.Dashboard.DataGrid With {.Title = "Invoices", .DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr"}})
+        CType(CType(main.MdiChildren.Single().Tag, Tordezo.Dashboard.Panel).Indicators(0), IIndicator).Highlight(True)
+
+        ' Escape minimizes the window (a display with no window manager keeps it as it is).
+        Try
+            GetType(Main).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {New KeyEventArgs(Keys.Escape)})
+        Finally
+            DisposeMain(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DrillDownOnSelectedRowsOfASortedGridSendsTheirIDs()
+        AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Cid")
+        Dim cid As Integer = CInt(Instances.Application.Database.GetDataTable("SELECT InInvoiId FROM InvoiHdr WHERE SalesPerson = 'Cid'").Rows(0)(0))
+        Dim grid As New Tordezo.Dashboard.DataGrid With {.Title = "Invoices", .DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr", .FormID = "Invoices"}}
+        Dim sent As New StringWriter
+        Dim console As TextWriter = System.Console.Out
+        Using host As New Form
+            grid.Attach(host)
+            Assert.True(grid.RefreshData())
+            Dim shown As Janus.Windows.GridEX.GridEX = CType(grid.Control, Janus.Windows.GridEX.GridEX)
+            shown.RootTable.SortKeys.Add(New Janus.Windows.GridEX.GridEXSortKey With {.Column = shown.RootTable.Columns("InvoiHdr.SalesPerson"), .SortOrder = Janus.Windows.GridEX.SortOrder.Descending})
+            CType(shown.Controls(0), DataGridView).Rows(0).Selected = True
+            System.Console.SetOut(sent)
+            Try
+                ' A double click on a cell drills down to the selected rows.
+                GetType(Tordezo.Dashboard.DataGrid).GetMethod("DrilldownSystemManager", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {True})
+            Finally
+                System.Console.SetOut(console)
+            End Try
+        End Using
+
+        Assert.Contains("IN(" & cid & ")", sent.ToString())
     End Sub
 
     <Fact>
