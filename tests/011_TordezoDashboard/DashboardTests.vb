@@ -357,7 +357,7 @@ Public Class DashboardTests
     <Fact>
     Public Sub ColumnEditorHidesAndMovesTheGridsColumns()
         AddInvoices(Date.Today, "Ann")
-        Dim grid As New Tordezo.Dashboard.DataGrid With {.Title = "Invoices"}
+        Dim grid As New Tordezo.Dashboard.DataGrid With {.Title = "Invoices", .ID = Guid.NewGuid().ToString("N")}
         grid.DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr"}
         grid.Attach(New Control)
         Assert.True(grid.RefreshData())
@@ -378,6 +378,14 @@ Public Class DashboardTests
         Dim shown As String() = columns()
         Assert.DoesNotContain("InvoiHdr.SoldTo", shown)
         Assert.True(Array.IndexOf(shown, "InvoiHdr.SalesPerson") < Array.IndexOf(shown, "InvoiHdr.ShipTo"))
+
+        ' Closing the grid saves its columns; the grid made anew under its ID shows them again.
+        grid.Detach()
+        grid = New Tordezo.Dashboard.DataGrid With {.Title = "Invoices", .ID = grid.ID}
+        grid.DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr"}
+        grid.Attach(New Control)
+        Assert.True(grid.RefreshData())
+        Assert.DoesNotContain("InvoiHdr.SoldTo", columns())
     End Sub
 
     <Fact>

@@ -58,7 +58,7 @@ namespace Tordezo.Stubs.Framework
             return true;
         }
 
-        /// <summary>The saved columns; False when none were saved. New members get a column, shown when asked.</summary>
+        /// <summary>The saved columns, each given its member again; False when none were saved. New members get a column, shown when asked.</summary>
         public bool Load(EvmeVio.ISection Section, string LayoutName, bool AutoShowNewColumns)
         {
             string file = SettingFile(Section, LayoutName, false);
@@ -70,8 +70,11 @@ namespace Tordezo.Stubs.Framework
                 SortOrder = (DynaGridLib.DynaSortDirectionEnum)(int)e.Attribute("SortOrder"), AggregateFunction = (DynaGridLib.DynaAggregateEnum)(int)e.Attribute("AggregateFunction"),
             }).ToList();
             foreach (EvmeVio.IMember member in Section.Members)
-                if (get_ItemByName(member.FullName) == null)
-                    _columns.Add(new CColumnInfoClass(member.FullName) { Member = member, Visible = AutoShowNewColumns, Position = _columns.Count, Width = 1500 });
+            {
+                DynaGridLib.CColumnInfo column = get_ItemByName(member.FullName);
+                if (column != null) column.Member = member;
+                else _columns.Add(new CColumnInfoClass(member.FullName) { Member = member, Visible = AutoShowNewColumns, Position = _columns.Count, Width = 1500 });
+            }
             return true;
         }
 
