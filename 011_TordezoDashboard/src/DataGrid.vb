@@ -621,7 +621,6 @@ Public Class DataGrid
                Application.Instance.ProcessingSystemManagerDrilldown = True
 
                If selectedRowsOnly Then
-                   Dim l_dataTable As System.Data.DataTable = CType(_dataGrid.DataSource, System.Data.DataTable)
                    Dim l_idColumnName As String = Foundation.Instances.Application.BusinessObjectsUtils.GetSectionIDName(CType(l_dataObjectInfo.DataObject, RalleRix.CDataObject).Sections.Header)
                    Dim l_stringList As New System.Text.StringBuilder
 
