@@ -298,12 +298,17 @@ Partial Public Class AddInTests
     <Fact>
     Public Sub AssociateLinksTheOpenContactWithThePickedRecord()
         _outlook.Execute("INSERT INTO Supp (SuppId, Name) VALUES ('DELTA', 'Delta Parts')")
+        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('OMEGA', 'Omega Co.')")
         Dim id As Integer = CInt(_outlook.Execute("SELECT InSuppId FROM Supp WHERE SuppId = 'DELTA'"))
+        Dim customerId As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'OMEGA'"))
         _outlook.OpenCompany()
         Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
         contact.FullName = "Dana Delta"
         contact.Save()
         Dim inspector As InspectorWindow = _outlook.Outlook.OpenInspector(contact)
+        Dim output As IO.TextWriter = Console.Out
+        Dim written As New IO.StringWriter()
+        Console.SetOut(written)
         Try
             OutlookFixture.Messages.Clear()
             OutlookFixture.PickRecord("DELTA")
@@ -314,40 +319,16 @@ Partial Public Class AddInTests
             Assert.Equal({String.Format(Texts(7293)(0), "Dana Delta")}, OutlookFixture.Messages)
             Assert.Equal(id, CInt(contact.UserProperties.Find("Tordezo.SupplierID").Value))
             Assert.Equal(CStr(id), contact.CustomerID)
-        Finally
-            inspector.Close()
-            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
-        End Try
-    End Sub
 
-    <Fact>
-    Public Sub ActionsOfALinkedContactShowItsRecord()
-        _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('OMEGA', 'Omega Co.')")
-        _outlook.Execute("INSERT INTO Supp (SuppId, Name) VALUES ('OMEGA', 'Omega Parts')")
-        Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'OMEGA'"))
-        _outlook.OpenCompany()
-        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
-        contact.FullName = "Olga Omega"
-        contact.Save()
-        Dim inspector As InspectorWindow = _outlook.Outlook.OpenInspector(contact)
-        Dim bar As Bar = OutlookFixture.TordezoBar(inspector.Bars)
-        Dim output As IO.TextWriter = Console.Out
-        Dim written As New IO.StringWriter()
-        Console.SetOut(written)
-        Try
+            ' Linked to a customer too, the actions are built again, one menu a record, and show the linked record.
             OutlookFixture.PickRecord("OMEGA")
-            CType(CType(bar.Items.Find("Associate with"), Popup).Items.Find("Customer"), Tordezo.Stubs.Outlook.Button).Execute()
+            CType(records.Items.Find("Customer"), Tordezo.Stubs.Outlook.Button).Execute()
             Application.DoEvents()
-            Dim actions As Popup = bar.Items.OfType(Of Popup)().Single(Function(p) p.Caption = "Actions")
+            Dim actions As Popup = OutlookFixture.TordezoBar(inspector.Bars).Items.OfType(Of Popup)().Single(Function(p) p.Caption = "Actions")
+            Assert.Equal(Texts(1573, 1781), actions.Items.OfType(Of Tordezo.Stubs.Outlook.Control)().Select(Function(c) c.Caption))
             CType(actions.Items.Find(Texts(7268)(0)), Tordezo.Stubs.Outlook.Button).Execute()
             Application.DoEvents()
-            Assert.Contains("ShowObjectInSystemManager FCustInfo fomRecordLocator InCustId=" & id, written.ToString())
-
-            ' Linked to a supplier too, the actions are built again, one menu a record.
-            OutlookFixture.PickRecord("OMEGA")
-            CType(CType(bar.Items.Find("Associate with"), Popup).Items.Find("Supplier"), Tordezo.Stubs.Outlook.Button).Execute()
-            Application.DoEvents()
-            Assert.Equal(Texts(1573, 1781), actions.Items.OfType(Of Tordezo.Stubs.Outlook.Control)().Select(Function(c) c.Caption))
+            Assert.Contains("ShowObjectInSystemManager FCustInfo fomRecordLocator InCustId=" & customerId, written.ToString())
         Finally
             Console.SetOut(output)
             inspector.Close()
