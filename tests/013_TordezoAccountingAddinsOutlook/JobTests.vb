@@ -343,6 +343,7 @@ Partial Public Class AddInTests
         contact.FullName = "Bob Jones"
         contact.CompanyName = "Jones Tools"
         contact.Email1Address = "bob@jones.test"
+        contact.BusinessTelephoneNumber = "555-1234x12"
         contact.Save()
         Try
             _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
@@ -357,29 +358,8 @@ Partial Public Class AddInTests
             Assert.NotNull(id)
             ' The contact now names the new customer.
             Assert.Equal(CInt(id), CInt(contact.UserProperties.Find("Tordezo.CustomerID").Value))
-        Finally
-            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
-            OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ExportContactSplitsAnExtensionWrittenAfterTheLastDigit()
-        _outlook.OpenCompany()
-        Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
-        contact.FullName = "Cy Young"
-        contact.CompanyName = "Young Lumber"
-        contact.NickName = "YOUNG"
-        contact.BusinessTelephoneNumber = "555-1234x12"
-        contact.Save()
-        Try
-            _outlook.Explorer.SwitchFolder(_outlook.Outlook.Contacts)
-            _outlook.Explorer.Select(contact)
-            Dim customer As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Export contact to"), Popup)
-            CType(customer.Items.Find("Customer"), Tordezo.Stubs.Outlook.Button).Execute()
-            Application.DoEvents()
-
-            Assert.Equal("555-1234 x12", CStr(_outlook.Execute("SELECT Tel1 + ' x' + TelExt1 FROM Cust WHERE Name = 'Young Lumber'")))
+            ' An extension written right after the last digit keeps that digit in the phone.
+            Assert.Equal("555-1234 x12", CStr(_outlook.Execute("SELECT Tel1 + ' x' + TelExt1 FROM Cust WHERE Name = 'Jones Tools'")))
         Finally
             _outlook.Explorer.SwitchFolder(_outlook.Outlook.Inbox)
             OutlookFixture.Click(OutlookFixture.TordezoBar(_outlook.Explorer.Bars), "Close company")
