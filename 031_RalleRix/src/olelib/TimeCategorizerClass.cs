@@ -10,19 +10,24 @@ namespace olelib {
     [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     public class TimeCategorizerClass : ICategorizer, TimeCategorizer {
         /// <summary>
-        /// pszDesc is a managed string marshalled as a pointer, and cch gives the buffer length in
+        /// pszDesc is the caller's buffer, filled with the description, and cch gives its length in
         /// characters.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void GetDescription([InAttribute()] [OutAttribute()] [MarshalAsAttribute(UnmanagedType.LPWStr)] string pszDesc, [InAttribute()] int cch);
+        public virtual extern void GetDescription([InAttribute()] [OutAttribute()] [MarshalAsAttribute(UnmanagedType.LPWStr)] System.Text.StringBuilder pszDesc, [InAttribute()] int cch);
         /// <summary>
         /// apidl and rgCategoryIds are the first elements of arrays with cidl entries each.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void GetCategory([InAttribute()] int cidl, [InAttribute()] ref int apidl, [InAttribute()] [OutAttribute()] ref int rgCategoryIds);
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void GetCategoryInfo([InAttribute()] int dwCategoryId, [InAttribute()] ref CATEGORY_INFO pCI);
+        public virtual extern void GetCategoryInfo([InAttribute()] int dwCategoryId, [InAttribute()] [OutAttribute()] ref CATEGORY_INFO pCI);
+        /// <summary>
+        /// The comparison is carried in the success HRESULT: negative, zero or positive as the first
+        /// category sorts before, with or after the second.
+        /// </summary>
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void CompareCategory([InAttribute()] CATSORT_FLAGS csfFlags, [InAttribute()] int dwCategoryId1, [InAttribute()] int dwCategoryId2);
+        [PreserveSigAttribute()]
+        public virtual extern int CompareCategory([InAttribute()] CATSORT_FLAGS csfFlags, [InAttribute()] int dwCategoryId1, [InAttribute()] int dwCategoryId2);
     }
 }
