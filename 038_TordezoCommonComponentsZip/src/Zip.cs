@@ -402,13 +402,6 @@ namespace Tordezo.Common.Components.Zip
                         BeforeProcessUnZipFile(this, BeforeArguments);
                     if (BeforeArguments.Cancel) return false;
                 
-                    // The failure event fires for every entry before its data is written, and
-                    // Cancel here skips that entry.
-                    ZipScanEventArgs FailureArguments = new ZipScanEventArgs(fileName, _position, _numberOfFiles, false);
-                    if (UnZipFileFailure != null)
-                        UnZipFileFailure(this, FailureArguments);                
-                    if (FailureArguments.Cancel) return false;                
-                    
                     if (!Directory.Exists(Path.GetDirectoryName(BeforeArguments.FileName)))
                         Directory.CreateDirectory(Path.GetDirectoryName(BeforeArguments.FileName));
                 
@@ -439,6 +432,11 @@ namespace Tordezo.Common.Components.Zip
             catch(Exception e)
             {
                 _error = "Extract File - " + e.Message;
+                // The failure event fires only for an entry that failed, as on the zip side, and
+                // carries the entry's name in the archive.
+                ZipScanEventArgs FailureArguments = new ZipScanEventArgs(theEntry.Name, _position, _numberOfFiles, false);
+                if (UnZipFileFailure != null)
+                    UnZipFileFailure(this, FailureArguments);
                 return false;
             }
             return true;

@@ -34,10 +34,17 @@ namespace Tordezo.Common.Components.Zip.Tests
             FileNameCollection list = zip.ArchiveFilesList(archive);
             Assert.Equal(new[] { "a.txt", "c.txt" }, Enumerable.Range(0, list.ListCount()).Select(i => Path.GetFileName(list[i])).OrderBy(n => n));
 
+            int failures = 0;
+            zip.UnZipFileFailure += (sender, args) => { failures++; args.Cancel = true; };
             string target = NewFolder();
             Assert.True(zip.UnZipFiles(archive, target), zip.Error);
+            Assert.Equal(0, failures);
             string unzipped = Directory.GetFiles(target, "a.txt", SearchOption.AllDirectories).Single();
             Assert.Equal("alpha", File.ReadAllText(unzipped));
+
+            zip.Password = "wrong";
+            Assert.False(zip.UnZipFiles(archive, NewFolder()));
+            Assert.Equal(1, failures);
         }
 
         [Fact]
