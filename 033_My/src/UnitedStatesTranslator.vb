@@ -469,21 +469,21 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "DF", "GA", SearchMode)
         Utils.ReplaceString(Value, "ID", "GA", SearchMode)
         Utils.ReplaceString(Value, "Isle of Wight", "GA", SearchMode)
-        Utils.ReplaceString(Value, "LA", "GA", SearchMode)
         Utils.ReplaceString(Value, "Lara", "TN", SearchMode)
+        Utils.ReplaceString(Value, "LA", "GA", SearchMode)
         Utils.ReplaceString(Value, "MA", "GA", SearchMode)
         Utils.ReplaceString(Value, "MT", "GA", SearchMode)
         Utils.ReplaceString(Value, "NM", "GA", SearchMode)
         Utils.ReplaceString(Value, "Nueva Esparta", "GA", SearchMode)
         Utils.ReplaceString(Value, "NSW", "GA", SearchMode)
         Utils.ReplaceString(Value, "NY", "GA", SearchMode)
-        Utils.ReplaceString(Value, "OR", "GA", SearchMode)
         Utils.ReplaceString(Value, "QC", "GA", SearchMode)
         Utils.ReplaceString(Value, "Québec", "GA", SearchMode)
         Utils.ReplaceString(Value, "RJ", "GA", SearchMode)
         Utils.ReplaceString(Value, "SP", "TN", SearchMode)
         Utils.ReplaceString(Value, "Táchira", "GA", SearchMode)
         Utils.ReplaceString(Value, "Victoria", "GA", SearchMode)
+        Utils.ReplaceString(Value, "OR", "GA", SearchMode)
         Utils.ReplaceString(Value, "WA", "GA", SearchMode)
         Utils.ReplaceString(Value, "WY", "GA", SearchMode)
 
@@ -514,10 +514,9 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "05634-030", "38103", SearchMode)
         Utils.ReplaceString(Value, "08022", "30303", SearchMode)
         Utils.ReplaceString(Value, "08737-363", "30060", SearchMode)
-        Utils.ReplaceString(Value, "100", "30303", SearchMode)
         Utils.ReplaceString(Value, "10016", "30303", SearchMode)
-        Utils.ReplaceString(Value, "1010", "30000", SearchMode)
         Utils.ReplaceString(Value, "10100", "30303", SearchMode)
+        Utils.ReplaceString(Value, "1010", "30000", SearchMode)
         Utils.ReplaceString(Value, "10785", "30303", SearchMode)
         Utils.ReplaceString(Value, "1081", "30303", SearchMode)
         Utils.ReplaceString(Value, "1203", "38103", SearchMode)
@@ -532,8 +531,8 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "21240", "38104", SearchMode)
         Utils.ReplaceString(Value, "24100", "30060", SearchMode)
         Utils.ReplaceString(Value, "27478", "30303", SearchMode)
-        Utils.ReplaceString(Value, "2800", "15202", SearchMode)
         Utils.ReplaceString(Value, "28001", "30060", SearchMode)
+        Utils.ReplaceString(Value, "2800", "15202", SearchMode)
         Utils.ReplaceString(Value, "28023", "39201", SearchMode)
         Utils.ReplaceString(Value, "28034", "36104", SearchMode)
         Utils.ReplaceString(Value, "3012", "36104", SearchMode)
@@ -541,8 +540,8 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "31000", "38103", SearchMode)
         Utils.ReplaceString(Value, "33007", "02109", SearchMode)
         Utils.ReplaceString(Value, "3508", "38105", SearchMode)
-        Utils.ReplaceString(Value, "4110", "39500", SearchMode)
         Utils.ReplaceString(Value, "41101", "30303", SearchMode)
+        Utils.ReplaceString(Value, "4110", "39500", SearchMode)
         Utils.ReplaceString(Value, "42100", "30303", SearchMode)
         Utils.ReplaceString(Value, "44000", "30303", SearchMode)
         Utils.ReplaceString(Value, "44087", "30000", SearchMode)
@@ -579,6 +578,7 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "82520", "30000", SearchMode)
         Utils.ReplaceString(Value, "83720", "30000", SearchMode)
         Utils.ReplaceString(Value, "84100", "30303", SearchMode)
+        Utils.ReplaceString(Value, "100", "30303", SearchMode)
         Utils.ReplaceString(Value, "87110", "30303", SearchMode)
         Utils.ReplaceString(Value, "90110", "30303", SearchMode)
         Utils.ReplaceString(Value, "94117", "38104", SearchMode)
@@ -1210,9 +1210,9 @@ Public Class UnitedStatesTranslator
     End Sub
 
     ''' <summary>
-    ''' Surnames run first, then first names, then employee IDs. The same map serves single-name
-    ''' fields such as FirstName and LastName, and also free text such as PayTo, audit lines and
-    ''' ledger detail.
+    ''' Surnames run first, then first names, then employee IDs; the ID "KINGR" runs before the
+    ''' surname "King" it contains. The same map serves single-name fields such as FirstName and
+    ''' LastName, and also free text such as PayTo, audit lines and ledger detail.
     ''' </summary>
     Private Sub ApplyEmployeesReplace(ByRef Value As String)
 
@@ -1222,6 +1222,7 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "Peacock", "Turner")
         Utils.ReplaceString(Value, "Buchanan", "Delaney")
         Utils.ReplaceString(Value, "Suyama", "Lee")
+        Utils.ReplaceString(Value, "KINGR", "RCARL")
         Utils.ReplaceString(Value, "King", "Carlisle")
         Utils.ReplaceString(Value, "Callahan", "Smith")
         Utils.ReplaceString(Value, "Dodsworth", "Rossini")
@@ -1245,7 +1246,6 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "PEACM", "PTURN")
         Utils.ReplaceString(Value, "BUCHS", "MDELA")
         Utils.ReplaceString(Value, "SUYAM", "DLEE")
-        Utils.ReplaceString(Value, "KINGR", "RCARL")
         Utils.ReplaceString(Value, "CALLAL", "SSMIT")
         Utils.ReplaceString(Value, "DODSA", "AROSS")
     End Sub
@@ -1279,6 +1279,7 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "Queso Cabrales", "door handle, interior")
         Utils.ReplaceString(Value, "Queso Manchego La Pastora", "door, solid wood")
         Utils.ReplaceString(Value, "Konbu", "door, steel exterior")
+        Utils.ReplaceString(Value, "Longlife Tofu", "shower stall, rectangular")
         Utils.ReplaceString(Value, "Tofu", "door, wood")
         Utils.ReplaceString(Value, "Genen Shouyu", "drawer pull")
         Utils.ReplaceString(Value, "Pavlova", "drill")
@@ -1339,19 +1340,18 @@ Public Class UnitedStatesTranslator
         Utils.ReplaceString(Value, "Fløtemysost", "screws, wood 2""")
         Utils.ReplaceString(Value, "Mozzarella di Giovanni", "screws, wood 3""")
         Utils.ReplaceString(Value, "Röd Kaviar", "shower stall, corner")
-        Utils.ReplaceString(Value, "Longlife Tofu", "shower stall, rectangular")
         Utils.ReplaceString(Value, "Rhönbräu Klosterbier", "sink, acrylic")
         Utils.ReplaceString(Value, "Lakkalikööri", "sink, ceramic")
         Utils.ReplaceString(Value, "Original Frankfurter grüne Soße", "solder")
         Utils.ReplaceString(Value, "Kit Vin nouveau", "spotlight, halogen")
-        Utils.ReplaceString(Value, "Vin nouveau", "step stool")
+        Utils.ReplaceString(Value, "Coupe - vin nouveau(kit cadeau)", "wrench set")
         Utils.ReplaceString(Value, "Coupe - vin nouveau", "table saw")
+        Utils.ReplaceString(Value, "Vin nouveau", "step stool")
         Utils.ReplaceString(Value, "Boîte d'expédition", "tile, floor")
         Utils.ReplaceString(Value, "Carton", "tile, wall")
-        Utils.ReplaceString(Value, "Main d'oeuvre", "wire crimper")
         Utils.ReplaceString(Value, "Main d'oeuvre facturable", "wire splitter")
         Utils.ReplaceString(Value, "Main d'oeuvre expédition", "wood glue")
-        Utils.ReplaceString(Value, "Coupe - vin nouveau(kit cadeau)", "wrench set")
+        Utils.ReplaceString(Value, "Main d'oeuvre", "wire crimper")
 
         Utils.ReplaceString(Value, "Assemblage", "assembly")
     End Sub

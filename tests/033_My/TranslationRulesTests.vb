@@ -38,6 +38,25 @@ Public Class TranslationRulesTests
         Assert.Equal("1 GAin", Translate("InvoiHdr", "ShipTo", "1 Main", changed))
         ' A suite on the shared street keeps its own street.
         Assert.Equal("1400 Industrial Road", Translate("InvoiHdr", "SoldTo", "1900 Oak St. Suite 300", changed))
+        ' A zip or area code that holds a shorter one gets its own code, not the shorter one's.
+        Assert.Equal("30303", Translate("InvoiHdr", "SoldTo", "10016", changed))
+        Assert.Equal("30303", Translate("InvoiHdr", "SoldTo", "10100", changed))
+        Assert.Equal("30060", Translate("InvoiHdr", "SoldTo", "24100", changed))
+        Assert.Equal("30060", Translate("InvoiHdr", "SoldTo", "28001", changed))
+        Assert.Equal("30303", Translate("InvoiHdr", "ShipTo", "41101", changed))
+        Assert.Equal("TN", Translate("InvoiHdr", "ShipTo", "Lara", changed))
+        Assert.Equal("GA", Translate("InvoiHdr", "ShipTo", "Victoria", changed))
+    End Sub
+
+    <Fact>
+    Public Sub NamesHoldingAShorterNameGetTheirOwn()
+        Dim changed As Boolean
+        Assert.Equal("shower stall, rectangular", Translate("Item", "Descr1", "Longlife Tofu", changed))
+        Assert.Equal("table saw", Translate("Item", "Descr1", "Coupe - vin nouveau", changed))
+        Assert.Equal("wrench set", Translate("InvoiDet", "Descr", "Coupe - vin nouveau(kit cadeau)", changed))
+        Assert.Equal("wire splitter", Translate("Item", "Descr1", "Main d'oeuvre facturable", changed))
+        Assert.Equal("wood glue", Translate("PurcDet", "Descr", "Main d'oeuvre expédition", changed))
+        Assert.Equal("RCARL", Translate("Empl", "EmplId", "KINGR", changed))
     End Sub
 
     <Fact>
