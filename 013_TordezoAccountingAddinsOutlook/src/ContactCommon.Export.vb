@@ -79,8 +79,8 @@ Partial Friend NotInheritable Class ContactCommon
                      If msgboxValue = MsgBoxResult.Yes Then
 
                         ' A fresh data object is loaded for writing, separate from the search
-                        ' result. Its header is opened by the parent id so that the detail of the
-                        ' same name can be saved.
+                        ' result. Its header is opened by the parent id, and its detail of the same
+                        ' name by the contact's own Id, so that this row is the one saved.
                         dataBObject = Tordezo.Foundation.Instances.Application.BusinessObjectsUtils.GetDataObject(valueId)
 
                         'Try to open header for edit
@@ -98,10 +98,12 @@ Partial Friend NotInheritable Class ContactCommon
                                  dataSetTemp.Section.Details(detailName).DataSet.CloseObject()
                                  Exit Function
                               End If
-                              'Save Contact
-                              If SaveContactToTordezo(EvmeVio.EditModeEnum.emEdit, dataBObject.Sections.Details(detailName).DataSet, selectedItem, type) Then
+                              'Open the contact's row for edit and save Contact
+                              If dataBObject.Sections.Details(detailName).DataSet.OpenObject(EvmeVio.OpenModeEnum.omDefault, "Id = " & CStr(GetUserPropertyFromType(selectedItem.UserProperties, type).Value)) _
+                                    AndAlso SaveContactToTordezo(EvmeVio.EditModeEnum.emEdit, dataBObject.Sections.Details(detailName).DataSet, selectedItem, type) Then
                                  ExportCustAndSuppContactExists = True
                               End If
+                              dataBObject.Sections.Details(detailName).DataSet.CloseObject()
 
                            End If
 

@@ -75,6 +75,7 @@ Partial Public Class AddInTests
     Public Sub CustomerContactPersonsAreImportedAndExported()
         _outlook.Execute("INSERT INTO Cust (CustId, Name) VALUES ('GAMMA', 'Gamma Co.')")
         Dim id As Integer = CInt(_outlook.Execute("SELECT InCustId FROM Cust WHERE CustId = 'GAMMA'"))
+        _outlook.Execute("INSERT INTO CustContact (ExID, ContactId, Email) VALUES (@p1, 'Gail Gamma', 'gail@gamma.test')", id)
         _outlook.Execute("INSERT INTO CustContact (ExID, ContactId, Email) VALUES (@p1, 'Gus Gamma', 'gus@gamma.test')", id)
         _outlook.OpenCompany()
         Dim contact As Contact = CType(_outlook.Outlook.Contacts.Items.Add(), Contact)
@@ -94,10 +95,23 @@ Partial Public Class AddInTests
             Assert.Equal("gus@gamma.test", person.Email1Address)
             Assert.Equal(id, CInt(person.UserProperties.Find("Tordezo.CustomerID").Value))
 
+            ' Exported again once changed: the contact person it came from is updated, and no other.
+            person.Email1Address = "gus@gamma.example"
+            person.Save()
+            _outlook.Explorer.Select(person)
+            OutlookFixture.Messages.Clear()
+            OutlookFixture.Answers.Enqueue(DialogResult.Yes)
+            Dim export As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Export contact to"), Popup)
+            CType(export.Items.Find("Customer contact"), Tordezo.Stubs.Outlook.Button).Execute()
+            Application.DoEvents()
+            ' Gus, not the customer's first contact person, is written, and keeps his ID.
+            Assert.Equal("gus@gamma.example", CStr(_outlook.Execute("SELECT Email FROM CustContact WHERE ContactId = 'Gus Gamma'")))
+            Assert.Equal("gail@gamma.test", CStr(_outlook.Execute("SELECT Email FROM CustContact WHERE ContactId = 'Gail Gamma'")))
+            Assert.Equal(CInt(_outlook.Execute("SELECT ID FROM CustContact WHERE ContactId = 'Gus Gamma'")), CInt(person.UserProperties.Find("Tordezo.CustContactID").Value))
+
             ' Exported: the selected contact becomes a contact person of the customer its company names.
             _outlook.Explorer.Select(contact)
             OutlookFixture.Messages.Clear()
-            Dim export As Popup = CType(OutlookFixture.TordezoBar(_outlook.Explorer.Bars).Items.Find("Export contact to"), Popup)
             CType(export.Items.Find("Customer contact"), Tordezo.Stubs.Outlook.Button).Execute()
             Application.DoEvents()
             Assert.Equal({String.Format(Texts(7160)(0), Texts(13252)(0))}, OutlookFixture.Messages)
