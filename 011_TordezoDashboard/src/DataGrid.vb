@@ -203,7 +203,7 @@ Public Class DataGrid
                                    ' currency symbols, group separators and parentheses for
                                    ' negatives. Under en-US, "$1,234.50" parses to 1234.5.
                                    l_doubleValue = Double.Parse(_drillDownValue, Globalization.NumberStyles.Currency)
-                                   l_criteria = l_criteria & "(" & l_sourceField & "=" & l_doubleValue & ")"
+                                   l_criteria = l_criteria & "(" & l_sourceField & "=" & l_doubleValue.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
                                End If
                            Case l_member.DataType = EvmeVio.DataTypeEnum.dtBoolean
                                If CBool(_drillDownValue) Then
@@ -674,7 +674,7 @@ Public Class DataGrid
                                        l_criteria = l_criteria & "(" & l_sourceField & " IS NULL)"
                                    Else
                                        l_doubleValue = Double.Parse(_drillDownValue, Globalization.NumberStyles.Currency)
-                                       l_criteria = l_criteria & "(" & l_sourceField & "=" & l_doubleValue & ")"
+                                       l_criteria = l_criteria & "(" & l_sourceField & "=" & l_doubleValue.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
                                    End If
                                Case l_member.DataType = EvmeVio.DataTypeEnum.dtBoolean
                                    If CBool(_drillDownValue) Then

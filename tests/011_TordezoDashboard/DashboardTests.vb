@@ -537,23 +537,50 @@ Public Class DashboardTests
         DisposeMain(main)
     End Sub
 
-    <Fact>
-    Public Sub DrillDownOpensTheClickedValuesRowsInTheIndicatorHost()
-        AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Ann")
-        Dim source As New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson") With {.DataObjectID = "InvoiHdr", .DrilldownCriteria = "SalesPerson = '%XValue'"}
-        Dim chart As Chart = NewChart("Invoices", source)
+    ''' <summary>
+    ''' Clicks the chart's bar of that name with Ctrl held (or the modal drill-down setting), which
+    ''' opens its rows in the indicator host, and gives their count.
+    ''' </summary>
+    Private Shared Function DrillDownModal(ByVal chart As Chart, ByVal name As String) As Integer
         Assert.True(chart.RefreshData())
-        Dim ann As dotnetCHARTING.WinForms.Element = chart.SeriesCollection(0).Series.Elements.Cast(Of dotnetCHARTING.WinForms.Element).Single(Function(e) e.Name = "Ann")
+        Dim bar As dotnetCHARTING.WinForms.Element = chart.SeriesCollection(0).Series.Elements.Cast(Of dotnetCHARTING.WinForms.Element).Single(Function(e) e.Name = name)
         Dim rows As Integer = -1
         Dim timer As Timer = Drive(OnDialog(Of IndicatorHost)(Sub(host)
                                                                    rows = All(Of Janus.Windows.GridEX.GridEX)(host).Single().RowCount
                                                                    host.Close()
                                                                End Sub))
-        ' A click on a bar with Ctrl held (or the modal drill-down setting) opens it.
-        GetType(Chart).GetMethod("DrilldownModal", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chart, {ann, chart.SeriesCollection(0)})
-        timer.Stop()
+        Try
+            GetType(Chart).GetMethod("DrilldownModal", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chart, {bar, chart.SeriesCollection(0)})
+        Finally
+            timer.Stop()
+        End Try
+        Return rows
+    End Function
 
-        Assert.Equal(2, rows)
+    <Fact>
+    Public Sub DrillDownOpensTheClickedValuesRowsInTheIndicatorHost()
+        AddInvoices(Date.Today, "Ann", Date.Today, "Bob", Date.Today, "Ann")
+        Dim source As New FreeQueryInfo("SELECT SalesPerson, COUNT(*) FROM InvoiHdr GROUP BY SalesPerson") With {.DataObjectID = "InvoiHdr", .DrilldownCriteria = "SalesPerson = '%XValue'"}
+        Assert.Equal(2, DrillDownModal(NewChart("Invoices", source), "Ann"))
+
+        ' A number with a fraction, under a culture that writes it with a decimal comma.
+        Instances.Application.Database.ExecuteNonQuery("DELETE FROM AssemblyHdr", Nothing)
+        Instances.Application.Database.ExecuteNonQuery("INSERT INTO AssemblyHdr (BuildQty) VALUES (2.5), (2.5), (3)", Nothing)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim sent As New StringWriter
+        Dim console As TextWriter = System.Console.Out
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Dim chart As Chart = NewChart("Assemblies", New DataObjectInfo With {.DataObjectID = "AssemblyHdr", .MemberX = "BuildQty", .SummaryType = SummaryType.Count, .FormID = "Assemblies"})
+            Assert.Equal(2, DrillDownModal(chart, "2,5000"))
+            ' With the drill-down to the records manager, the same bar opens its records there.
+            System.Console.SetOut(sent)
+            GetType(Chart).GetMethod("DrilldownSystemManager", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chart, {chart.SeriesCollection(0).Series.Elements(0), chart.SeriesCollection(0)})
+        Finally
+            System.Console.SetOut(console)
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Contains("(AssemblyHdr.BuildQty=2.5)", sent.ToString())
     End Sub
 
     <Fact>
