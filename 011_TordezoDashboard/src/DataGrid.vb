@@ -275,11 +275,11 @@ Public Class DataGrid
 
 		If CStr(l_dateValue) = "" Then
 			If _drillDownValue = "" Then
-				' An empty date only matches the empty bucket, and then only when the related
-				' row's value is null.
-				Return customFilterMember.Section.RelationMember.Value.IsNull
+				' An empty date only matches the empty bucket, and then, for a member of a
+				' related section, only when the related row's value is null.
+				Return customFilterMember.Section.RelationMember Is Nothing OrElse customFilterMember.Section.RelationMember.Value.IsNull
 			End If
-		Else
+		ElseIf _drillDownValue <> "" Then
 			l_datePartValue = CDate(l_dateValue)
 			Select Case dataObjectInfo.DateSplitFunction
 				Case DateSplitFunction.None

@@ -584,6 +584,24 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub DrillDownOnADynamicDateMembersEmptyBucketKeepsTheRowsWithoutADate()
+        AddInvoices(DBNull.Value, "Ann", Date.Today, "Bob")
+        Dim source As New DataObjectInfo With {.DataObjectID = "InvoiHdr", .MemberX = "InvoiDate", .DateSplitFunction = DateSplitFunction.Year}
+        Dim grid As New Tordezo.Dashboard.DataGrid With {.DataSource = source, .ChartDrilldownValue = ""}
+        Dim header As EvmeVio.ISection = source.DataObject.Sections.Header
+        Dim table As DataTable
+        Using host As New Form
+            grid.Attach(host)
+            header.DataSet.OpenObject(EvmeVio.OpenModeEnum.omReadOnly, "", 0, "", EvmeVio.OpenOptionsEnum.ooDefault, Reflection.Missing.Value, False)
+            ' RefreshData hands a dynamic member, which the stand-in makes none of, to the row by
+            ' row filter: a member of the header, with no relation member.
+            table = CType(GetType(Tordezo.Dashboard.DataGrid).GetMethod("GetDataTable", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Instances.Application.AppObject, source, header, True, Instances.Application.BusinessObjectsUtils.GetMember(header, "InvoiDate")}), DataTable)
+        End Using
+
+        Assert.Equal({"Ann"}, table.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("InvoiHdr.SalesPerson"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub EscapeIsTakenWhileAGridIsTheActiveIndicator()
         Dim main As Main = OpenMain("Escape", indicator:=New Tordezo.Dashboard.DataGrid With {.Title = "Invoices", .DataSource = New DataObjectInfo With {.DataObjectID = "InvoiHdr"}})
         CType(CType(main.MdiChildren.Single().Tag, Tordezo.Dashboard.Panel).Indicators(0), IIndicator).Highlight(True)
